@@ -1,0 +1,49 @@
+Partial Class FrmInvoice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MnuInvViewVehicleInvoiceHistory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvViewVehiceLeinHolders As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuViewPartsOrdered As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvStatusCloseDisplayedInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvStatusReOpenClosedInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvStatusMarkRemoveInvoiseDisplayedAsBadDebt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvStatusVOIDInvoiceDisplayed As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPrintInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPrintWorkOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPrintAddressOnEnvelope As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPrintAllOutstanding As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPayment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPaymentOnAccountCustomers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPaymentOnAccountPaymentOnInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentOnAccountReceipts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentOnAccountOverdueChargesApply As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentOnAccountCCForm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPaymentCashCustomers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPaymentCashCustomersPayment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvPaymentCashCustomersReversePayment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentAllTransactions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentCustomerTotalOutstanding As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvPaymentCustomerTotalCostMargin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvDeductible As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvDeductibleInsured As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvDeductiblePayment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuInvDeductiblePrintDeductibleInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvAppointment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuInvVehicle As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MnuSystemAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMenu As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSMenuWorkOrder As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuInvoice As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuReceipts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuCustomer As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuLabour As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuParts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuPayables As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuEstimates As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSMenuExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuPartsReturnsCore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReportsSubLetJobs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReportsInvoiceCostProfit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReportsPartsCoreList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReportsPartsCoreTrans As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents MnuReportsInvoiceListDueDate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReportsPartsOutstandingCore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMVDecal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblCopyRight As System.Windows.Forms.Label
+    Friend WithEvents MnuSystemFileUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuPartsInventoryInActive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuReportsPartsCostList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuSystemTruckIDUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDecalPurchase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDecalAssignDecal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuDecaltoExpire As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReportsInvoiceListByCustomerUnit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuReportsInvoicePaidListByCustomer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuGlobalChangeMergeUnitNo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuSystemScheduler As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuAppointments As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSMenuAppointment As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MnuSystemSchedulerRemove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuSystemEMailDef As System.Windows.Forms.ToolStripMenuItem
+End Class

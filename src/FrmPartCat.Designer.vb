@@ -1,0 +1,184 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmPartCat
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmPartCat))
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.C1SLight = New C1.Win.C1Sizer.C1SizerLight(Me.components)
+        Me.BtnEdit = New System.Windows.Forms.Button()
+        Me.BtnBrowse = New System.Windows.Forms.Button()
+        Me.GbHorvRule = New System.Windows.Forms.GroupBox()
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.BtnAdd = New System.Windows.Forms.Button()
+        Me.BtnDel = New System.Windows.Forms.Button()
+        Me.DbGPartCat = New C1.Win.C1TrueDBGrid.C1TrueDBGrid()
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DbGPartCat, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'BtnEdit
+        '
+        Me.BtnEdit.AccessibleDescription = ""
+        Me.BtnEdit.AccessibleName = ""
+        Me.BtnEdit.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnEdit.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnEdit.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BtnEdit.Location = New System.Drawing.Point(129, 381)
+        Me.BtnEdit.Name = "BtnEdit"
+        Me.BtnEdit.Size = New System.Drawing.Size(85, 27)
+        Me.BtnEdit.TabIndex = 1
+        Me.BtnEdit.Text = "&Edit"
+        Me.BtnEdit.UseVisualStyleBackColor = False
+        '
+        'BtnBrowse
+        '
+        Me.BtnBrowse.AccessibleDescription = ""
+        Me.BtnBrowse.AccessibleName = ""
+        Me.BtnBrowse.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnBrowse.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnBrowse.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BtnBrowse.Location = New System.Drawing.Point(898, 381)
+        Me.BtnBrowse.Name = "BtnBrowse"
+        Me.BtnBrowse.Size = New System.Drawing.Size(85, 27)
+        Me.BtnBrowse.TabIndex = 5
+        Me.BtnBrowse.Text = "&View All"
+        Me.BtnBrowse.UseVisualStyleBackColor = False
+        '
+        'GbHorvRule
+        '
+        Me.GbHorvRule.BackColor = System.Drawing.Color.Gray
+        Me.GbHorvRule.Location = New System.Drawing.Point(0, 373)
+        Me.GbHorvRule.Name = "GbHorvRule"
+        Me.GbHorvRule.Size = New System.Drawing.Size(1067, 2)
+        Me.GbHorvRule.TabIndex = 83
+        Me.GbHorvRule.TabStop = False
+        '
+        'BtnExit
+        '
+        Me.BtnExit.AccessibleDescription = ""
+        Me.BtnExit.AccessibleName = ""
+        Me.BtnExit.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnExit.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnExit.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BtnExit.Location = New System.Drawing.Point(643, 381)
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.Size = New System.Drawing.Size(85, 27)
+        Me.BtnExit.TabIndex = 4
+        Me.BtnExit.Text = "E&xit"
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'BtnAdd
+        '
+        Me.BtnAdd.AccessibleDescription = ""
+        Me.BtnAdd.AccessibleName = ""
+        Me.BtnAdd.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnAdd.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnAdd.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BtnAdd.Location = New System.Drawing.Point(295, 381)
+        Me.BtnAdd.Name = "BtnAdd"
+        Me.BtnAdd.Size = New System.Drawing.Size(85, 27)
+        Me.BtnAdd.TabIndex = 2
+        Me.BtnAdd.Text = "&Add"
+        Me.BtnAdd.UseVisualStyleBackColor = False
+        '
+        'BtnDel
+        '
+        Me.BtnDel.AccessibleDescription = ""
+        Me.BtnDel.AccessibleName = ""
+        Me.BtnDel.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnDel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnDel.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.BtnDel.Location = New System.Drawing.Point(460, 381)
+        Me.BtnDel.Name = "BtnDel"
+        Me.BtnDel.Size = New System.Drawing.Size(85, 27)
+        Me.BtnDel.TabIndex = 3
+        Me.BtnDel.Text = "&Delete"
+        Me.BtnDel.UseVisualStyleBackColor = False
+        '
+        'DbGPartCat
+        '
+        Me.DbGPartCat.AllowUpdate = False
+        Me.DbGPartCat.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.DbGPartCat.Caption = "Parts Category List"
+        Me.DbGPartCat.CaptionHeight = 17
+        Me.DbGPartCat.Cursor = System.Windows.Forms.Cursors.Default
+        Me.DbGPartCat.ForeColor = System.Drawing.Color.Red
+        Me.DbGPartCat.GroupByCaption = "Drag a column header here to group by that column"
+        Me.DbGPartCat.Images.Add(CType(resources.GetObject("DbGPartCat.Images"), System.Drawing.Image))
+        Me.DbGPartCat.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.DbGPartCat.Location = New System.Drawing.Point(6, 12)
+        Me.DbGPartCat.MarqueeStyle = C1.Win.C1TrueDBGrid.MarqueeEnum.HighlightRow
+        Me.DbGPartCat.Name = "DbGPartCat"
+        Me.DbGPartCat.PreviewInfo.Location = New System.Drawing.Point(0, 0)
+        Me.DbGPartCat.PreviewInfo.Size = New System.Drawing.Size(0, 0)
+        Me.DbGPartCat.PreviewInfo.ZoomFactor = 75.0R
+        Me.DbGPartCat.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
+        Me.DbGPartCat.PrintInfo.MeasurementPrinterName = Nothing
+        Me.DbGPartCat.RowHeight = 18
+        Me.DbGPartCat.RowSubDividerColor = System.Drawing.Color.White
+        Me.DbGPartCat.Size = New System.Drawing.Size(1048, 351)
+        Me.DbGPartCat.TabIndex = 0
+        Me.DbGPartCat.Text = "Parts Category List"
+        Me.DbGPartCat.UseCompatibleTextRendering = False
+        Me.DbGPartCat.VisualStyle = C1.Win.C1TrueDBGrid.VisualStyle.Office2010Blue
+        Me.DbGPartCat.PropBag = resources.GetString("DbGPartCat.PropBag")
+        '
+        'C1SLight
+        '
+        Me.C1SLight.SetAutoResize(Me, True)
+        '
+        'FrmPartCat
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1063, 419)
+        Me.Controls.Add(Me.DbGPartCat)
+        Me.Controls.Add(Me.BtnEdit)
+        Me.Controls.Add(Me.BtnBrowse)
+        Me.Controls.Add(Me.GbHorvRule)
+        Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.BtnAdd)
+        Me.Controls.Add(Me.BtnDel)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.Name = "FrmPartCat"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Parts Category"
+        CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DbGPartCat, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents BtnEdit As System.Windows.Forms.Button
+    Friend WithEvents BtnBrowse As System.Windows.Forms.Button
+    Friend WithEvents GbHorvRule As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnAdd As System.Windows.Forms.Button
+    Friend WithEvents BtnDel As System.Windows.Forms.Button
+    Friend WithEvents DbGPartCat As C1.Win.C1TrueDBGrid.C1TrueDBGrid
+End Class

@@ -1,0 +1,60 @@
+Partial Class FrmWO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSFind As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSFindQS As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSParts As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSLabour As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSPartsPO As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSPrevious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents MSWOMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents MnuWOFind As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOFindWOSch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOFindQuickSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuWONew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOEditWOHeader As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOEditWOPartsDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOEditWOLabourDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuWOEditShopSupplies As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuWOEditCustomer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOParts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOLabour As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOPartPO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWONext As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOPrevious As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOViewWOHeader As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOViewPartsDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOViewLabourDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuWOViewCustomerInformation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOPrintWORequest As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOPrintWorkOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOAppointment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuWOExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblCustBal As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents LblConf As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents LblBodyStyle As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents LblEngineSerial As System.Windows.Forms.Label
+    Friend WithEvents LlEMail As System.Windows.Forms.LinkLabel
+    Friend WithEvents LblFleet As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents LblModel As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class InPartPay
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents LblVendor As System.Windows.Forms.Label
+    Friend WithEvents TxtVendor As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TxtInvoiceNum As System.Windows.Forms.TextBox
+    Friend WithEvents GbHorvRule As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TxtPartNo As System.Windows.Forms.TextBox
+    Friend WithEvents LblPart As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1NCoreQty As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents C1NCoreCost As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents C1NPoNum As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents C1DDateRec As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents C1NPrice As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1NQty As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents C1NCost As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents BtnPost As System.Windows.Forms.Button
+    Friend WithEvents BtnAdd As System.Windows.Forms.Button
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnCancel As System.Windows.Forms.Button
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents TxtUserPoNum As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents BtnEdit As System.Windows.Forms.Button
+    Friend WithEvents BtnDelete As System.Windows.Forms.Button
+    Friend WithEvents DbGInAdj As C1.Win.C1TrueDBGrid.C1TrueDBGrid
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents C1NTotalPart As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents C1NTotalCore As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents C1CApCode As C1.Win.C1List.C1Combo
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ChkCalcTax As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkChgGst As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkChgPst As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class WOLab
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents C1SLight As C1.Win.C1Sizer.C1SizerLight
+    Friend WithEvents BtnParts As System.Windows.Forms.Button
+    Friend WithEvents LblInvoice As System.Windows.Forms.Label
+    Friend WithEvents ChkChgGst As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkChgOtherTax2 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkChgOtherTax1 As System.Windows.Forms.CheckBox
+    Friend WithEvents C1NPrice As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents ChkChgPst As System.Windows.Forms.CheckBox
+    Friend WithEvents LblGst As System.Windows.Forms.Label
+    Friend WithEvents LblLabCodeCap As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtLabNo As System.Windows.Forms.TextBox
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents C1NHours As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents C1NGST As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BtnCancel As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents C1NEach As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents C1NLineTotal As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents BtnDel As System.Windows.Forms.Button
+    Friend WithEvents BtnEdit As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnAdd As System.Windows.Forms.Button
+    Friend WithEvents LblOtherTax2 As System.Windows.Forms.Label
+    Friend WithEvents GbHorvRule As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents C1NOtherTax2 As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents C1NPst As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents LblOtherTax1 As System.Windows.Forms.Label
+    Friend WithEvents LblPst As System.Windows.Forms.Label
+    Friend WithEvents C1NOtherTax1 As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents C1DStartTime As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents C1DEndTime As C1.Win.C1Input.C1DateEdit
+    Friend WithEvents LblTime As System.Windows.Forms.Label
+    Friend WithEvents BtnHours As System.Windows.Forms.Button
+    Friend WithEvents LblChg As System.Windows.Forms.Label
+    Friend WithEvents C1NPstAmt As C1.Win.C1Input.C1NumericEdit
+    Friend WithEvents LblPstAmt As System.Windows.Forms.Label
+    Friend WithEvents TxtDesc As System.Windows.Forms.TextBox
+End Class
