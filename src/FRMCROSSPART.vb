@@ -603,7 +603,7 @@ Public Class FrmCrossPart
 
     End Sub
 
-    Private Sub DbGPart_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DbGPart.SelChange
+    Private Sub DbGPart_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DbGPart.SelChange
 
         ' Selection changes not made by the MouseDown toggle are cancelled.
         If lChangingSelection = False Then
@@ -674,7 +674,7 @@ Public Class FrmCrossPart
 
     End Sub
 
-    Private Sub DbGCrossRef_SelChange(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.CancelEventArgs) Handles DBGCrossRef.SelChange
+    Private Sub DbGCrossRef_SelChange(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DBGCrossRef.SelChange
 
         ' Only the toggles in MouseDown and Shift+Up or Shift+Down may change the selection.
         If lChangingList = False Then

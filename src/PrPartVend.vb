@@ -5,7 +5,7 @@ Imports C1.Win.C1Input
 Imports C1.C1Preview
 Imports System.IO
 Imports VB = Microsoft.VisualBasic
-Imports VISTADB = VistaDB.Provider
+Imports VistaDB.Provider
 ''' <summary>
 ''' Dialog that builds a landscape report of parts received from vendors within a date range into
 ''' Pdoc, for one vendor code or for all when the code is blank.
@@ -325,8 +325,8 @@ Public Class PrPartVend
         sSQL = sSQL.ToString & " ORDER BY VENDOR, PARTNO, DATEREC"
         Dim iLastRow, X As Integer
         Try
-            Dim Tcmd As New VISTADB.VistaDBDataAdapter
-            Tcmd.SelectCommand = New VISTADB.VistaDBCommand(sSQL.ToString, SysVar.TConn)
+            Dim Tcmd As New VistaDBDataAdapter
+            Tcmd.SelectCommand = New VistaDBCommand(sSQL.ToString, SysVar.TConn)
             Tcmd.Fill(Tdst, "INADJ")
             Tcmd.Dispose()
         Catch ex As Exception
