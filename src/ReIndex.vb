@@ -76,4 +76,11 @@ Partial Public Class ReIndex
 	Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
 	Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
 
+    ''' <summary>
+    ''' Exit closes the dialog with OK, the answer that an unattended run's caller (SelVdb) waits for.
+    ''' </summary>
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
 End Class
