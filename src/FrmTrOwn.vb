@@ -299,7 +299,7 @@ Public Class FrmTrOwn
                     If DBFOpen.CheckIfRecordExistsInt64("INVOICE", "LEINID", nId) Then
                         MsgBox("Lien linked to Invoice. Remove Lien from Invoice First. Cannot Remove Lien.", MsgBoxStyle.Critical, "Delete Vehicle Lien holder Record")
                     Else
-                        DBFOpen.DeleteInt64RecordFromTable("TROWN", "DETID", nId)
+                        DBFOpen.DeleteInt64RecordFromTable("TROWN", "TROWNID", nId)
                         Call OpenDatabases()
                         ' After a delete, the first remaining row is shown. If none remain, id 0
                         ' clears the fields.

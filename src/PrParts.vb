@@ -586,8 +586,8 @@ Public Class PrParts
         cParts = cParts.ToString.Trim.ToUpper
         cParts = SysFunc.FillInSpace(cParts.ToString, 20)
 
-        cField = "PARTNO, WOPART.ORDERNUM, INVOICE, ORDDATE, QTY"
-        cSql = "SELECT " & cField.ToString & " FROM WOPART INNER JOIN WORDER ON WOPART.ORDERNUM = WORDER.ORDERNUM WHERE PARTNO = " & SysFunc.PrepareStr(cParts.ToString) & " AND ORDDATE <= '" & SysFunc.RetDBDateFormatTime(TDate.Date) & "' AND INVOICE = 0"  ' Build Select
+        cField = "PARTNO, WOPART.ORDERNUM, INVOICE, WORDER.ORDDATE, QTY"
+        cSql = "SELECT " & cField.ToString & " FROM WOPART INNER JOIN WORDER ON WOPART.ORDERNUM = WORDER.ORDERNUM WHERE PARTNO = " & SysFunc.PrepareStr(cParts.ToString) & " AND WORDER.ORDDATE <= '" & SysFunc.RetDBDateFormatTime(TDate.Date) & "' AND INVOICE = 0"  ' Build Select
         Try
             Dim da As New VistaDB.Provider.VistaDBDataAdapter   ' Set Adapter 
             da.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString, SysVar.TConn)  ' Set Select Command
