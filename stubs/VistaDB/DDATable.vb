@@ -4,7 +4,6 @@
 ' Insert, else UPDATE); moving or closing posts pending changes first. Delete moves on to the
 ' next row. Locks are per process: another database object locking the same row gets error 164.
 Imports System.IO
-Imports Mono.Data.Sqlite
 Imports VistaDB
 
 Namespace VistaDB.DDA

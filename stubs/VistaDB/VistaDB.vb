@@ -119,15 +119,6 @@ Namespace VistaDB
             End SyncLock
         End Sub
 
-        Friend Function IsInUse(key As String) As Boolean
-            SyncLock OpenFiles
-                Dim l As List(Of KeyValuePair(Of WeakReference, Boolean)) = Nothing
-                If Not OpenFiles.TryGetValue(key, l) Then Return False
-                l.RemoveAll(Function(h) Not h.Key.IsAlive)
-                Return l.Count > 0
-            End SyncLock
-        End Function
-
         ' ---- record locks: file|table|rowid -> the database object that holds it ----
 
         Private ReadOnly RowLocks As New Dictionary(Of String, Object)
