@@ -107,7 +107,7 @@ Namespace C1.Win.FlexReport
                 If _definition.Trim().Length > 0 Then
                     Try
                         ReadLayout(System.Xml.Linq.XDocument.Parse(_definition), ReportName)
-                    Catch ex As System.Xml.XmlException
+                    Catch ex As Exception
                         ' Not a layout this stand-in reads: the fields stay as they are.
                     End Try
                 End If

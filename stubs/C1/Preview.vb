@@ -85,8 +85,12 @@ Namespace C1.C1Preview
             _inDoc = False
         End Sub
 
+        ' Raised when the document is finished (Generate, EndDoc), so a preview showing it reads it again.
+        Friend Event Generated As EventHandler
+
         ''' <summary>Nothing to lay out: the text is read from the content when asked for.</summary>
         Public Sub Generate()
+            RaiseEvent Generated(Me, EventArgs.Empty)
         End Sub
 
         Public Sub StartDoc()
@@ -94,6 +98,7 @@ Namespace C1.C1Preview
         End Sub
         Public Sub EndDoc()
             _inDoc = False
+            RaiseEvent Generated(Me, EventArgs.Empty)
         End Sub
 
         Public Sub RenderBlock(ByVal ro As RenderObject)

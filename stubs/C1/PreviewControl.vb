@@ -115,6 +115,8 @@ Namespace C1.Win.C1Preview
             _strip.Items.AddRange(New ToolStripItem() {_bars.File.Print, _bars.File.Save})
             AddHandler _bars.File.Print.Click, AddressOf PrintClick
             AddHandler _bars.File.Save.Click, AddressOf SaveClick
+            ' The text is for reading: entering the box leaves it unselected.
+            AddHandler _box.GotFocus, Sub() If _box.IsHandleCreated Then _box.BeginInvoke(New MethodInvoker(Sub() _box.Select(0, 0)))
             Controls.Add(_box)
             Controls.Add(_strip)
         End Sub
@@ -144,10 +146,27 @@ Namespace C1.Win.C1Preview
                 Return _document
             End Get
             Set(ByVal value As Object)
+                If TypeOf _document Is Global.C1.C1Preview.C1PrintDocument Then
+                    RemoveHandler DirectCast(_document, Global.C1.C1Preview.C1PrintDocument).Generated, AddressOf DocumentGenerated
+                End If
                 _document = value
+                If TypeOf _document Is Global.C1.C1Preview.C1PrintDocument Then
+                    AddHandler DirectCast(_document, Global.C1.C1Preview.C1PrintDocument).Generated, AddressOf DocumentGenerated
+                End If
                 RefreshText()
             End Set
         End Property
+
+        Private Sub DocumentGenerated(ByVal sender As Object, ByVal e As EventArgs)
+            If Not IsDisposed Then RefreshText()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing AndAlso TypeOf _document Is Global.C1.C1Preview.C1PrintDocument Then
+                RemoveHandler DirectCast(_document, Global.C1.C1Preview.C1PrintDocument).Generated, AddressOf DocumentGenerated
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
 
         ''' <summary>Reads the document's lines again into the text box.</summary>
         Public Sub RefreshText()
@@ -158,6 +177,7 @@ Namespace C1.Win.C1Preview
                 lines = DirectCast(_document, Global.C1.Win.FlexReport.C1FlexReport).GetLines()
             End If
             _box.Lines = lines
+            _box.Select(0, 0)
             LastShownText = String.Join(Environment.NewLine, lines)
         End Sub
 
