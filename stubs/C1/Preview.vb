@@ -26,13 +26,6 @@ Namespace C1.C1Preview
         ' The text of the last document sent to Print, for whoever checks what went to the printer.
         Public Shared Property LastPrintedText As String = ""
 
-        ' An entry is a flowing block (X is Nothing) or an object placed directly at (X, Y).
-        Private Class Entry
-            Public Obj As RenderObject
-            Public X As Unit
-            Public Y As Unit
-        End Class
-        Private ReadOnly _direct As New List(Of Entry)
         Private _inDoc As Boolean
         Private _body As New RenderBody
         Private _style As New Style
@@ -76,12 +69,14 @@ Namespace C1.C1Preview
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
 
-        ''' <summary>Empties the document: body, directly placed objects, header, footer, style.</summary>
+        ''' <summary>Empties the document: body, directly placed objects, page header, footer and
+        ''' watermark. The style and the page settings stay.</summary>
         Public Sub Clear()
             _body = New RenderBody
-            _direct.Clear()
-            _style = New Style
-            _layout = New PageLayout
+            _layout.PageHeader = Nothing
+            _layout.PageFooter = Nothing
+            _layout.Watermark = Nothing
+            _layout.Overlay = Nothing
             _inDoc = False
         End Sub
 
@@ -109,10 +104,8 @@ Namespace C1.C1Preview
         End Sub
 
         Private Sub AddDirect(ByVal x As Object, ByVal y As Object, ByVal ro As RenderObject)
-            ' Directly placed objects are kept in the body's order, at the place where they came.
-            Dim en As New Entry With {.Obj = ro, .X = Unit.FromObject(x), .Y = Unit.FromObject(y)}
-            _direct.Add(en)
-            _body.Children.Add(New DirectMark(en.X, en.Y, ro))
+            ' Directly placed objects are kept in the body, in the order they came, with their place.
+            _body.Children.Add(New DirectMark(Unit.FromObject(x), Unit.FromObject(y), ro))
         End Sub
 
         Public Sub RenderDirect(ByVal x As Object, ByVal y As Object, ByVal ro As RenderObject)
