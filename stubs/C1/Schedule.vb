@@ -1,17 +1,7 @@
-' Stand-ins for the ComponentOne scheduler (C1.C1Schedule, C1.Win.C1Schedule, and the
-' C1.Framework.AutoSizeElement that its calendar takes). C1Schedule is a UserControl listing the
+' Stand-ins for the ComponentOne scheduler (C1.C1Schedule, C1.Win.C1Schedule). C1Schedule is a UserControl listing the
 ' appointments of the days in view (a ListView); its appointments are the rows of the DataTable
 ' that DataStorage.AppointmentStorage is bound to, read and written through the column mappings.
 ' C1Calendar is a MonthCalendar that moves the schedule to the picked date.
-
-Namespace C1.Framework
-    Public Enum AutoSizeElement
-        None
-        Width
-        Height
-        Both
-    End Enum
-End Namespace
 
 Namespace C1.C1Schedule
 
