@@ -65,16 +65,17 @@ Public Class FrmSetup
     End Sub
 
     ''' <summary>
-    ''' Modeless steps (customer, employee, parts, labour, invoice, estimate, vendor, work order,
-    ''' parts defaults) are opened without an owner. They are not disposed here and stay open after
-    ''' this screen closes. Clicking the button again opens another instance.
+    ''' Modeless steps (employee, parts, labour, invoice, estimate, vendor, work order, parts
+    ''' defaults) are opened without an owner. They are not disposed here and stay open after this
+    ''' screen closes. Clicking the button again opens another instance. The customer step is the
+    ''' customer browse screen (LookCust, with its Add and Edit), which closes through
+    ''' DialogResult and so is shown modal.
     ''' </summary>
     Private Sub BtnCustomer_Click(sender As Object, e As EventArgs) Handles btnCustomer.Click
         Cursor.Current = Cursors.WaitCursor
-        Dim Frm As FrmCust = New FrmCust()
-        Frm.Show()
-        ' Show() returns at once, so the wait cursor is reset before the new form finishes
-        ' loading.
+        Dim Frm As LookCust = New LookCust(" ", "CUSTID")
+        Frm.ShowDialog(Me)
+        Frm.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
