@@ -106,7 +106,7 @@ Partial Public Class FrmInvoice
         REOPNTable.PutDateTime("ChgDate", Now)
 
 #Region "Credit Back TOTAL to Customer Credit"
-        With SysVar
+        With New With {SysVar.TInvoiceTable} ' a Module is no With target; this holds its table
           REOPNTable.PutDouble("Parts", DBFOpen.GetDoubleData(.TInvoiceTable, "Parts"))
           REOPNTable.PutDouble("Labour", DBFOpen.GetDoubleData(.TInvoiceTable, "Labour"))
           REOPNTable.PutDouble("Discount", DBFOpen.GetDoubleData(.TInvoiceTable, "Discount"))

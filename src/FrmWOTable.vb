@@ -168,7 +168,7 @@ Public Class FrmWOTable
 
         'New button will magically appear
 
-        If SysFunc.ScrAccess(AccessLevel.Manager, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             BtnSet(True)
             ' lNewRec is set before LoadWReqRec so that it clears the fields.
             lNewRec = True
@@ -195,7 +195,7 @@ Public Class FrmWOTable
         If Me.DbGWoReq.Bookmark < 0 Then
             Exit Sub
         End If
-        If SysFunc.ScrAccess(AccessLevel.Manager, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             If MsgBox("Delete Work Order Request List Record Selected?", MsgBoxStyle.YesNo, "Delete Work Order Request List Record") = MsgBoxResult.Yes Then
                 'Delete Work Order Request List Record
                 cDelId = Me.DbGWoReq.Item(Me.DbGWoReq.Bookmark, 0).ToString.Trim
@@ -221,7 +221,7 @@ Public Class FrmWOTable
             Exit Sub
         End If
         cWReqId = Me.DbGWoReq.Item(Me.DbGWoReq.Bookmark, 0).ToString 'Pointer to Record Selected
-        If SysFunc.ScrAccess(AccessLevel.Manager, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             lNewRec = False
             lAddErr = False
             LoadWReqRec()

@@ -377,7 +377,7 @@ Partial Public Class PrInvoice
     End Sub
     Private Sub PrintInvoiceBody()
 
-        ' This test must stay the same as in IsItRALMEFENInv. For that client, an invoice with
+        ' This test must stay the same as in IsItSTCInv. For that client, an invoice with
         ' INVPART rows gets the full body and one without gets the labour-only body, and the extra
         ' box is added either way.
         If SysVar.iLicCode.ToString.Trim = "LICENSE-CODE-PLACEHOLDER" Or SysVar.iClientName.ToString.ToUpper = "SAMPLE FLEET COMPANY" Then
@@ -387,7 +387,7 @@ Partial Public Class PrInvoice
                 MakeLabourBody()
             End If
 
-            RALMEFENBox()
+            STCBox()
         Else
             MakeBody()
         End If
@@ -397,7 +397,7 @@ Partial Public Class PrInvoice
     ''' <summary>
     ''' Keep this condition the same as the one in PrintInvoiceBody.
     ''' </summary>
-    Private Function IsItRALMEFENInv() As Boolean
+    Private Function IsItSTCInv() As Boolean
         Dim lRalmefen As Boolean = False
         If SysVar.iLicCode.ToString.Trim = "LICENSE-CODE-PLACEHOLDER" Or SysVar.iClientName.ToString.ToUpper = "SAMPLE FLEET COMPANY" Then
             lRalmefen = True

@@ -374,6 +374,7 @@ Public Class PrPartTrans
 
         Dim PTotal(3) As Double
 
+        Dim nRecords, I, X As Integer
         For i = 1 To 3
             RTotal(i) = 0.0#
         Next
@@ -384,7 +385,6 @@ Public Class PrPartTrans
         LblMsg.Refresh()
 
         'OPEN INVENTORY TRANSACTION TABLE FILE
-        Dim nRecords, I, X As Integer
         Dim exAmt, rAmt As Double
         Dim llFound As Boolean
 
@@ -760,6 +760,7 @@ Public Class PrPartTrans
 
         Dim GTotal(3) As Double
 
+        Dim I, X As Integer
         For i = 1 To 3
             GTotal(i) = 0.0#
         Next
@@ -770,7 +771,6 @@ Public Class PrPartTrans
         LblMsg.Refresh()
 
         'OPEN INVENTORY TRANSACTION TABLE FILE
-        Dim I, X As Integer
         Dim nRecords As Long
         Dim exAmt, rAmt As Double
 

@@ -33,6 +33,37 @@ Module SysFunc
     End Function
 
     ''' <summary>
+    ''' Reads the folder and data file name saved in cPath &amp; "Path.Txt" (cPath ends with a
+    ''' backslash) and, when that data file exists, makes them the session's iDataFilePath and
+    ''' iDataFileName and returns the folder; otherwise returns "". Module-level twin of the
+    ''' DataPath screen's reader, for FrmMain after a new company file is made.
+    ''' </summary>
+    Public Function GetDataPath(ByVal cPath As String) As String
+        Dim cFolder As String = ""
+        Dim cVdbFile As String = ""
+        Try
+            If File.Exists(cPath.ToString & "Path.Txt") Then
+                Dim nFile As Integer = FreeFile()
+                FileOpen(nFile, cPath.ToString & "Path.Txt", OpenMode.Input)
+                Do While Not EOF(nFile)
+                    Input(nFile, cFolder)
+                    Input(nFile, cVdbFile)
+                Loop
+                FileClose(nFile)
+                cFolder = cFolder.ToString.Trim
+                If cVdbFile.Trim.Length > 0 AndAlso File.Exists(cFolder & cVdbFile.Trim) Then
+                    SysVar.iDataFilePath = cFolder
+                    SysVar.iDataFileName = cVdbFile.Trim
+                    Return cFolder
+                End If
+            End If
+        Catch ex As Exception
+            MsgBox("Cannot Find System Data File Path:" & ex.Message, MsgBoxStyle.Critical, "Set Data File Path")
+        End Try
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Clears the filter text on every grid column and always returns True.
     ''' </summary>
     Public Function ClearFilterBarText(ByVal DbGrid As C1.Win.C1TrueDBGrid.C1TrueDBGrid) As Boolean

@@ -87,4 +87,7 @@ Module SysVar
     ''' object.
     ''' </summary>
     Public TConn As New VistaDBConnection
+    ' Lock flags and code tables that DBFOpen.CloseDatabase releases by table name.
+    Public LockOn, LockOnInv, LockOnCh, LockOnDr, LockOnPay, LockOnSale, LockOnLog, LockOnInvCh, LockOnTest, LockOnTDef As Boolean
+    Public Dorcd, Trncd, Glcod As IVistaDBTable
 End Module

@@ -7,6 +7,7 @@ Imports C1.Win.C1SpellChecker
 
 Partial Public Class WOLab
     Inherits System.Windows.Forms.Form
+    Private lIxsator As Boolean 'Set from SysFunc.IsItIxsator on load, as in InvLab
 
     Private Sub LoadWOLabRec()
         ' lCalc stays False while the fields are filled and is set True only after StarDollars
