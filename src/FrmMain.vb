@@ -227,7 +227,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuTablesCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesCustomer.Click
-        ShowScreen(4, New FrmCust)
+        ShowScreen(4, New LookCust(" ", "CUSTID"))
     End Sub
 
     Private Sub MnuTablesPartsInventory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesPartsInventory.Click
