@@ -603,6 +603,16 @@ Namespace C1.Win.C1TrueDBGrid
             Next
             LayoutFilterBar()
         End Sub
+        ''' <summary>With the filter bar on, a header's caption is drawn in its upper part, above the box.</summary>
+        Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
+            MyBase.OnCellPainting(e)
+            If e.Handled OrElse e.RowIndex <> -1 OrElse e.ColumnIndex < 0 OrElse Not mFilterBar OrElse mHeaderBase <= 0 Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim r As New Rectangle(e.CellBounds.X + 2, e.CellBounds.Y + 2, e.CellBounds.Width - 4, mHeaderBase - 4)
+            TextRenderer.DrawText(e.Graphics, CStr(If(e.FormattedValue, "")), If(e.CellStyle.Font, Font), r, e.CellStyle.ForeColor,
+                                  TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine)
+            e.Handled = True
+        End Sub
         Private Sub LayoutFilterBar()
             If mFilterBoxes.Count = 0 Then Return
             Dim left = If(RowHeadersVisible, RowHeadersWidth, 0)

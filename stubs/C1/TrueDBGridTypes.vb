@@ -513,14 +513,6 @@ Namespace C1.Win.C1TrueDBGrid
         Public Enum MeasurementDeviceEnum
             Screen
             Printer
-            Display
-            MeasurementPrinter
-            PrinterDevice
-            PrinterInfo
-            PrinterMeasurementDevice
-            PrinterSettings
-            StandardPrinter
-            TwipsPerPixelX
         End Enum
         Public Enum FillEmptyEnum
             None
