@@ -160,23 +160,23 @@ Partial Public Class FrmEmployee
 
                 ' All three link checks must pass before the STAFF row is removed. Each early Exit
                 ' Sub skips the final BtnSet(True), so it re-enables the buttons itself.
-                If CheckIfRecordExists("EMPNOTE", "STAFFID", "", "", cCode.ToString) Then
+                If CheckIfRecordExists("EMPNOTE", "STAFFID", "", "", cCode.ToString, "", "") Then
                     MsgBox("Employee Code Linked to Employee Notes Records. Cannot Delete!", MsgBoxStyle.Critical, "Delete Employee Record")
                     Call BtnSet(True)
                     Exit Sub
                 End If
-                If CheckIfRecordExists("EMPHOURS", "EMPID", "", "", cCode.ToString) Then
+                If CheckIfRecordExists("EMPHOURS", "EMPID", "", "", cCode.ToString, "", "") Then
                     MsgBox("Employee Code Linked to Invoice Labour Hours Records. Cannot Delete!", MsgBoxStyle.Critical, "Delete Employee Record")
                     Call BtnSet(True)
                     Exit Sub
                 End If
-                If CheckIfRecordExists("DECINV", "EMP_ID", "", "", cCode.ToString) Then
+                If CheckIfRecordExists("DECINV", "EMP_ID", "", "", cCode.ToString, "", "") Then
                     MsgBox("Employee Code Linked to Decal Records. Cannot Delete!", MsgBoxStyle.Critical, "Delete Employee Record")
                     Call BtnSet(True)
                     Exit Sub
                 End If
 
-                DeleteStringRecordFromTable("STAFF", "ID", , , cCode.ToString)
+                DeleteStringRecordFromTable("STAFF", "ID", "", "", cCode.ToString, "", "")
                 MsgBox("Employee Record Deleted!", MsgBoxStyle.Critical, "Delete Employee Record")
                 Call OpenDatabases(" ", "CODE")
             End If
