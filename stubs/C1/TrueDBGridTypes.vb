@@ -509,6 +509,12 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property ZoomFactor As Double = 100
         Public Property Caption As String = ""
     End Class
+    ''' <summary>The page settings the program sets (orientation, margins), kept without asking a
+    ''' printer: System.Drawing's PageSettings needs an installed printer under Mono.</summary>
+    Public Class PrintPageSettings
+        Public Property Landscape As Boolean
+        Public Property Margins As New System.Drawing.Printing.Margins(100, 100, 100, 100)
+    End Class
     Public Class PrintInfo
         Public Enum MeasurementDeviceEnum
             Screen
@@ -520,7 +526,7 @@ Namespace C1.Win.C1TrueDBGrid
             FillEmptyBands
         End Enum
         Private ReadOnly mGrid As C1TrueDBGrid
-        Private mPage As System.Drawing.Printing.PageSettings
+        Private ReadOnly mPage As New PrintPageSettings
         Friend Sub New(grid As C1TrueDBGrid)
             mGrid = grid
         End Sub
@@ -528,9 +534,8 @@ Namespace C1.Win.C1TrueDBGrid
         Public Property MeasurementPrinterName As String
         Public Property FillAreaWidth As FillEmptyEnum = FillEmptyEnum.None
         Public Property PageHeader As String = ""
-        Public ReadOnly Property PageSettings As System.Drawing.Printing.PageSettings
+        Public ReadOnly Property PageSettings As PrintPageSettings
             Get
-                If mPage Is Nothing Then mPage = New System.Drawing.Printing.PageSettings
                 Return mPage
             End Get
         End Property
