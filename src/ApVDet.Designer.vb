@@ -53,7 +53,7 @@ Partial Class ApVDet
         Me.DbGPayDet.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGPayDet.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGPayDet.PreviewInfo.ZoomFactor = 75
-        Me.DbGPayDet.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Display
+        Me.DbGPayDet.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Screen
         Me.DbGPayDet.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGPayDet.RowHeight = 18
         Me.DbGPayDet.RowSubDividerColor = System.Drawing.Color.White

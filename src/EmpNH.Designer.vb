@@ -388,7 +388,7 @@ Partial Class EmpNH
         Me.DbGEmpHours.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGEmpHours.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGEmpHours.PreviewInfo.ZoomFactor = 75.0R
-        Me.DbGEmpHours.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.MeasurementPrinter
+        Me.DbGEmpHours.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGEmpHours.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGEmpHours.RowHeight = 18
         Me.DbGEmpHours.RowSubDividerColor = System.Drawing.Color.White

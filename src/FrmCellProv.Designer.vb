@@ -264,7 +264,7 @@ Partial Class FrmCellProv
         Me.DbGCellProv.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGCellProv.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGCellProv.PreviewInfo.ZoomFactor = 75.0R
-        Me.DbGCellProv.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.PrinterDevice
+        Me.DbGCellProv.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGCellProv.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGCellProv.RowHeight = 18
         Me.DbGCellProv.RowSubDividerColor = System.Drawing.Color.White

@@ -52,7 +52,7 @@ Partial Class FrmCheck
         Me.DbGPay.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGPay.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGPay.PreviewInfo.ZoomFactor = 75.0R
-        Me.DbGPay.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.TwipsPerPixelX
+        Me.DbGPay.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Screen
         Me.DbGPay.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGPay.RowHeight = 18
         Me.DbGPay.RowSubDividerColor = System.Drawing.Color.White

@@ -151,7 +151,7 @@ Partial Class FrmLienInv
         Me.DbGTrOwn.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGTrOwn.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGTrOwn.PreviewInfo.ZoomFactor = 75.0R
-        Me.DbGTrOwn.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.StandardPrinter
+        Me.DbGTrOwn.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGTrOwn.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGTrOwn.RowHeight = 18
         Me.DbGTrOwn.RowSubDividerColor = System.Drawing.Color.White

@@ -501,7 +501,7 @@ Public Class FrmRetPartDet
     End Sub
 
     Private Sub DbGPRet_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DbGPRet.MouseUp
-        If DbGPRet.PointAt(e.X, e.Y) = PointAtEnum.PointAtRowHeader Then
+        If DbGPRet.PointAt(e.X, e.Y) = PointAtEnum.AtRowSelect Then
             lDClick = True
         Else
             lDClick = False

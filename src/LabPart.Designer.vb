@@ -274,7 +274,7 @@ Partial Class LabPart
         Me.DbGLabPart.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGLabPart.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGLabPart.PreviewInfo.ZoomFactor = 75
-        Me.DbGLabPart.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.PrinterSettings
+        Me.DbGLabPart.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGLabPart.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGLabPart.RowHeight = 18
         Me.DbGLabPart.RowSubDividerColor = System.Drawing.Color.White

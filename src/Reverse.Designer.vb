@@ -85,7 +85,7 @@ Partial Class Reverse
         Me.DbGCash.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGCash.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGCash.PreviewInfo.ZoomFactor = 75.0R
-        Me.DbGCash.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.PrinterInfo
+        Me.DbGCash.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGCash.PrintInfo.MeasurementPrinterName = CType(Nothing, String)
         Me.DbGCash.RowHeight = 18
         Me.DbGCash.RowSubDividerColor = System.Drawing.Color.White

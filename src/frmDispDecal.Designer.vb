@@ -190,7 +190,7 @@ Partial Class FrmDispDecal
         Me.DbGTruck.PreviewInfo.Location = New System.Drawing.Point(0, 0)
         Me.DbGTruck.PreviewInfo.Size = New System.Drawing.Size(0, 0)
         Me.DbGTruck.PreviewInfo.ZoomFactor = 75
-        Me.DbGTruck.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.PrinterMeasurementDevice
+        Me.DbGTruck.PrintInfo.MeasurementDevice = C1.Win.C1TrueDBGrid.PrintInfo.MeasurementDeviceEnum.Printer
         Me.DbGTruck.PrintInfo.MeasurementPrinterName = Nothing
         Me.DbGTruck.RowHeight = 18
         Me.DbGTruck.RowSubDividerColor = System.Drawing.Color.White
