@@ -493,6 +493,12 @@ Namespace C1.Win.C1TrueDBGrid
             Catch ex As InvalidOperationException
             End Try
         End Sub
+        ''' <summary>A key that a KeyDown handler marked Handled (the screens' Enter = edit) is not
+        ''' processed further by the grid.</summary>
+        Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+            If e.Handled Then Return True
+            Return MyBase.ProcessDataGridViewKey(e)
+        End Function
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             mMouseDown = True
             MyBase.OnMouseDown(e)
