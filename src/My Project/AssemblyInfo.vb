@@ -7,5 +7,6 @@ Imports System.Runtime.InteropServices
 <Assembly: AssemblyProduct("DRALEVO")>
 <Assembly: AssemblyCopyright("Copyright © Contoso Group")>
 <Assembly: ComVisible(False)>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("DRALEVO.Tests")>
 <Assembly: AssemblyVersion("1.0.0.0")>
 <Assembly: AssemblyFileVersion("1.0.0.0")>
