@@ -31,9 +31,22 @@ Namespace C1.Win.C1Editor
         <System.ComponentModel.Browsable(False)>
         Public ReadOnly Property IsDirty As Boolean
             Get
-                Return Modified
+                Return _dirty OrElse Modified
             End Get
         End Property
+
+        Private _dirty As Boolean
+        Private _loading As Boolean
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If Not _loading Then _dirty = True
+            MyBase.OnTextChanged(e)
+        End Sub
+
+        Private Sub MarkClean()
+            _dirty = False
+            Modified = False
+        End Sub
 
         ''' <summary>The document as XHTML text.</summary>
         Public Property Xml As String
@@ -76,14 +89,14 @@ Namespace C1.Win.C1Editor
         ''' <summary>The document as XHTML text.</summary>
         Public Function SaveXml() As String
             Dim s As String = BuildXhtml()
-            Modified = False
+            MarkClean()
             Return s
         End Function
 
         ''' <summary>Writes the document to an XHTML file.</summary>
         Public Sub SaveXml(fileName As String)
             System.IO.File.WriteAllText(fileName, BuildXhtml(), System.Text.Encoding.UTF8)
-            Modified = False
+            MarkClean()
         End Sub
 
         Public Sub ShowDialog(type As DialogType)
@@ -100,33 +113,58 @@ Namespace C1.Win.C1Editor
             End Select
         End Sub
 
+        ''' <summary>Shows the text as printed pages: in the print preview where a printer is
+        ''' installed, else as page pictures in a window of its own.</summary>
         Public Sub PrintPreview()
             Dim lines As String() = Text.Replace(vbCr, "").Split(ControlChars.Lf)
-            Dim lineNo As Integer = 0
-            Using doc As New System.Drawing.Printing.PrintDocument()
-                AddHandler doc.BeginPrint, Sub() lineNo = 0
-                AddHandler doc.PrintPage,
-                    Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
-                        Dim y As Single = e.MarginBounds.Top
-                        Dim w As Single = e.MarginBounds.Width
-                        While lineNo < lines.Length
-                            Dim s As String = If(lines(lineNo).Length = 0, " ", lines(lineNo))
-                            Dim h As Single = e.Graphics.MeasureString(s, Font, CInt(w)).Height
-                            If y + h > e.MarginBounds.Bottom AndAlso y > e.MarginBounds.Top Then
-                                e.HasMorePages = True
-                                Return
-                            End If
-                            e.Graphics.DrawString(s, Font, Brushes.Black, New RectangleF(e.MarginBounds.Left, y, w, h))
-                            y += h
-                            lineNo += 1
-                        End While
-                        e.HasMorePages = False
-                    End Sub
-                Using dlg As New PrintPreviewDialog With {.Document = doc}
-                    dlg.ShowDialog(FindForm())
+            If System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0 Then
+                Dim lineNo As Integer = 0
+                Using doc As New System.Drawing.Printing.PrintDocument()
+                    AddHandler doc.BeginPrint, Sub() lineNo = 0
+                    AddHandler doc.PrintPage, Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+                                                  e.HasMorePages = DrawPage(e.Graphics, e.MarginBounds, lines, lineNo)
+                                              End Sub
+                    Using dlg As New PrintPreviewDialog With {.Document = doc}
+                        dlg.ShowDialog(FindForm())
+                    End Using
                 End Using
+                Return
+            End If
+            ' Letter-size pages at 100 dots an inch, one-inch margins.
+            Using frm As New Form With {.Text = "Print Preview", .Size = New Size(900, 700), .StartPosition = FormStartPosition.CenterScreen}
+                Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown,
+                    .WrapContents = False, .BackColor = SystemColors.AppWorkspace}
+                frm.Controls.Add(panel)
+                Dim n As Integer = 0
+                Dim more As Boolean = True
+                While more AndAlso panel.Controls.Count < 500
+                    Dim bmp As New Bitmap(850, 1100)
+                    Using g As Graphics = Graphics.FromImage(bmp)
+                        g.Clear(Color.White)
+                        more = DrawPage(g, New Rectangle(100, 100, 650, 900), lines, n)
+                    End Using
+                    panel.Controls.Add(New PictureBox With {.Image = bmp, .Size = bmp.Size, .Margin = New Padding(10)})
+                End While
+                frm.ShowDialog(FindForm())
+                For Each c As Control In panel.Controls
+                    DirectCast(c, PictureBox).Image.Dispose()
+                Next
             End Using
         End Sub
+
+        ''' <summary>Draws lines from lineNo on until the page is full; True when more remain.</summary>
+        Private Function DrawPage(g As Graphics, area As Rectangle, lines As String(), ByRef lineNo As Integer) As Boolean
+            Dim y As Single = area.Top
+            While lineNo < lines.Length
+                Dim s As String = If(lines(lineNo).Length = 0, " ", lines(lineNo))
+                Dim h As Single = g.MeasureString(s, Font, area.Width).Height
+                If y + h > area.Bottom AndAlso y > area.Top Then Return True
+                g.DrawString(s, Font, Brushes.Black, New RectangleF(area.Left, y, area.Width, h))
+                y += h
+                lineNo += 1
+            End While
+            Return False
+        End Function
 
         ' ---- XHTML out ----
 
@@ -210,6 +248,7 @@ Namespace C1.Win.C1Editor
             Next
             Dim s As String = all.ToString()
             If s.EndsWith(vbLf) Then s = s.Substring(0, s.Length - 1)
+            _loading = True
             Text = s
             Dim pos As Integer = 0
             For Each r As Run In runs
@@ -220,8 +259,9 @@ Namespace C1.Win.C1Editor
                 pos += r.Text.Length
             Next
             If TextLength > 0 Then [Select](0, 0)
+            _loading = False
             ClearUndo()
-            Modified = False
+            MarkClean()
         End Sub
 
         Private Shared Sub NewLine(runs As List(Of Run))

@@ -209,6 +209,17 @@ Namespace C1.Win.C1List
             Next
         End Sub
 
+        ''' <summary>The fields of a DataTable, DataView, DataSet table or list.</summary>
+        Public Shared Function FieldsOf(source As Object, member As String) As System.ComponentModel.PropertyDescriptorCollection
+            If source Is Nothing Then Return Nothing
+            If TypeOf source Is DataSet AndAlso Not String.IsNullOrEmpty(member) Then source = DirectCast(source, DataSet).Tables(member)
+            If TypeOf source Is System.ComponentModel.IListSource Then source = DirectCast(source, System.ComponentModel.IListSource).GetList()
+            If TypeOf source Is System.ComponentModel.ITypedList Then Return DirectCast(source, System.ComponentModel.ITypedList).GetItemProperties(Nothing)
+            Dim l As System.Collections.IList = TryCast(source, System.Collections.IList)
+            If l IsNot Nothing AndAlso l.Count > 0 Then Return System.ComponentModel.TypeDescriptor.GetProperties(l(0))
+            Return Nothing
+        End Function
+
         Public Function Value(item As Object, col As Integer) As Object
             If item Is Nothing OrElse col < 0 Then Return ""
             If TypeOf item Is ListRow Then Return DirectCast(item, ListRow).Cell(col)
@@ -369,7 +380,7 @@ Namespace C1.Win.C1List
             End Get
             Set(value As Object)
                 MyBase.DataSource = value
-                _data.BindColumns(If(value IsNot Nothing, ListBindingHelper.GetListItemProperties(value, DataMember, Nothing), Nothing))
+                _data.BindColumns(ListData.FieldsOf(value, DataMember))
                 If _data.Columns.Count > 0 AndAlso String.IsNullOrEmpty(DisplayMember) Then DisplayMember = _data.Columns(0).DataField
                 FitDropDown()
             End Set
@@ -508,7 +519,7 @@ Namespace C1.Win.C1List
             End Get
             Set(value As Object)
                 MyBase.DataSource = value
-                _data.BindColumns(If(value IsNot Nothing, ListBindingHelper.GetListItemProperties(value, DataMember, Nothing), Nothing))
+                _data.BindColumns(ListData.FieldsOf(value, DataMember))
                 If _data.Columns.Count > 0 AndAlso String.IsNullOrEmpty(DisplayMember) Then DisplayMember = _data.Columns(0).DataField
             End Set
         End Property
