@@ -357,6 +357,13 @@ Namespace C1.Win.C1Input
             MyBase.OnTextChanged(e)
         End Sub
 
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            ' A mask of digit places only takes digits (its literals may be typed too).
+            If e.Handled OrElse Not HasMask() OrElse Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) Then Return
+            If _editMask.IndexOfAny("L?Aa&C".ToCharArray()) < 0 AndAlso StripMask(e.KeyChar.ToString(), _editMask).Length > 0 Then e.Handled = True
+        End Sub
+
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             If Commit() Then ShowValue()
             MyBase.OnGotFocus(e)
