@@ -32,7 +32,7 @@ Public Class FrmDecInvent
         Dim lOpened As Boolean = True
         Dim cSQLcmd, cField, cSearchp As String, DRec As New DataSet
 
-        cField = "CUST_ID, DECAL, INSDATE, MVDATE, UNITNO, PLATENO, VEH_ID, MODEL, INVOICE, CONFIRMATION"
+        cField = "DECAL, CUST_ID, INSDATE, MVDATE, UNITNO, PLATENO, VEH_ID, MODEL, INVOICE, CONFIRMATION"
         cSearchp = cSearch.ToString.Trim.ToUpper
 
         ' Callers pass " " to mean no search. It trims to empty, so only the unused filter, if

@@ -159,10 +159,9 @@ Public Class FrmDecal
         If DbGTruck.Bookmark < 0 Then
             Exit Sub
         End If
-        ' Column 14 of the current grid row is what the customer print gets as its filter, while
-        ' the full-list print passes a single space, so moving grid columns changes what is
-        ' printed.
-        Dim cSearchVeh As String = DbGTruck(DbGTruck.Bookmark, 14).ToString 'Load VEH ID on the decal file
+        ' The customer of the current grid row is what the customer print gets as its filter, while
+        ' the full-list print passes a single space.
+        Dim cSearchVeh As String = DbGTruck(DbGTruck.Bookmark, "CUST_ID").ToString 'Load the customer on the decal file
         'Create New instance of the PrDecal form object and display, dispose of form after use 
         Dim TempPrDecal As New PrDecal(cSearchVeh.ToString, dsInv)
         BtnSet(False)
@@ -185,9 +184,9 @@ Public Class FrmDecal
             MsgBox("FROM E-Mail Address or E-Mail SMTP Server name missing", MsgBoxStyle.Critical, "E-Mail Setup Required")
             Exit Sub
         End If
-        ' Same column 14 as in the print; the full-list e-mail passes a single space instead of a
+        ' Same customer as in the print; the full-list e-mail passes a single space instead of a
         ' value from the grid.
-        cSearchVeh = DbGTruck(DbGTruck.Bookmark, 14).ToString
+        cSearchVeh = DbGTruck(DbGTruck.Bookmark, "CUST_ID").ToString
         If MsgBox("E-Mail Customer Selected?", MsgBoxStyle.YesNo, "E-Mail Customer selected") = MsgBoxResult.Yes Then
             Dim TempDecalemail As New DecalEmail(cSearchVeh.ToString, dsInv)
             BtnSet(False)
