@@ -123,4 +123,50 @@ Public Class DecalsTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub AppointmentBookedShowsWhenSchedulerReopensAndIsRemoved()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "")
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                Act(Of SDetail)(Sub(f)
+                                    f.TxtCustId.Text = "CUST1"
+                                    f.TxtUnitNo.Text = "U12"
+                                    f.TxtDescription.Text = "Brake inspection"
+                                    f.BtnSave.PerformClick()
+                                End Sub)
+                Act(Of Schedule)(Sub(f)
+                                     Ctl(Of C1.Win.C1Schedule.C1Schedule)(f, "C1Sch").CreateAppointment()
+                                     DirectCast(Ctl(Of MenuStrip)(f, "MSMenu").Items("FileExit"), ToolStripMenuItem).DropDownItems("ExitToolStripMenuItem").PerformClick()
+                                 End Sub)
+                m.MnuAppointments.PerformClick()
+                Assert.Equal("Brake inspection", Scalar("SELECT DESCRIPTION FROM SCHED WHERE CUST_ID = 'CUST1'").ToString.Trim)
+
+                Dim aSeen As New List(Of String)
+                Act(Of Schedule)(Sub(f)
+                                     For Each a As C1.C1Schedule.Appointment In Ctl(Of C1.Win.C1Schedule.C1Schedule)(f, "C1Sch").DataStorage.AppointmentStorage.Appointments
+                                         aSeen.Add(a.Subject.ToString.Trim & "/" & a.Location.ToString.Trim & "/" & a.Body.ToString.Trim)
+                                     Next
+                                     DirectCast(Ctl(Of MenuStrip)(f, "MSMenu").Items("FileExit"), ToolStripMenuItem).DropDownItems("ExitToolStripMenuItem").PerformClick()
+                                 End Sub)
+                m.MnuSystemScheduler.PerformClick()
+                Assert.Equal({"CUST1/U12/Brake inspection"}, aSeen)
+
+                ' Remove Appointments takes it away again.
+                Act(Of RemSDetail)(Sub(f)
+                                       f.DtpToDate.Value = Now.Date
+                                       f.TxtCustId.Text = "CUST1"
+                                       f.BtnRemove.PerformClick()
+                                       f.BtnExit.PerformClick()
+                                   End Sub)
+                m.MnuSystemSchedulerRemove.PerformClick()
+                Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM SCHED")))
+                Assert.Contains("1 Appointment(s) Removed.", bx.Seen)
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
