@@ -63,7 +63,7 @@ Public Class FrmReminder
         ' Other handlers read grid cells by position: 1 for the customer code, 5 for the truck, 6
         ' for the maintenance id, and 7 is overwritten with a row number. Reordering this list or
         ' the grid columns changes what those positions return.
-        cCSCust = "CUST_ID, TRUCK.TRUCKID, SCHDATE, MAINTID, MAINTDESC, UNITNO, PLATENO, MAINTSCH.TRUCKID"
+        cCSCust = "SCHDATE, CUST_ID, MAINTDESC, UNITNO, PLATENO, TRUCK.TRUCKID, MAINTID, MAINTSCH.TRUCKID"
 
         ' Both dates are required, and an empty editor reads as null because EmptyAsNull is set. A
         ' From date after the To date is rejected; the same day for both is allowed.

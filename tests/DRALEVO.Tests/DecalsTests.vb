@@ -169,4 +169,158 @@ Public Class DecalsTests
             CloseCompany()
         End Try
     End Sub
+    ''' <summary>
+    ''' A local SMTP sink on 127.0.0.1 (a port of its own): answers the client's commands and keeps
+    ''' each message received (envelope recipients and data).
+    ''' </summary>
+    Private Class SmtpSink
+        Implements IDisposable
+        Public ReadOnly Mails As New List(Of String)
+        Private ReadOnly lst As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+
+        Public Sub New()
+            lst.Start()
+            Dim th As New Threading.Thread(AddressOf Serve) With {.IsBackground = True}
+            th.Start()
+        End Sub
+
+        Public ReadOnly Property Port As Integer
+            Get
+                Return DirectCast(lst.LocalEndpoint, Net.IPEndPoint).Port
+            End Get
+        End Property
+
+        Private Sub Serve()
+            Try
+                While True
+                    Using c = lst.AcceptTcpClient(), st = c.GetStream(), rd As New IO.StreamReader(st), wr As New IO.StreamWriter(st) With {.AutoFlush = True, .NewLine = vbCrLf}
+                        Dim sb As New Text.StringBuilder
+                        wr.WriteLine("220 sink")
+                        Dim cLine As String = rd.ReadLine()
+                        While cLine IsNot Nothing
+                            Dim cCmd As String = cLine.ToUpper
+                            If cCmd.StartsWith("QUIT") Then
+                                wr.WriteLine("221 bye")
+                                Exit While
+                            ElseIf cCmd.StartsWith("DATA") Then
+                                wr.WriteLine("354 go on")
+                                cLine = rd.ReadLine()
+                                While cLine IsNot Nothing AndAlso cLine <> "."
+                                    sb.AppendLine(cLine)
+                                    cLine = rd.ReadLine()
+                                End While
+                                SyncLock Mails
+                                    Mails.Add(sb.ToString)
+                                End SyncLock
+                                sb.Clear()
+                                wr.WriteLine("250 queued")
+                            Else
+                                If cCmd.StartsWith("RCPT") Then sb.AppendLine(cLine)
+                                wr.WriteLine("250 ok")
+                            End If
+                            cLine = rd.ReadLine()
+                        End While
+                    End Using
+                End While
+            Catch ex As Exception
+                ' The listener was stopped.
+            End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            lst.Stop()
+        End Sub
+    End Class
+
+    ''' <summary>System > Set E-Mail Defaults: the outgoing server is the local sink.</summary>
+    Private Shared Sub SetMailServer(ByVal m As FrmMain, ByVal nPort As Integer)
+        SysVar.iUserEmail = "office@shop.test"
+        Act(Of FrmSMTP)(Sub(f)
+                            f.TxtEMailServer.Text = "127.0.0.1"
+                            f.TxtSMTPUser.Text = "shop"
+                            f.TxtSMTPPass.Text = "secret"
+                            f.C1NSmTpPort.Value = nPort
+                            f.BtnSave.PerformClick()
+                        End Sub)
+        m.MnuSystemEMailDef.PerformClick()
+        Assert.Equal("127.0.0.1", Scalar("SELECT EMAILSERVER FROM SYSVALUE").ToString.Trim)
+    End Sub
+
+    Private Shared Sub Exec(ByVal cSql As String)
+        Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
+    End Sub
+
+    <Fact>
+    Public Sub ReminderReachesTheCustomerByEmail()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+            AddCustomer("CUST2", "Inland Freight", "ops@inland.test")
+            Dim cDay As String = Now.Date.ToString("yyyy-MM-dd HH:mm:ss")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (1, 'CUST1', 'U12', 'PL12', 'VIN12')")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (2, 'CUST2', 'U77', 'PL77', 'VIN77')")
+            Exec("INSERT INTO MAINTSCH (MAINTID, TRUCKID, SCHDATE, MAINTDESC) VALUES (1, 1, '" & cDay & "', 'Oil change due')")
+            Exec("INSERT INTO MAINTSCH (MAINTID, TRUCKID, SCHDATE, MAINTDESC) VALUES (2, 2, '" & cDay & "', 'Brakes due')")
+            Dim m As New FrmMain
+            Using sk As New SmtpSink, bx As New Boxes
+                SetMailServer(m, sk.Port)
+                Act(Of FrmReminder)(Sub(f)
+                                        f.DbGRem.Row = 0
+                                        f.BtnEmailOne.PerformClick()
+                                        f.BtnExit.PerformClick()
+                                    End Sub)
+                m.MnuReminder.PerformClick()
+                Assert.Contains("E-Mail Sent", bx.Seen)
+                Assert.Single(sk.Mails)
+                Assert.Contains("fleet@harbour.test", sk.Mails(0))
+                Assert.Contains("U12", sk.Mails(0))
+                Assert.Contains("Oil change due", sk.Mails(0))
+                Assert.DoesNotContain("U77", sk.Mails(0))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StatementsReachEachCustomerByEmail()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+            AddCustomer("CUST2", "Inland Freight", "ops@inland.test")
+            Dim cDay As String = Now.Date.AddDays(-60).ToString("yyyy-MM-dd HH:mm:ss")
+            For Each a In {New With {.Inv = 1001, .Cust = "CUST1", .Tot = 525.5}, New With {.Inv = 1002, .Cust = "CUST2", .Tot = 88.25}}
+                Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, STATUS, INVSTAT, VOID, BADDEBT, TOTAL, OUTSTAND) VALUES (" & a.Inv & ", '" & a.Cust & "', '" & cDay & "', 'DUE', 'CLOSED', 0, 0, " & a.Tot & ", " & a.Tot & ")")
+            Next
+            Dim m As New FrmMain
+            Using sk As New SmtpSink, bx As New Boxes
+                SetMailServer(m, sk.Port)
+                Act(Of PrEmailOutStand)(Sub(f)
+                                            f.BtnLoad.PerformClick()
+                                            f.BtnSelectAll.PerformClick()
+                                            f.BtnEmail.PerformClick()
+                                            f.BtnExit.PerformClick()
+                                        End Sub)
+                m.MnuReportsEmailOutStandingList.PerformClick()
+                Assert.Contains("E-Mail(s) sent to server for delivery", bx.Seen)
+                Assert.Equal(2, sk.Mails.Count)
+                Dim cOne = sk.Mails.Single(Function(x) x.Contains("fleet@harbour.test"))
+                Dim cTwo = sk.Mails.Single(Function(x) x.Contains("ops@inland.test"))
+                Assert.Contains("1001", Attached(cOne))
+                Assert.DoesNotContain("1002", Attached(cOne))
+                Assert.Contains("1002", Attached(cTwo))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>The text of a message's base64 attachment.</summary>
+    Private Shared Function Attached(ByVal cMail As String) As String
+        Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment"))
+        Dim aLines = cPart.Split({vbCrLf, vbLf}, StringSplitOptions.None).SkipWhile(Function(x) x.Trim.Length > 0).Skip(1).TakeWhile(Function(x) x.Trim.Length > 0 AndAlso Not x.StartsWith("--"))
+        Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(String.Join("", aLines)))
+    End Function
 End Class
