@@ -308,6 +308,7 @@ Public Class DecalsTests
                 Dim cOne = sk.Mails.Single(Function(x) x.Contains("fleet@harbour.test"))
                 Dim cTwo = sk.Mails.Single(Function(x) x.Contains("ops@inland.test"))
                 Assert.Contains("1001", Attached(cOne))
+                Assert.Contains("$525.50", Attached(cOne))
                 Assert.DoesNotContain("1002", Attached(cOne))
                 Assert.Contains("1002", Attached(cTwo))
             End Using
@@ -319,7 +320,7 @@ Public Class DecalsTests
 
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
-        Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment"))
+        Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
         Dim aLines = cPart.Split({vbCrLf, vbLf}, StringSplitOptions.None).SkipWhile(Function(x) x.Trim.Length > 0).Skip(1).TakeWhile(Function(x) x.Trim.Length > 0 AndAlso Not x.StartsWith("--"))
         Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(String.Join("", aLines)))
     End Function
