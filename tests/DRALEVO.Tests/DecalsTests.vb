@@ -318,6 +318,35 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InvoiceSmsTextReachesTheCustomersCellGateway()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "")
+            Exec("UPDATE CUSTOMER SET CELLNO = '9025550199', CELLPROVIDER = 'ACME CELL' WHERE CUST_ID = 'CUST1'")
+            Exec("INSERT INTO CELLPROV (CELLPROVIDER, ATSMTP, COMPANY) VALUES ('ACME CELL', '@sms.acme.test', 'Acme')")
+            Dim m As New FrmMain
+            Using sk As New SmtpSink, bx As New Boxes
+                SetMailServer(m, sk.Port)
+                Exec("UPDATE SYSVALUE SET TXTEMAILADDRESS = 'texts@shop.test'")
+                Dim inv As New FrmInvoice(0)
+                inv.LblCust_Id.Text = "CUST1"
+                Act(Of FrmText)(Sub(f)
+                                    f.TxtMessage.Text = "Your truck is ready"
+                                    f.BtnSend.PerformClick()
+                                End Sub)
+                inv.MnuInvSMSText.PerformClick()
+                inv.Dispose()
+                Assert.Single(sk.Mails)
+                Assert.Contains("RCPT TO:<9025550199@sms.acme.test>", sk.Mails(0))
+                Assert.Contains("Your truck is ready", sk.Mails(0))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
         Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
