@@ -89,6 +89,80 @@ Public Class ReportsTests
         Return String.Join(Environment.NewLine, shown)
     End Function
 
+    ''' <summary>Adds one row; the columns not given are 0 (numbers, flags) or blank (text).</summary>
+    Private Shared Sub Ins(ByVal table As String, ByVal ParamArray kv() As Object)
+        Dim dt As New DataTable
+        Call New VistaDB.Provider.VistaDBDataAdapter("SELECT * FROM " & table & " WHERE 1 = 0", SysVar.TConn).Fill(dt)
+        Dim given As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        For i As Integer = 0 To kv.Length - 1 Step 2
+            given(CStr(kv(i))) = kv(i + 1)
+        Next
+        Dim cmd As New VistaDB.Provider.VistaDBCommand("", SysVar.TConn)
+        Dim names As New List(Of String)
+        For Each c As DataColumn In dt.Columns
+            Dim v As Object = Nothing
+            If Not given.TryGetValue(c.ColumnName, v) Then
+                If c.DataType Is GetType(String) Then
+                    v = ""
+                ElseIf c.DataType Is GetType(Date) Then
+                    v = DBNull.Value
+                ElseIf c.DataType Is GetType(Boolean) Then
+                    v = False
+                Else
+                    v = 0
+                End If
+            End If
+            names.Add(c.ColumnName)
+            cmd.Parameters.AddWithValue("@P" & names.Count, v)
+        Next
+        cmd.CommandText = "INSERT INTO " & table & " (" & String.Join(", ", names) & ") VALUES (" & String.Join(", ", names.Select(Function(n, i) "@P" & (i + 1))) & ")"
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' A small shop: one customer with a truck; invoice 1001 (closed, $339.00, paid $139.00 by
+    ''' cheque and $20.00 by Visa, $180.00 owing), open invoice 1002 and bad-debt invoice 1003; one
+    ''' part, labour code, vendor, work order, P.O., decal, lien, appointment and maintenance.
+    ''' </summary>
+    Private Shared Sub Seed()
+        Dim d = Function(y As Integer, mo As Integer, dd As Integer) New Date(y, mo, dd)
+        Ins("PAYTYPE", "PAYTYPE", "CHEQUE", "DESCRIPTION", "Cheque")
+        Ins("PAYTYPE", "PAYTYPE", "VISA", "DESCRIPTION", "Visa", "FEEPER_AR", 3.0)
+        Ins("GCODE", "GLCODE", "G1", "DESCRIPT", "SHOP WORK")
+        Ins("CUSTOMER", "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "CONTACT", "JOE", "PHONE", "902-555-0101", "ACTIVE", True, "FLEETCUST", True, "BALANCE", 293.0, "EMAIL", "joe@acme.test")
+        Ins("VENDOR", "VENDOR", "V1", "NAME", "BOLT SUPPLY", "PHONE", "902-555-0202", "CONTACT", "ANN")
+        Ins("LABOUR", "LABNO", "L1", "DESCRIPT", "BRAKE JOB", "PRICE", 95.0, "HOURS", 1.0)
+        Ins("PARTCAT", "CATCODE", "CAT1", "CATDESC", "BRAKES")
+        Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "CATCODE", "CAT1", "VENDOR", "V1", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "ACTIVE", True, "LOCATION", "A1", "REORDER", True, "REORDQTY", 20, "COREPART", True, "COREQTY", 2, "COREPRICE", 15.0, "FACTPARTNO", "F100", "BARCODE", "123", "DATEENT", d(2024, 1, 1))
+        Ins("TRUCK", "TRUCKID", 1, "CUST_ID", "C1", "UNITNO", "U7", "PLATENO", "PL7", "VEH_ID", "VIN7", "MAKE", "MACK", "MVDATE", d(2024, 6, 30), "DECAL", "D55", "REGNO", "R7")
+        Ins("INVOICE", "INVOICE", 1001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "902-555-0101", "INVDATE", d(2024, 3, 5), "DUEDATE", d(2024, 4, 4), "STATUS", "DUE", "INVSTAT", "CLOSED", "PARTS", 100.0, "LABOUR", 200.0, "SUBTOT", 300.0, "GST", 15.0, "PST", 24.0, "TOTAL", 339.0, "AMT_PAID", -159.0, "OUTSTAND", 180.0, "ACCT", True, "UNITNO", "U7", "GLCODE", "G1", "TRUCKID", 1, "PONUM", "PO9")
+        Ins("INVOICE", "INVOICE", 1002, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "INVDATE", d(2024, 3, 10), "DUEDATE", d(2024, 4, 9), "STATUS", "DUE", "INVSTAT", "OPEN", "PARTS", 50.0, "SUBTOT", 50.0, "GST", 2.5, "PST", 4.0, "TOTAL", 56.5, "OUTSTAND", 56.5, "ACCT", True, "UNITNO", "U7", "TRUCKID", 1)
+        Ins("INVOICE", "INVOICE", 1003, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "INVDATE", d(2024, 2, 1), "DUEDATE", d(2024, 3, 2), "STATUS", "DUE", "INVSTAT", "CLOSED", "LABOUR", 100.0, "SUBTOT", 100.0, "GST", 5.0, "PST", 8.0, "TOTAL", 113.0, "OUTSTAND", 113.0, "ACCT", True, "BADDEBT", True, "ASOFBD", d(2024, 4, 15), "UNITNO", "U7", "TRUCKID", 1)
+        Ins("INVPART", "DETID", 1, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "QTY", 2, "EACH", 50.0, "PRICE", 100.0, "COST", 20.0, "TOTAL", 100.0)
+        Ins("INVLAB", "DETID", 2, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "LABNO", "L1", "DESCRIPT", "BRAKE JOB", "HOURS", 2.0, "EACH", 100.0, "PRICE", 200.0, "LINETOTAL", 200.0)
+        Ins("TRANS", "CUST_ID", "C1", "TRANSTYPE", "I", "TRANSNO", 4001, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "TRANSDATE", d(2024, 3, 5), "GST", 15.0, "PST", 24.0, "TOTAL", 339.0)
+        Ins("TRANS", "CUST_ID", "C1", "TRANSTYPE", "I", "TRANSNO", 4003, "INVOICE", 1003, "INVDATE", d(2024, 2, 1), "TRANSDATE", d(2024, 2, 1), "GST", 5.0, "PST", 8.0, "TOTAL", 113.0)
+        Ins("TRANS", "CUST_ID", "C1", "TRANSTYPE", "P", "TRANSNO", 5001, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "TRANSDATE", d(2024, 3, 20), "PAYTYPE", "CHEQUE", "CHEQNO", "777", "TOTAL", -139.0)
+        Ins("TRANS", "CUST_ID", "C1", "TRANSTYPE", "P", "TRANSNO", 5002, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "TRANSDATE", d(2024, 3, 25), "PAYTYPE", "VISA", "TOTAL", -20.0)
+        Ins("CASH", "CUST_ID", "C1", "CUSTNAME", "ACME TRUCKING", "AMOUNT", 139.0, "TRANSNO", 5001, "TRANSDATE", d(2024, 3, 20), "CHEQDATE", d(2024, 3, 20), "CHEQNO", "777", "PAYTYPE", "CHEQUE")
+        Ins("CASH", "CUST_ID", "C1", "CUSTNAME", "ACME TRUCKING", "AMOUNT", 20.0, "TRANSNO", 5002, "TRANSDATE", d(2024, 3, 25), "CHEQDATE", d(2024, 3, 25), "PAYTYPE", "VISA")
+        Ins("FEES", "CUST_ID", "C1", "TRANSTYPE", "AR", "TRANSNO", 5002, "TRANSDATE", d(2024, 3, 25), "PAYTYPE", "VISA", "PAYAMOUNT", 20.0, "FEEPER", 3.0, "FEEAMOUNT", 0.6, "FEETOTAL", 0.6)
+        Ins("DEPOSIT", "CUST_ID", "C1", "DEPID", 1, "DEPDATE", d(2024, 3, 1), "AMOUNT", 100.0, "APPLIED", 40.0, "BALANCE", 60.0, "PAYTYPE", "CHEQUE")
+        Ins("STAFF", "ID", "E1", "FIRSTNAME", "SAM", "LASTNAME", "TECH", "ACTIVE", True, "HOURRATE", 30.0)
+        Ins("EMPHOURS", "EMPID", "E1", "EHID", 1, "INVOICE", 1001, "HOURDATE", d(2024, 3, 5), "HOURS", 2.0, "RATE", 30.0, "TOTAL", 60.0, "SERVICEDESC", "BRAKES")
+        Ins("SUBLET", "SUBLETNO", 1, "INVOICE", 1001, "SUBDATE", d(2024, 3, 5), "HOURS", 1.0, "PERHOUR", 80.0, "SUBTOTAL", 80.0, "GST", 4.0, "PST", 6.4, "TOTAL", 90.4, "VENDOR", "V1", "VENDORINV", "VI1", "JOBDESC", "ALIGNMENT")
+        Ins("WORDER", "ORDERNUM", 2001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "902-555-0101", "ORDDATE", d(2024, 3, 1), "UNITNO", "U7", "PARTS", 10.0, "LABOUR", 20.0, "SUBTOT", 30.0, "GST", 1.5, "PST", 2.4, "TOTAL", 33.9, "PONUM", "PO9", "GLCODE", "G1", "TRUCKID", 1)
+        Ins("WORDDET", "ORDERNUM", 2001, "ORDDETNUM", 1, "JOBDET", "CHECK BRAKES")
+        Ins("INADJ", "ADJID", 1, "PARTNO", "P1", "DATEREC", d(2024, 2, 1), "TYPE", "REC", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "TOTALPART", 200.0, "SUBTOT", 200.0, "TOTAL", 200.0, "VENDOR", "V1", "PAYABLEINVOICE", "VI9")
+        Ins("COREADJ", "COREADJID", 1, "PARTNO", "P1", "ADJDATE", d(2024, 2, 1), "QTY", 2, "QTYIN", 2, "COST", 15.0, "TOTALCOST", 30.0, "VENDOR", "V1")
+        Ins("PO", "PONUM", 3001, "VENDOR", "V1", "PODATE", d(2024, 2, 1), "DELDATE", d(2024, 2, 8))
+        Ins("PODET", "PONUM", 3001, "PODETID", 1, "VENDOR", "V1", "PARTNO", "P1", "PARTSDESC", "BRAKE PAD", "PODATE", d(2024, 2, 1), "QTY", 5, "QTYREC", 2, "PRICE", 20.0, "TOTAL", 100.0)
+        Ins("DECINV", "DECAL", "D55", "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "INSDATE", d(2024, 6, 30), "MVDATE", d(2025, 6, 30), "UNITNO", "U7", "PLATENO", "PL7", "REGNO", "R7", "TRUCKID", 1, "EMP_ID", "E1")
+        Ins("TROWN", "TROWNID", 1, "TRUCKID", 1, "CUST_ID", "C1", "COMPANY", "FIRST BANK", "AMOUNT", 5000.0, "FROMDATE", d(2024, 1, 1), "TODATE", d(2026, 1, 1))
+        Ins("SCHED", "APPOINTMENTID", "A1", "CUST_ID", "C1", "UNITNO", "U7", "SUBJECT", "PM SERVICE", "STARTDATE", New Date(2024, 4, 1, 9, 0, 0), "ENDDATE", New Date(2024, 4, 1, 10, 0, 0))
+        Ins("MAINTSCH", "MAINTID", 1, "TRUCKID", 1, "SCHDATE", d(2024, 5, 1), "MAINTDESC", "OIL CHANGE")
+    End Sub
+
     <Theory>
     <InlineData("MnuReportsStatements")>
     <InlineData("MnuReportsALLInvoiceList")>
@@ -156,6 +230,7 @@ Public Class ReportsTests
     Public Sub ReportRunsOnEmptyData(ByVal menu As String)
         OpenCompany()
         Try
+            Seed()
             Dim s = RunReport(menu)
             Console.WriteLine("=== " & menu & vbLf & s)
             Assert.DoesNotContain("ERROR:", s)
