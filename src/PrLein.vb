@@ -299,7 +299,7 @@ Public Class PrLein
                 RepDataTable.Rows(RowCnt).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
                 RowCnt = RowCnt + 1
                 ' Check Invoice
-                LeinId = LeinData.Tables("TRUCK").Rows(CNT1)("TROWNID")
+                LeinId = CustData.Tables("TROWN").Rows(CNT)("TROWNID")
                 ' The index must be active before Find, because Find searches this index using the
                 ' key "LEINID:" followed by the id.
                 SysVar.TInvoiceTable.ActiveIndex = "INVOICE_LEINID"
