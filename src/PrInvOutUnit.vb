@@ -639,6 +639,10 @@ Public Class PrInvOutUnit
             xTB.Cells(xRow, 10).Text = Format(xBalCusTot(8), "$###,###,##0.00")
             xRow = xRow + 1
 
+            ' add last cust totals to grand totals
+            For xtot = 1 To 8
+                xGrandTot(xtot) = Math.Round(xGrandTot(xtot) + xBalCusTot(xtot), 2)
+            Next
         End If
 
         ' fill blank line - as customer range  requested
