@@ -402,6 +402,8 @@ Public Class PrEmpStat
                 ' rate column stays empty.
                 TblData.Cells(iRow, 5).Text = Format(InvHours, "###,###,##0.00")
                 TblData.Cells(iRow, 7).Text = Format(InvPrice, "$###,###,##0.00")
+                Crate(3) += InvHours
+                Crate(4) += InvPrice
             End If
             InvPrice = InvPrice - DBFOpen.GetDoubleData(TInvoiceHours, "Total")
             Crate(5) += InvPrice
