@@ -334,8 +334,8 @@ Public Class PrSumm
         If lStr2.ToString.Trim.Length > 0 Then
             lStr3 = lStr3.ToString & " AND CUST_ID = " & SysFunc.PrepareStr(lStr2.ToString)
         End If
-        ' Only TRANSTYPE 'I' rows are counted toward the amount paid.
-        lStr3 = lStr3.ToString & " AND TRANSTYPE = 'I'"
+        ' Only TRANSTYPE 'P' (payment) rows are counted toward the amount paid.
+        lStr3 = lStr3.ToString & " AND TRANSTYPE = 'P'"
         Try
             Dim Vdasales As New VistaDB.Provider.VistaDBDataAdapter
             Vdasales.SelectCommand = New VistaDB.Provider.VistaDBCommand(lStr3.ToString, SysVar.TConn)
@@ -346,7 +346,7 @@ Public Class PrSumm
         End Try
         For lX As Integer = 0 To (lDsTrans.Tables("TRANS").Rows.Count - 1)
             ' TRANS totals are negated before being added, so the amount paid is the sign-flipped
-            ' sum of type 'I' rows in the date range. This is the only source of slot 12.
+            ' sum of type 'P' rows in the date range. This is the only source of slot 12.
             lTotal(12) += (lDsTrans.Tables("TRANS").Rows(lX).Item("TOTAL") * -1)
             lTotal(12) = Math.Round(lTotal(12), 2)
         Next lX
