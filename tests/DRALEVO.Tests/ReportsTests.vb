@@ -52,6 +52,12 @@ Public Class ReportsTests
                                          For Each c In f.Controls.Find("C1DToDate", True)
                                              DirectCast(c, C1.Win.C1Input.C1DateEdit).Value = New Date(2030, 12, 31)
                                          Next
+                                         For Each c In f.Controls.Find("TxtCust_Code", True)
+                                             c.Text = "C1"
+                                         Next
+                                         For Each c In f.Controls.Find("TxtVendor", True)
+                                             c.Text = "V1"
+                                         Next
                                          If setup IsNot Nothing Then setup(f)
                                          Dim btn = f.Controls.Find("BtnPreview", True)
                                          If btn.Length > 0 Then DirectCast(btn(0), Button).PerformClick()
@@ -129,13 +135,13 @@ Public Class ReportsTests
         Ins("PAYTYPE", "PAYTYPE", "CHEQUE", "DESCRIPTION", "Cheque")
         Ins("PAYTYPE", "PAYTYPE", "VISA", "DESCRIPTION", "Visa", "FEEPER_AR", 3.0)
         Ins("GCODE", "GLCODE", "G1", "DESCRIPT", "SHOP WORK")
-        Ins("CUSTOMER", "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "CONTACT", "JOE", "PHONE", "902-555-0101", "ACTIVE", True, "FLEETCUST", True, "BALANCE", 293.0, "EMAIL", "joe@acme.test")
-        Ins("VENDOR", "VENDOR", "V1", "NAME", "BOLT SUPPLY", "PHONE", "902-555-0202", "CONTACT", "ANN")
+        Ins("CUSTOMER", "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "CONTACT", "JOE", "PHONE", "9025550101", "ACTIVE", True, "FLEETCUST", True, "BALANCE", 293.0, "EMAIL", "joe@acme.test")
+        Ins("VENDOR", "VENDOR", "V1", "NAME", "BOLT SUPPLY", "PHONE", "9025550202", "CONTACT", "ANN")
         Ins("LABOUR", "LABNO", "L1", "DESCRIPT", "BRAKE JOB", "PRICE", 95.0, "HOURS", 1.0)
         Ins("PARTCAT", "CATCODE", "CAT1", "CATDESC", "BRAKES")
         Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "CATCODE", "CAT1", "VENDOR", "V1", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "ACTIVE", True, "LOCATION", "A1", "REORDER", True, "REORDQTY", 20, "COREPART", True, "COREQTY", 2, "COREPRICE", 15.0, "FACTPARTNO", "F100", "BARCODE", "123", "DATEENT", d(2024, 1, 1))
         Ins("TRUCK", "TRUCKID", 1, "CUST_ID", "C1", "UNITNO", "U7", "PLATENO", "PL7", "VEH_ID", "VIN7", "MAKE", "MACK", "MVDATE", d(2024, 6, 30), "DECAL", "D55", "REGNO", "R7")
-        Ins("INVOICE", "INVOICE", 1001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "902-555-0101", "INVDATE", d(2024, 3, 5), "DUEDATE", d(2024, 4, 4), "STATUS", "DUE", "INVSTAT", "CLOSED", "PARTS", 100.0, "LABOUR", 200.0, "SUBTOT", 300.0, "GST", 15.0, "PST", 24.0, "TOTAL", 339.0, "AMT_PAID", -159.0, "OUTSTAND", 180.0, "ACCT", True, "UNITNO", "U7", "GLCODE", "G1", "TRUCKID", 1, "PONUM", "PO9")
+        Ins("INVOICE", "INVOICE", 1001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "9025550101", "INVDATE", d(2024, 3, 5), "DUEDATE", d(2024, 4, 4), "STATUS", "DUE", "INVSTAT", "CLOSED", "PARTS", 100.0, "LABOUR", 200.0, "SUBTOT", 300.0, "GST", 15.0, "PST", 24.0, "TOTAL", 339.0, "AMT_PAID", -159.0, "OUTSTAND", 180.0, "ACCT", True, "UNITNO", "U7", "GLCODE", "G1", "TRUCKID", 1, "PONUM", "PO9")
         Ins("INVOICE", "INVOICE", 1002, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "INVDATE", d(2024, 3, 10), "DUEDATE", d(2024, 4, 9), "STATUS", "DUE", "INVSTAT", "OPEN", "PARTS", 50.0, "SUBTOT", 50.0, "GST", 2.5, "PST", 4.0, "TOTAL", 56.5, "OUTSTAND", 56.5, "ACCT", True, "UNITNO", "U7", "TRUCKID", 1)
         Ins("INVOICE", "INVOICE", 1003, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "INVDATE", d(2024, 2, 1), "DUEDATE", d(2024, 3, 2), "STATUS", "DUE", "INVSTAT", "CLOSED", "LABOUR", 100.0, "SUBTOT", 100.0, "GST", 5.0, "PST", 8.0, "TOTAL", 113.0, "OUTSTAND", 113.0, "ACCT", True, "BADDEBT", True, "ASOFBD", d(2024, 4, 15), "UNITNO", "U7", "TRUCKID", 1)
         Ins("INVPART", "DETID", 1, "INVOICE", 1001, "INVDATE", d(2024, 3, 5), "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "QTY", 2, "EACH", 50.0, "PRICE", 100.0, "COST", 20.0, "TOTAL", 100.0)
@@ -151,7 +157,7 @@ Public Class ReportsTests
         Ins("STAFF", "ID", "E1", "FIRSTNAME", "SAM", "LASTNAME", "TECH", "ACTIVE", True, "HOURRATE", 30.0)
         Ins("EMPHOURS", "EMPID", "E1", "EHID", 1, "INVOICE", 1001, "HOURDATE", d(2024, 3, 5), "HOURS", 2.0, "RATE", 30.0, "TOTAL", 60.0, "SERVICEDESC", "BRAKES")
         Ins("SUBLET", "SUBLETNO", 1, "INVOICE", 1001, "SUBDATE", d(2024, 3, 5), "HOURS", 1.0, "PERHOUR", 80.0, "SUBTOTAL", 80.0, "GST", 4.0, "PST", 6.4, "TOTAL", 90.4, "VENDOR", "V1", "VENDORINV", "VI1", "JOBDESC", "ALIGNMENT")
-        Ins("WORDER", "ORDERNUM", 2001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "902-555-0101", "ORDDATE", d(2024, 3, 1), "UNITNO", "U7", "PARTS", 10.0, "LABOUR", 20.0, "SUBTOT", 30.0, "GST", 1.5, "PST", 2.4, "TOTAL", 33.9, "PONUM", "PO9", "GLCODE", "G1", "TRUCKID", 1)
+        Ins("WORDER", "ORDERNUM", 2001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "9025550101", "ORDDATE", d(2024, 3, 1), "UNITNO", "U7", "PARTS", 10.0, "LABOUR", 20.0, "SUBTOT", 30.0, "GST", 1.5, "PST", 2.4, "TOTAL", 33.9, "PONUM", "PO9", "GLCODE", "G1", "TRUCKID", 1)
         Ins("WORDDET", "ORDERNUM", 2001, "ORDDETNUM", 1, "JOBDET", "CHECK BRAKES")
         Ins("INADJ", "ADJID", 1, "PARTNO", "P1", "DATEREC", d(2024, 2, 1), "TYPE", "REC", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "TOTALPART", 200.0, "SUBTOT", 200.0, "TOTAL", 200.0, "VENDOR", "V1", "PAYABLEINVOICE", "VI9")
         Ins("COREADJ", "COREADJID", 1, "PARTNO", "P1", "ADJDATE", d(2024, 2, 1), "QTY", 2, "QTYIN", 2, "COST", 15.0, "TOTALCOST", 30.0, "VENDOR", "V1")
@@ -163,77 +169,92 @@ Public Class ReportsTests
         Ins("MAINTSCH", "MAINTID", 1, "TRUCKID", 1, "SCHDATE", d(2024, 5, 1), "MAINTDESC", "OIL CHANGE")
     End Sub
 
+    ''' <summary>Each report, run on the seeded records, shows the line those records make.</summary>
     <Theory>
-    <InlineData("MnuReportsStatements")>
-    <InlineData("MnuReportsALLInvoiceList")>
-    <InlineData("MnuReportsInvListClosed")>
-    <InlineData("MnuReportsInvoiceListOpen")>
-    <InlineData("MnuReportsInvListClosedInvNum")>
-    <InlineData("MnuReportsInvoiceListDueDate")>
-    <InlineData("MnuReportsInvoiceListByGLCode")>
-    <InlineData("MnuReportsInvoiceListByCustomerUnit")>
-    <InlineData("MnuReportsAgedAr")>
-    <InlineData("MnuReportsOutInvoicebyCust")>
-    <InlineData("MnuReportsOutStandingbyCust")>
-    <InlineData("MnuReportsSalesRanking")>
-    <InlineData("MnuReportsSalesSummary")>
-    <InlineData("MnuReportsBadDebtListbyCust")>
-    <InlineData("MnuReportsBadDebtListbyDate")>
-    <InlineData("MnuReportsEmployeeHoursCost")>
-    <InlineData("MnuReportsEmployeeHoursList")>
-    <InlineData("MnuReportsSubLetJobs")>
-    <InlineData("MnuReportsInvoiceCostProfit")>
-    <InlineData("MnuReportsInvoiceSalesDetailTaxes")>
-    <InlineData("MnuReportsSalesSummaryTaxes")>
-    <InlineData("MnuReportsSales")>
-    <InlineData("MnuReportsInvoicePaidListByCustomer")>
-    <InlineData("MnuReportsPaidUnPaidList")>
-    <InlineData("MnuReportsRecieptsDetailList")>
-    <InlineData("MnuReportsReceiptsSummaryList")>
-    <InlineData("MnuReportsReceiptsDeposits")>
-    <InlineData("MnuReportsReceiptsCreditCardsList")>
-    <InlineData("MnuReportsInvLabCode")>
-    <InlineData("MnuReportsQWOList")>
-    <InlineData("MnuReportsWOListToInvoice")>
-    <InlineData("MnuReportsWOOpenList")>
-    <InlineData("MnuReportsWorkOrderDetailList")>
-    <InlineData("MnuReportsWorkOrderList")>
-    <InlineData("MnuReportsTableCustomer")>
-    <InlineData("MnuReportsTableLabour")>
-    <InlineData("MnuReportsTableVendor")>
-    <InlineData("MnuReportsPartsInventory")>
-    <InlineData("MnuReportsPartsCategory")>
-    <InlineData("MnuReportsPartsCoreList")>
-    <InlineData("MnuReportsPartsCoreTrans")>
-    <InlineData("MnuReportsPartsCostList")>
-    <InlineData("MnuReportsPartsInvoice")>
-    <InlineData("MnuReportsPartsLocation")>
-    <InlineData("MnuReportsPartsOutstandingCore")>
-    <InlineData("MnuReportsPartsPOList")>
-    <InlineData("MnuReportsPartsPurchasebyVendor")>
-    <InlineData("MnuReportsPartsReorderList")>
-    <InlineData("MnuReportsPartsSalesList")>
-    <InlineData("MnuReportsPartsSalesPurchase")>
-    <InlineData("MnuReportsPartsTransaction")>
-    <InlineData("MnuReportsDecalCustomerTruckList")>
-    <InlineData("MnuReportsDecalExpiryFromVehicle")>
-    <InlineData("MnuReportsDecalInspection")>
-    <InlineData("MnuReportsMVExpiry")>
-    <InlineData("MnuReportsLeinVehicleLeinHolders")>
-    <InlineData("MnuReportsLienInvoices")>
-    <InlineData("MnuReportsAppointments")>
-    <InlineData("MnuReportsScheduleMaint")>
-    <InlineData("MnuReportsMiscLetterHead")>
-    <InlineData("MnuReportsMiscFaxCover")>
-    <InlineData("MnuReportsMiscInspections")>
-    <InlineData("MnuReportsCashCustomerSalesOutstanding")>
-    Public Sub ReportRunsOnEmptyData(ByVal menu As String)
+    <InlineData("MnuReportsStatements", "ACME TRUCKING")>
+    <InlineData("MnuReportsALLInvoiceList", "ACME TRUCKING Mar 05, 2024 1001 100.00 200.00 0.00 300.00 15.00 24.00 0.00 0.00 339.00 180.00 CLOSED")>
+    <InlineData("MnuReportsInvListClosed", "TOTAL INVOICED: $339.00 TOTAL PAID: $159.00 BALANCE: $180.00")>
+    <InlineData("MnuReportsInvoiceListOpen", "Mar 10, 2024 1002 $50.00 $0.00 $0.00 $50.00 $2.50 $4.00 $0.00 $56.50")>
+    <InlineData("MnuReportsInvListClosedInvNum", "Mar 05, 2024 1001 $100.00 $200.00 $0.00 $300.00 $15.00 $24.00 $0.00 $0.00 $339.00 $180.00")>
+    <InlineData("MnuReportsInvoiceListDueDate", "Apr 04, 2024 1001 Mar 05, 2024 $100.00 $200.00 $0.00 $300.00 $0.00 $339.00 $180.00")>
+    <InlineData("MnuReportsInvoiceListByGLCode", "G1 TOTALS: $100.00 $200.00 $300.00 $15.00 $24.00 $339.00")>
+    <InlineData("MnuReportsInvoiceListByCustomerUnit", "CUSTOMER UNIT TOTALS: $150.00 $200.00 $350.00 $17.50 $28.00 $395.50 $236.50 $236.50")>
+    <InlineData("MnuReportsAgedAr", "Mar 05, 2024 1001 $339.00 0.00 0.00 0.00 $180.00 $180.00")>
+    <InlineData("MnuReportsOutInvoicebyCust", "CUSTOMER TOTALS: $150.00 $200.00 $350.00 $17.50 $28.00 $395.50 $236.50 $236.50")>
+    <InlineData("MnuReportsOutStandingbyCust", "C1 ACME TRUCKING (902) 555-0101 JOE $180.00 Mar 25,2024 $20.00")>
+    <InlineData("MnuReportsSalesRanking", "C1 ACME TRUCKING 1 $339.00 $180.00")>
+    <InlineData("MnuReportsSalesSummary", "Amount Paid $$: $159.00")>
+    <InlineData("MnuReportsBadDebtListbyCust", "C1 ACME TRUCKING (902) 555-0101 JOE $113.00")>
+    <InlineData("MnuReportsBadDebtListbyDate", "1003 Feb 01, 2024 Apr 15, 2024 C1 ACME TRUCKING 113.00 0.00 113.00")>
+    <InlineData("MnuReportsEmployeeHoursCost", "EMPLOYEE TOTALS: 2.00 $60.00 2.00 $200.00 $140.00")>
+    <InlineData("MnuReportsEmployeeHoursList", "1001 Mar 05, 2024 2.00 $30.00 $60.00 BRAKES")>
+    <InlineData("MnuReportsSubLetJobs", "1001 Mar 05, 2024 1.00 $80.00 $80.00 $4.00 $6.40 $90.40 VI1 ALIGNMENT")>
+    <InlineData("MnuReportsInvoiceCostProfit", "Mar 05, 2024 1001 $100.00 $40.00 $60.00 60.00% $200.00 $60.00 $80.00 $60.00 30.00% $300.00 $180.00 $120.00 40.00%")>
+    <InlineData("MnuReportsInvoiceSalesDetailTaxes", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $0.00 $0.00 $0.00 $339.00")>
+    <InlineData("MnuReportsSalesSummaryTaxes", "Total $$: $452.60 ($113.00) $339.60")>
+    <InlineData("MnuReportsSales", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $339.00 $159.00 $180.00")>
+    <InlineData("MnuReportsInvoicePaidListByCustomer", "CUSTOMER TOTALS: $339.00 $7.95 $12.72 $0.00 $159.00")>
+    <InlineData("MnuReportsPaidUnPaidList", "TOTAL INVOICED: $339.00 TOTAL PAID: $159.00 BALANCE: $180.00")>
+    <InlineData("MnuReportsRecieptsDetailList", "TOTAL RECEIPT: $159.60")>
+    <InlineData("MnuReportsReceiptsSummaryList", "VISA $20.60")>
+    <InlineData("MnuReportsReceiptsDeposits", "Mar 01, 2024 C1 ACME TRUCKING $100.00 $40.00 $60.00")>
+    <InlineData("MnuReportsReceiptsCreditCardsList", "C1 ACME TRUCKING Mar 25, 2024 VISA $0.60")>
+    <InlineData("MnuReportsInvLabCode", "Mar 05, 2024 1001 $200.00 BRAKE JOB")>
+    <InlineData("MnuReportsQWOList", "ACME TRUCKING C1 Mar 01, 2024 2001 U7 $33.90 G1 PO9")>
+    <InlineData("MnuReportsWOListToInvoice", "ACME TRUCKING C1 U7 PO9 Mar 01, 2024 2001 $33.90")>
+    <InlineData("MnuReportsWOOpenList", "ACME TRUCKING 2001 (902) 555-0101 Mar 01, 2024 U7 PO9")>
+    <InlineData("MnuReportsWorkOrderDetailList", "Mar 01, 2024 2001 $10.00 $20.00 $30.00 $1.50 $2.40 $0.00 $0.00 $33.90 G1 PO9 U7")>
+    <InlineData("MnuReportsWorkOrderList", "ACME TRUCKING C1 U7 PO9 Mar 01, 2024 2001")>
+    <InlineData("MnuReportsTableCustomer", "C1 ACME TRUCKING (902) 555-0101 JOE")>
+    <InlineData("MnuReportsTableLabour", "L1 BRAKE JOB $95.00")>
+    <InlineData("MnuReportsTableVendor", "V1 BOLT SUPPLY (902) 555-0202 ANN")>
+    <InlineData("MnuReportsPartsInventory", "P1 BRAKE PAD 123 F100 $35.00 10 350.00")>
+    <InlineData("MnuReportsPartsCategory", "CAT1 Inventory Items: 1 $350.00")>
+    <InlineData("MnuReportsPartsCoreList", "P1 BRAKE PAD V1 F100 $15.00 2 30.00")>
+    <InlineData("MnuReportsPartsCoreTrans", "V1 Feb 01, 2024 ADJUSTMENT 2 $15.00 $30.00")>
+    <InlineData("MnuReportsPartsCostList", "P1 BRAKE PAD F100 10 $20.00 $200.00")>
+    <InlineData("MnuReportsPartsInvoice", "Parts Payable Invoice Detail")>
+    <InlineData("MnuReportsPartsLocation", "A1 P1 BRAKE PAD F100 $35.00 10 350.00")>
+    <InlineData("MnuReportsPartsOutstandingCore", "V1 Feb 01, 2024 P1 2 $15.00 $30.00")>
+    <InlineData("MnuReportsPartsPOList", "3001 V1 Feb 01, 2024 Feb 08, 2024 P1 5 2 0 $20.00 $100.00 OPEN")>
+    <InlineData("MnuReportsPartsPurchasebyVendor", "P1 Feb 01, 2024 REC 10 $20.00 $200.00 $35.00 $350.00 VI9 OPEN")>
+    <InlineData("MnuReportsPartsReorderList", "P1 BRAKE PAD F100 $20.00 10 V1")>
+    <InlineData("MnuReportsPartsSalesList", "P1 BRAKE PAD 123 F100 $100.00 Mar 05, 2024 1001")>
+    <InlineData("MnuReportsPartsSalesPurchase", "TOTALS: $0.00 $100.00")>
+    <InlineData("MnuReportsPartsTransaction", "Mar 05, 2024 OUT 2 $20.00 $40.00 $50.00 $100.00 $60.00 1001")>
+    <InlineData("MnuReportsDecalCustomerTruckList", "MACK 0 PL7 U7 VIN7 R7 Jun 30, 2024 1002")>
+    <InlineData("MnuReportsDecalExpiryFromVehicle", "Jun 30, 2024 D55 ACME TRUCKING U7 PL7 VIN7 R7 MACK (902) 555-0101")>
+    <InlineData("MnuReportsDecalInspection", "D55 Jun 30, 2024 Jun 30, 2025 R7 PL7 ACME TRUCKING TECH, SAM")>
+    <InlineData("MnuReportsMVExpiry", "Jun 30, 2025 D55 ACME TRUCKING U7 PL7 R7 (902) 555-0101")>
+    <InlineData("MnuReportsLeinVehicleLeinHolders", "Jan 01, 2024 Jan 01, 2026 U7 PL7 VIN7 $5,000.00 FIRST BANK")>
+    <InlineData("MnuReportsLienInvoices", "TOTAL INVOICED: $339.00 TOTAL PAID: $159.00 BALANCE: $180.00 TOTAL # OF INVOICES: 1")>
+    <InlineData("MnuReportsAppointments", "Apr 01,2024 09:00:00 AM Apr 01,2024 10:00:00 AM U7 C1 ACME TRUCKING (902) 555-0101")>
+    <InlineData("MnuReportsScheduleMaint", "May 01, 2024 OIL CHANGE ACME TRUCKING U7 (902) 555-0101")>
+    <InlineData("MnuReportsMiscFaxCover", "FAX")>
+    <InlineData("MnuReportsMiscInspections", "INSPECTION SHEET")>
+    <InlineData("MnuReportsCashCustomerSalesOutstanding", "GRAND TOTALS: $0.00 $0.00 $0.00 $0.00 $0.00 $0.00 $0.00 $0.00")>
+    Public Sub ReportShowsItsLines(ByVal menu As String, ByVal expected As String)
         OpenCompany()
         Try
             Seed()
-            Dim s = RunReport(menu)
-            Console.WriteLine("=== " & menu & vbLf & s)
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport(menu), " +", " ")
             Assert.DoesNotContain("ERROR:", s)
+            Assert.Contains(expected, s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>On an empty data file a report shows its headings and zero totals; the statement
+    ''' asks for its customer.</summary>
+    <Fact>
+    Public Sub EmptyDataGivesEmptyReportOrMessage()
+        OpenCompany()
+        Try
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsInvListClosed"), " +", " ")
+            Assert.Contains("TOTAL INVOICED: $0.00 TOTAL PAID: $0.00 BALANCE: $0.00", s)
+            s = RunReport("MnuReportsStatements", Sub(f) Ctl(Of TextBox)(f, "TxtCust_Code").Text = "")
+            Assert.Equal("MSG: Customer Code Required!", s)
         Finally
             CloseCompany()
         End Try
