@@ -99,6 +99,61 @@ Public Class PartsTests
             Dim nPo As Long = Scalar("SELECT PONUM FROM PO WHERE VENDOR = 'ACME'")
             Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM PODET WHERE PONUM = " & nPo))
             Assert.Equal(49.5, Scalar("SELECT TOTAL FROM PO WHERE PONUM = " & nPo))
+
+            ' Received on the vendor's invoice INV7: each part's P.O. line is found from vendor and part.
+            Boxes.Clear()
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV7")
+                                     For Each cPart In {"P1", "P2"}
+                                         Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                         Type(r, "TxtPartNo", cPart)
+                                         Type(r, "C1NPoNum", CStr(nPo))
+                                         Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Next
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal(2, Boxes.Where(Function(b) b.StartsWith("Add Another Parts Payable Invoice Item:")).Count)
+            Assert.Equal(2, Boxes.Count)
+            Assert.Equal(6L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(6.0, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(3L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'"))
+            Assert.Equal(8.5, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P2'"))
+            Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM PODET WHERE COMPLETE AND QTYREC = QTY AND PONUM = " & nPo))
+            Assert.Equal(True, Scalar("SELECT COMPLETE FROM PO WHERE PONUM = " & nPo))
+
+            ' A return to ACME of one of each, closed: the parts go back out of stock.
+            Boxes.Clear()
+            m.MnuPartsReturnsCore.PerformClick()
+            Dim rp As FrmRetPart = Application.OpenForms.OfType(Of FrmRetPart).Single
+            Answer(Of FrmRetPartDet)(Sub(d)
+                                         Type(d, "TxtVendor", "ACME")
+                                         Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                         Answer(Of EditPRet)(Sub(r)
+                                                                 Type(r, "TxtPartNo", "P1")
+                                                                 Type(r, "C1NQty", "1")
+                                                                 Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                                                 Type(r, "TxtPartNo", "P2")
+                                                                 Type(r, "C1NQty", "1")
+                                                                 Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                                             End Sub)
+                                         Ctl(Of Button)(d, "BtnAddNew").PerformClick()
+                                         Ctl(Of Button)(d, "BtnExit").PerformClick()
+                                     End Sub)
+            Replies.Enqueue(DialogResult.Yes) : Replies.Enqueue(DialogResult.No) : Replies.Enqueue(DialogResult.Yes)
+            Ctl(Of Button)(rp, "BtnAdd").PerformClick()
+            Ctl(Of Button)(rp, "BtnClose").PerformClick()
+            rp.Dispose()
+            Assert.Equal({"Add Another Part/Core Return Request Detail Record: Add Another Part/Core Return Request Detail Record?",
+                          "Add Another Part/Core Return Request Detail Record: Add Another Part/Core Return Request Detail Record?",
+                          "Close Part Returns Number: Close Selected Part Return Number?",
+                          "Close Part Returns Number: Part Return Number Closed"}, Boxes)
+            Assert.Equal(5L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(2L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'"))
+            Assert.Equal("CLOSED", Scalar("SELECT RETSTATUS FROM PARTRET"))
+            Assert.Equal(-14.5, Scalar("SELECT TOTAL FROM PAYABLE WHERE VENDOR = 'ACME'"))
         Finally
             tb.Stop()
             CloseCompany()
