@@ -20,12 +20,16 @@ Public Class PartsTests
         Return tm
     End Function
 
-    ''' <summary>Types into a box and leaves it, so that its Validating runs as when the user tabs on.</summary>
-    Private Shared Sub Type(ByVal f As Form, ByVal cName As String, ByVal cText As String)
+    ''' <summary>Types into a box and validates it, as when the user tabs on, or goes to the box or button named.</summary>
+    Private Shared Sub Type(ByVal f As Form, ByVal cName As String, ByVal cText As String, Optional ByVal cNext As String = Nothing)
         Dim c As Control = f.Controls.Find(cName, True)(0)
         c.Focus()
         c.Text = cText
-        f.SelectNextControl(c, True, True, True, True)
+        If cNext Is Nothing Then
+            f.SelectNextControl(c, True, True, True, True)
+        Else
+            f.Controls.Find(cNext, True)(0).Focus()
+        End If
         Application.DoEvents()
     End Sub
 
@@ -154,6 +158,137 @@ Public Class PartsTests
             Assert.Equal(2L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'"))
             Assert.Equal("CLOSED", Scalar("SELECT RETSTATUS FROM PARTRET"))
             Assert.Equal(-14.5, Scalar("SELECT TOTAL FROM PAYABLE WHERE VENDOR = 'ACME'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceivePartsAsAnAdjustment()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 2, 5, 9, 1)")
+            Dim m As New FrmMain
+            ' Without POTOPAYABLE the receipt is a plain adjustment (InAdj).
+            Answer(Of InAdj)(Sub(r)
+                                 Type(r, "TxtPartNo", "P1")
+                                 Type(r, "C1NQty", "5")
+                                 Type(r, "C1NCost", "6")
+                                 Type(r, "C1NPrice", "10")
+                                 Ctl(Of Button)(r, "BtnSave").PerformClick()
+                             End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal({"Add Inventory Item Receive Record: Add (Receive) Another Inventory Item Record?"}, Boxes)
+            Assert.Equal(7L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(7L, Scalar("SELECT QTYIN FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(6.0, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(10.0, Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(5L, Scalar("SELECT QTY FROM INADJ WHERE TYPE = 'IN' AND PARTNO = 'P1'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartsCategoryAddedAndADuplicateRefused()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Dim m As New FrmMain
+            m.MnuPartsCategory.PerformClick()
+            Dim f As FrmPartCat = Application.OpenForms.OfType(Of FrmPartCat).Single
+            Answer(Of EditPartCat)(Sub(c)
+                                       Type(c, "TxtCatCode", "BRAKES")
+                                       Type(c, "TxtCatDesc", "Brake parts")
+                                       Type(c, "C1NPMarkup1", "40")
+                                       Ctl(Of Button)(c, "BtnSave").PerformClick()
+                                   End Sub)
+            Ctl(Of Button)(f, "BtnAdd").PerformClick()
+            Assert.Equal(0.4, Scalar("SELECT PMARKUP1 FROM PARTCAT WHERE CATCODE = 'BRAKES'"))
+            Answer(Of EditPartCat)(Sub(c)
+                                       Type(c, "TxtCatCode", "brakes")
+                                       Ctl(Of Button)(c, "BtnSave").PerformClick()
+                                       c.Dispose()
+                                   End Sub)
+            Ctl(Of Button)(f, "BtnAdd").PerformClick()
+            f.Dispose()
+            Assert.Equal({"Parts Category Code Validation: Parts Category Code Already on File. Please Enter a Unique Parts Category Code!",
+                          "Add Parts Category Code Record: Error in Parts Category Code Entered.  Please Re-Enter Parts Category Code"}, Boxes)
+            Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM PARTCAT"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartsPriceChangedByVendor()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO PARTCAT (CATCODE, CATDESC, PMARKUP1) VALUES ('BRAKES', 'Brake parts', 0.5)")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, CATCODE, VENDOR, QTY, COST, PRICE, ACTIVE) VALUES ('P1', 'Pad', 'BRAKES', 'ACME', 1, 10, 12, 1)")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, CATCODE, VENDOR, QTY, COST, PRICE, ACTIVE) VALUES ('P2', 'Shoe', 'BRAKES', 'OTHER', 1, 10, 12, 1)")
+            Dim m As New FrmMain
+            ' The new cost of 20 gives less than the category's 50 % markup, so the price goes to 30.
+            Answer(Of FrmUpdatePartsPrice)(Sub(u)
+                                               Type(u, "TxtVendor", "ACME", "BtnEdit")
+                                               Assert.Equal(1, Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(u, "DbGPart").Splits(0).Rows.Count)
+                                               Ctl(Of Button)(u, "BtnEdit").PerformClick()
+                                               Type(u, "C1NCost", "20")
+                                               Ctl(Of Button)(u, "BtnSave").PerformClick()
+                                               Ctl(Of Button)(u, "BtnExit").PerformClick()
+                                           End Sub)
+            m.MnuPartsPriceVendor.PerformClick()
+            Assert.Empty(Boxes)
+            Assert.Equal(20.0, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(30.0, Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(10.0, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P2'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OldPartsMarkedInActiveThenZeroed()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Dim cOld As String = SysFunc.RetDBFromDateFormatTime(Now.Date.AddDays(-200))
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, DATEENT) VALUES ('OLD1', 'Old part', 4, 5, 9, 1, '" & cOld & "')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, DATEENT) VALUES ('NEW1', 'New part', 3, 5, 9, 1, '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "')")
+            Dim m As New FrmMain
+            ' Parts with no sale or receipt in the last 90 days are listed, selected and marked.
+            Answer(Of PartsHist)(Sub(h)
+                                     Replies.Enqueue(DialogResult.Yes)
+                                     Ctl(Of Button)(h, "BtnProceed").PerformClick()
+                                     Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(h, "DbGPart")
+                                     Assert.Equal(1, g.Splits(0).Rows.Count)
+                                     Assert.Equal("OLD1", g(0, 0).ToString.Trim)
+                                     Ctl(Of Button)(h, "BtnSelectAll").PerformClick()
+                                     Replies.Enqueue(DialogResult.Yes)
+                                     Ctl(Of Button)(h, "BtnInActive").PerformClick()
+                                     Assert.Equal(0, g.Splits(0).Rows.Count)
+                                     Ctl(Of Button)(h, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsInventoryInActive.PerformClick()
+            Assert.Equal(False, Scalar("SELECT ACTIVE FROM PARTS WHERE PARTNO = 'OLD1'"))
+            Assert.Equal(True, Scalar("SELECT ACTIVE FROM PARTS WHERE PARTNO = 'NEW1'"))
+            ' The in-active part's quantity goes to zero, with an adjustment of -4.
+            Answer(Of PartsClearInActive)(Sub(z)
+                                              Replies.Enqueue(DialogResult.Yes) : Replies.Enqueue(DialogResult.Yes)
+                                              Ctl(Of Button)(z, "BtnProceed").PerformClick()
+                                          End Sub)
+            m.MnuPartsInActiveInventoryZero.PerformClick()
+            Assert.Equal(0L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'OLD1'"))
+            Assert.Equal(3L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'NEW1'"))
+            Assert.Equal(-4L, Scalar("SELECT QTY FROM INADJ WHERE TYPE = 'ADJ' AND PARTNO = 'OLD1'"))
+            Assert.Equal(5, Boxes.Count)
         Finally
             tb.Stop()
             CloseCompany()
