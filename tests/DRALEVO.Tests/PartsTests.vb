@@ -263,8 +263,9 @@ Public Class PartsTests
             Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, DATEENT) VALUES ('OLD1', 'Old part', 4, 5, 9, 1, '" & cOld & "')")
             Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, DATEENT) VALUES ('NEW1', 'New part', 3, 5, 9, 1, '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "')")
             Dim m As New FrmMain
-            ' Parts with no sale or receipt in the last 90 days are listed, selected and marked.
+            ' Parts with no sale or receipt in the last 90 days, of any quantity, are listed, selected and marked.
             Answer(Of PartsHist)(Sub(h)
+                                     Ctl(Of CheckBox)(h, "ChkQty").Checked = False
                                      Replies.Enqueue(DialogResult.Yes)
                                      Ctl(Of Button)(h, "BtnProceed").PerformClick()
                                      Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(h, "DbGPart")
