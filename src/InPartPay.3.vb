@@ -106,7 +106,7 @@ Partial Public Class InPartPay
             ' If the lock fails, the stock record is left unchanged and no message is shown here.
             If DBFOpen.LockRecord(TINVENTORYTable, "Parts Inventory Record") Then
                 nCurQty = DBFOpen.GetInt64Data(TINVENTORYTable, "Qty")
-                nQtyIn = nQtyIn - nOldQty
+                nQtyIn = DBFOpen.GetInt64Data(TINVENTORYTable, "QtyIn") - nOldQty
                 nCurQty = nCurQty - nOldQty
                 TINVENTORYTable.PutInt64("Qty", nCurQty)
                 TINVENTORYTable.PutInt64("QtyIn", nQtyIn)
