@@ -12,6 +12,8 @@ Public Class PartsTests
                                     If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                                         Dim fi = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                         Boxes.Add(f.Text & ": " & If(fi Is Nothing, "", fi.GetValue(f)))
+                                        ' A screen that retries a failing query asks again and again: stop there.
+                                        If Boxes.Count > 30 Then tm.Stop() : Throw New InvalidOperationException(Boxes.Last)
                                         f.DialogResult = If(Replies.Count > 0, Replies.Dequeue(), DialogResult.No)
                                     End If
                                 Next
@@ -290,6 +292,40 @@ Public Class PartsTests
             Assert.Equal(3L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'NEW1'"))
             Assert.Equal(-4L, Scalar("SELECT QTY FROM INADJ WHERE TYPE = 'ADJ' AND PARTNO = 'OLD1'"))
             Assert.Equal(5, Boxes.Count)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedLineEditedMovesStockByTheDifference()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 2, 5, 9, 1)")
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Dim m As New FrmMain
+            ' 4 received, then the line corrected to 3: on hand 2 + 3, received in all 2 + 3.
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV8")
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "P1")
+                                     Type(r, "C1NQty", "4")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnEdit").PerformClick()
+                                     Type(r, "C1NQty", "3")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal(1, Boxes.Count)
+            Assert.Equal(3L, Scalar("SELECT QTY FROM INADJ WHERE PARTNO = 'P1'"))
+            Assert.Equal(5L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(5L, Scalar("SELECT QTYIN FROM PARTS WHERE PARTNO = 'P1'"))
         Finally
             tb.Stop()
             CloseCompany()
