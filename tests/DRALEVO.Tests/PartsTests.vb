@@ -331,4 +331,32 @@ Public Class PartsTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderLineReceivedFromThePOScreen()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 1, 1, 5, 9, 1)")
+            Sql("INSERT INTO PO (PONUM, VENDOR, PODATE, COMPLETE) VALUES (7, 'ACME', '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "', 0)")
+            Sql("INSERT INTO PODET (PONUM, PODETID, VENDOR, PARTNO, QTY, QTYOUT, QTYREC, PRICE, TOTAL, COMPLETE) VALUES (7, 70, 'ACME', 'P1', 2, 2, 0, 6.5, 13, 0)")
+            Dim m As New FrmMain
+            ' The line's outstanding 2 at its price of 6.50 are received as they stand.
+            Answer(Of POHeader)(Sub(f)
+                                    Answer(Of PoInAdj)(Sub(r) Ctl(Of Button)(r, "BtnSave").PerformClick())
+                                    Ctl(Of Button)(f, "BtnReceive").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsPO.PerformClick()
+            Assert.Empty(Boxes)
+            Assert.Equal(3L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(6.5, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(2L, Scalar("SELECT QTYREC FROM PODET WHERE PODETID = 70"))
+            Assert.Equal(True, Scalar("SELECT COMPLETE FROM PO WHERE PONUM = 7"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
