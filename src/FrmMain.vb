@@ -43,8 +43,8 @@ Partial Public Class FrmMain
             End
         End If
         frmSet.Dispose()
-        CheckLicense()
         LoadDefaults()
+        CheckLicense()
         Text = "Truck Repair Shop Invoicing System   " & iClientName.ToString.Trim & "     " & iUserName.ToString & "    " & iDataFileName.ToString.Trim
         StatBarPan2.Text = (iUserName.ToString)
         lOpenFirst = True
