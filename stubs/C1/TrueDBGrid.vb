@@ -312,11 +312,14 @@ Namespace C1.Win.C1TrueDBGrid
                 SetCellValue(row, mColumns(colName).Index, value)
             End Set
         End Property
-        ''' <summary>The stored value of a cell; a row outside the list reads as DBNull.</summary>
+        ''' <summary>
+        ''' The stored value of a cell; a row outside the list (an empty grid's Bookmark -1) reads
+        ''' as empty text, which the screens pass to Val on loading an empty list.
+        ''' </summary>
         Friend Function GetCellValue(row As Integer, col As Integer) As Object
             Dim c = MyBase.Columns(col)
             Dim it = ListItem(row)
-            If it Is Nothing Then Return DBNull.Value
+            If it Is Nothing Then Return ""
             Dim f = c.DataPropertyName
             If Not String.IsNullOrEmpty(f) Then
                 Dim drv = TryCast(it, DataRowView)
