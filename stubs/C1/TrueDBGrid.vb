@@ -118,8 +118,10 @@ Namespace C1.Win.C1TrueDBGrid
                 End If
             End Set
         End Property
-        ''' <summary>The designer's layout string. One of this stand-in's own layouts is applied; any
-        ''' other text is kept only, and the columns then come from the bound data.</summary>
+        ''' <summary>The designer's layout string. One of this stand-in's own layouts makes the
+        ''' designer's columns, in its order (the order the code's column numbers count), which a
+        ''' binding with holdFields keeps; any other text is kept only, and the columns then come
+        ''' from the bound data.</summary>
         Public Property PropBag As String
             Get
                 Return mPropBag
@@ -127,7 +129,15 @@ Namespace C1.Win.C1TrueDBGrid
             Set(value As String)
                 mPropBag = If(value, "")
                 Dim l = GridLayout.Parse(mPropBag)
-                If l IsNot Nothing Then UseLayout(l)
+                If l Is Nothing Then Return
+                If MyBase.Columns.Count = 0 Then
+                    MyBase.AutoGenerateColumns = False
+                    For Each lc In l.Cols
+                        MyBase.Columns.Add(New DataGridViewTextBoxColumn With {.Name = lc.Field, .DataPropertyName = lc.Field,
+                                           .HeaderText = If(lc.Caption, lc.Field), .Width = If(lc.Width > 0, lc.Width, 100), .Visible = lc.Visible})
+                    Next
+                End If
+                UseLayout(l)
             End Set
         End Property
 
