@@ -656,7 +656,9 @@ Module SysFunc
             Dim AppdataDirLocation As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
 
             'Output Path with Company Name and Product Name
-            Dim outputPath As String = String.Format("{0}\{1}\{2}", AppdataDirLocation, Application.CompanyName, Application.ProductName)
+            ' Joined with the system's separator: the image loader (GDI+) opens the logo by this
+            ' path and, under Mono, takes no backslashes.
+            Dim outputPath As String = Path.Combine(AppdataDirLocation, Application.CompanyName, Application.ProductName)
 
             'If path does not exist, create the entire path 
             If Not Directory.Exists(outputPath.ToString) Then
@@ -664,7 +666,7 @@ Module SysFunc
                 Directory.CreateDirectory(outputPath.ToString)
             End If
 
-            appPath = outputPath.ToString.Trim & "\"
+            appPath = outputPath.ToString.Trim & Path.DirectorySeparatorChar
         End If
 
         Return (appPath.ToString)
@@ -1916,14 +1918,14 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' Writes the CompLogo blob from the first SYSVALUE row to Logo.BMP in the user data folder.
+    ''' Writes the CompLogo blob from the first SYSVALUE row to Logo.Bmp in the user data folder.
     ''' Errors from the write are ignored, and True is always returned.
     ''' </summary>
     Public Function LoadSysLogoFile() As Boolean
         SysVar.TSysValueTable.First()
         Dim lCanRead As Boolean = File.Exists(ReturnUserDataPath.ToString & "Logo.Bmp")
         Try
-            SysVar.TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.BMP")
+            SysVar.TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.Bmp")
         Catch ex As Exception
         End Try
 
