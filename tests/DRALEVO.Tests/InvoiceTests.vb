@@ -1,0 +1,128 @@
+Imports System.ComponentModel
+Imports System.Reflection
+
+Public Class InvoiceTests
+    ''' <summary>What a screen's event handlers threw (the program would show it and go on).</summary>
+    Private ReadOnly errs As New List(Of Exception)
+
+    Public Sub New()
+        AddHandler Application.ThreadException, Sub(s, e)
+                                                    Console.WriteLine(e.Exception.ToString)
+                                                    errs.Add(e.Exception)
+                                                End Sub
+    End Sub
+
+    ''' <summary>Leaves a field as the user does with Tab: its Validating runs.</summary>
+    Private Shared Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New CancelEventArgs})
+    End Sub
+
+    Private Shared Sub Sql(ByVal cSql As String)
+        Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Answers the next message box with the button of that text (Yes, No, OK).</summary>
+    Private Shared Function AnswerMsg(ByVal cButton As String) As Timer
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                                        tm.Stop()
+                                        Console.WriteLine("MsgBox: " & f.Text & " / " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                        f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = cButton).PerformClick()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    Private Shared Sub Masters()
+        Sql("UPDATE SYSVALUE SET GSTRATE = 0.05, PSTRATE = 0.10")
+        Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ADDR1, CITY, PROVINCE, PHONE, ACTIVE, DUEDAYS) VALUES ('ACME', 'Acme Trucking', '1 Main St', 'Halifax', 'NS', '9025551234', 1, 30)")
+        Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, CHGGST) VALUES ('FLT100', 'Oil filter', 10, 6, 12.5, 1, 1)")
+        Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE, CHGGST) VALUES ('BRK200', 'Brake pad set', 5, 40, 80, 1, 1)")
+        Sql("INSERT INTO LABOUR (LABNO, DESCRIPT, HOURS, PRICE, CHGGST) VALUES ('OILCHG', 'Change oil and filter', 1, 90, 1)")
+        Sql("INSERT INTO LABOUR (LABNO, DESCRIPT, HOURS, PRICE, CHGGST) VALUES ('BRAKES', 'Replace brake pads', 2, 90, 1)")
+    End Sub
+
+    ''' <summary>Adds one line on a parts or labour screen: Add, quantity/hours, code (tabbed out of), Save.</summary>
+    Private Shared Sub AddLine(ByVal f As Form, ByVal cCodeBox As String, ByVal cCode As String, ByVal cQtyBox As String, ByVal nQty As Double)
+        Ctl(Of Button)(f, "BtnAdd").PerformClick()
+        Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, cQtyBox).Value = nQty
+        Ctl(Of TextBox)(f, cCodeBox).Text = cCode
+        Leave(Ctl(Of TextBox)(f, cCodeBox))
+        Leave(Ctl(Of Control)(f, cQtyBox))
+        Ctl(Of Button)(f, "BtnSave").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceWithPartsAndLabourSavedReopenedAndPrinted()
+        OpenCompany()
+        Try
+            Masters()
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM INVOICE")))
+            Dim nInv = CLng(Scalar("SELECT INVOICE FROM INVOICE"))
+            Answer(Of InvPart)(Sub(p)
+                                   AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                   AddLine(p, "TxtPartNo", "BRK200", "C1NQty", 1)
+                                   Answer(Of InvLab)(Sub(l)
+                                                         AddLine(l, "TxtLabNo", "OILCHG", "C1NHours", 1)
+                                                         AddLine(l, "TxtLabNo", "BRAKES", "C1NHours", 2)
+                                                         Ctl(Of Button)(l, "BtnExit").PerformClick()
+                                                     End Sub)
+                                   Ctl(Of Button)(p, "BtnLabour").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM INVPART WHERE INVOICE = " & nInv)))
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM INVLAB WHERE INVOICE = " & nInv)))
+            Console.WriteLine(Scalar("SELECT 'parts ' || PARTS || ' labour ' || LABOUR || ' gst ' || GST || ' pst ' || PST || ' total ' || TOTAL FROM INVOICE"))
+            inv.Dispose()
+
+            ' Reopened: the screen shows the saved totals, the parts screen the two lines.
+            inv = New FrmInvoice(nInv)
+            inv.Show()
+            Application.DoEvents()
+            Assert.Equal("$105.00", Ctl(Of Label)(inv, "LblParts").Text)
+            Assert.Equal("$270.00", Ctl(Of Label)(inv, "LblLabour").Text)
+            Dim cParts As String = ""
+            Answer(Of InvPart)(Sub(p)
+                                   Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(p, "DbGInvPart")
+                                   For r = 0 To g.RowCount - 1
+                                       cParts &= g(r, 0).ToString.Trim & ";"
+                                   Next
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.Equal("FLT100;BRK200;", cParts)
+
+            ' Printing an open invoice closes (posts) it first, then the preview shows its lines.
+            AnswerMsg("Yes")
+            Answer(Of PrInvoice)(Sub(p)
+                                     Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+                                     Ctl(Of Button)(p, "BtnPreview").PerformClick()
+                                     Ctl(Of Button)(p, "BtnExit").PerformClick()
+                                 End Sub)
+            inv.MnuInvPrintInvoice.PerformClick()
+            Dim cText = C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+            Console.WriteLine(cText)
+            Assert.Contains("Oil filter", cText)
+            Assert.Contains("Replace brake pads", cText)
+            Assert.Equal("CLOSED", Scalar("SELECT INVSTAT FROM INVOICE").ToString.Trim)
+            Assert.Empty(errs)
+            inv.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+End Class
