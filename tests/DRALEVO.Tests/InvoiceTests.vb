@@ -125,4 +125,58 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub WorkOrderWithPartsAndLabourSavedAndReopened()
+        OpenCompany()
+        Try
+            Masters()
+            Dim m As New FrmMain
+            m.MnuWorkOrderHeader.PerformClick()
+            Dim wo = Application.OpenForms.OfType(Of FrmWO).First()
+            Answer(Of EditWD)(Sub(h)
+                                  Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                  Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                  ' Saving a new order opens its work requests; none are added.
+                                  Answer(Of WODet)(Sub(d) Ctl(Of Button)(d, "BtnExit").PerformClick())
+                                  Ctl(Of Button)(h, "BtnSave").PerformClick()
+                              End Sub)
+            wo.MnuWONew.PerformClick()
+            Dim nWo = CLng(Scalar("SELECT ORDERNUM FROM WORDER"))
+            Answer(Of WOPart)(Sub(p)
+                                  AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                  AddLine(p, "TxtPartNo", "BRK200", "C1NQty", 1)
+                                  Answer(Of WOLab)(Sub(l)
+                                                       AddLine(l, "TxtLabNo", "OILCHG", "C1NHours", 1)
+                                                       AddLine(l, "TxtLabNo", "BRAKES", "C1NHours", 2)
+                                                       Ctl(Of Button)(l, "BtnExit").PerformClick()
+                                                   End Sub)
+                                  Ctl(Of Button)(p, "BtnLabour").PerformClick()
+                              End Sub)
+            wo.MnuWOParts.PerformClick()
+            wo.Dispose()
+            Console.WriteLine(Scalar("SELECT 'parts ' || PARTS || ' labour ' || LABOUR || ' gst ' || GST || ' pst ' || PST || ' total ' || TOTAL FROM WORDER"))
+
+            ' Reopened on the same order: the labour screen lists the two lines.
+            wo = New FrmWO(nWo)
+            wo.Show()
+            Application.DoEvents()
+            Dim cLab As String = ""
+            Answer(Of WOLab)(Sub(l)
+                                 Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(l, "DbGWOLab")
+                                 For r = 0 To g.RowCount - 1
+                                     cLab &= g(r, 0).ToString.Trim & ";"
+                                 Next
+                                 Ctl(Of Button)(l, "BtnExit").PerformClick()
+                             End Sub)
+            wo.MnuWOLabour.PerformClick()
+            Assert.Equal("OILCHG;BRAKES;", cLab)
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM WOPART WHERE ORDERNUM = " & nWo)))
+            Assert.Equal(375.0, CDbl(Scalar("SELECT PARTS + LABOUR FROM WORDER")))
+            wo.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
