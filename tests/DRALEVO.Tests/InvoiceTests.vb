@@ -21,22 +21,23 @@ Public Class InvoiceTests
         Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
     End Sub
 
-    ''' <summary>Answers the next message box with the button of that text (Yes, No, OK).</summary>
-    Private Shared Function AnswerMsg(ByVal cButton As String) As Timer
+    ''' <summary>Answers the next message boxes, one by one, with the buttons of these texts (Yes, No, OK).</summary>
+    Private Shared Sub AnswerMsg(ParamArray cButtons As String())
+        Dim n = 0
         Dim tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                     If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
-                                        tm.Stop()
                                         Console.WriteLine("MsgBox: " & f.Text & " / " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                        f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = cButton).PerformClick()
+                                        f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = cButtons(n)).PerformClick()
+                                        n += 1
+                                        If n = cButtons.Length Then tm.Stop()
                                         Exit For
                                     End If
                                 Next
                             End Sub
         tm.Start()
-        Return tm
-    End Function
+    End Sub
 
     Private Shared Sub Masters()
         Sql("UPDATE SYSVALUE SET GSTRATE = 0.05, PSTRATE = 0.10")
@@ -174,6 +175,66 @@ Public Class InvoiceTests
             Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM WOPART WHERE ORDERNUM = " & nWo)))
             Assert.Equal(375.0, CDbl(Scalar("SELECT PARTS + LABOUR FROM WORDER")))
             wo.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EstimateWithPartsAndLabourSavedReopenedAndInvoiced()
+        OpenCompany()
+        Try
+            Masters()
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Answer(Of EstHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            est.MnuNewEstimate.PerformClick()
+            Dim nEst = CLng(Scalar("SELECT ESTNUM FROM ESTIMATE"))
+            Answer(Of EstPart)(Sub(p)
+                                   AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                   AddLine(p, "TxtPartNo", "BRK200", "C1NQty", 1)
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            est.MnuEditEstParts.PerformClick()
+            Answer(Of EstLab)(Sub(l)
+                                  AddLine(l, "TxtLabNo", "OILCHG", "C1NHours", 1)
+                                  AddLine(l, "TxtLabNo", "BRAKES", "C1NHours", 2)
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            est.MnuEditEstLabour.PerformClick()
+            est.Dispose()
+            Console.WriteLine(Scalar("SELECT 'parts ' || PARTS || ' labour ' || LABOUR || ' gst ' || GST || ' pst ' || PST || ' total ' || TOTAL FROM ESTIMATE"))
+
+            ' Reopened from the menu: the estimate's parts screen lists the two lines.
+            m.MnuEstimates.PerformClick()
+            est = Application.OpenForms.OfType(Of FrmEst).First()
+            Dim cParts As String = ""
+            Answer(Of EstPart)(Sub(p)
+                                   Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(p, "DbGEstPart")
+                                   For r = 0 To g.RowCount - 1
+                                       cParts &= g(r, 0).ToString.Trim & ";"
+                                   Next
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            est.MnuEditEstParts.PerformClick()
+            Assert.Equal("FLT100;BRK200;", cParts)
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM ESTLAB WHERE ESTNUM = " & nEst)))
+            Assert.Equal(375.0, CDbl(Scalar("SELECT PARTS + LABOUR FROM ESTIMATE")))
+
+            ' Invoiced: the estimate's lines become a new invoice's lines.
+            AnswerMsg("Yes", "OK")
+            est.MnuInvoiceEstimate.PerformClick()
+            Dim nInv = CLng(Scalar("SELECT INVOICE FROM INVOICE"))
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM INVPART WHERE INVOICE = " & nInv)))
+            Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM INVLAB WHERE INVOICE = " & nInv)))
+            Assert.Equal(375.0, CDbl(Scalar("SELECT PARTS + LABOUR FROM INVOICE")))
+            est.Dispose()
             Assert.Empty(errs)
         Finally
             CloseCompany()
