@@ -240,4 +240,31 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ClosedInvoiceLinesOnlyViewedAndNotClosedAgain()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'CLOSED', 'DUE', 0, 0)")
+            Sql("INSERT INTO INVPART (DETID, INVOICE, PARTNO, DESCRIPT, QTY, EACH, TOTAL) VALUES (1, 1001, 'FLT100', 'Oil filter', 1, 12.5, 12.5)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Dim lAdd As Boolean = True
+            Answer(Of InvPart)(Sub(p)
+                                   lAdd = Ctl(Of Button)(p, "BtnAdd").Visible
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.False(lAdd)
+            AnswerMsg("OK")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TRANS")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
