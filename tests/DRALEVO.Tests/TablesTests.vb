@@ -16,10 +16,7 @@ Public Class TablesTests
                                     If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                                         Dim fi = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                         Said.Add(f.Text & ": " & If(fi Is Nothing, "", CStr(fi.GetValue(f))))
-                                        Dim bs = f.Controls.OfType(Of Button).ToList()
-                                        Dim b = bs.FirstOrDefault(Function(x) x.DialogResult = res)
-                                        If b Is Nothing Then b = bs.First(Function(x) x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.No)
-                                        b.PerformClick()
+                                        f.DialogResult = res
                                     End If
                                 Next
                             End Sub
@@ -38,6 +35,50 @@ Public Class TablesTests
     Private Shared Function Open(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).First
     End Function
+
+    ''' <summary>Types into a field as a user does: focus in, the text, focus on to the next field
+    ''' (so its Validating runs).</summary>
+    Private Shared Sub Type(ByVal c As Control, ByVal cText As String)
+        c.Focus()
+        Dim t = TryCast(c, TextBox)
+        If t IsNot Nothing AndAlso t.CharacterCasing = CharacterCasing.Upper Then cText = cText.ToUpper
+        c.Text = cText
+        c.FindForm.SelectNextControl(c, True, True, True, True)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Add, the fields typed in order (name, text, name, text ...), Save.</summary>
+    Private Shared Sub AddRec(ByVal f As Form, ByVal ParamArray fields() As String)
+        Ctl(Of Button)(f, "BtnAdd").PerformClick()
+        For i = 0 To fields.Length - 1 Step 2
+            Type(f.Controls.Find(fields(i), True)(0), fields(i + 1))
+        Next
+        Ctl(Of Button)(f, "BtnSave").PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A table screen that the menu shows modeless: a record added there is in the data
+    ''' file and, the screen opened again, in its list (column 0) and its edit field.</summary>
+    Private Sub TableJob(Of T As Form)(ByVal item As Func(Of FrmMain, ToolStripMenuItem), ByVal cGrid As String, ByVal cSql As String, ByVal cWant As String, ByVal ParamArray fields() As String)
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Menu(item)
+            Dim f As T = Open(Of T)()
+            AddRec(f, fields)
+            f.Dispose()
+            Assert.Equal(cWant, Scalar(cSql).ToString.Trim)
+            Menu(item)
+            f = Open(Of T)()
+            Assert.Equal(fields(1).ToUpper, Ctl(Of C1TrueDBGrid)(f, cGrid)(0, 0).ToString.Trim.ToUpper)
+            Assert.Equal(fields(1).ToUpper, f.Controls.Find(fields(0), True)(0).Text.ToUpper)
+            f.Dispose()
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 
     Private Shared Sub Exec(ByVal cSql As String)
         Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
@@ -64,10 +105,47 @@ Public Class TablesTests
                                       f.Dispose()
                                   End Sub)
             Menu(Function(m) m.MnuTablesPaymentType)
+            Answer(Of FrmPayType)(Sub(f)
+                                      Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                      Type(Ctl(Of TextBox)(f, "TxtPayType"), "AMEX")
+                                      Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                      f.Dispose()
+                                  End Sub)
+            Menu(Function(m) m.MnuTablesPaymentType)
+            Console.WriteLine("SAID " & String.Join("|", Said))
             Assert.Equal(0.025, CDbl(Scalar("SELECT FEEPER_AR FROM PAYTYPE WHERE PAYTYPE = 'VISA'")), 3)
         Finally
             tb.Stop()
             CloseCompany()
         End Try
+    End Sub
+    <Fact>
+    Public Sub POTypeJob()
+        TableJob(Of FrmPOType)(Function(m) m.MnuTablesPOType, "DbGPOType", "SELECT DESCRIPT FROM POTYPE WHERE TYPECODE = 'STOCK'", "Stock orders", "TxtTypeCode", "STOCK", "TxtDescript", "Stock orders")
+    End Sub
+
+    <Fact>
+    Public Sub GlCodeJob()
+        TableJob(Of FrmGlCode)(Function(m) m.MnuTablesGLCode, "DbGLCode", "SELECT DESCRIPT FROM GCODE WHERE GLCODE = '4000'", "Sales", "TxtGlCode", "4000", "TxtDescript", "Sales")
+    End Sub
+
+    <Fact>
+    Public Sub VehicleMakeJob()
+        TableJob(Of FrmTrMake)(Function(m) m.MnuTablesVehicleMake, "DbGTrMake", "SELECT COUNT(*) FROM TRMAKE WHERE MAKE = 'KENWORTH'", "1", "TxtMake", "Kenworth")
+    End Sub
+
+    <Fact>
+    Public Sub CellProviderJob()
+        TableJob(Of FrmCellProv)(Function(m) m.MnuTablesCellProvider, "DbGCellProv", "SELECT ATSMTP FROM CELLPROV WHERE CELLPROVIDER = 'ROGERS'", "pcs.rogers.com", "TxtCellProvider", "ROGERS", "TxtCompany", "Rogers", "TxtAtSmtp", "pcs.rogers.com")
+    End Sub
+
+    <Fact>
+    Public Sub SmsMessageJob()
+        TableJob(Of FrmTxtMsg)(Function(m) m.MnuTablesTxtMessages, "DbGTxtMsg", "SELECT TEXTMESSAGE FROM TXTMSG WHERE TXTMSGCODE = 'READY'", "Your truck is ready", "TxtTxtMsgCode", "READY", "TxtTextMessage", "Your truck is ready")
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderRequestJob()
+        TableJob(Of FrmWOTable)(Function(m) m.MnuTablesWorkOrderRequets, "DbGWoReq", "SELECT JOBDET FROM WREQUEST WHERE WREQID = 'OIL'", "Oil change", "TxtWReqId", "OIL", "TxtJobDet", "Oil change")
     End Sub
 End Class
