@@ -80,6 +80,52 @@ Public Class TablesTests
         End Try
     End Sub
 
+    ''' <summary>Opens a screen from the menu (shown modal or modeless), acts on it, closes it.</summary>
+    Private Shared Sub Run(Of T As Form)(ByVal item As Func(Of FrmMain, ToolStripMenuItem), ByVal act As Action(Of T))
+        Dim done As Boolean
+        Answer(Of T)(Sub(f)
+                         Try
+                             act(f)
+                         Finally
+                             f.Dispose()
+                             done = True
+                         End Try
+                     End Sub)
+        Menu(item)
+        Dim t0 = Now
+        While Not done AndAlso (Now - t0).TotalSeconds < 30
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(done)
+    End Sub
+
+    ''' <summary>On a list screen: Add (or Edit), the edit dialog's fields typed in order, Save.</summary>
+    Private Shared Sub EditRec(Of T As Form)(ByVal f As Form, ByVal cButton As String, ByVal ParamArray fields() As String)
+        Answer(Of T)(Sub(d)
+                         For i = 0 To fields.Length - 1 Step 2
+                             Type(d.Controls.Find(fields(i), True)(0), fields(i + 1))
+                         Next
+                         Ctl(Of Button)(d, "BtnSave").PerformClick()
+                         Application.DoEvents()
+                         If d.Visible Then d.Dispose()
+                     End Sub)
+        Ctl(Of Button)(f, cButton).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>On a list screen: Edit, then what the edit dialog shows of the given fields.</summary>
+    Private Shared Function Shown(Of T As Form)(ByVal f As Form, ByVal ParamArray names() As String) As String()
+        Dim r As String() = Nothing
+        Answer(Of T)(Sub(d)
+                         r = names.Select(Function(n) d.Controls.Find(n, True)(0).Text).ToArray
+                         d.Dispose()
+                     End Sub)
+        Ctl(Of Button)(f, "BtnEdit").PerformClick()
+        Application.DoEvents()
+        Return r
+    End Function
+
     Private Shared Sub Exec(ByVal cSql As String)
         Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
     End Sub
@@ -147,5 +193,130 @@ Public Class TablesTests
     <Fact>
     Public Sub WorkOrderRequestJob()
         TableJob(Of FrmWOTable)(Function(m) m.MnuTablesWorkOrderRequets, "DbGWoReq", "SELECT JOBDET FROM WREQUEST WHERE WREQID = 'OIL'", "Oil change", "TxtWReqId", "OIL", "TxtJobDet", "Oil change")
+    End Sub
+    <Fact>
+    Public Sub EmployeeJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim dStart = New Date(2020, 3, 15)
+        Try
+            Run(Of FrmEmployee)(Function(m) m.MnuTablesEmployee,
+                                Sub(f)
+                                    EditRec(Of EmpEdit)(f, "BtnAdd", "TxtId", "JS", "TxtLastName", "Smith", "C1NHourRate", "32.50", "C1DStartDate", dStart.ToString("d"))
+                                    Assert.Equal("JS", Ctl(Of C1TrueDBGrid)(f, "DbGEmp")(0, 0).ToString.Trim)
+                                End Sub)
+            Assert.Equal(32.5, CDbl(Scalar("SELECT HOURRATE FROM STAFF WHERE ID = 'JS'")))
+            Assert.Equal(dStart, CDate(Scalar("SELECT STARTDATE FROM STAFF WHERE ID = 'JS'")))
+            Run(Of FrmEmployee)(Function(m) m.MnuTablesEmployee,
+                                Sub(f) Assert.Equal({"JS", "Smith"}, Shown(Of EmpEdit)(f, "TxtId", "TxtLastName")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VendorJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Run(Of FrmVendor)(Function(m) m.MnuTablesVendor,
+                              Sub(f) EditRec(Of Vendor)(f, "BtnAdd", "TxtVendor", "ACME", "TxtName", "Acme Parts"))
+            Assert.Equal("Acme Parts", Scalar("SELECT NAME FROM VENDOR WHERE VENDOR = 'ACME'").ToString.Trim)
+            Run(Of FrmVendor)(Function(m) m.MnuTablesVendor,
+                              Sub(f)
+                                  Assert.Equal("ACME", Ctl(Of C1TrueDBGrid)(f, "DbGVendor")(0, 0).ToString.Trim)
+                                  Assert.Equal({"ACME", "Acme Parts"}, Shown(Of Vendor)(f, "TxtVendor", "TxtName"))
+                              End Sub)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LabourRatesJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Run(Of FrmLabour)(Function(m) m.MnuTablesLabourRates,
+                              Sub(f) EditRec(Of LabEdit)(f, "BtnAdd", "TxtLabNo", "BRAKE", "TxtDescription", "Brake job", "C1NPrice", "95.00", "C1NHours", "1.5"))
+            Assert.Equal(95.0, CDbl(Scalar("SELECT PRICE FROM LABOUR WHERE LABNO = 'BRAKE'")))
+            Assert.Equal(1.5, CDbl(Scalar("SELECT HOURS FROM LABOUR WHERE LABNO = 'BRAKE'")))
+            Run(Of FrmLabour)(Function(m) m.MnuTablesLabourRates,
+                              Sub(f)
+                                  Assert.Equal("BRAKE", Ctl(Of C1TrueDBGrid)(f, "DbGLab")(0, 0).ToString.Trim)
+                                  Assert.Equal({"BRAKE", "Brake job"}, Shown(Of LabEdit)(f, "TxtLabNo", "TxtDescription"))
+                              End Sub)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartsCategoryJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Run(Of FrmPartCat)(Function(m) m.MnuTablesPartsCategory,
+                               Sub(f) EditRec(Of EditPartCat)(f, "BtnAdd", "TxtCatCode", "FILTERS", "TxtCatDesc", "Filters", "C1NPMarkup", "25"))
+            Assert.Equal("Filters", Scalar("SELECT CATDESC FROM PARTCAT WHERE CATCODE = 'FILTERS'").ToString.Trim)
+            Run(Of FrmPartCat)(Function(m) m.MnuTablesPartsCategory,
+                               Sub(f)
+                                   Assert.Equal("FILTERS", Ctl(Of C1TrueDBGrid)(f, "DbGPartCat")(0, 0).ToString.Trim)
+                                   Assert.Equal({"FILTERS", "Filters"}, Shown(Of EditPartCat)(f, "TxtCatCode", "TxtCatDesc"))
+                               End Sub)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartsInventoryJob()
+        OpenCompany()
+        Dim tb = Boxes(DialogResult.No)
+        Try
+            Run(Of FrmParts)(Function(m) m.MnuTablesPartsInventory,
+                             Sub(f) EditRec(Of PartEdit)(f, "BtnAdd", "TxtPartNo", "OF100", "TxtDesc", "Oil filter", "C1NCost", "4.25", "C1NPrice", "9.99"))
+            Assert.Equal(9.99, CDbl(Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'OF100'")))
+            Assert.Equal(4.25, CDbl(Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'OF100'")))
+            Run(Of FrmParts)(Function(m) m.MnuTablesPartsInventory,
+                             Sub(f)
+                                 Assert.Equal("OF100", Ctl(Of C1TrueDBGrid)(f, "DbGPart")(0, 0).ToString.Trim)
+                                 Assert.Equal({"OF100", "Oil filter"}, Shown(Of PartEdit)(f, "TxtPartNo", "TxtDesc"))
+                             End Sub)
+            Console.WriteLine("SAID " & String.Join("|", Said))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LabourCategoryJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO LABCAT (CATCODE, CAT_DESC) VALUES ('DIESEL', 'Diesel engines')")
+            Exec("INSERT INTO LABCAT (CATCODE, CAT_DESC) VALUES ('BODY', 'Body work')")
+            Run(Of LookLabCat)(Function(m) m.MnuTablesLabourCategory,
+                               Sub(f)
+                                   Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGLabCat")
+                                   Assert.Equal("BODY", g(0, 0).ToString.Trim)
+                                   g.Row = 1
+                                   Ctl(Of Button)(f, "BtnSelect").PerformClick()
+                               End Sub)
+            Assert.Equal("DIESEL", SysVar.iStrData)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
     End Sub
 End Class
