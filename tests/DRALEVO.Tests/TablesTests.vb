@@ -319,4 +319,25 @@ Public Class TablesTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub CustomerJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim dExp = New Date(2027, 6, 30)
+        Try
+            Run(Of LookCust)(Function(m) m.MnuCustomer,
+                             Sub(f)
+                                 EditRec(Of CustEdit)(f, "BtnAdd", "TxtCust_Id", "SMITH", "TxtCompany", "Smith Trucking", "C1NLabRate", "85.50", "C1DDlExp", dExp.ToString("d"))
+                                 Assert.Equal("SMITH", Ctl(Of C1TrueDBGrid)(f, "DbgCust")(0, 0).ToString.Trim)
+                             End Sub)
+            Assert.Equal(85.5, CDbl(Scalar("SELECT LABRATE FROM CUSTOMER WHERE CUST_ID = 'SMITH'")))
+            Assert.Equal(dExp, CDate(Scalar("SELECT DLEXP FROM CUSTOMER WHERE CUST_ID = 'SMITH'")))
+            Run(Of LookCust)(Function(m) m.MnuTablesCustomer,
+                             Sub(f) Assert.Equal({"SMITH", "Smith Trucking"}, Shown(Of CustEdit)(f, "TxtCust_Id", "TxtCompany")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
