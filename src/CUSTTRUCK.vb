@@ -1,7 +1,7 @@
 Option Compare Text
 
 ''' <summary>
-''' Shows one customer's vehicles. The grid value at column 9 is read as the vehicle id that is
+''' Shows one customer's vehicles. The grid value at column 10 (TRUCKID) is read as the vehicle id that is
 ''' passed to the edit, delete and linked-record screens.
 ''' </summary>
 Public Class CustTruck
@@ -161,7 +161,7 @@ Public Class CustTruck
             If SysFunc.ScrAccess(4, "W") Then
                 BtnSet(False)
                 If MsgBox("Delete Customer Vehicle Record Selected?", MsgBoxStyle.YesNo, "Delete Customer Vehicle Record") = MsgBoxResult.Yes Then
-                    Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                    Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
 
                     ' Links to invoices, estimates and work orders only warn, and RemoveTruckId
                     ' clears those three after the delete. Documents, decal inspections and
@@ -215,7 +215,7 @@ Public Class CustTruck
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If SysFunc.ScrAccess(4, "W") Then
             If DbGTruck.Bookmark >= 0 Then
-                Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim EditTruck As New EditTruck(RecId, cCustId.ToString, False, "EDIT")
                 BtnSet(False)
                 If EditTruck.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -239,7 +239,7 @@ Public Class CustTruck
         ' toolbar button share it through MnuTruckInvoices_Click.
         If SysFunc.ScrAccess(6, "WV") Then
             If DbGTruck.Bookmark >= 0 Then
-                Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim CTInv As New CTInv(TruckId)
                 BtnSet(False)
                 CTInv.ShowDialog(Me)
@@ -299,7 +299,7 @@ Public Class CustTruck
         j = j Mod i
 
         While j <> nStartRec
-            If CLng(DbGTruck(j, 9)) = nCode Then
+            If CLng(DbGTruck(j, 10)) = nCode Then
                 Exit While
             End If
 
@@ -369,7 +369,7 @@ Public Class CustTruck
     Private Sub MnuTruckMaintenance_Click(sender As Object, e As EventArgs) Handles MnuTruckMaintenance.Click
         If SysFunc.ScrAccess(4, "W") Then
             If DbGTruck.Bookmark >= 0 Then
-                Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim frmMaintSch As New FrmMaintSch(cCustId.ToString, TruckId)
                 BtnSet(False)
                 frmMaintSch.ShowDialog(Me)
@@ -382,7 +382,7 @@ Public Class CustTruck
     Private Sub MnuTruckOwners_Click(sender As Object, e As EventArgs) Handles MnuTruckOwners.Click
         If SysFunc.ScrAccess(4, "W") Then
             If DbGTruck.Bookmark >= 0 Then
-                Dim nUnitNo As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                Dim nUnitNo As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim TrOwners As New FrmTrOwn(nUnitNo, cCustId.ToString)
                 BtnSet(False)
                 TrOwners.ShowDialog(Me)
@@ -399,7 +399,7 @@ Public Class CustTruck
     Private Sub MnuTruckDocs_Click(sender As Object, e As EventArgs) Handles MnuTruckDocs.Click
         If SysFunc.ScrAccess(4, "W") Then
             If DbGTruck.Bookmark >= 0 Then
-                Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 9).ToString)
+                Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim TrDoc As New FrmTrDoc(RecId)
                 BtnSet(False)
                 TrDoc.ShowDialog(Me)

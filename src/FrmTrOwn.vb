@@ -48,9 +48,9 @@ Public Class FrmTrOwn
                     DbGTrOwn.SetDataBinding(dsTrOwn, "TROWN", True)
                     ' A negative Bookmark means the grid has no rows, so no holder is loaded.
                     If DbGTrOwn.Bookmark >= 0 Then
-                        ' Grid column 4 is read as the holder id everywhere in this form. Val
+                        ' Grid column 1 (TROWNID) is read as the holder id everywhere in this form. Val
                         ' turns text that is not numeric into 0.
-                        nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+                        nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                         Call LoadTrOwnRec()
                     End If
                     lOpenDBase = False
@@ -68,7 +68,7 @@ Public Class FrmTrOwn
         Dim cSqlStrg As String
         Dim CInvoiceDataSet As New DataSet
 
-        cSqlStrg = "INVOICE, LEINIDL"
+        cSqlStrg = "INVOICE, LEINID"
         ' The list is cleared first so it only ever shows the invoices of the holder passed in.
         LstInvoice.Items.Clear()
 
@@ -294,7 +294,7 @@ Public Class FrmTrOwn
         If DbGTrOwn.Bookmark >= 0 Then
             If SysFunc.ScrAccess(4, "W") Then
                 If MsgBox("Delete Vehicle Lien holder or Loan Holders Record Selected?", MsgBoxStyle.YesNo, "Delete Vehicle Lien holder or Loan Holders Record") = MsgBoxResult.Yes Then
-                    nId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+                    nId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                     ' A holder referenced by any INVOICE row through LEINID is never deleted.
                     If DBFOpen.CheckIfRecordExistsInt64("INVOICE", "LEINID", nId) Then
                         MsgBox("Lien linked to Invoice. Remove Lien from Invoice First. Cannot Remove Lien.", MsgBoxStyle.Critical, "Delete Vehicle Lien holder Record")
@@ -307,7 +307,7 @@ Public Class FrmTrOwn
                             nTrOwnId = 0
                             Call LoadTrOwnRec()
                         Else
-                            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+                            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                             Call LoadTrOwnRec()
                         End If
                         MsgBox("Vehicle Lien holder or Loan Holders Record Deleted!", MsgBoxStyle.Critical, "Delete Vehicle Lien holder or Loan Holders Record")
@@ -321,7 +321,7 @@ Public Class FrmTrOwn
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
 
         If DbGTrOwn.Bookmark >= 0 Then
-            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
             If SysFunc.ScrAccess(4, "W") Then
                 lNewRec = False
                 Call LoadTrOwnRec()
@@ -418,7 +418,7 @@ Public Class FrmTrOwn
             nTrOwnId = 0
             Call LoadTrOwnRec()
         Else
-            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
             Call LoadTrOwnRec()
         End If
     End Sub
@@ -427,7 +427,7 @@ Public Class FrmTrOwn
             nTrOwnId = 0
             Call LoadTrOwnRec()
         Else
-            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
             Call LoadTrOwnRec()
         End If
     End Sub
@@ -464,7 +464,7 @@ Public Class FrmTrOwn
         Else
             ' Moving between columns on the same row does not reload the record.
             If nCurrentRow <> nLastRow Then
-                nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 4))
+                nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                 Call LoadTrOwnRec()
             End If
         End If
@@ -482,7 +482,7 @@ Public Class FrmTrOwn
         nRowPos = DbGTrOwn.Row
         nPointer = (nRowPos + 1) Mod nTotalRows
         While nPointer <> nRowPos
-            If nCode = CLng(Val(DbGTrOwn(nPointer, 4))) Then Exit While
+            If nCode = CLng(Val(DbGTrOwn(nPointer, 1))) Then Exit While
             nPointer = (nPointer + 1) Mod nTotalRows
         End While
         DbGTrOwn.Row = nPointer
