@@ -34,6 +34,9 @@ Partial Class LookCust
         Me.Label3 = New System.Windows.Forms.Label
         Me.TdbPhone = New C1.Win.C1Input.C1TextBox
         Me.LblPhone = New System.Windows.Forms.Label
+        Me.BtnTrucks = New System.Windows.Forms.Button
+        Me.BtnDocs = New System.Windows.Forms.Button
+        Me.BtnMessages = New System.Windows.Forms.Button
         CType(Me.DbgCust, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.C1SLight, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TdbCell, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -244,12 +247,48 @@ Partial Class LookCust
         '
         Me.C1SLight.SetAutoResize(CType(Me, System.Windows.Forms.Form), True)
         '
+        'BtnTrucks
+        '
+        Me.BtnTrucks.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnTrucks.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.BtnTrucks.Location = New System.Drawing.Point(940, 44)
+        Me.BtnTrucks.Name = "BtnTrucks"
+        Me.BtnTrucks.Size = New System.Drawing.Size(92, 27)
+        Me.BtnTrucks.TabIndex = 10
+        Me.BtnTrucks.Text = "&Vehicles"
+        Me.BtnTrucks.UseVisualStyleBackColor = False
+        '
+        'BtnDocs
+        '
+        Me.BtnDocs.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnDocs.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.BtnDocs.Location = New System.Drawing.Point(1040, 44)
+        Me.BtnDocs.Name = "BtnDocs"
+        Me.BtnDocs.Size = New System.Drawing.Size(92, 27)
+        Me.BtnDocs.TabIndex = 11
+        Me.BtnDocs.Text = "&Documents"
+        Me.BtnDocs.UseVisualStyleBackColor = False
+        '
+        'BtnMessages
+        '
+        Me.BtnMessages.BackColor = System.Drawing.SystemColors.ButtonHighlight
+        Me.BtnMessages.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.BtnMessages.Location = New System.Drawing.Point(1140, 44)
+        Me.BtnMessages.Name = "BtnMessages"
+        Me.BtnMessages.Size = New System.Drawing.Size(92, 27)
+        Me.BtnMessages.TabIndex = 12
+        Me.BtnMessages.Text = "&Messages"
+        Me.BtnMessages.UseVisualStyleBackColor = False
+        '
         'LookCust
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(1240, 459)
+        Me.Controls.Add(Me.BtnTrucks)
+        Me.Controls.Add(Me.BtnDocs)
+        Me.Controls.Add(Me.BtnMessages)
         Me.Controls.Add(Me.TdbCell)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.TdbPhone)
@@ -295,6 +334,9 @@ Partial Class LookCust
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents DbgCust As C1.Win.C1TrueDBGrid.C1TrueDBGrid
     Friend WithEvents BtnSelect As System.Windows.Forms.Button
+    Friend WithEvents BtnTrucks As System.Windows.Forms.Button
+    Friend WithEvents BtnDocs As System.Windows.Forms.Button
+    Friend WithEvents BtnMessages As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents TdbCell As C1.Win.C1Input.C1TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label

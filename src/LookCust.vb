@@ -389,4 +389,26 @@ Public Class LookCust
             e.Value = CStr(e.Row + 1)
         End If
     End Sub
+
+    ''' <summary>
+    ''' The highlighted customer's vehicles, documents and messages, each in its own screen.
+    ''' </summary>
+    Private Sub BtnTrucks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnTrucks.Click, BtnDocs.Click, BtnMessages.Click
+        If DbgCust.Bookmark < 0 Then
+            Exit Sub
+        End If
+        Dim cCode As String = DbgCust(DbgCust.Bookmark, 0).ToString()
+        Dim frmShow As Form
+        If sender Is BtnTrucks Then
+            frmShow = New CustTruck(cCode)
+        ElseIf sender Is BtnDocs Then
+            frmShow = New FrmCustDoc(cCode)
+        Else
+            frmShow = New FrmCustComm(cCode)
+        End If
+        BtnSet(False)
+        frmShow.ShowDialog(Me)
+        frmShow.Dispose()
+        BtnSet(True)
+    End Sub
 End Class
