@@ -106,7 +106,7 @@ Public Class TablesTests
                          For i = 0 To fields.Length - 1 Step 2
                              Type(d.Controls.Find(fields(i), True)(0), fields(i + 1))
                          Next
-                         Ctl(Of Button)(d, "BtnSave").PerformClick()
+                         CType(d.Controls.Find(If(d.Controls.Find("BtnSave", True).Length > 0, "BtnSave", "BtnSend"), True)(0), Button).PerformClick()
                          Application.DoEvents()
                          If d.Visible Then d.Dispose()
                      End Sub)
@@ -334,6 +334,88 @@ Public Class TablesTests
             Assert.Equal(dExp, CDate(Scalar("SELECT DLEXP FROM CUSTOMER WHERE CUST_ID = 'SMITH'")))
             Run(Of LookCust)(Function(m) m.MnuTablesCustomer,
                              Sub(f) Assert.Equal({"SMITH", "Smith Trucking"}, Shown(Of CustEdit)(f, "TxtCust_Id", "TxtCompany")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+    ''' <summary>The Customer menu, a customer highlighted, one of its screens (vehicles, documents,
+    ''' messages) opened from its button.</summary>
+    Private Shared Sub FromCustomer(Of T As Form)(ByVal cButton As String, ByVal act As Action(Of T))
+        Run(Of LookCust)(Function(m) m.MnuCustomer,
+                         Sub(f)
+                             Dim done As Boolean
+                             Answer(Of T)(Sub(s)
+                                              Try
+                                                  act(s)
+                                              Finally
+                                                  s.Dispose()
+                                                  done = True
+                                              End Try
+                                          End Sub)
+                             Ctl(Of Button)(f, cButton).PerformClick()
+                             Assert.True(done)
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerVehicleJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim dMv = New Date(2026, 9, 1)
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            FromCustomer(Of CustTruck)("BtnTrucks", Sub(f) EditRec(Of EditTruck)(f, "BtnAdd", "TxtUnitNo", "U1", "TxtModel", "W900", "C1NMileage", "120000", "C1DMVDate", dMv.ToString("d")))
+            Assert.Equal(120000.0, CDbl(Scalar("SELECT MILEAGE FROM TRUCK WHERE CUST_ID = 'SMITH' AND UNITNO = 'U1'")))
+            Assert.Equal(dMv, CDate(Scalar("SELECT MVDATE FROM TRUCK WHERE CUST_ID = 'SMITH' AND UNITNO = 'U1'")))
+            FromCustomer(Of CustTruck)("BtnTrucks", Sub(f)
+                                                        Assert.Equal("U1", Ctl(Of C1TrueDBGrid)(f, "DbGTruck")(0, 1).ToString.Trim)
+                                                        Assert.Equal({"U1", "W900"}, Shown(Of EditTruck)(f, "TxtUnitNo", "TxtModel"))
+                                                    End Sub)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomerDocumentJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim cFile = IO.Path.Combine(SysVar.iDataFilePath, "licence.bmp")
+        Call New System.Drawing.Bitmap(8, 8).Save(cFile)
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            ' The file comes from the Browse dialog, which puts its path in the (upper-casing) box as it is.
+            FromCustomer(Of FrmCustDoc)("BtnDocs", Sub(f)
+                                                       Answer(Of EdCustDoc)(Sub(d)
+                                                                                Ctl(Of TextBox)(d, "TxtFileName").Text = cFile
+                                                                                Type(Ctl(Of TextBox)(d, "TxtDocName"), "Licence")
+                                                                                Type(Ctl(Of C1.Win.C1Input.C1DateEdit)(d, "C1DDocDate"), New Date(2026, 1, 5).ToString("d"))
+                                                                                Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                                                            End Sub)
+                                                       Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                                   End Sub)
+            Assert.Equal(New Date(2026, 1, 5), CDate(Scalar("SELECT DOCDATE FROM CUSTDOC WHERE CUST_ID = 'SMITH'")))
+            FromCustomer(Of FrmCustDoc)("BtnDocs", Sub(f) Assert.Equal({"Licence"}, Shown(Of EdCustDoc)(f, "TxtDocName")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustomerMessageJob()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            FromCustomer(Of FrmCustComm)("BtnMessages", Sub(f) EditRec(Of FrmCorrespond)(f, "BtnAdd", "CmbMsgType", "NOTES", "TxtMessage", "Called about brakes"))
+            Assert.Equal("Called about brakes", Scalar("SELECT MSGTEXT FROM CUSTMSG WHERE CUST_ID = 'SMITH' AND MSGTYPE = 'NOTES'").ToString.Trim)
+            FromCustomer(Of FrmCustComm)("BtnMessages", Sub(f) Assert.Equal("Called about brakes", Ctl(Of C1TrueDBGrid)(f, "DbGCustMsg")(0, 3).ToString.Trim))
             Assert.Empty(Said)
         Finally
             tb.Stop()
