@@ -136,35 +136,72 @@ Public Class TablesTests
         Dim tb = Boxes()
         Try
             Exec("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION) VALUES ('AMEX', 'Amex card')")
-            Answer(Of FrmPayType)(Sub(f)
-                                      Ctl(Of Button)(f, "BtnAdd").PerformClick()
-                                      Ctl(Of TextBox)(f, "TxtPayType").Text = "visa"
-                                      Ctl(Of TextBox)(f, "TxtDescription").Text = "Visa card"
-                                      Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NFeePer_AR").Text = "2.5"
-                                      Ctl(Of Button)(f, "BtnSave").PerformClick()
-                                      Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGPType")
-                                      Assert.Equal("AMEX", g(0, 0).ToString.Trim)
-                                      g.Row = 1
-                                      Application.DoEvents()
-                                      Assert.Equal("VISA", Ctl(Of TextBox)(f, "TxtPayType").Text)
-                                      Assert.Equal("Visa card", Ctl(Of TextBox)(f, "TxtDescription").Text)
-                                      f.Dispose()
-                                  End Sub)
-            Menu(Function(m) m.MnuTablesPaymentType)
-            Answer(Of FrmPayType)(Sub(f)
-                                      Ctl(Of Button)(f, "BtnAdd").PerformClick()
-                                      Type(Ctl(Of TextBox)(f, "TxtPayType"), "AMEX")
-                                      Ctl(Of Button)(f, "BtnSave").PerformClick()
-                                      f.Dispose()
-                                  End Sub)
-            Menu(Function(m) m.MnuTablesPaymentType)
-            Console.WriteLine("SAID " & String.Join("|", Said))
+            Run(Of FrmPayType)(Function(m) m.MnuTablesPaymentType,
+                               Sub(f)
+                                   AddRec(f, "TxtPayType", "VISA", "TxtDescription", "Visa card", "C1NFeePer_AR", "2.5")
+                                   Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGPType")
+                                   Assert.Equal("AMEX", g(0, 0).ToString.Trim)
+                                   g.Row = 1
+                                   Application.DoEvents()
+                                   Assert.Equal("VISA", Ctl(Of TextBox)(f, "TxtPayType").Text)
+                                   Assert.Equal("Visa card", Ctl(Of TextBox)(f, "TxtDescription").Text)
+                               End Sub)
+            ' The fee box shows percent: 2.5 typed is 2.5 %.
             Assert.Equal(0.025, CDbl(Scalar("SELECT FEEPER_AR FROM PAYTYPE WHERE PAYTYPE = 'VISA'")), 3)
+            Assert.Empty(Said)
         Finally
             tb.Stop()
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CodesOnFileOrBlankAreRefused()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO GCODE (GLCODE, DESCRIPT) VALUES ('4000', 'Sales')")
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            Run(Of FrmGlCode)(Function(m) m.MnuTablesGLCode, Sub(f) AddRec(f, "TxtGlCode", "4000", "TxtDescript", "Other"))
+            Run(Of FrmPOType)(Function(m) m.MnuTablesPOType, Sub(f) AddRec(f, "TxtTypeCode", "", "TxtDescript", "No code"))
+            Run(Of LookCust)(Function(m) m.MnuCustomer, Sub(f) EditRec(Of CustEdit)(f, "BtnAdd", "TxtCust_Id", "SMITH", "TxtCompany", "Other"))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM GCODE")))
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM POTYPE")))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM CUSTOMER")))
+            Assert.Contains("GL Code Validation: GL Code Already on File. Please Enter a Unique GL Code!", Said)
+            Assert.Contains("PO (Purchase Order) Type Code Validation: Blank PO (Purchase Order) Type Code. Please Enter a Unique PO (Purchase Order) Type Code", Said)
+            Assert.Contains("Customer Code Validation: Customer Code Already on File. Please Enter a Unique Customer Code!", Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecordsInUseAreNotDeleted()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION) VALUES ('VISA', 'Visa card')")
+            Exec("INSERT INTO CASH (CUST_ID, AMOUNT, PAYTYPE) VALUES ('SMITH', 10, 'VISA')")
+            Exec("INSERT INTO PARTCAT (CATCODE, CATDESC) VALUES ('FILTERS', 'Filters')")
+            Exec("INSERT INTO PARTS (PARTNO, CATCODE, ACTIVE) VALUES ('OF100', 'FILTERS', 1)")
+            Exec("INSERT INTO CELLPROV (CELLPROVIDER, COMPANY) VALUES ('ROGERS', 'Rogers')")
+            Run(Of FrmPayType)(Function(m) m.MnuTablesPaymentType, Sub(f) Ctl(Of Button)(f, "BtnDel").PerformClick())
+            Run(Of FrmPartCat)(Function(m) m.MnuTablesPartsCategory, Sub(f) Ctl(Of Button)(f, "BtnDel").PerformClick())
+            Run(Of FrmCellProv)(Function(m) m.MnuTablesCellProvider, Sub(f) Ctl(Of Button)(f, "BtnDel").PerformClick())
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYTYPE")))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PARTCAT")))
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CELLPROV")))
+            Assert.Contains("Delete Payment Type Record: Payment Type Record Linked to Receipts Records. Cannot Delete!", Said)
+            Assert.Contains("Delete Part Category Record: Parts Category Record Linked to Parts Records. Cannot Delete!", Said)
+            Assert.Contains("Delete Cellular Provider Record: Cellular Provider Record Deleted!", Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub POTypeJob()
         TableJob(Of FrmPOType)(Function(m) m.MnuTablesPOType, "DbGPOType", "SELECT DESCRIPT FROM POTYPE WHERE TYPECODE = 'STOCK'", "Stock orders", "TxtTypeCode", "STOCK", "TxtDescript", "Stock orders")
@@ -291,7 +328,7 @@ Public Class TablesTests
                                  Assert.Equal("OF100", Ctl(Of C1TrueDBGrid)(f, "DbGPart")(0, 0).ToString.Trim)
                                  Assert.Equal({"OF100", "Oil filter"}, Shown(Of PartEdit)(f, "TxtPartNo", "TxtDesc"))
                              End Sub)
-            Console.WriteLine("SAID " & String.Join("|", Said))
+            Assert.Equal({"Add Another Parts Inventory Item: Add Another Parts Inventory Item?"}, Said)
         Finally
             tb.Stop()
             CloseCompany()
