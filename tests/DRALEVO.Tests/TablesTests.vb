@@ -459,4 +459,27 @@ Public Class TablesTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub VehicleLienHolderShowsItsRecord()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO) VALUES (7, 'SMITH', 'U1')")
+            Exec("INSERT INTO TROWN (TROWNID, TRUCKID, COMPANY) VALUES (3, 7, 'First Bank')")
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, LEINID) VALUES (1001, 'SMITH', 3)")
+            FromCustomer(Of CustTruck)("BtnTrucks", Sub(f)
+                                                        Answer(Of FrmTrOwn)(Sub(o)
+                                                                                Assert.Equal("First Bank", Ctl(Of TextBox)(o, "TxtCompany").Text)
+                                                                                Assert.Equal("1001", Ctl(Of ListBox)(o, "LstInvoice").Items(0).ToString)
+                                                                                o.Dispose()
+                                                                            End Sub)
+                                                        f.MnuTruckOwners.PerformClick()
+                                                    End Sub)
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
