@@ -251,18 +251,18 @@ Partial Class LookCust
         '
         Me.BtnTrucks.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.BtnTrucks.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.BtnTrucks.Location = New System.Drawing.Point(940, 44)
+        Me.BtnTrucks.Location = New System.Drawing.Point(940, 9)
         Me.BtnTrucks.Name = "BtnTrucks"
         Me.BtnTrucks.Size = New System.Drawing.Size(92, 27)
         Me.BtnTrucks.TabIndex = 10
-        Me.BtnTrucks.Text = "&Vehicles"
+        Me.BtnTrucks.Text = "Ve&hicles"
         Me.BtnTrucks.UseVisualStyleBackColor = False
         '
         'BtnDocs
         '
         Me.BtnDocs.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.BtnDocs.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.BtnDocs.Location = New System.Drawing.Point(1040, 44)
+        Me.BtnDocs.Location = New System.Drawing.Point(1040, 9)
         Me.BtnDocs.Name = "BtnDocs"
         Me.BtnDocs.Size = New System.Drawing.Size(92, 27)
         Me.BtnDocs.TabIndex = 11
@@ -273,7 +273,7 @@ Partial Class LookCust
         '
         Me.BtnMessages.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.BtnMessages.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.BtnMessages.Location = New System.Drawing.Point(1140, 44)
+        Me.BtnMessages.Location = New System.Drawing.Point(1140, 9)
         Me.BtnMessages.Name = "BtnMessages"
         Me.BtnMessages.Size = New System.Drawing.Size(92, 27)
         Me.BtnMessages.TabIndex = 12
