@@ -50,7 +50,7 @@ Public Class APPay
 
     ''' <summary>
     ''' The grid reads these columns by position: 0 is the invoice number, 3 the outstanding
-    ''' balance, 4 the applied amount and 6 the PAYID. Reordering or inserting columns here changes
+    ''' balance, 4 the applied amount and 5 the PAYID. Reordering or inserting columns here changes
     ''' what every Item(j, n) call reads.
     ''' </summary>
     Private Sub CreateInvTable()
@@ -579,7 +579,7 @@ Public Class APPay
                                 Else
                                     tPayDet.PutDateTime("PayDate", Date.Now.Date)
                                 End If
-                                tPayDet.PutInt64("PayId", DbGPay.Item(j, 6))
+                                tPayDet.PutInt64("PayId", DbGPay.Item(j, 5))
                                 tPayDet.PutString("InvoiceNum", DbGPay.Item(j, 0))
                                 tPayDet.PutDouble("Amount", nTotAmt)
                                 tPayDet.PutString("Notes", TxtNotes.Text.ToString.Trim)
@@ -588,9 +588,9 @@ Public Class APPay
                                 ' If the PAYID is not found or the record cannot be locked, the
                                 ' PAYDET row posted just above stays and the payable itself is
                                 ' left unchanged.
-                                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 6)), "PAYABLE_PAYID", False, False) Then
+                                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
                                     If (DBFOpen.LockRecord(tPayable, "Payable Invoice Record")) Then
-                                        dueal = ReturnTotPayablePaid(Val(DbGPay.Item(j, 6)))
+                                        dueal = ReturnTotPayablePaid(Val(DbGPay.Item(j, 5)))
                                         dueal = Math.Round(dueal, 2)
                                         tPayable.PutDouble("Amt_Paid", dueal)
                                         ' Once the paid total reaches or passes Total, Amt_Paid is
@@ -860,7 +860,7 @@ Public Class APPay
         For j = 0 To nTotRow
             nAmount = Val(DbGPay.Item(j, 4).ToString)
             If Not nAmount = 0 Then
-                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 6)), "PAYABLE_PAYID", False, False) Then
+                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
                     If Not lComp2 Then
                         TableDet.Cells(k, 0).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString.Trim
                         If Not tPayable.Get("InvDate").IsNull Then
@@ -926,7 +926,7 @@ Public Class APPay
         For j = 0 To nTotRow
             nAmount = Val(DbGPay.Item(j, 4).ToString)
             If Not nAmount = 0 Then
-                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 6)), "PAYABLE_PAYID", False, False) Then
+                If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
                     If Not lComp2 Then
                         TableDet1.Cells(k, 0).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString.Trim
                         If Not tPayable.Get("InvDate").IsNull Then
