@@ -692,7 +692,7 @@ Public Class ApPayInv
                                 Else
                                     PayDettab.PutDateTime("PayDate", DateTime.Now().Date)
                                 End If
-                                PayDettab.PutInt64("PayId", CLng(Me.DbGPay(x, 6)))
+                                PayDettab.PutInt64("PayId", CLng(Me.DbGPay(x, 5)))
                                 PayDettab.PutString("InvoiceNum", CStr(Me.DbGPay(x, 0)))
                                 PayDettab.PutDouble("Amount", ntots)
                                 PayDettab.PutString("Notes", Me.TxtNotes.Text.ToString().Trim())
@@ -702,7 +702,7 @@ Public Class ApPayInv
                                 ' LockRecord returns False, the PAYDET row above stays posted.
                                 ' This invoice's Amt_Paid, OutStand and Status are then left
                                 ' unchanged.
-                                If paytab.Find("PAYID:" & Val(Me.DbGPay(x, 6)), "PAYABLE_PAYID", False, False) = True Then
+                                If paytab.Find("PAYID:" & Val(Me.DbGPay(x, 5)), "PAYABLE_PAYID", False, False) = True Then
                                     If (DBFOpen.LockRecord(paytab, "Payable Invoice Record")) = True Then
                                         ' Amt_Paid is rebuilt from every PAYDET row for this
                                         ' PAYID, and that now includes the row just posted, so
@@ -711,7 +711,7 @@ Public Class ApPayInv
                                         ' 500.00, and the invoice becomes PAID. With 250.00 now
                                         ' instead, OutStand becomes 50.00 and Status is left as it
                                         ' was.
-                                        ntots = ReturnTotPayablePaid(CLng(Val(Me.DbGPay(x, 6))))
+                                        ntots = ReturnTotPayablePaid(CLng(Val(Me.DbGPay(x, 5))))
                                         ntots = Round(ntots, 2)
                                         paytab.PutDouble("Amt_Paid", ntots)
                                         ' An overpayment is capped here: Amt_Paid is set to Total
@@ -1002,7 +1002,7 @@ Public Class ApPayInv
         For i = 0 To nrow
             ntot = Val(Me.DbGPay(i, 4).ToString()) 'Applied
             ' Rows with nothing applied, or whose PAYID is not found in PAYABLE, are left off.
-            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 6)), "PAYABLE_PAYID", False, False) Then
+            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
                 ' Two invoices share each printed row: ncol alternates between the left (0-2) and
                 ' right (3-5) halves, and r advances only after a right half. Example: three
                 ' applied invoices fill row 2 and the left half of row 3.
@@ -1061,7 +1061,7 @@ Public Class ApPayInv
         r += 1
         For i = 0 To nrow
             ntot = Val(Me.DbGPay(i, 4).ToString()) 'Applied
-            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 6)), "PAYABLE_PAYID", False, False) Then
+            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
                 If ncol = False Then
                     tc1.Cells(r, 0).Text = DBFOpen.GetStrData(Hold, "InvoiceNum").ToString().Trim()
                     If Not Hold.Get("InvDate").IsNull() Then

@@ -540,9 +540,9 @@ Public Class Payable
             nPayId = 0
             LoadPayableRec()
         Else
-            ' Every handler reads the PAYID from column index 8 of the grid row, so that index
+            ' Every handler reads the PAYID from column index 9 of the grid row, so that index
             ' must stay in step with the grid's columns.
-            nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+            nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
             LoadPayableRec()
         End If
         DbGPayable.FilterBar = True
@@ -586,7 +586,7 @@ Public Class Payable
             Exit Sub
         End If
         If MsgBox("Delete Payable Invoice Selected?", MsgBoxStyle.YesNo, "Delete Payable Invoice Record") = MsgBoxResult.Yes Then
-            nDelId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8).ToString())
+            nDelId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9).ToString())
             ' An invoice with any payment row in PAYDET cannot be deleted.
             If CheckIfRecordExistsInt64("PAYDET", "PAYID", nDelId) Then
                 MsgBox("Payment entered on Payable Invoice. Cannot Delete until Payment is removed from file.", MsgBoxStyle.Critical, "Delete Payable Invoice Record")
@@ -617,7 +617,7 @@ Public Class Payable
                 nPayId = 0
                 LoadPayableRec()
             Else
-                nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+                nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
                 LoadPayableRec()
             End If
             MsgBox("Payable Invoice Record Deleted!", MsgBoxStyle.Critical, "Delete Payable Invoice Record")
@@ -628,7 +628,7 @@ Public Class Payable
         If DbGPayable.Bookmark < 0 Then
             Exit Sub
         End If
-        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8).ToString())
+        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9).ToString())
         ' An invoice with payments on file cannot be edited.
         If CheckIfRecordExistsInt64("PAYDET", "PAYID", nPayId) Then
             MsgBox("Cannot Edit Payable Invoice. Payment against Invoice on File.", MsgBoxStyle.Critical, "Edit Payable Invoice")
@@ -671,7 +671,7 @@ Public Class Payable
         If DbGPayable.Bookmark < 0 Then
             Exit Sub
         End If
-        nPayId = Val(Str(DbGPayable.Item(DbGPayable.Bookmark, 8).ToString()).Trim())
+        nPayId = Val(Str(DbGPayable.Item(DbGPayable.Bookmark, 9).ToString()).Trim())
         Dim nHighPayId As Long
         ' This id is kept to select the same invoice again after the grid is rebound.
         nHighPayId = nPayId
@@ -810,7 +810,7 @@ Public Class Payable
             LoadPayableRec()
             Exit Sub
         End If
-        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
         LoadPayableRec()
     End Sub
     Private Sub DbGPayable_ColMove(sender As Object, e As C1.Win.C1TrueDBGrid.ColMoveEventArgs) Handles DbGPayable.ColMove
@@ -855,7 +855,7 @@ Public Class Payable
         If nCurr = nLast Then
             Exit Sub
         End If
-        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
         LoadPayableRec()
     End Sub
     Private Sub TxtSchVendor_DoubleClick(sender As Object, e As EventArgs) Handles TxtSchVendor.DoubleClick
@@ -902,7 +902,7 @@ Public Class Payable
         Dim iLoop As Int32
         iLoop = (iRow + 1) Mod iCount
         Do While iLoop <> iRow
-            If CType(Val(DbGPayable.Item(iLoop, 8)), Long) = nCode Then
+            If CType(Val(DbGPayable.Item(iLoop, 9)), Long) = nCode Then
                 Exit Do
             End If
             iLoop = (iLoop + 1) Mod iCount
@@ -1005,7 +1005,7 @@ Public Class Payable
             LoadPayableRec()
             Exit Sub
         End If
-        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
         LoadPayableRec()
     End Sub
     Private Sub TxtInvoiceNum_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtInvoiceNum.Validating
@@ -1039,7 +1039,7 @@ Public Class Payable
         If DbGPayable.Bookmark < 0 Then
             Exit Sub
         End If
-        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 8))
+        nPayId = Val(DbGPayable.Item(DbGPayable.Bookmark, 9))
         If Not TAPTable.Find("PAYID:" & nPayId, "PAYABLE_PAYID", False, False) Then
             Exit Sub
         End If

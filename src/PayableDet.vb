@@ -59,8 +59,8 @@ Public Class PayableDet
                     nPayableDetId = 0
                     Call LoadPayableDetRec()
                 Else
-                    ' Grid column 4 is read as the detail id here and in the other grid handlers.
-                    nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+                    ' Grid column 0 is read as the detail id here and in the other grid handlers.
+                    nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
                     Call LoadPayableDetRec()
                 End If
             Catch ex As Exception
@@ -625,7 +625,7 @@ Public Class PayableDet
         End If
 
         Dim nCode As Long
-        nCode = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+        nCode = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
 
         DBFOpen.DeleteInt64RecordFromTable("PAYABLEDET", "PAYABLEDETID", nCode)
         ' The header is reposted after the delete so its totals drop the removed line.
@@ -636,7 +636,7 @@ Public Class PayableDet
             nPayableDetId = 0
             Call LoadPayableDetRec()
         Else
-            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
             Call LoadPayableDetRec()
         End If
         MsgBox("Payable Detail Record Deleted!", MsgBoxStyle.Critical, "Delete Payable Detail Record")
@@ -645,7 +645,7 @@ Public Class PayableDet
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         'Edit Start
         If DbGPayDet.Bookmark < 0 Then Exit Sub
-        nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+        nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
         If Not SysFunc.ScrAccess(9, "W") Then Exit Sub
         lNewRec = False
         lAddErr = False
@@ -741,7 +741,7 @@ Public Class PayableDet
             nPayableDetId = 0
             Call LoadPayableDetRec()
         Else
-            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
             Call LoadPayableDetRec()
         End If
     End Sub
@@ -750,7 +750,7 @@ Public Class PayableDet
             nPayableDetId = 0
             Call LoadPayableDetRec()
         Else
-            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+            nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
             Call LoadPayableDetRec()
         End If
     End Sub
@@ -797,7 +797,7 @@ Public Class PayableDet
         Else
             ' Reloads only when the row changes, not when moving between columns of the same row.
             If nCurrRow <> nLastRow Then
-                nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 4).ToString)
+                nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
                 Call LoadPayableDetRec()
             End If
 
@@ -810,7 +810,7 @@ Public Class PayableDet
         End If
     End Sub
     ''' <summary>
-    ''' Circular search for the row whose column 4 matches nCode. It starts at the row after the
+    ''' Circular search for the row whose column 0 matches nCode. It starts at the row after the
     ''' current one and wraps around. With 5 rows and current row 3 it checks 4, 0, 1, 2. If nothing
     ''' matches it ends back on row 3, so the selection stays put.
     ''' </summary>
@@ -822,7 +822,7 @@ Public Class PayableDet
         If nCols > 0 Then
             nSearchRow = (DbGPayDet.Row + 1) Mod nCols
             While nSearchRow <> nFirstRow
-                If CLng(Val(DbGPayDet(nSearchRow, 4))) = nCode Then
+                If CLng(Val(DbGPayDet(nSearchRow, 0))) = nCode Then
                     Exit While
                 End If
                 nSearchRow = (nSearchRow + 1) Mod nCols
