@@ -3,6 +3,32 @@
 ''' screens and reports, and the cheque, each run from the main menu as a user runs it.
 ''' </summary>
 Public Class MoneyTests
+    Implements IDisposable
+    Private ReadOnly mTimers As New List(Of Timer)
+
+    ''' <summary>Stops every timer a test started, so none acts on a later test's screens.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each t In mTimers
+            t.Stop()
+            t.Dispose()
+        Next
+        If mFault IsNot Nothing Then Throw New Exception("A screen's step failed", mFault)
+    End Sub
+
+    Private mFault As Exception
+
+    Private Function Answer(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim tm = TestData.Answer(Of T)(Sub(f)
+                                           Try
+                                               act(f)
+                                           Catch ex As Exception
+                                               If mFault Is Nothing Then mFault = ex
+                                               f.DialogResult = DialogResult.Cancel
+                                           End Try
+                                       End Sub)
+        mTimers.Add(tm)
+        Return tm
+    End Function
     Private Shared Sub Exec(ByVal cSql As String)
         Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
     End Sub
@@ -16,9 +42,10 @@ Public Class MoneyTests
     ''' Answers the message boxes shown while a test runs, in turn, with the given buttons (Yes, No,
     ''' OK ...), and keeps each box's text; a box beyond the list gets OK, or else No.
     ''' </summary>
-    Private Shared Function Boxes(ByVal said As List(Of String), ParamArray answers() As String) As Timer
+    Private Function Boxes(ByVal said As List(Of String), ParamArray answers() As String) As Timer
         Dim q As New Queue(Of String)(answers)
         Dim tm As New Timer With {.Interval = 100}
+        mTimers.Add(tm)
         AddHandler tm.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                     If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
@@ -157,6 +184,184 @@ Public Class MoneyTests
             Assert.Equal(0.0, CDbl(Scalar("SELECT AMT_PAID FROM PAYABLE WHERE INVOICENUM = 'V-77'")))
             Assert.Equal(200.0, CDbl(Scalar("SELECT OUTSTAND FROM PAYABLE WHERE INVOICENUM = 'V-77'")))
             Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM PAYCASH")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>A vendor and a payable of 200.00, 150.00 of it paid by cheque, as the payables screens leave them.</summary>
+    Private Shared Sub PaidPayable()
+        Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
+        Exec("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+        Dim d As String = Now.Date.AddDays(-5).ToString("yyyy-MM-dd")
+        Exec("INSERT INTO PAYABLE (PAYID, VENDOR, INVOICENUM, INVDATE, DUEDATE, APCODE, STATUS, AMOUNT, SUBTOT, TOTAL, AMT_PAID, OUTSTAND, DETAILREC) VALUES (1, 'PARTSCO', 'V-77', '" & d & "', '" & d & "', 'PARTS', 'DUE', 200, 200, 200, 150, 50, 0)")
+        Exec("INSERT INTO PAYCASH (PAYTRANS, VENDOR, PAYDATE, CHEQDATE, PAYTYPE, CHEQNO, AMOUNT) VALUES (1, 'PARTSCO', '" & d & "', '" & d & "', 'CHEQUE', '501', 150)")
+        Exec("INSERT INTO PAYDET (PAYTRANS, PAYID, INVOICENUM, PAYDATE, AMOUNT) VALUES (1, 1, 'V-77', '" & d & "', 150)")
+    End Sub
+
+    <Theory>
+    <InlineData("MnuPayablesReportListbyInvDate", "PrPayList")>
+    <InlineData("MnuPayablesReportsDetail", "PrPayDetail")>
+    <InlineData("MnuPayablesReportsListbyAcctype", "PrPayPAT")>
+    <InlineData("MnuPayablesReportsOutDueList", "PrPayDue")>
+    <InlineData("MnuPayablesReportsOutstandingList", "PrPayAge")>
+    <InlineData("MnuPayablesReportsPaidList", "PrPayDet")>
+    <InlineData("MnuPayablesReportsPaidListByPayType", "PrPayPayType")>
+    Public Sub PayablesReportPreviewsThePayable(ByVal cItem As String, ByVal cForm As String)
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim said As New List(Of String)
+            Dim cText As String = Nothing
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim tp = Answer(Of PreviewNew)(Sub(f)
+                                               cText = Ctl(Of C1.Win.C1Preview.C1PrintPreviewControl)(f, "C1PInv").TextBox.Text
+                                               Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                           End Sub)
+            Dim tr As New Timer With {.Interval = 200}
+            mTimers.Add(tr)
+            AddHandler tr.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.GetType.Name = cForm AndAlso f.Visible Then
+                                            tr.Stop()
+                                            For Each d In f.Controls.Find("C1DFromDate", True)
+                                                DirectCast(d, C1.Win.C1Input.C1DateEdit).Value = Now.Date.AddDays(-30)
+                                            Next
+                                            Ctl(Of Button)(f, "BtnPreview").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+            tr.Start()
+            CType(m.GetType.GetProperty(cItem, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(m), ToolStripMenuItem).PerformClick()
+            tb.Stop()
+            tp.Stop()
+            Assert.Empty(said)
+            Assert.Contains("V-77", cText)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChequePrintsToThePreview()
+        OpenCompany()
+        Try
+            PaidPayable()
+            ' The layout beside the program, which the screen copies to the data folder when it has none there.
+            IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(Blank), "CHEQ_JALDANIX.FLXR"), SysVar.iDataFilePath & "CHEQ_JALDANIX.FLXR")
+            Dim m As New FrmMain
+            C1.Win.C1Preview.C1PrintPreviewControl.LastShownText = ""
+            Dim ta = Answer(Of QuickChkvb)(Sub(f)
+                                               Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
+                                               Leave(Ctl(Of TextBox)(f, "TxtVendor"))
+                                               Ctl(Of TextBox)(f, "TxtInvoiceNum").Text = "V-77"
+                                               Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount").Value = 1234.56D
+                                               Ctl(Of Button)(f, "BtnCheque").PerformClick()
+                                               Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                           End Sub)
+            m.MnuPayablesPrintCheque.PerformClick()
+            Dim cText = C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+            Assert.Contains("Parts Co", cText)
+            Assert.Contains("1,234.56", cText)
+            Assert.Contains("V-77", cText)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteLowersTheInvoiceBalance()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim tn = Answer(Of DCInvDet)(Sub(f)
+                                             Dim n = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotAdj")
+                                             n.Value = 20D
+                                             Leave(n)
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                         End Sub)
+            Dim ta = Answer(Of DbCrInv)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtSchId").Text = "ACME"
+                                            Leave(Ctl(Of TextBox)(f, "TxtSchId"))
+                                            Ctl(Of Button)(f, "BtnCredit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuReceiptsDBCR.PerformClick()
+            tb.Stop()
+            Assert.Equal({"Save Adjustment Entered?"}, said.ToArray)
+            Assert.Equal(80.0, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
+            Assert.Equal(-20.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'Y'")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PayablesTypeAddedAndADuplicateRefused()
+        OpenCompany()
+        Try
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim nAdd As Integer = 0
+            Dim te As New Timer With {.Interval = 200}
+            mTimers.Add(te)
+            AddHandler te.Tick, Sub()
+                                    For Each f As EditApCode In Application.OpenForms.OfType(Of EditApCode).ToList()
+                                        If Not f.Visible Then Continue For
+                                        nAdd += 1
+                                        Ctl(Of TextBox)(f, "TxtApCode").Text = "FUEL"
+                                        Leave(Ctl(Of TextBox)(f, "TxtApCode"))
+                                        Ctl(Of TextBox)(f, "TxtDescript").Text = "Fuel"
+                                        Ctl(Of Button)(f, If(nAdd = 1, "BtnSave", "BtnCancel")).PerformClick()
+                                        If nAdd = 2 Then te.Stop()
+                                    Next
+                                End Sub
+            te.Start()
+            Dim ta = Answer(Of FrmApType)(Sub(f)
+                                              Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                              Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                              Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                          End Sub)
+            m.MnuPayablesType.PerformClick()
+            tb.Stop()
+            Assert.Equal({"Payable Type Code Already on File. Please Enter a Unique Payable Type Code!"}, said.ToArray)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM APTYPE")))
+            Assert.Equal("Fuel", Scalar("SELECT DESCRIPT FROM APTYPE WHERE APCODE = 'FUEL'").ToString)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OutstandingListShowsCustomersOwing()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Exec("UPDATE CUSTOMER SET BALANCE = 150")
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY, BALANCE) VALUES ('ZERO', 'Nothing Owing', 0)")
+            Dim nRows As Integer = -1
+            Dim cFirst As String = Nothing
+            Dim m As New FrmMain
+            Dim ta = Answer(Of CustBalList)(Sub(f)
+                                                Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGCust")
+                                                nRows = g.Splits(0).Rows.Count
+                                                cFirst = g(0, 0).ToString.Trim
+                                                Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                            End Sub)
+            m.MnuReceiptsOutstandingList.PerformClick()
+            Assert.Equal(1, nRows)
+            Assert.Equal("ACME", cFirst)
             m.Dispose()
         Finally
             CloseCompany()
