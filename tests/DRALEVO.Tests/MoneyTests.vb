@@ -194,6 +194,7 @@ Public Class MoneyTests
     Private Shared Sub PaidPayable()
         Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
         Exec("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+        Exec("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION) VALUES ('CHEQUE', 'Cheque')")
         Dim d As String = Now.Date.AddDays(-5).ToString("yyyy-MM-dd")
         Exec("INSERT INTO PAYABLE (PAYID, VENDOR, INVOICENUM, INVDATE, DUEDATE, APCODE, STATUS, AMOUNT, SUBTOT, TOTAL, AMT_PAID, OUTSTAND, DETAILREC) VALUES (1, 'PARTSCO', 'V-77', '" & d & "', '" & d & "', 'PARTS', 'DUE', 200, 200, 200, 150, 50, 0)")
         Exec("INSERT INTO PAYCASH (PAYTRANS, VENDOR, PAYDATE, CHEQDATE, PAYTYPE, CHEQNO, AMOUNT) VALUES (1, 'PARTSCO', '" & d & "', '" & d & "', 'CHEQUE', '501', 150)")
@@ -201,14 +202,14 @@ Public Class MoneyTests
     End Sub
 
     <Theory>
-    <InlineData("MnuPayablesReportListbyInvDate", "PrPayList")>
-    <InlineData("MnuPayablesReportsDetail", "PrPayDetail")>
-    <InlineData("MnuPayablesReportsListbyAcctype", "PrPayPAT")>
-    <InlineData("MnuPayablesReportsOutDueList", "PrPayDue")>
-    <InlineData("MnuPayablesReportsOutstandingList", "PrPayAge")>
-    <InlineData("MnuPayablesReportsPaidList", "PrPayDet")>
-    <InlineData("MnuPayablesReportsPaidListByPayType", "PrPayPayType")>
-    Public Sub PayablesReportPreviewsThePayable(ByVal cItem As String, ByVal cForm As String)
+    <InlineData("MnuPayablesReportListbyInvDate", "PrPayList", "V-77")>
+    <InlineData("MnuPayablesReportsDetail", "PrPayDetail", "V-77")>
+    <InlineData("MnuPayablesReportsListbyAcctype", "PrPayPAT", "V-77")>
+    <InlineData("MnuPayablesReportsOutDueList", "PrPayDue", "V-77")>
+    <InlineData("MnuPayablesReportsOutstandingList", "PrPayAge", "V-77")>
+    <InlineData("MnuPayablesReportsPaidList", "PrPayDet", "$150.00")>
+    <InlineData("MnuPayablesReportsPaidListByPayType", "PrPayPayType", "$150.00")>
+    Public Sub PayablesReportPreviewsThePayable(ByVal cItem As String, ByVal cForm As String, ByVal cWant As String)
         OpenCompany()
         Try
             PaidPayable()
@@ -239,7 +240,7 @@ Public Class MoneyTests
             tb.Stop()
             tp.Stop()
             Assert.Empty(said)
-            Assert.Contains("V-77", cText)
+            Assert.Contains(cWant, cText)
             m.Dispose()
         Finally
             CloseCompany()
