@@ -368,4 +368,46 @@ Public Class MoneyTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PaidPayableNotEditableAndItsRestPaidByInvoiceDate()
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            ' The payables screen reads the highlighted payable's id from its grid: one with payments is not opened for editing.
+            Dim tb = Boxes(said)
+            Dim ta = Answer(Of Payable)(Sub(f)
+                                            Ctl(Of Button)(f, "BtnEdit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuPayablesInvoices.PerformClick()
+            tb.Stop()
+            ' Mono validates the focused (disabled) vendor box as the screen closes: a second message.
+            Assert.Equal("Cannot Edit Payable Invoice. Payment against Invoice on File.", said(0))
+
+            said.Clear()
+            tb = Boxes(said, "Yes", "No")
+            ta = Answer(Of ApPayInv)(Sub(f)
+                                         Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
+                                         Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DFromDate").Value = Now.Date.AddDays(-30)
+                                         Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DToDate").Value = Now.Date
+                                         Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount").Value = 50D
+                                         Ctl(Of Button)(f, "BtnDistribute").PerformClick()
+                                         Ctl(Of Button)(f, "BtnPayAll").PerformClick()
+                                         Ctl(Of Button)(f, "BtnPost").PerformClick()
+                                         Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                     End Sub)
+            m.MnuPayablesPaymentsInvDate.PerformClick()
+            tb.Stop()
+            Assert.Equal({"Post Payable Payment Entered?", "Print Payment List?"}, said.ToArray)
+            Assert.Equal(0.0, CDbl(Scalar("SELECT OUTSTAND FROM PAYABLE WHERE PAYID = 1")))
+            Assert.Equal(200.0, CDbl(Scalar("SELECT AMT_PAID FROM PAYABLE WHERE PAYID = 1")))
+            Assert.Equal("PAID", Scalar("SELECT STATUS FROM PAYABLE WHERE PAYID = 1").ToString.Trim)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
