@@ -279,7 +279,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsAgedAr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsAgedAr.Click
-        ShowScreen(8, New AgedAr)
+        ShowScreen(8, New AgedAr(True))
     End Sub
 
     Private Sub MnuReportsALLInvoiceList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsALLInvoiceList.Click
