@@ -173,17 +173,17 @@ Public Class DataPath
         If cVdbFile.ToString.Trim.Length > 0 Then
             If System.IO.File.Exists(cPath + cVdbFile.ToString.Trim) Then
                 SysVar.iDataFilePath = cPath.ToString : SysVar.iDataFileName = cVdbFile.ToString.Trim
-                FileOpen(1, cSysPath + "PATH.TXT", OpenMode.Output)
+                FileOpen(1, cSysPath + "Path.Txt", OpenMode.Output)
                 ' Write quotes each field so Input reads them back in the same order: folder
                 ' first, then name.
                 Write(1, cPath.ToString)
                 Write(1, SysVar.iDataFileName.ToString)
                 FileClose(1)
                 If Me.C1CFilePath.ListCount > 0 Then
-                    If System.IO.File.Exists(cPath + "DataFile.TXT") Then
+                    If System.IO.File.Exists(cPath + "DataFile.Txt") Then
                         System.IO.File.Delete(cPath + "DataFile.Txt")
                     End If
-                    FileOpen(1, cSysPath.ToString + "DataFile.TXT", OpenMode.Output)
+                    FileOpen(1, cSysPath.ToString + "DataFile.Txt", OpenMode.Output)
                     Dim icnt As Integer
                     Dim lExit As Boolean = False
                     For icnt = 0 To Me.C1CFilePath.ListCount

@@ -28,7 +28,7 @@ Partial Public Class FrmMain
 #Region " Start "
     ''' <summary>
     ''' The start: the data file's definition (the first start asks for one), the file opened, the
-    ''' login, the licence state, the defaults, then the title and status bar.
+    ''' login, the defaults, the licence state (it reads the company name), then the title and status bar.
     ''' </summary>
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not LoadDataBaseDef() Then
@@ -43,8 +43,8 @@ Partial Public Class FrmMain
             End
         End If
         frmSet.Dispose()
-        CheckLicense()
         LoadDefaults()
+        CheckLicense()
         Text = "Truck Repair Shop Invoicing System   " & iClientName.ToString.Trim & "     " & iUserName.ToString & "    " & iDataFileName.ToString.Trim
         StatBarPan2.Text = (iUserName.ToString)
         lOpenFirst = True

@@ -182,11 +182,11 @@ Public Class NewSet
             SysVar.iDataFileName = cNewFileName.ToString().Trim()
 
             '**** Write the Path Text File in the Program Directory
-            FileOpen(1, cSysPath & "PATH.TXT", OpenMode.Output)
+            FileOpen(1, cSysPath & "Path.Txt", OpenMode.Output)
             Write(1, cStartUpFilePath.ToString())
             Write(1, SysVar.iDataFileName.ToString())
             FileClose(1)
-            FileOpen(1, cSysPath & "DataFile.TXT", OpenMode.Output)
+            FileOpen(1, cSysPath & "DataFile.Txt", OpenMode.Output)
             Write(1, cStartUpFilePath.ToString())
             Write(1, SysVar.iDataFileName.ToString())
             FileClose(1)

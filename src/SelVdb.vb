@@ -400,11 +400,11 @@ cExit:
         ' File number 1 must not be in use elsewhere at this moment. Write stores each value
         ' quoted and comma-separated. PATH.TXT gets the path and the name, and DataFile.TXT gets
         ' the name twice.
-        FileOpen(1, cPath.ToString & "PATH.TXT", OpenMode.Output)
+        FileOpen(1, cPath.ToString & "Path.Txt", OpenMode.Output)
         Write(1, SysVar.iDataFilePath.ToString)
         Write(1, SysVar.iDataFileName.ToString)
         FileClose(1)
-        FileOpen(1, cPath.ToString & "DataFile.TXT", OpenMode.Output)
+        FileOpen(1, cPath.ToString & "DataFile.Txt", OpenMode.Output)
         Write(1, SysVar.iDataFileName.ToString)
         Write(1, SysVar.iDataFileName.ToString)
         FileClose(1)
