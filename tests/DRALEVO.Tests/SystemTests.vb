@@ -1,0 +1,219 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' The start (new company, login, main window), the data file stand-in as the program uses it,
+''' form resources, and the File, Global and System menus.
+''' </summary>
+Public Class SystemTests
+    Implements IDisposable
+
+    ''' <summary>The text of every message box the program showed while the test ran.</summary>
+    Private ReadOnly Said As New List(Of String)
+    ''' <summary>A message box whose text holds this is answered No; every other one Yes or OK.</summary>
+    Private SayNo As String = Nothing
+    Private ReadOnly BoxTimer As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        AddHandler BoxTimer.Tick, AddressOf AnswerBoxes
+        BoxTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BoxTimer.Stop()
+        BoxTimer.Dispose()
+    End Sub
+
+    Private Sub AnswerBoxes(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim fl = BindingFlags.NonPublic Or BindingFlags.Instance
+                Dim cText = CStr(f.GetType.GetField("msgbox_text", fl).GetValue(f))
+                Said.Add(cText)
+                Dim want = If(SayNo IsNot Nothing AndAlso cText.Contains(SayNo), DialogResult.No, DialogResult.Yes)
+                Dim btns = DirectCast(f.GetType.GetField("buttons", fl).GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToList()
+                Dim btn = If(btns.FirstOrDefault(Function(b) b.DialogResult = want), btns.First())
+                btn.PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Waits, letting the screens work, until the condition holds (at most 20 s).</summary>
+    Private Shared Sub WaitFor(ByVal cond As Func(Of Boolean))
+        Dim dEnd = Now.AddSeconds(20)
+        Do Until cond() OrElse Now > dEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(cond())
+    End Sub
+
+    Private Shared Sub Exec(ByVal cSql As String)
+        Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
+    End Sub
+
+    Private Shared Function Count(ByVal cTable As String, ByVal cWhere As String) As Long
+        Return CLng(Scalar("SELECT COUNT(*) FROM " & cTable & " WHERE " & cWhere))
+    End Function
+
+    ''' <summary>The blank data file beside the program, where NewSet copies it from.</summary>
+    Private Shared Sub BlankBesideProgram()
+        Dim cBlank = Path.Combine(Application.StartupPath, "Repair.VDB6")
+        If Not File.Exists(cBlank) Then File.Copy(TestData.Blank, cBlank)
+    End Sub
+
+    ' ---------------------------------------------------------------- start
+
+    <Fact>
+    Public Sub NewCompanyMadeByNewSetLogsInAdminsys()
+        BlankBesideProgram()
+        Dim cDir = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cDir)
+        Dim ns As New NewSet
+        Answer(Of NewSet)(Sub(f)
+                              Ctl(Of TextBox)(f, "TxtPath").Text = cDir
+                              Ctl(Of TextBox)(f, "TxtFileName").Text = "NEWCO"
+                              Ctl(Of Button)(f, "BtnSave").PerformClick()
+                          End Sub)
+        Assert.Equal(DialogResult.OK, ns.ShowDialog())
+        ns.Dispose()
+        Assert.True(File.Exists(Path.Combine(cDir, "NEWCO.VDB6")))
+        Assert.Equal("NEWCO.VDB6", SysVar.iDataFileName)
+        Assert.Contains("NEWCO.VDB6", File.ReadAllText(SysFunc.ReturnUserDataPath() & "Path.Txt"))
+
+        Assert.True(DBFOpen.OpenMainVDBFile())
+        Try
+            ' A new company has no posting period yet: the login asks for one.
+            Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+            Answer(Of FrmPass)(Sub(f)
+                                   Assert.Equal("ADMINSYS", Ctl(Of TextBox)(f, "TxtUserId").Text)
+                                   Ctl(Of Button)(f, "BtnLogin").PerformClick()
+                               End Sub)
+            Dim fp As New FrmPass
+            Assert.Equal(DialogResult.OK, fp.ShowDialog())
+            fp.Dispose()
+            Assert.Equal("Administrator", SysVar.iUserName)
+            Assert.Equal(New String("W"c, 23), SysVar.iUserRight)
+            Assert.Equal(Now.Date, SysVar.dPostDate.Date)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowStartsOnPathTxtAndExits()
+        NewCompany()
+        FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
+        Write(1, SysVar.iDataFilePath)
+        Write(1, SysVar.iDataFileName)
+        FileClose(1)
+        Answer(Of FrmPass)(Sub(f) Ctl(Of Button)(f, "BtnLogin").PerformClick())
+        Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Dim lReminder As Boolean = False
+        Answer(Of FrmReminder)(Sub(f)
+                                   lReminder = True
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+        Dim m As New FrmMain
+        m.Show()
+        WaitFor(Function() lReminder)
+        Assert.Equal("Truck Repair Shop Invoicing System        Administrator    TEST.VDB6", m.Text)
+        Assert.Equal("Administrator", m.StatBarPan2.Text)
+        m.MnuFileExit.PerformClick()
+        WaitFor(Function() m.IsDisposed)
+        Assert.True(SysVar.VDatabase.IsClosed)
+    End Sub
+
+    <Fact>
+    Public Sub DataFileFindsPaddedKeysCountsAndRefusesExclusiveOpen()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('" & SysFunc.FillInSpace("ACME", 20) & "', 'Acme Trucking')")
+            Dim t = DBFOpen.OpenOneFile("CUSTOMER")
+            t.ActiveIndex = "CUSTOMER_CUSTID"
+            Assert.True(t.Find("CUST_ID:" & SysFunc.PrepareStr(SysFunc.FillInSpace("ACME", 20)), "CUSTOMER_CUSTID", False, False))
+            Assert.Equal("Acme Trucking", DBFOpen.GetStrData(t, "Company").Trim)
+            Assert.False(t.Find("CUST_ID:" & SysFunc.PrepareStr(SysFunc.FillInSpace("ACMEX", 20)), "CUSTOMER_CUSTID", False, False))
+            t.Close()
+            Assert.Equal("Acme Trucking", DBFOpen.ValidateIDReturnNameOrDecription("CUSTOMER", "CUST_ID", "ACME", "COMPANY", "").Trim)
+
+            Dim n = SysFunc.ReturnNextInt64Id("SYSVALUE", "CUSTNUM")
+            Assert.Equal(n + 1, SysFunc.ReturnNextInt64Id("SYSVALUE", "CUSTNUM"))
+            Assert.Equal(n + 1, CLng(Scalar("SELECT CUSTNUM FROM SYSVALUE")))
+
+            Dim ex = Assert.Throws(Of VistaDB.Diagnostic.VistaDBException)(
+                Sub() VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.ExclusiveReadWrite, Nothing))
+            Assert.Equal(117, ex.ErrorId)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FormsReadTheirResources()
+        Dim m As New FrmMain
+        Assert.NotNull(m.TSMenuInvoice.Image)
+        m.Dispose()
+        Dim p As New APPay
+        Assert.NotNull(p.Icon)
+        Assert.NotEmpty(p.DbGPay.Images)
+        p.Dispose()
+        Dim c As New FrmCeFile(0, 0)
+        Assert.NotEqual(0, c.ImageList.Images.Count)
+        c.Dispose()
+    End Sub
+
+    ' ---------------------------------------------------------------- Global
+
+    ''' <summary>
+    ''' Puts the From code into each TABLE.COLUMN, runs the menu item's screen with From and To
+    ''' codes, and checks that every one of them now holds the To code.
+    ''' </summary>
+    Private Sub ChangeCode(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal cFromBox As String, ByVal cToBox As String, ByVal cFrom As String, ByVal cTo As String, ByVal cCols As String, Optional ByVal cMoreFrom As String = "")
+        For Each tc In cCols.Split(" "c)
+            Dim a = tc.Split("."c)
+            Exec("INSERT INTO " & a(0) & " (" & a(1) & ") VALUES ('" & cFrom & "')")
+        Next
+        If cMoreFrom.Length > 0 Then Exec(cMoreFrom)
+        Answer(Of T)(Sub(f)
+                         Ctl(Of Control)(f, cFromBox).Text = cFrom
+                         Ctl(Of Control)(f, cToBox).Text = cTo
+                         Ctl(Of Button)(f, "BtnMerge").PerformClick()
+                         f.Dispose()
+                     End Sub)
+        item.PerformClick()
+        For Each tc In cCols.Split(" "c)
+            Dim a = tc.Split("."c)
+            Assert.True(Count(a(0), a(1) & " = '" & cTo & "'") = 1, tc & " not changed")
+            Assert.Equal(0L, Count(a(0), a(1) & " = '" & cFrom & "'"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub GlobalCodeChangesReachEveryTable()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            ChangeCode(Of CustChg)(m.MnuGlobalChangeCustCode, "TxtFromCustCode", "TxtToCustCode", "C1", "C2",
+                "CASH.CUST_ID INVOICE.CUST_ID TRANS.CUST_ID ESTIMATE.CUST_ID DEPOSIT.CUST_ID CUSTOMER.CUST_ID WORDER.CUST_ID CCNUM.CUST_ID TRUCK.CUST_ID CUSTAPP.CUST_ID DECINV.CUST_ID POSTINGS.CUST_ID SCHED.CUST_ID COLLET.CUST_ID OFFSET.CUST_ID CUSTDOC.CUST_ID TROWN.CUST_ID FEES.CUST_ID CUSTMSG.CUST_ID")
+            ChangeCode(Of ChgPartNo)(m.MnuGlobalChangePartsCode, "TxtFromPartNo", "TxtToPartNo", "P1", "P2",
+                "ESTPART.PARTNO INADJ.PARTNO INVPART.PARTNO WOPART.PARTNO PODET.PARTNO COREADJ.PARTNO PARTRDET.PARTNO PARTPIC.PARTNO CROSSPART.PARTNO CROSSPART.CPARTNO PARTS.PARTNO")
+            ChangeCode(Of ChgLabNo)(m.MnuGlobalChangeLabourCode, "TxtFromLabNo", "TxtToLabNo", "L1", "L2",
+                "ESTLAB.LABNO INVLAB.LABNO WOLAB.LABNO LABOUR.LABNO")
+            ChangeCode(Of ChgVendor)(m.MnuGlobalChangeVendor, "TxtFromVendor", "TxtToVendor", "V1", "V2",
+                "INADJ.VENDOR PAYABLE.VENDOR PAYCASH.VENDOR PO.VENDOR PODET.VENDOR PARTS.VENDOR PARTRET.VENDOR PARTRDET.VENDOR COREADJ.VENDOR SUBLET.VENDOR POSTINGS.VENDOR FEES.VENDOR VENDOR.VENDOR")
+            ChangeCode(Of ChgEmp)(m.MnuGlobalChangeEmployeeCode, "TxtFromEmpId", "TxtToEmpId", "E1", "E2",
+                "EMPNOTE.STAFFID EMPHOURS.EMPID STAFF.ID DECINV.EMP_ID")
+            ChangeCode(Of ChgLabCat)(m.MnuGlobalChangeLabourCat, "TxtCatCode", "TxtToLabCat", "LC1", "LC2",
+                "LABOUR.CATCODE LABCAT.CATCODE")
+            ChangeCode(Of ChgPartCat)(m.MnuGlobalChangePartCat, "TxtCatCode", "TxtToPartCat", "PC1", "PC2",
+                "PARTS.CATCODE PARTCAT.CATCODE")
+            ChangeCode(Of ChgPOType)(m.MnuGlobalChangePOType, "C1CTypeCode", "TxtToTypeCode", "T1", "T2",
+                "PO.TYPECODE POTYPE.TYPECODE")
+            Assert.DoesNotContain(Said, Function(s) s.Contains("SQL") OrElse s.Contains("NOT on File") OrElse s.Contains("already"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+End Class
