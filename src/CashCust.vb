@@ -95,7 +95,7 @@ Public Class CashCust
         If DbGCashCust.Bookmark >= 0 Then
             ' Column 6 of the selected row must convert to Long; it is the key handed to
             ' CashToCust.
-            nKey = CLng(DbGCashCust(DbGCashCust.Bookmark, 6).ToString)
+            nKey = CLng(DbGCashCust(DbGCashCust.Bookmark, "COMPID").ToString)
             ' Without write access to screen 4, the click does nothing.
             If SysFunc.ScrAccess(4, "W") Then
                 ' MOVE SELECTED ONE-TIME CUSTOMER TO ON-ACCOUNT CUSTOMER LIST

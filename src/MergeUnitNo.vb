@@ -112,7 +112,7 @@ Public Class MergeUnitNo
                 tDa.UpdateCommand = New VistaDBCommand(iSql, SysVar.TConn) : tDa.UpdateCommand.ExecuteNonQuery()
             Next
             ' Records that carry the unit number itself.
-            For Each cTable As String In New String() {"INVOICE", "WORDER", "DECINV", "DECAL", "SCHED"}
+            For Each cTable As String In New String() {"INVOICE", "ESTIMATE", "WORDER", "DECINV", "DECAL", "SCHED"}
                 iSql = "UPDATE " & cTable & " SET UNITNO = " & sTo & " WHERE CUST_ID = " & sCust & " AND UNITNO = " & sFrom
                 tDa.UpdateCommand = New VistaDBCommand(iSql, SysVar.TConn) : tDa.UpdateCommand.ExecuteNonQuery()
             Next

@@ -216,4 +216,103 @@ Public Class SystemTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub GlobalMergesMoveEveryRecordAndDropTheFromCode()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            ChangeCode(Of MergeCust)(m.MnuGlobalChangeMergeCust, "TxtFromCustCode", "TxtToCustCode", "C1", "C2",
+                "CASH.CUST_ID INVOICE.CUST_ID TRANS.CUST_ID ESTIMATE.CUST_ID DEPOSIT.CUST_ID WORDER.CUST_ID CCNUM.CUST_ID TRUCK.CUST_ID CUSTAPP.CUST_ID DECINV.CUST_ID POSTINGS.CUST_ID SCHED.CUST_ID COLLET.CUST_ID OFFSET.CUST_ID CUSTDOC.CUST_ID TROWN.CUST_ID FEES.CUST_ID CUSTMSG.CUST_ID",
+                "INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('C1', 'From'), ('C2', 'To')")
+            Assert.Equal(0L, Count("CUSTOMER", "CUST_ID = 'C1'"))
+            Assert.Equal(1L, Count("CUSTOMER", "CUST_ID = 'C2'"))
+
+            ChangeCode(Of MergePart)(m.MnuGlobalChangeMergePart, "TxtFromPartNo", "TxtToPartNo", "P1", "P2",
+                "ESTPART.PARTNO INADJ.PARTNO PODET.PARTNO PARTRDET.PARTNO COREADJ.PARTNO INVPART.PARTNO CROSSPART.PARTNO CROSSPART.CPARTNO WOPART.PARTNO",
+                "INSERT INTO PARTS (PARTNO, QTY, QTYIN) VALUES ('P1', 2, 2), ('P2', 3, 3)")
+            Assert.Equal(0L, Count("PARTS", "PARTNO = 'P1'"))
+            Assert.Equal(5L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'")))
+
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('C9', 'Fleet')")
+            Exec("INSERT INTO TRUCK (CUST_ID, UNITNO, TRUCKID) VALUES ('C9', 'U1', 11), ('C9', 'U2', 12)")
+            For Each cTable In {"INVOICE", "ESTIMATE", "WORDER", "DECINV", "DECAL"}
+                Exec("INSERT INTO " & cTable & " (CUST_ID, UNITNO, TRUCKID) VALUES ('C9', 'U1', 11)")
+            Next
+            Answer(Of MergeUnitNo)(Sub(f)
+                                       Ctl(Of TextBox)(f, "TxtCustCode").Text = "C9"
+                                       Ctl(Of TextBox)(f, "TxtFromUnit").Text = "U1"
+                                       Ctl(Of TextBox)(f, "TxtToUnit").Text = "U2"
+                                       Ctl(Of Button)(f, "BtnMerge").PerformClick()
+                                       f.Dispose()
+                                   End Sub)
+            m.MnuGlobalChangeMergeUnitNo.PerformClick()
+            For Each cTable In {"INVOICE", "ESTIMATE", "WORDER", "DECINV", "DECAL"}
+                Assert.True(Count(cTable, "UNITNO = 'U2' AND TRUCKID = 12") = 1, cTable)
+            Next
+            Assert.Equal(0L, Count("TRUCK", "TRUCKID = 11"))
+            Assert.DoesNotContain(Said, Function(s) s.Contains("SQL") OrElse s.Contains("NOT on"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GlobalPriceAndLabourRateUpdates()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO PARTS (PARTNO, CATCODE, COST, ACTIVE, PRICE) VALUES ('P1', 'OIL', 10, 1, 11), ('P2', 'TIRE', 10, 1, 11)")
+            Answer(Of ChpPartsPrice)(Sub(f)
+                                         Ctl(Of TextBox)(f, "TxtCatCode").Text = "OIL"
+                                         Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPMarkup1").Value = 0.5
+                                         Ctl(Of Button)(f, "BtnProceed").PerformClick()
+                                     End Sub)
+            m.MnuGlobalChangePartPrice.PerformClick()
+            Assert.Equal(15.0, CDbl(Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P1'")))
+            Assert.Equal(11.0, CDbl(Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P2'")))
+
+            Exec("INSERT INTO CUSTOMER (CUST_ID, LABRATE, FLEETLABRATE) VALUES ('C1', 80, 70), ('C2', 80, 70)")
+            Answer(Of FrmCustLabRatevb)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtCustCode").Text = "C1"
+                                            Ctl(Of CheckBox)(f, "ChkLabRate").Checked = True
+                                            Ctl(Of NumericUpDown)(f, "NumLabRate").Value = 95
+                                            Ctl(Of Button)(f, "BtnProceed").PerformClick()
+                                            f.Dispose()
+                                        End Sub)
+            m.MnuGlobalChangeCustLabourRates.PerformClick()
+            Assert.Equal(95.0, CDbl(Scalar("SELECT LABRATE FROM CUSTOMER WHERE CUST_ID = 'C1'")))
+            Assert.Equal(70.0, CDbl(Scalar("SELECT FLEETLABRATE FROM CUSTOMER WHERE CUST_ID = 'C1'")))
+            Assert.Equal(80.0, CDbl(Scalar("SELECT LABRATE FROM CUSTOMER WHERE CUST_ID = 'C2'")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OneTimeCustomerBecomesOnAccount()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO CASHCUST (COMPID, COMPANY, CITY, PHONE) VALUES (7, 'Abel Hauling', 'Regina', '3065550100')")
+            Dim m As New FrmMain
+            Answer(Of CustEdit)(Sub(f) f.Dispose())
+            Answer(Of CashToCust)(Sub(f)
+                                      Ctl(Of TextBox)(f, "TxtCust_Id").Text = "ABEL"
+                                      Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                  End Sub)
+            Answer(Of CashCust)(Sub(f)
+                                    Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGCashCust")
+                                    g.Bookmark = 0
+                                    Ctl(Of Button)(f, "BtnToCust").PerformClick()
+                                    f.Dispose()
+                                End Sub)
+            m.MnuGlobalTransferOneTimeCustomer.PerformClick()
+            Assert.Equal("Abel Hauling", CStr(Scalar("SELECT COMPANY FROM CUSTOMER WHERE CUST_ID = 'ABEL'")))
+            Assert.Equal(0L, Count("CASHCUST", "COMPID = 7"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
