@@ -33,7 +33,7 @@ Public Class Logo
         End If
         ' Windows file names ignore case, so Logo.BMP here and Logo.Bmp elsewhere name the same
         ' file.
-        SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.BMP")
+        SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp")
         ' Reading through a stream that is released at once leaves Logo.Bmp unlocked, so the
         ' delete in BtnSave_Click can go ahead while this image is still on screen.
         Dim Fs As New System.IO.FileStream(UserFilePath.ToString & "Logo.Bmp", IO.FileMode.Open, IO.FileAccess.Read)
@@ -139,7 +139,7 @@ Public Class Logo
 
             ' The local copy is taken from the table just saved, so it matches what invoices will
             ' print.
-            SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.BMP")
+            SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp")
             DialogResult = Windows.Forms.DialogResult.OK
 
         End If

@@ -315,4 +315,133 @@ Public Class SystemTests
             CloseCompany()
         End Try
     End Sub
+    ' ---------------------------------------------------------------- System
+
+    ''' <summary>Logs in through FrmPass's own check, answering the posting period it asks for.</summary>
+    Private Shared Function Login(ByVal cUser As String, ByVal cPass As String) As DialogResult
+        Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Answer(Of FrmPass)(Sub(f)
+                               Ctl(Of TextBox)(f, "TxtUserId").Text = cUser
+                               Ctl(Of TextBox)(f, "TxtPassword").Text = cPass
+                               Ctl(Of Button)(f, "BtnLogin").PerformClick()
+                           End Sub)
+        Dim fp As New FrmPass
+        Dim r = fp.ShowDialog()
+        fp.Dispose()
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub NewUserLogsInWithTheRightsGiven()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Answer(Of UserEdit)(Sub(f)
+                                    Ctl(Of TextBox)(f, "TxtLoginId").Text = "CLERK"
+                                    Ctl(Of TextBox)(f, "TxtPassword").Text = "PW1"
+                                    Ctl(Of TextBox)(f, "TxtUserName").Text = "Counter Clerk"
+                                    For i = 1 To 13
+                                        Ctl(Of ComboBox)(f, "Cmb" & i).SelectedIndex = 2
+                                    Next
+                                    Ctl(Of ComboBox)(f, "Cmb4").SelectedIndex = 0
+                                    Ctl(Of ComboBox)(f, "Cmb8").SelectedIndex = 1
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                End Sub)
+            Answer(Of FrmUser)(Sub(f)
+                                   Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+            m.MnuSystemUser.PerformClick()
+            Assert.Equal(DialogResult.OK, Login("CLERK", "pw1"))
+            Assert.Equal("Counter Clerk", SysVar.iUserName)
+            Assert.Equal("NNNWNNNVNNNNN", SysVar.iUserRight)
+            Assert.True(SysFunc.ChkAccess(4, "W"))
+            Assert.True(SysFunc.ChkAccess(8, "V"))
+            Assert.False(SysFunc.ChkAccess(8, "W"))
+            m.MnuSystemUser.PerformClick()
+            Assert.Contains("Access Denied", Said)
+
+            ' The clerk changes his own password; the next login takes the new one only.
+            Dim aIn As New Queue(Of String)({"PW1", "NEWPW", "NEWPW"})
+            Dim tm As New Timer With {.Interval = 100}
+            AddHandler tm.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.Visible AndAlso f.Text = "Change Password" AndAlso aIn.Count > 0 Then
+                                            f.Controls.OfType(Of TextBox).First().Text = aIn.Dequeue()
+                                            f.AcceptButton.PerformClick()
+                                        End If
+                                    Next
+                                End Sub
+            tm.Start()
+            m.MnuSystemChangePassword.PerformClick()
+            tm.Dispose()
+            Assert.Contains("Password changed", Said)
+            Assert.Equal(DialogResult.OK, Login("CLERK", "NEWPW"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompanyDefaultsAreReadBackAtTheNextStart()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Answer(Of SysValue)(Sub(f)
+                                    Ctl(Of TextBox)(f, "TxtCompany").Text = "Prairie Truck Repair"
+                                    Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NLabRate").Value = 95
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                End Sub)
+            m.MnuSystemSysDefaults.PerformClick()
+            m.Dispose()
+            CloseCompany()
+            Assert.True(DBFOpen.OpenMainVDBFile())
+            SysFunc.LoadDefaults()
+            Assert.Equal("Prairie Truck Repair", SysVar.iClientName)
+            Dim s As New SysValue
+            s.Show()
+            Assert.Equal("Prairie Truck Repair", Ctl(Of TextBox)(s, "TxtCompany").Text)
+            Assert.Equal(95.0, CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(s, "C1NLabRate").Value))
+            s.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>Opens a defaults screen from its menu item, sets it, saves, and reads the column back.</summary>
+    Private Sub SaveDefault(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal setIt As Action(Of T), ByVal cCol As String, ByVal oWant As Object)
+        Answer(Of T)(Sub(f)
+                         setIt(f)
+                         Ctl(Of Button)(f, "BtnSave").PerformClick()
+                         If Not f.IsDisposed AndAlso f.Visible Then f.Dispose()
+                     End Sub)
+        item.PerformClick()
+        Assert.Equal(oWant.ToString, Scalar("SELECT " & cCol & " FROM SYSVALUE").ToString.Trim)
+    End Sub
+
+    <Fact>
+    Public Sub DefaultsScreensSaveTheirSettings()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            SaveDefault(Of TaxDefault)(m.MnuSystemSalesTax, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NGstRate").Value = 5, "GSTRATE", 5)
+            SaveDefault(Of PartsDef)(m.MnuSystemPartsDefault, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPMarkup").Value = 0.25, "PMARKUP", 0.25)
+            SaveDefault(Of EstDefault)(m.MnuSystemEstimatesDefault, Sub(f) Ctl(Of TextBox)(f, "TxtLegalEst").Text = "Estimate valid 30 days", "LEGALEST", "Estimate valid 30 days")
+            SaveDefault(Of WODefault)(m.MnuSystemWODefault, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NWoLines").Value = 30, "WOLINES", 30)
+            SaveDefault(Of FrmSMTP)(m.MnuSystemEMailDef, Sub(f)
+                                                              Ctl(Of TextBox)(f, "TxtEMailServer").Text = "127.0.0.1"
+                                                              Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NSmTpPort").Value = 2525
+                                                          End Sub, "EMAILSERVER || ':' || SMTPPORT", "127.0.0.1:2525")
+            SaveDefault(Of FrmInvFormat)(m.MnuSystemInvoiceFormat, Sub(f) Ctl(Of ComboBox)(f, "CmbInvFormat").SelectedIndex = 1, "INVFORMAT", "FORMAT 2")
+            SaveDefault(Of FrmFiscalDates)(m.MnuSystemPostingPeriod, Sub(f)
+                                                                         Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DFiscalStart").Value = New Date(2026, 1, 1)
+                                                                         Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DFiscalEnd").Value = New Date(2026, 12, 31)
+                                                                     End Sub, "date(FISCALEND)", "2026-12-31")
+            Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
