@@ -1923,7 +1923,7 @@ Module SysFunc
         SysVar.TSysValueTable.First()
         Dim lCanRead As Boolean = File.Exists(ReturnUserDataPath.ToString & "Logo.Bmp")
         Try
-            SysVar.TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.BMP")
+            SysVar.TSysValueTable.GetToFile("CompLogo", ReturnUserDataPath.ToString & "Logo.Bmp")
         Catch ex As Exception
         End Try
 

@@ -34,6 +34,9 @@ Public Class SystemTests
                 Dim btns = DirectCast(f.GetType.GetField("buttons", fl).GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToList()
                 Dim btn = If(btns.FirstOrDefault(Function(b) b.DialogResult = want), btns.First())
                 btn.PerformClick()
+            ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible Then
+                ' A common dialog (Backup opens a folder browser as it loads) is cancelled; the test types the folder.
+                f.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
@@ -56,17 +59,20 @@ Public Class SystemTests
         Return CLng(Scalar("SELECT COUNT(*) FROM " & cTable & " WHERE " & cWhere))
     End Function
 
-    ''' <summary>The blank data file beside the program, where NewSet copies it from.</summary>
-    Private Shared Sub BlankBesideProgram()
-        Dim cBlank = Path.Combine(Application.StartupPath, "Repair.VDB6")
-        If Not File.Exists(cBlank) Then File.Copy(TestData.Blank, cBlank)
+    ''' <summary>
+    ''' A file of the program's folder (the blank data file, the layouts) put beside the program that
+    ''' runs the tests, where the screens look for it (Application.StartupPath).
+    ''' </summary>
+    Private Shared Sub BesideProgram(ByVal cName As String)
+        Dim cFile = Path.Combine(Application.StartupPath, cName)
+        If Not File.Exists(cFile) Then File.Copy(Path.Combine(Path.GetDirectoryName(TestData.Blank), cName), cFile)
     End Sub
 
     ' ---------------------------------------------------------------- start
 
     <Fact>
     Public Sub NewCompanyMadeByNewSetLogsInAdminsys()
-        BlankBesideProgram()
+        BesideProgram("Repair.VDB6")
         Dim cDir = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(cDir)
         Dim ns As New NewSet
@@ -444,4 +450,200 @@ Public Class SystemTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub LogoAndDocumentEditorLetter()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Dim cBmp = Path.Combine(SysVar.iDataFilePath, "shop.bmp")
+            Using b As New System.Drawing.Bitmap(40, 20)
+                b.Save(cBmp, System.Drawing.Imaging.ImageFormat.Bmp)
+            End Using
+            Answer(Of Logo)(Sub(f)
+                                Ctl(Of TextBox)(f, "TxtFileName").Text = cBmp
+                                Ctl(Of Button)(f, "BtnSave").PerformClick()
+                            End Sub)
+            m.MnuSystemLogo.PerformClick()
+            Assert.Equal(New FileInfo(cBmp).Length, New FileInfo(SysFunc.ReturnUserDataPath() & "Logo.Bmp").Length)
+
+            BesideProgram("LETTER.FLXR")
+            Answer(Of FrmLetter)(Sub(f)
+                                     Ctl(Of TextBox)(f, "TxtLetterName").Text = "THANK YOU"
+                                     Ctl(Of C1.Win.C1Editor.C1Editor)(f, "C1EditorLetter").Text = "Thank you for your business."
+                                     f.TSMenuSave.PerformClick()
+                                     ' The letter as e-mailed: printed into LETTER.FLXR with the logo and company.
+                                     Dim cFile = CStr(GetType(FrmLetter).GetMethod("PrintDocumentLetter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {True}))
+                                     Assert.Contains("Thank you for your business.", File.ReadAllText(SysFunc.ReturnUserDataPath() & cFile))
+                                     f.Dispose()
+                                 End Sub)
+            m.MnuSystemDocumentEditor.PerformClick()
+            Assert.Contains("Thank you for your business.", CStr(Scalar("SELECT LETTERTEXT FROM LETTERS WHERE LETTERNAME = 'THANK YOU'")))
+            Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChequeLayoutGridResetLicenceAndAbout()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            BesideProgram("CHEQ_VSI.FLXR")
+            Answer(Of CheqDesign)(Sub(f)
+                                      Assert.Contains("<Reports>", Ctl(Of TextBox)(f, "TxtLayout").Text)
+                                      Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                      Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                  End Sub)
+            m.MnuSystemChequelayout.PerformClick()
+            Assert.Contains("Cheque Layout Saved.", Said)
+
+            Exec("INSERT INTO GRLAYOUT (USERID, GRIDNAME) VALUES ('ADMINSYS', 'DbGCust'), ('OTHER', 'DbGCust')")
+            m.MnuSystemGridLayout.PerformClick()
+            Assert.Equal(0L, Count("GRLAYOUT", "USERID = 'ADMINSYS'"))
+            Assert.Equal(1L, Count("GRLAYOUT", "USERID = 'OTHER'"))
+
+            Answer(Of LicKey)(Sub(f) Ctl(Of Button)(f, "BtnExit").PerformClick())
+            m.MnuSystemLicense.PerformClick()
+            Assert.False(SysVar.iLicense)
+            m.MnuSystemAbout.PerformClick()
+            Assert.Contains(Said, Function(s) s.Contains("DEMO SYSTEM") AndAlso s.Contains("TEST.VDB6"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveDropsClosedPaidInvoicesUpToTheDate()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, INVSTAT, STATUS, VOID, ORDERNUM) VALUES (1001, 'C1', '2025-01-10', 'CLOSED', 'PAID', 0, 0), (1002, 'C1', '2025-01-11', 'OPEN', 'DUE', 0, 0)")
+            Exec("INSERT INTO INVLAB (INVOICE, LABNO) VALUES (1001, 'L1'), (1002, 'L1')")
+            Answer(Of FrmArchive)(Sub(f)
+                                      Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DToDate").Value = New Date(2025, 12, 31)
+                                      Ctl(Of Button)(f, "BtnProceed").PerformClick()
+                                      Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                  End Sub)
+            m.MnuSystemArchive.PerformClick()
+            Assert.Contains("Transfer to History Complete", Said)
+            Assert.Equal(0L, Count("INVOICE", "INVOICE = 1001"))
+            Assert.Equal(0L, Count("INVLAB", "INVOICE = 1001"))
+            Assert.Equal(1L, Count("INVLAB", "INVOICE = 1002"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IntegrityCheckFixDatesAndInvoiceAudit()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, AMT_PAID, OUTSTAND, STATUS) VALUES (1001, 'C1', '2026-01-10', 100, 100, 0, 'PAID')")
+            Exec("INSERT INTO TRANS (INVOICE, CUST_ID, TOTAL) VALUES (1001, 'C1', 100), (1001, 'C1', -99.5)")
+            Answer(Of DataInteg)(Sub(f) Ctl(Of Button)(f, "BtnCheck").PerformClick())
+            m.MnuSystemDataIntegrity.PerformClick()
+            WaitFor(Function() Said.Contains("Done"))
+            Dim fi = Application.OpenForms.OfType(Of DataInteg).FirstOrDefault
+            If fi IsNot Nothing Then fi.Dispose()
+
+            Said.Clear()
+            m.MnuSystemFileUpdate.PerformClick()
+            Assert.Contains("Done", Said)
+
+            Dim lDone As Boolean = False
+            Answer(Of FrmCheck)(Sub(f)
+                                    Ctl(Of Button)(f, "BtnLoad").PerformClick()
+                                    Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPay").Bookmark = 0
+                                    Ctl(Of Button)(f, "BtnFix").PerformClick()
+                                    f.Dispose()
+                                    lDone = True
+                                End Sub)
+            m.MnuSystemTruckIDUpdate.PerformClick()
+            WaitFor(Function() lDone)
+            Assert.Equal(0.5, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
+            Assert.Equal("DUE", CStr(Scalar("SELECT STATUS FROM INVOICE WHERE INVOICE = 1001")).Trim)
+            Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InventoryResetAndZeroing()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO PARTS (PARTNO, QTY, QTYIN, QTYOUT, ACTIVE) VALUES ('P1', 9, 9, 0, 1), ('P2', 4, 4, 0, 0)")
+            Exec("INSERT INTO INADJ (PARTNO, QTY) VALUES ('P1', 5), ('P2', 4)")
+            Exec("INSERT INTO INVPART (PARTNO, QTY) VALUES ('P1', 2)")
+            Dim lDone As Boolean = False
+            Answer(Of ResetInventory)(Sub(f)
+                                          Ctl(Of Button)(f, "BtnReset").PerformClick()
+                                          f.Dispose()
+                                          lDone = True
+                                      End Sub)
+            m.MnuSystemResetInventory.PerformClick()
+            WaitFor(Function() lDone)
+            Assert.Equal(3L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
+
+            Answer(Of PartsClearInActive)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
+            m.MnuPartsInActiveInventoryZero.PerformClick()
+            Assert.Equal(0L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'")))
+            Assert.Equal(3L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
+            Answer(Of PartsClear)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
+            m.MnuSystemAllInventoryToZero.PerformClick()
+            Assert.Equal(0L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
+            Assert.Equal(1L, Count("INADJ", "PARTNO = 'P1' AND QTY = -3"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ' ---------------------------------------------------------------- File
+
+    <Fact>
+    Public Sub ReIndexAndBackupLeaveAFileThatOpens()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('" & SysFunc.FillInSpace("ACME", 20) & "', 'Acme Trucking')")
+            Answer(Of ReIndex)(Sub(f)
+                                   Assert.True(AllControls(f).OfType(Of CheckBox)().All(Function(cb) cb.Checked))
+                                   f.BtnIndex.PerformClick()
+                                   f.BtnExit.PerformClick()
+                               End Sub)
+            m.MnuFileReIndex.PerformClick()
+            Assert.False(SysVar.VDatabase.IsClosed)
+            Assert.Equal("Acme Trucking", DBFOpen.ValidateIDReturnNameOrDecription("CUSTOMER", "CUST_ID", SysFunc.FillInSpace("ACME", 20), "COMPANY", "").Trim)
+            Assert.DoesNotContain(Said, Function(s) s.Contains("CANNOT"))
+
+            Dim cBack = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
+            Directory.CreateDirectory(cBack)
+            Answer(Of Backup)(Sub(f)
+                                  Ctl(Of TextBox)(f, "TxtPath").Text = cBack
+                                  Ctl(Of Button)(f, "BtnBackup").PerformClick()
+                                  If Not f.IsDisposed AndAlso f.Visible Then Ctl(Of Button)(f, "BtnExit").PerformClick()
+                              End Sub)
+            m.MnuFileBackup.PerformClick()
+            Assert.False(SysVar.VDatabase.IsClosed)
+            m.Dispose()
+            CloseCompany()
+            SysVar.iDataFilePath = cBack & Path.DirectorySeparatorChar
+            Assert.True(DBFOpen.OpenMainVDBFile())
+            Assert.Equal(1L, Count("CUSTOMER", "CUST_ID = 'ACME'"))
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
 End Class
