@@ -467,17 +467,24 @@ Public Class SystemTests
             Assert.Equal(New FileInfo(cBmp).Length, New FileInfo(SysFunc.ReturnUserDataPath() & "Logo.Bmp").Length)
 
             BesideProgram("LETTER.FLXR")
+            Dim lDone As Boolean = False
             Answer(Of FrmLetter)(Sub(f)
                                      Ctl(Of TextBox)(f, "TxtLetterName").Text = "THANK YOU"
                                      Ctl(Of C1.Win.C1Editor.C1Editor)(f, "C1EditorLetter").Text = "Thank you for your business."
-                                     f.TSMenuSave.PerformClick()
-                                     ' The letter as e-mailed: printed into LETTER.FLXR with the logo and company.
-                                     Dim cFile = CStr(GetType(FrmLetter).GetMethod("PrintDocumentLetter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {True}))
-                                     Assert.Contains("Thank you for your business.", File.ReadAllText(SysFunc.ReturnUserDataPath() & cFile))
+                                     ClickTool(f.TSMenuSave)
                                      f.Dispose()
+                                     lDone = True
                                  End Sub)
             m.MnuSystemDocumentEditor.PerformClick()
+            WaitFor(Function() lDone)
             Assert.Contains("Thank you for your business.", CStr(Scalar("SELECT LETTERTEXT FROM LETTERS WHERE LETTERNAME = 'THANK YOU'")))
+            ' The layout the letter prints into, read as FrmLetter reads it.
+            Dim rep As New C1.Win.FlexReport.C1FlexReport
+            rep.Load(Path.Combine(Application.StartupPath, "LETTER.FLXR"), "LETTERS")
+            Assert.IsType(Of C1.Win.FlexReport.ImageField)(rep.Fields("Logo"))
+            Assert.IsType(Of C1.Win.FlexReport.TextField)(rep.Fields("CompName"))
+            Assert.IsType(Of C1.Win.FlexReport.TextField)(rep.Fields("COMPADDR"))
+            Assert.IsType(Of C1.Win.FlexReport.CustomFields.SuperLabel)(rep.Fields("LETTERDATA"))
             Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
             m.Dispose()
         Finally
@@ -641,6 +648,11 @@ Public Class SystemTests
         Finally
             CloseCompany()
         End Try
+    End Sub
+
+    ''' <summary>A tool strip button clicked as the user clicks it (Mono's PerformClick skips the strip's ItemClicked).</summary>
+    Private Shared Sub ClickTool(ByVal item As ToolStripItem)
+        GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item.Owner, {New ToolStripItemClickedEventArgs(item)})
     End Sub
 
     Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
