@@ -90,15 +90,18 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Reads the data file's folder and name that Path.Txt keeps in the user data folder. On the
-    ''' first start, or when that file is gone, SelVdb lets the user choose or create one.
+    ''' first start, or when that file is gone, SelVdb lets the user choose or create one; so does
+    ''' File - Open Existing (a file is open then: lCloseFiles), offering the file in use first.
     ''' </summary>
     Private Function LoadDataBaseDef() As Boolean
         Dim cSysPath As String = ReturnUserDataPath()
         Dim cPath As String = ""
         Dim cFile As String = ""
-        iDataFilePath = ""
-        iDataFileName = ""
-        If System.IO.File.Exists(cSysPath & "Path.Txt") Then
+        If Not lCloseFiles Then
+            iDataFilePath = ""
+            iDataFileName = ""
+        End If
+        If Not lCloseFiles AndAlso System.IO.File.Exists(cSysPath & "Path.Txt") Then
             FileOpen(1, cSysPath & "Path.Txt", OpenMode.Input)
             Do While Not EOF(1)
                 Input(1, cPath)

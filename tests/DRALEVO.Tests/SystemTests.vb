@@ -22,6 +22,15 @@ Public Class SystemTests
     Public Sub Dispose() Implements IDisposable.Dispose
         BoxTimer.Stop()
         BoxTimer.Dispose()
+        For Each tm In Answers
+            tm.Stop()
+        Next
+    End Sub
+
+    ''' <summary>TestData.Answer, stopped when the test ends if its screen never came.</summary>
+    Private ReadOnly Answers As New List(Of Timer)
+    Private Sub Ans(Of T As Form)(ByVal act As Action(Of T))
+        Answers.Add(Answer(Of T)(act))
     End Sub
 
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
@@ -76,7 +85,7 @@ Public Class SystemTests
         Dim cDir = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(cDir)
         Dim ns As New NewSet
-        Answer(Of NewSet)(Sub(f)
+        Ans(Of NewSet)(Sub(f)
                               Ctl(Of TextBox)(f, "TxtPath").Text = cDir
                               Ctl(Of TextBox)(f, "TxtFileName").Text = "NEWCO"
                               Ctl(Of Button)(f, "BtnSave").PerformClick()
@@ -90,8 +99,8 @@ Public Class SystemTests
         Assert.True(DBFOpen.OpenMainVDBFile())
         Try
             ' A new company has no posting period yet: the login asks for one.
-            Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
-            Answer(Of FrmPass)(Sub(f)
+            Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+            Ans(Of FrmPass)(Sub(f)
                                    Assert.Equal("ADMINSYS", Ctl(Of TextBox)(f, "TxtUserId").Text)
                                    Ctl(Of Button)(f, "BtnLogin").PerformClick()
                                End Sub)
@@ -109,20 +118,27 @@ Public Class SystemTests
     <Fact>
     Public Sub MainWindowStartsOnPathTxtAndExits()
         NewCompany()
+        Assert.True(DBFOpen.OpenMainVDBFile())
+        Exec("UPDATE SYSVALUE SET OPENHELP = 1")
+        CloseCompany()
         FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
         Write(1, SysVar.iDataFilePath)
         Write(1, SysVar.iDataFileName)
         FileClose(1)
-        Answer(Of FrmPass)(Sub(f) Ctl(Of Button)(f, "BtnLogin").PerformClick())
-        Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
-        Dim lReminder As Boolean = False
-        Answer(Of FrmReminder)(Sub(f)
+        Ans(Of FrmPass)(Sub(f) Ctl(Of Button)(f, "BtnLogin").PerformClick())
+        Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Dim lSetup As Boolean = False, lReminder As Boolean = False
+        Ans(Of FrmSetup)(Sub(f)
+                                lSetup = True
+                                Ctl(Of Button)(f, "BtnClose").PerformClick()
+                            End Sub)
+        Ans(Of FrmReminder)(Sub(f)
                                    lReminder = True
                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
                                End Sub)
         Dim m As New FrmMain
         m.Show()
-        WaitFor(Function() lReminder)
+        WaitFor(Function() lSetup AndAlso lReminder)
         Assert.Equal("Truck Repair Shop Invoicing System        Administrator    TEST.VDB6", m.Text)
         Assert.Equal("Administrator", m.StatBarPan2.Text)
         m.MnuFileExit.PerformClick()
@@ -181,7 +197,7 @@ Public Class SystemTests
             Exec("INSERT INTO " & a(0) & " (" & a(1) & ") VALUES ('" & cFrom & "')")
         Next
         If cMoreFrom.Length > 0 Then Exec(cMoreFrom)
-        Answer(Of T)(Sub(f)
+        Ans(Of T)(Sub(f)
                          Ctl(Of Control)(f, cFromBox).Text = cFrom
                          Ctl(Of Control)(f, cToBox).Text = cTo
                          Ctl(Of Button)(f, "BtnMerge").PerformClick()
@@ -244,7 +260,7 @@ Public Class SystemTests
             For Each cTable In {"INVOICE", "ESTIMATE", "WORDER", "DECINV", "DECAL"}
                 Exec("INSERT INTO " & cTable & " (CUST_ID, UNITNO, TRUCKID) VALUES ('C9', 'U1', 11)")
             Next
-            Answer(Of MergeUnitNo)(Sub(f)
+            Ans(Of MergeUnitNo)(Sub(f)
                                        Ctl(Of TextBox)(f, "TxtCustCode").Text = "C9"
                                        Ctl(Of TextBox)(f, "TxtFromUnit").Text = "U1"
                                        Ctl(Of TextBox)(f, "TxtToUnit").Text = "U2"
@@ -269,7 +285,7 @@ Public Class SystemTests
         Try
             Dim m As New FrmMain
             Exec("INSERT INTO PARTS (PARTNO, CATCODE, COST, ACTIVE, PRICE) VALUES ('P1', 'OIL', 10, 1, 11), ('P2', 'TIRE', 10, 1, 11)")
-            Answer(Of ChpPartsPrice)(Sub(f)
+            Ans(Of ChpPartsPrice)(Sub(f)
                                          Ctl(Of TextBox)(f, "TxtCatCode").Text = "OIL"
                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPMarkup1").Value = 0.5
                                          Ctl(Of Button)(f, "BtnProceed").PerformClick()
@@ -279,7 +295,7 @@ Public Class SystemTests
             Assert.Equal(11.0, CDbl(Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P2'")))
 
             Exec("INSERT INTO CUSTOMER (CUST_ID, LABRATE, FLEETLABRATE) VALUES ('C1', 80, 70), ('C2', 80, 70)")
-            Answer(Of FrmCustLabRatevb)(Sub(f)
+            Ans(Of FrmCustLabRatevb)(Sub(f)
                                             Ctl(Of TextBox)(f, "TxtCustCode").Text = "C1"
                                             Ctl(Of CheckBox)(f, "ChkLabRate").Checked = True
                                             Ctl(Of NumericUpDown)(f, "NumLabRate").Value = 95
@@ -302,12 +318,12 @@ Public Class SystemTests
         Try
             Exec("INSERT INTO CASHCUST (COMPID, COMPANY, CITY, PHONE) VALUES (7, 'Abel Hauling', 'Regina', '3065550100')")
             Dim m As New FrmMain
-            Answer(Of CustEdit)(Sub(f) f.Dispose())
-            Answer(Of CashToCust)(Sub(f)
+            Ans(Of CustEdit)(Sub(f) f.Dispose())
+            Ans(Of CashToCust)(Sub(f)
                                       Ctl(Of TextBox)(f, "TxtCust_Id").Text = "ABEL"
                                       Ctl(Of Button)(f, "BtnSave").PerformClick()
                                   End Sub)
-            Answer(Of CashCust)(Sub(f)
+            Ans(Of CashCust)(Sub(f)
                                     Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGCashCust")
                                     g.Bookmark = 0
                                     Ctl(Of Button)(f, "BtnToCust").PerformClick()
@@ -324,13 +340,15 @@ Public Class SystemTests
     ' ---------------------------------------------------------------- System
 
     ''' <summary>Logs in through FrmPass's own check, answering the posting period it asks for.</summary>
-    Private Shared Function Login(ByVal cUser As String, ByVal cPass As String) As DialogResult
-        Answer(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
-        Answer(Of FrmPass)(Sub(f)
+    Private Function Login(ByVal cUser As String, ByVal cPass As String, Optional ByVal lShow As Boolean = True) As DialogResult
+        Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Ans(Of FrmPass)(Sub(f)
                                Ctl(Of TextBox)(f, "TxtUserId").Text = cUser
                                Ctl(Of TextBox)(f, "TxtPassword").Text = cPass
                                Ctl(Of Button)(f, "BtnLogin").PerformClick()
                            End Sub)
+        ' Without lShow only the answers are set up, for a login screen the program opens itself.
+        If Not lShow Then Return DialogResult.None
         Dim fp As New FrmPass
         Dim r = fp.ShowDialog()
         fp.Dispose()
@@ -342,7 +360,7 @@ Public Class SystemTests
         OpenCompany()
         Try
             Dim m As New FrmMain
-            Answer(Of UserEdit)(Sub(f)
+            Ans(Of UserEdit)(Sub(f)
                                     Ctl(Of TextBox)(f, "TxtLoginId").Text = "CLERK"
                                     Ctl(Of TextBox)(f, "TxtPassword").Text = "PW1"
                                     Ctl(Of TextBox)(f, "TxtUserName").Text = "Counter Clerk"
@@ -353,7 +371,7 @@ Public Class SystemTests
                                     Ctl(Of ComboBox)(f, "Cmb8").SelectedIndex = 1
                                     Ctl(Of Button)(f, "BtnSave").PerformClick()
                                 End Sub)
-            Answer(Of FrmUser)(Sub(f)
+            Ans(Of FrmUser)(Sub(f)
                                    Ctl(Of Button)(f, "BtnAdd").PerformClick()
                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
                                End Sub)
@@ -394,7 +412,7 @@ Public Class SystemTests
         OpenCompany()
         Try
             Dim m As New FrmMain
-            Answer(Of SysValue)(Sub(f)
+            Ans(Of SysValue)(Sub(f)
                                     Ctl(Of TextBox)(f, "TxtCompany").Text = "Prairie Truck Repair"
                                     Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NLabRate").Value = 95
                                     Ctl(Of Button)(f, "BtnSave").PerformClick()
@@ -417,7 +435,7 @@ Public Class SystemTests
 
     ''' <summary>Opens a defaults screen from its menu item, sets it, saves, and reads the column back.</summary>
     Private Sub SaveDefault(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal setIt As Action(Of T), ByVal cCol As String, ByVal oWant As Object)
-        Answer(Of T)(Sub(f)
+        Ans(Of T)(Sub(f)
                          setIt(f)
                          Ctl(Of Button)(f, "BtnSave").PerformClick()
                          If Not f.IsDisposed AndAlso f.Visible Then f.Dispose()
@@ -459,7 +477,7 @@ Public Class SystemTests
             Using b As New System.Drawing.Bitmap(40, 20)
                 b.Save(cBmp, System.Drawing.Imaging.ImageFormat.Bmp)
             End Using
-            Answer(Of Logo)(Sub(f)
+            Ans(Of Logo)(Sub(f)
                                 Ctl(Of TextBox)(f, "TxtFileName").Text = cBmp
                                 Ctl(Of Button)(f, "BtnSave").PerformClick()
                             End Sub)
@@ -468,7 +486,7 @@ Public Class SystemTests
 
             BesideProgram("LETTER.FLXR")
             Dim lDone As Boolean = False
-            Answer(Of FrmLetter)(Sub(f)
+            Ans(Of FrmLetter)(Sub(f)
                                      Ctl(Of TextBox)(f, "TxtLetterName").Text = "THANK YOU"
                                      Ctl(Of C1.Win.C1Editor.C1Editor)(f, "C1EditorLetter").Text = "Thank you for your business."
                                      ClickTool(f.TSMenuSave)
@@ -498,7 +516,7 @@ Public Class SystemTests
         Try
             Dim m As New FrmMain
             BesideProgram("CHEQ_VSI.FLXR")
-            Answer(Of CheqDesign)(Sub(f)
+            Ans(Of CheqDesign)(Sub(f)
                                       Assert.Contains("<Reports>", Ctl(Of TextBox)(f, "TxtLayout").Text)
                                       Ctl(Of Button)(f, "BtnSave").PerformClick()
                                       Ctl(Of Button)(f, "BtnExit").PerformClick()
@@ -511,7 +529,7 @@ Public Class SystemTests
             Assert.Equal(0L, Count("GRLAYOUT", "USERID = 'ADMINSYS'"))
             Assert.Equal(1L, Count("GRLAYOUT", "USERID = 'OTHER'"))
 
-            Answer(Of LicKey)(Sub(f) Ctl(Of Button)(f, "BtnExit").PerformClick())
+            Ans(Of LicKey)(Sub(f) Ctl(Of Button)(f, "BtnExit").PerformClick())
             m.MnuSystemLicense.PerformClick()
             Assert.False(SysVar.iLicense)
             m.MnuSystemAbout.PerformClick()
@@ -529,7 +547,7 @@ Public Class SystemTests
             Dim m As New FrmMain
             Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, INVSTAT, STATUS, VOID, ORDERNUM) VALUES (1001, 'C1', '2025-01-10', 'CLOSED', 'PAID', 0, 0), (1002, 'C1', '2025-01-11', 'OPEN', 'DUE', 0, 0)")
             Exec("INSERT INTO INVLAB (INVOICE, LABNO) VALUES (1001, 'L1'), (1002, 'L1')")
-            Answer(Of FrmArchive)(Sub(f)
+            Ans(Of FrmArchive)(Sub(f)
                                       Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DToDate").Value = New Date(2025, 12, 31)
                                       Ctl(Of Button)(f, "BtnProceed").PerformClick()
                                       Ctl(Of Button)(f, "BtnExit").PerformClick()
@@ -552,7 +570,7 @@ Public Class SystemTests
             Dim m As New FrmMain
             Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, AMT_PAID, OUTSTAND, STATUS) VALUES (1001, 'C1', '2026-01-10', 100, 100, 0, 'PAID')")
             Exec("INSERT INTO TRANS (INVOICE, CUST_ID, TOTAL) VALUES (1001, 'C1', 100), (1001, 'C1', -99.5)")
-            Answer(Of DataInteg)(Sub(f) Ctl(Of Button)(f, "BtnCheck").PerformClick())
+            Ans(Of DataInteg)(Sub(f) Ctl(Of Button)(f, "BtnCheck").PerformClick())
             m.MnuSystemDataIntegrity.PerformClick()
             WaitFor(Function() Said.Contains("Done"))
             Dim fi = Application.OpenForms.OfType(Of DataInteg).FirstOrDefault
@@ -563,7 +581,7 @@ Public Class SystemTests
             Assert.Contains("Done", Said)
 
             Dim lDone As Boolean = False
-            Answer(Of FrmCheck)(Sub(f)
+            Ans(Of FrmCheck)(Sub(f)
                                     Ctl(Of Button)(f, "BtnLoad").PerformClick()
                                     Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPay").Bookmark = 0
                                     Ctl(Of Button)(f, "BtnFix").PerformClick()
@@ -590,7 +608,7 @@ Public Class SystemTests
             Exec("INSERT INTO INADJ (PARTNO, QTY) VALUES ('P1', 5), ('P2', 4)")
             Exec("INSERT INTO INVPART (PARTNO, QTY) VALUES ('P1', 2)")
             Dim lDone As Boolean = False
-            Answer(Of ResetInventory)(Sub(f)
+            Ans(Of ResetInventory)(Sub(f)
                                           Ctl(Of Button)(f, "BtnReset").PerformClick()
                                           f.Dispose()
                                           lDone = True
@@ -599,11 +617,11 @@ Public Class SystemTests
             WaitFor(Function() lDone)
             Assert.Equal(3L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
 
-            Answer(Of PartsClearInActive)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
+            Ans(Of PartsClearInActive)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
             m.MnuPartsInActiveInventoryZero.PerformClick()
             Assert.Equal(0L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'")))
             Assert.Equal(3L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
-            Answer(Of PartsClear)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
+            Ans(Of PartsClear)(Sub(f) Ctl(Of Button)(f, "BtnProceed").PerformClick())
             m.MnuSystemAllInventoryToZero.PerformClick()
             Assert.Equal(0L, CLng(Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'")))
             Assert.Equal(1L, Count("INADJ", "PARTNO = 'P1' AND QTY = -3"))
@@ -621,7 +639,7 @@ Public Class SystemTests
         Try
             Dim m As New FrmMain
             Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('" & SysFunc.FillInSpace("ACME", 20) & "', 'Acme Trucking')")
-            Answer(Of ReIndex)(Sub(f)
+            Ans(Of ReIndex)(Sub(f)
                                    Assert.True(AllControls(f).OfType(Of CheckBox)().All(Function(cb) cb.Checked))
                                    f.BtnIndex.PerformClick()
                                    f.BtnExit.PerformClick()
@@ -633,7 +651,7 @@ Public Class SystemTests
 
             Dim cBack = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
             Directory.CreateDirectory(cBack)
-            Answer(Of Backup)(Sub(f)
+            Ans(Of Backup)(Sub(f)
                                   Ctl(Of TextBox)(f, "TxtPath").Text = cBack
                                   Ctl(Of Button)(f, "BtnBackup").PerformClick()
                                   If Not f.IsDisposed AndAlso f.Visible Then Ctl(Of Button)(f, "BtnExit").PerformClick()
@@ -658,4 +676,53 @@ Public Class SystemTests
     Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
+    <Fact>
+    Public Sub FileCreateNewThenOpenExisting()
+        Dim cFirst = NewCompany()
+        FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
+        Write(1, SysVar.iDataFilePath)
+        Write(1, SysVar.iDataFileName)
+        FileClose(1)
+        Dim lReminder As Boolean = False
+        Login("ADMINSYS", "ADMINSYS", False)
+        Ans(Of FrmReminder)(Sub(f)
+                                   lReminder = True
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+        Dim m As New FrmMain
+        m.Show()
+        WaitFor(Function() lReminder)
+
+        BesideProgram("Repair.VDB6")
+        Dim cNext = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(cNext)
+        Ans(Of NewSet)(Sub(f)
+                              Ctl(Of TextBox)(f, "TxtPath").Text = cNext
+                              Ctl(Of TextBox)(f, "TxtFileName").Text = "NEXT"
+                              Ctl(Of Button)(f, "BtnSave").PerformClick()
+                          End Sub)
+        Login("ADMINSYS", "ADMINSYS", False)
+        m.MnuFileCreateNew.PerformClick()
+        Assert.Equal("NEXT.VDB6", SysVar.iDataFileName)
+        Assert.EndsWith("NEXT.VDB6", m.Text)
+        Assert.Equal(0L, Count("CUSTOMER", "1 = 1"))
+
+        Ans(Of SelVdb)(Sub(f)
+                              Assert.Equal(SysVar.iDataFilePath & "NEXT.VDB6", Ctl(Of Label)(f, "LblPath").Text)
+                              Ctl(Of CheckBox)(f, "ChkExisting").Checked = True
+                              Ctl(Of Button)(f, "BtnNext").PerformClick()
+                          End Sub)
+        Ans(Of DataPath)(Sub(f)
+                                Ctl(Of TextBox)(f, "TxtPath").Text = cFirst
+                                Ctl(Of TextBox)(f, "TxtFileName").Text = "TEST.VDB6"
+                                Ctl(Of Button)(f, "BtnSave").PerformClick()
+                            End Sub)
+        Login("ADMINSYS", "ADMINSYS", False)
+        m.MnuFileOpenExisting.PerformClick()
+        Assert.Equal("TEST.VDB6", SysVar.iDataFileName)
+        Assert.EndsWith("TEST.VDB6", m.Text)
+        Assert.False(SysVar.VDatabase.IsClosed)
+        m.MnuFileExit.PerformClick()
+        WaitFor(Function() m.IsDisposed)
+    End Sub
 End Class
