@@ -28,7 +28,7 @@ Partial Public Class FrmMain
 #Region " Start "
     ''' <summary>
     ''' The start: the data file's definition (the first start asks for one), the file opened, the
-    ''' login, the licence state, the defaults, then the title and status bar.
+    ''' login, the defaults, the licence state (it reads the company name), then the title and status bar.
     ''' </summary>
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not LoadDataBaseDef() Then
@@ -90,15 +90,18 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Reads the data file's folder and name that Path.Txt keeps in the user data folder. On the
-    ''' first start, or when that file is gone, SelVdb lets the user choose or create one.
+    ''' first start, or when that file is gone, SelVdb lets the user choose or create one; so does
+    ''' File - Open Existing (a file is open then: lCloseFiles), offering the file in use first.
     ''' </summary>
     Private Function LoadDataBaseDef() As Boolean
         Dim cSysPath As String = ReturnUserDataPath()
         Dim cPath As String = ""
         Dim cFile As String = ""
-        iDataFilePath = ""
-        iDataFileName = ""
-        If System.IO.File.Exists(cSysPath & "Path.Txt") Then
+        If Not lCloseFiles Then
+            iDataFilePath = ""
+            iDataFileName = ""
+        End If
+        If Not lCloseFiles AndAlso System.IO.File.Exists(cSysPath & "Path.Txt") Then
             FileOpen(1, cSysPath & "Path.Txt", OpenMode.Input)
             Do While Not EOF(1)
                 Input(1, cPath)
