@@ -31,8 +31,6 @@ Public Class Logo
         If System.IO.File.Exists(SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp") = True Then
             System.IO.File.Delete(SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp")
         End If
-        ' Windows file names ignore case, so Logo.BMP here and Logo.Bmp elsewhere name the same
-        ' file.
         SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp")
         ' Reading through a stream that is released at once leaves Logo.Bmp unlocked, so the
         ' delete in BtnSave_Click can go ahead while this image is still on screen.
