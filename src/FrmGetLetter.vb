@@ -63,7 +63,7 @@ Public Class FrmGetLetter
     Private Sub BtnSelect_Click(sender As Object, e As EventArgs) Handles BtnSelect.Click
         ' With no current row Bookmark is negative, so iStrData keeps its prior value yet OK is
         ' returned. Val reads leading digits: "42 " gives "42", text gives "0".
-        If DbGLetters.Bookmark >= 0 Then SysVar.iStrData = CLng(Val(DbGLetters(DbGLetters.Bookmark, 3).ToString)).ToString.Trim
+        If DbGLetters.Bookmark >= 0 Then SysVar.iStrData = CLng(Val(DbGLetters(DbGLetters.Bookmark, 0).ToString)).ToString.Trim
         DialogResult = DialogResult.OK
     End Sub
 
