@@ -166,9 +166,9 @@ Public Class FrmLienCust
                     ' Bookmark is negative when the grid has no current row, so nothing is loaded
                     ' for a customer with no liens.
                     If DbGTrOwn.Bookmark >= 0 Then
-                        ' The lien id is read from grid column 2 by position, so reordering the
+                        ' The lien id is read from grid column 1 (TROWNID) by position, so reordering the
                         ' grid's columns changes which value is loaded.
-                        nTrOwnId = Val(DbGTrOwn.Item(DbGTrOwn.Bookmark, 2))
+                        nTrOwnId = Val(DbGTrOwn.Item(DbGTrOwn.Bookmark, 1))
                         LoadTrOwnRec()
                     End If
                 End With
@@ -228,7 +228,7 @@ Public Class FrmLienCust
     End Sub
     Private Sub DbGTrOwn_AfterFilter(sender As Object, e As C1.Win.C1TrueDBGrid.FilterEventArgs) Handles DbGTrOwn.AfterFilter
         If DbGTrOwn.Bookmark >= 0 Then
-            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 2).ToString)
+            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1).ToString)
             LoadTrOwnRec()
         Else
             nTrOwnId = 0
@@ -237,7 +237,7 @@ Public Class FrmLienCust
     End Sub
     Private Sub DbGTrOwn_AfterSort(sender As Object, e As C1.Win.C1TrueDBGrid.FilterEventArgs) Handles DbGTrOwn.AfterSort
         If DbGTrOwn.Bookmark >= 0 Then
-            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 2).ToString)
+            nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1).ToString)
             LoadTrOwnRec()
         Else
             nTrOwnId = 0
@@ -252,7 +252,7 @@ Public Class FrmLienCust
             ' Only a change of row reloads the record; moving between columns in the same row does
             ' not.
             If n_Row2 <> nRow1 Then
-                nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 2))
+                nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                 LoadTrOwnRec()
             End If
         Else
