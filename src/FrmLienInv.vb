@@ -112,7 +112,7 @@ Public Class FrmLienInv
             If MsgBox("Add Invoice #: " + nInvoice.ToString + " to Lien Holder Line Highlighted?", MsgBoxStyle.YesNo, "Add Invoice to Lien Holder") = MsgBoxResult.Yes Then
                 ' Val gives 0 when the cell text does not start with a number, and 0 is the same
                 ' id that unlinking writes.
-                Dim nLeinId As Long = CLng(Val(DbGTrOwn(DbGTrOwn.Bookmark, 4).ToString))
+                Dim nLeinId As Long = CLng(Val(DbGTrOwn(DbGTrOwn.Bookmark, 1).ToString))
                 UpdateInvoiceLein(nLeinId)
                 MsgBox("Invoice Added to Lien Holder Selected", MsgBoxStyle.Information, "Add Invoice To Lien Holder")
             End If
@@ -122,7 +122,7 @@ Public Class FrmLienInv
         If ScrAccess(4, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
             If MsgBox("Remove Invoice #: " + nInvoice.ToString + " to Lien Holder Line Highlighted?", MsgBoxStyle.YesNo, "Remove Invoice to Lien Holder") = MsgBoxResult.Yes Then
 
-                Dim nLeinId As Long = CLng(Val(DbGTrOwn(DbGTrOwn.Bookmark, 4).ToString))
+                Dim nLeinId As Long = CLng(Val(DbGTrOwn(DbGTrOwn.Bookmark, 1).ToString))
                 ' A LEINID of 0 marks the invoice as linked to no holder.
                 UpdateInvoiceLein(0)
                 MsgBox("Invoice Removed from Lien Holder list", vbInformation, "Remove Invoice from Lien Holder List")
