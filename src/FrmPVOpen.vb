@@ -66,10 +66,10 @@ Public Class FrmPVOpen
             ' A negative bookmark means no row is current; the detail form then gets two empty
             ' strings.
             If DbGOV.Bookmark >= 0 Then
-                ' Columns 1 and 9 are picked by position, so reordering the select list or the
-                ' grid layout changes what is passed.
-                lVendInv = DbGOV(DbGOV.Bookmark, 1).ToString()
-                lRecNo = DbGOV(DbGOV.Bookmark, 9).ToString()
+                ' Columns 1 (VENDOR) and 2 (PAYABLEINVOICE) are picked by position, so reordering
+                ' the select list or the grid layout changes what is passed.
+                lVendInv = DbGOV(DbGOV.Bookmark, 2).ToString()
+                lRecNo = DbGOV(DbGOV.Bookmark, 1).ToString()
             End If
             FrmOpen = New InPartPay(lRecNo.ToString, lVendInv.ToString)
             ' Both buttons stay disabled while the dialog is open and are re-enabled whatever it
