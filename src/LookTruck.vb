@@ -226,11 +226,11 @@ Public Class LookTruck
         Dim TruckId As EditTruck
 
         If ScrAccess(4, "W") Then
-            ' Grid columns 9 and 10 are read by index as the record id and the customer value.
-            ' HighlightRec and BtnSelect_Click use the same indexes, so all of them must stay in
-            ' step with the grid's column collection. Val turns non-numeric text into 0.
-            nRec = CLng(Val(DbGTruck(DbGTruck.Bookmark, 9).ToString()))
-            cCust = DbGTruck(DbGTruck.Bookmark, 10).ToString()
+            ' Grid columns 10 (TRUCKID) and 0 (CUST_ID) are read by index as the record id and the
+            ' customer value. HighlightRec and BtnSelect_Click use the same indexes, so all of them
+            ' must stay in step with the grid's column collection. Val turns non-numeric text into 0.
+            nRec = CLng(Val(DbGTruck(DbGTruck.Bookmark, 10).ToString()))
+            cCust = DbGTruck(DbGTruck.Bookmark, 0).ToString()
             TruckId = New EditTruck(nRec, cCust.ToString, False, "EDIT")
             BtnSet(False)
             If TruckId.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -253,12 +253,12 @@ Public Class LookTruck
         ' With no current row iStrData stays one space, yet the dialog still closes with OK.
         If DbGTruck.Bookmark >= 0 Then
             ' cReturn was trimmed and upper-cased in the constructor, so any casing of TRUCKID
-            ' matches. Any other value returns column 10.
+            ' matches. Any other value returns column 0.
             If CStr(cReturn).Trim() = "TRUCKID" Then
                 ' Val then CStr normalises the id, so "00125" becomes "125".
-                iStrData = CStr(Val(DbGTruck(DbGTruck.Bookmark, 9).ToString()))
+                iStrData = CStr(Val(DbGTruck(DbGTruck.Bookmark, 10).ToString()))
             Else
-                iStrData = DbGTruck(DbGTruck.Bookmark, 10).ToString().Trim()
+                iStrData = DbGTruck(DbGTruck.Bookmark, 0).ToString().Trim()
             End If
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -309,7 +309,7 @@ Public Class LookTruck
             ' row selected.
             nLoop = ((nStRec + 1) Mod nMax)
             While (nLoop <> nStRec)
-                If CLng(DbGTruck(nLoop, 9)) = nCode Then
+                If CLng(DbGTruck(nLoop, 10)) = nCode Then
                     Exit While
                 End If
                 nLoop = (nLoop + 1) Mod nMax
