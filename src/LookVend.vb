@@ -153,7 +153,7 @@ Public Class LookVend
             Exit Sub
         End If
         Dim cSelCode As String
-        cSelCode = DbgVend(DbgVend.Bookmark, 0).ToString
+        cSelCode = DbgVend(DbgVend.Bookmark, 1).ToString
         If SysFunc.ScrAccess(2, "W") = False Then
             Exit Sub
         End If
@@ -175,7 +175,7 @@ Public Class LookVend
 
         ' With no current row, iStrData keeps its previous value and the form still returns OK.
         If DbgVend.Bookmark >= 0 Then
-            SysVar.iStrData = DbgVend(DbgVend.Bookmark, 0).ToString.ToString.Trim
+            SysVar.iStrData = DbgVend(DbgVend.Bookmark, 1).ToString.ToString.Trim
         End If
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
@@ -231,9 +231,9 @@ Public Class LookVend
         iFirst = (cGrid + 1) Mod nRecCnt
         iNext = iFirst
         While iNext <> cGrid
-            ' Rows are matched on column 0 after trimming, against the value returned by the
+            ' Rows are matched on column 1 (VENDOR) after trimming, against the value returned by the
             ' Vendor form.
-            If DbgVend(iNext, 0).ToString.ToString.Trim = cCode.ToString.Trim Then
+            If DbgVend(iNext, 1).ToString.ToString.Trim = cCode.ToString.Trim Then
                 Exit While
             End If
             iNext = (iNext + 1) Mod nRecCnt
