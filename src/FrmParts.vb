@@ -917,8 +917,8 @@ Public Class FrmParts
         cCPNo = DbGPart(DbGPart.Bookmark, 0).ToString
         ' When the cross grid has a row with a CPARTNO, that part is used instead of the main
         ' grid's part.
-        If DBGCrossPart(DBGCrossPart.Bookmark, 6).ToString.Trim.Length > 0 Then
-            cCPNo = DBGCrossPart(DBGCrossPart.Bookmark, 6).ToString
+        If DBGCrossPart(DBGCrossPart.Bookmark, 2).ToString.Trim.Length > 0 Then
+            cCPNo = DBGCrossPart(DBGCrossPart.Bookmark, 2).ToString
         End If
         cCPDesC = DbGPart(DbGPart.Bookmark, 5).ToString
         CrossPart = New FrmCrossPart(cCPNo.ToString, cCPDesC.ToString)
