@@ -342,7 +342,7 @@ Public Class SchInvDet
         If SysFunc.RetIsItUS() Then
             BtnBoth.Text = "La&bor / Parts"
             BtnViewLabour.Text = "View &Labor"
-            DbGInv.Columns(3).Caption = "Labor"
+            DbGInv.Columns(4).Caption = "Labor"
             DbGInv.Caption = "Invoice List by Labor Code"
             DbGInv.Text = "Invoice List by Labor Code"
         End If
@@ -375,9 +375,9 @@ Public Class SchInvDet
         Dim nWONum As Long
 
         If DbGInv.Bookmark >= 0 Then
-            ' The number comes from column 0 of the current row. Val gives 0 for text that does
-            ' not begin with a number.
-            nWONum = Val(DbGInv(DbGInv.Bookmark, 0).ToString())
+            ' The number comes from column 1 (INVOICE) of the current row. Val gives 0 for text that
+            ' does not begin with a number.
+            nWONum = Val(DbGInv(DbGInv.Bookmark, 1).ToString())
         Else
             ' With no current row, the number passed to the constructor is returned.
             nWONum = nInvNum
@@ -553,7 +553,7 @@ Public Class SchInvDet
                 BtnSet(False)
                 ' This must be set before the loop, or no view opens at all.
                 SysVar.iRetOpen = True
-                nWONum = DbGInv(DbGInv.Bookmark, 0)
+                nWONum = DbGInv(DbGInv.Bookmark, 1)
                 ' Labour and Parts views keep alternating while SysVar.iRetOpen stays True. The
                 ' shown dialogs must clear it to end the loop.
                 While SysVar.iRetOpen
@@ -586,7 +586,7 @@ Public Class SchInvDet
                 ' Same alternating loop as the Labour view, but Parts is shown first.
                 SysVar.iRetOpen = True
                 BtnSet(False)
-                nWONum = DbGInv(DbGInv.Bookmark, 0)
+                nWONum = DbGInv(DbGInv.Bookmark, 1)
                 While SysVar.iRetOpen
                     Dim InvPartC As New InvPart(nWONum, "VIEW")
                     InvPartC.ShowDialog(Me)
@@ -613,7 +613,7 @@ Public Class SchInvDet
             If SysFunc.ScrAccess(6, "WV") Then
 
                 BtnSet(False)
-                nWONum = DbGInv(DbGInv.Bookmark, 0)
+                nWONum = DbGInv(DbGInv.Bookmark, 1)
                 Dim InvPLC As New InvPL(nWONum)
                 InvPLC.ShowDialog(Me)
                 InvPLC.Dispose()
