@@ -354,9 +354,9 @@ Public Class SchInvLabCode
             If SysFunc.ScrAccess(6, "WV") Then
 
                 Dim xNum As Long
-                ' Column 0 of the current row holds the invoice number. Val reads its leading
+                ' Column 1 of the current row holds the invoice number. Val reads its leading
                 ' digits, so "1042" gives 1042 and non-numeric text gives 0.
-                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 0).ToString))
+                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))
 
                 ' Inputs stay disabled while the modal detail screen is open and are re-enabled
                 ' after it closes.
@@ -389,7 +389,7 @@ Public Class SchInvLabCode
         Dim nNum As Long
 
         If DbGInv.Bookmark >= 0 Then
-            nNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 0).ToString))
+            nNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))
         Else
             nNum = nInvNum
         End If
@@ -406,7 +406,7 @@ Public Class SchInvLabCode
             If SysFunc.ScrAccess(6, "WV") Then
 
                 Dim xNum As Long
-                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 0).ToString))
+                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))
 
                 BtnSet(False)
                 Dim obj As New InvLab(xNum, "VIEW")
@@ -426,7 +426,7 @@ Public Class SchInvLabCode
             If SysFunc.ScrAccess(6, "WV") Then
 
                 Dim xNum As Long
-                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 0).ToString))
+                xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))
                 BtnSet(False)
                 Dim obj As New InvPart(xNum, "VIEW")
                 obj.ShowDialog(Me)
