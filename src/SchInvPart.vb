@@ -271,8 +271,8 @@ Public Class SchInvPart
         If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
             BtnSet(False)
             Dim l_Invnum As Long
-            ' Column 0 of the highlighted row is taken as the invoice number.
-            l_Invnum = DbGInv(DbGInv.Bookmark, 0)
+            ' Column 1 of the highlighted row is taken as the invoice number.
+            l_Invnum = DbGInv(DbGInv.Bookmark, 1)
             Dim oInvPL As New InvPL(l_Invnum)
             oInvPL.ShowDialog(Me)
             oInvPL.Dispose()
@@ -296,7 +296,7 @@ Public Class SchInvPart
         ' unchanged.
         If DbGInv.Bookmark >= 0 Then
             ' Val gives 0 when the cell text does not start with a number.
-            lInvNum = Val(DbGInv(DbGInv.Bookmark, 0).ToString)
+            lInvNum = Val(DbGInv(DbGInv.Bookmark, 1).ToString)
         Else : lInvNum = nInvNum
         End If
         SysVar.iInvoiceNum = lInvNum
@@ -305,7 +305,7 @@ Public Class SchInvPart
 
     Private Sub BtnViewLabour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewLabour.Click
         If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
-            Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 0).ToString)
+            Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 1).ToString)
             BtnSet(False)
             Dim oInvLab As New InvLab(lInvNum, "VIEW")
             oInvLab.ShowDialog(Me)
@@ -317,7 +317,7 @@ Public Class SchInvPart
 
     Private Sub BtnViewParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewParts.Click
         If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
-            Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 0).ToString)
+            Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 1).ToString)
             BtnSet(False)
             Dim oInvPart As New InvPart(lInvNum, "VIEW")
             oInvPart.ShowDialog(Me)
