@@ -292,7 +292,7 @@ Public Class SchInvWarranty
 
     Private Sub BtnBoth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBoth.Click
         ' All three view buttons need a highlighted row and pass the same SysFunc.ScrAccess(6,
-        ' "WV") check. The invoice number is read from grid column 0 of that row.
+        ' "WV") check. The invoice number is read from grid column 1 of that row.
         If DbGInv.Bookmark < 0 Then Exit Sub
         If Not SysFunc.ScrAccess(6, "WV") Then
             Exit Sub
@@ -300,7 +300,7 @@ Public Class SchInvWarranty
         Call BtnSet(False)
         ' CLng throws when the cell is empty or not numeric; the other view buttons use Val, which
         ' gives 0 instead.
-        Dim sInvNum As Long = CLng(DbGInv(Me.DbGInv.Bookmark, 0))
+        Dim sInvNum As Long = CLng(DbGInv(Me.DbGInv.Bookmark, 1))
         Dim InvoiceEdit As New InvPL(sInvNum)
         InvoiceEdit.ShowDialog(Me)
         InvoiceEdit.Dispose()
@@ -322,7 +322,7 @@ Public Class SchInvWarranty
         Dim nInvNo As Long
         If DbGInv.Bookmark >= 0 Then
             ' Val turns a non-numeric cell into 0.
-            nInvNo = Val(DbGInv(Me.DbGInv.Bookmark, 0).ToString)
+            nInvNo = Val(DbGInv(Me.DbGInv.Bookmark, 1).ToString)
         Else
             nInvNo = nInvNum
         End If
@@ -335,7 +335,7 @@ Public Class SchInvWarranty
         If Not SysFunc.ScrAccess(6, "WV") Then
             Exit Sub
         End If
-        Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 0).ToString)
+        Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 1).ToString)
         Call BtnSet(False)
         Dim InvoiceEdit As New InvLab(InvNo, "VIEW")
         InvoiceEdit.ShowDialog(Me)
@@ -349,7 +349,7 @@ Public Class SchInvWarranty
         If Not SysFunc.ScrAccess(6, "WV") Then
             Exit Sub
         End If
-        Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 0).ToString)
+        Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 1).ToString)
         Call BtnSet(False)
         Dim InvoiceEdit As New InvPart(InvNo, "VIEW")
         InvoiceEdit.ShowDialog(Me)
