@@ -199,9 +199,9 @@ Public Class FrmInt
                     nIntId = 0
                     LoadInvIntRec()
                 Else
-                    ' Grid column 4 is read as IntId throughout this form; moving that column
-                    ' breaks selection, edit, delete and highlight.
-                    nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+                    ' Grid column 0 (INTID) is read as IntId throughout this form; moving that
+                    ' column breaks selection, edit, delete and highlight.
+                    nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
                     LoadInvIntRec()
                 End If
             Catch ex As Exception
@@ -351,7 +351,7 @@ Public Class FrmInt
         If DbGInvInt.Bookmark >= 0 Then
             If SysFunc.ScrAccess(5, "W") = True Then
                 If MsgBox("Delete Overdue Charges Record Selected?", MsgBoxStyle.YesNo, "Delete Overdue Charges Record") = MsgBoxResult.Yes Then
-                    nIntDelId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+                    nIntDelId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
                     DBFOpen.DeleteInt64RecordFromTable("INTEREST", "INTID", nIntDelId)
                     ' Totals are recomputed after the delete so the invoice, transaction and
                     ' credit reflect the removed charge.
@@ -361,7 +361,7 @@ Public Class FrmInt
                         nIntId = 0
                         LoadInvIntRec()
                     Else
-                        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+                        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
                         LoadInvIntRec()
                     End If
                     MsgBox("Overdue Charges Record Deleted!", MsgBoxStyle.Critical, "Delete Overdue Charges Record")
@@ -373,7 +373,7 @@ Public Class FrmInt
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If DbGInvInt.Bookmark >= 0 Then
-            nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+            nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
             If SysFunc.ScrAccess(5, "W") = True Then
                 lNewRec = False
                 LoadInvIntRec()
@@ -466,7 +466,7 @@ Public Class FrmInt
         End If
         ' Column moves within the same row do not reload the fields.
         If nSelectRow <> nLastRow Then
-            nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+            nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
             LoadInvIntRec()
         End If
     End Sub
@@ -481,7 +481,7 @@ Public Class FrmInt
         Dim nRow As Integer = DbGInvInt.Row
         Dim nCurRow As Integer = (nRow + 1) Mod nCount
         While nCurRow <> nRow
-            If CLng(Val(DbGInvInt.Item(nCurRow, 4))) = nCode Then
+            If CLng(Val(DbGInvInt.Item(nCurRow, 0))) = nCode Then
                 Exit While
             End If
             nCurRow = (nCurRow + 1) Mod nCount
@@ -503,7 +503,7 @@ Public Class FrmInt
             LoadInvIntRec()
             Exit Sub
         End If
-        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
         LoadInvIntRec()
     End Sub
 
@@ -513,7 +513,7 @@ Public Class FrmInt
             LoadInvIntRec()
             Exit Sub
         End If
-        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 4))
+        nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
         LoadInvIntRec()
     End Sub
 
