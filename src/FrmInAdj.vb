@@ -174,8 +174,8 @@ Public Class FrmInAdj
       ' Scans from the row after the current one and wraps round; with 5 rows and row 3 current it
       ' checks 4, 0, 1, 2. If none matches, the loop ends back on row 3, which stays selected.
       Do While Y <> X
-         ' Column 8 holds the key that the entry dialogs return in SysVar.iRetVal.
-         If CLng(DbGInAdj.Item(Y, 8)) = nCode Then
+         ' Column 0 (ADJID) holds the key that the entry dialogs return in SysVar.iRetVal.
+         If CLng(DbGInAdj.Item(Y, 0)) = nCode Then
             Exit Do
          End If
 
