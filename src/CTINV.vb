@@ -24,7 +24,7 @@ Public Class CTInv
         Dim cRecFil As String
         Dim oDs As New DataSet
 
-        ' The handlers read cells by column index (1, 8, 13), so changing the order of this list
+        ' The handlers read cells by column index (1, 7, 13), so changing the order of this list
         ' may move the values they read.
         cRecFil = "CUST_ID, INVOICE, COMPANY, INVDATE, TOTAL, INVSTAT, OUTSTAND, STATUS, PHONE, UNITNO, PLATENO, REGNO, SIXID, ORDERNUM, VEH_ID"
 
@@ -271,9 +271,9 @@ Public Class CTInv
 
 
     Private Sub DbGInv_FetchCellStyle(sender As Object, e As FetchCellStyleEventArgs) Handles DbGInv.FetchCellStyle
-        ' Only the column 1 cell is coloured, and only when column 8 reads PAID after trimming and
+        ' Only the column 1 cell is coloured, and only when column 7 reads PAID after trimming and
         ' upper-casing. For example, " paid " matches.
-        If (e.Col = 1 AndAlso CStr(DbGInv.Columns(8).CellValue(e.Row)).ToString.Trim.ToUpper = "PAID") Then
+        If (e.Col = 1 AndAlso CStr(DbGInv.Columns(7).CellValue(e.Row)).ToString.Trim.ToUpper = "PAID") Then
             e.CellStyle.BackColor = Color.DeepSkyBlue
             e.CellStyle.ForeColor = Color.Red
         End If
