@@ -228,8 +228,8 @@ Public Class LookInv
 
     Private Sub DbGInv_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DbGInv.FetchCellStyle
         If e.Col = 1 Then
-            ' Invoice cells turn highlighted when column 8 reads PAID, ignoring case and padding.
-            If DbGInv.Columns(8).CellValue(e.Row).ToString.ToString.Trim.ToUpper = "PAID" Then
+            ' Invoice cells turn highlighted when column 7 reads PAID, ignoring case and padding.
+            If DbGInv.Columns(7).CellValue(e.Row).ToString.ToString.Trim.ToUpper = "PAID" Then
                 e.CellStyle.BackColor = Color.DeepSkyBlue
                 e.CellStyle.ForeColor = Color.Red
             End If
