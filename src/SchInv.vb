@@ -225,9 +225,9 @@ Public Class SchInv
 
     Private Sub DbGInv_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DbGInv.FetchCellStyle
         If e.Col = 1 Then
-            ' Only the invoice-number cell is recoloured, from the trimmed column 8 text. Option
+            ' Only the invoice-number cell is recoloured, from the trimmed column 7 text. Option
             ' Compare Text makes the "PAID" test case-insensitive.
-            If DbGInv.Columns(8).CellValue(e.Row).ToString.ToString.Trim.ToUpper = "PAID" Then
+            If DbGInv.Columns(7).CellValue(e.Row).ToString.ToString.Trim.ToUpper = "PAID" Then
                 e.CellStyle.BackColor = Color.DeepSkyBlue
                 e.CellStyle.ForeColor = Color.Red
             End If
