@@ -1,0 +1,65 @@
+''' <summary>
+''' Screens that read a grid's cells by position: the second row's pick reaches the record in
+''' that row, read from the column its SELECT (or layout) puts the key in.
+''' </summary>
+Public Class GridColumnTests
+    Private Shared Sub Exec(ByVal cSql As String)
+        Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Shows the dialog, moves its grid to the second row and presses the button named.</summary>
+    Private Shared Sub PickSecond(Of T As Form)(ByVal f As T, ByVal cGrid As String, ByVal cButton As String)
+        Answer(Of T)(Sub(d)
+                         Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, cGrid).Bookmark = 1
+                         Ctl(Of Button)(d, cButton).PerformClick()
+                         If d.Visible AndAlso d.DialogResult = DialogResult.None Then d.DialogResult = DialogResult.Cancel
+                     End Sub)
+        f.ShowDialog()
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub VendorLookupReturnsTheVendorCode()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts'), ('BOLT', 'Bolt Supply')")
+            SysVar.iStrData = ""
+            PickSecond(New LookVend(""), "DbgVend", "BtnSelect")
+            Assert.Equal("BOLT", SysVar.iStrData)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VehicleLookupReturnsTheVehicleId()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, INVDATE) VALUES (7, 'C1', 'U1', '2024-01-05'), (9, 'C1', 'U2', '2024-01-06')")
+            SysVar.iStrData = ""
+            PickSecond(New LookTruck("C1", "", "", "TRUCKID"), "DbGTruck", "BtnSelect")
+            Assert.Equal("9", SysVar.iStrData)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenReceivedInvoiceOpensItsVendorAndInvoice()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts'), ('BOLT', 'Bolt Supply')")
+            Exec("INSERT INTO INADJ (ADJID, PARTNO, VENDOR, PAYABLEINVOICE, TYPE, QTY, NOTES, PAYABLEPOSTED, PAYINVBLANK) VALUES " &
+                 "(1, 'P1', 'ACME', 'A-100', 'IN ', 1, 'first', 0, 0), (2, 'P2', 'BOLT', 'B-200', 'IN ', 1, 'second', 0, 0)")
+            Dim cSeen As String = ""
+            Answer(Of InPartPay)(Sub(p)
+                                     cSeen = Ctl(Of TextBox)(p, "TxtVendor").Text & "/" & Ctl(Of TextBox)(p, "TxtInvoiceNum").Text
+                                     Ctl(Of Button)(p, "BtnExit").PerformClick()
+                                 End Sub)
+            PickSecond(New FrmPVOpen, "DbGOV", "BtnDetail")
+            Assert.Equal("BOLT/B-200", cSeen)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+End Class
