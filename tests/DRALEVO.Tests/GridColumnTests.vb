@@ -62,4 +62,27 @@ Public Class GridColumnTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub InvoiceListKeepsInvoiceAndCustomerWhereItsButtonsReadThem()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, OUTSTAND, STATUS, INVSTAT, VOID) VALUES " &
+                 "(101, 'C1', '" & Now.ToString("yyyy-MM-dd") & "', 10, 10, 'DUE ', 'CLOSED', 0), (102, 'C2', '" & Now.ToString("yyyy-MM-dd") & "', 20, 20, 'DUE ', 'CLOSED', 0)")
+            Dim cSeen As String = ""
+            Dim f As New PrInv
+            Answer(Of PrInv)(Sub(d)
+                                 Ctl(Of CheckBox)(d, "ChkOutstanding").Checked = False
+                                 Ctl(Of CheckBox)(d, "ChkClosed").Checked = False
+                                 Ctl(Of Button)(d, "BtnSearch").PerformClick()
+                                 Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv")
+                                 cSeen = g(1, 0).ToString & "/" & g(1, 14).ToString.Trim & "/" & g(1, 4).ToString & "/" & g(1, 17).ToString
+                                 d.DialogResult = DialogResult.Cancel
+                             End Sub)
+            f.ShowDialog()
+            f.Dispose()
+            Assert.Equal("102/C2/20/False", cSeen)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
