@@ -115,7 +115,7 @@ Public Class SubLet
             If SysFunc.ScrAccess(1, "W") Then
                 BtnSet(False)
                 If MsgBox("Delete Invoice Sublet Job record Selected?", MsgBoxStyle.YesNo, "Delete Invoice Sublet Job Record") = MsgBoxResult.Yes Then
-                    Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 10).ToString)
+                    Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
                     DBFOpen.DeleteInt64RecordFromTable("SUBLET", "SUBLETNO", nCode)
                     OpenDatabases()
                     MsgBox("Invoice Sublet Job Record Deleted!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Delete Sublet Job Record")
@@ -128,7 +128,7 @@ Public Class SubLet
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If DbGSubLet.Bookmark >= 0 Then
             If SysFunc.ScrAccess(6, "W") Then
-                Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 10).ToString)
+                Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
                 Dim dWin As EditSubLet = New EditSubLet(nInvoice, nCode, False, "EDIT")
                 BtnSet(False)
                 If dWin.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -151,7 +151,7 @@ Public Class SubLet
     Private Sub BtnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         If DbGSubLet.Bookmark >= 0 Then
             If SysFunc.ScrAccess(6, "WV") Then
-                Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 10).ToString)
+                Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
                 Dim dWin As PrSublet = New PrSublet(nInvoice, nCode)
                 BtnSet(False)
                 dWin.ShowDialog(Me)
@@ -211,8 +211,8 @@ Public Class SubLet
         nPos = DbGSubLet.Row
         I = (nPos + 1) Mod nRows
         Do While I <> nPos
-            ' Column 10 holds the SUBLETNO key, the same value Delete, Edit and Print read.
-            If CLng(DbGSubLet.Item(I, 10)) = nCode Then Exit Do
+            ' Column 8 holds the SUBLETNO key, the same value Delete, Edit and Print read.
+            If CLng(DbGSubLet.Item(I, 8)) = nCode Then Exit Do
             I = (I + 1) Mod nRows
         Loop
         DbGSubLet.Row = I
