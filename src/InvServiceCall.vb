@@ -175,7 +175,7 @@ Public Class InvServiceCall
     End Sub
     ''' <summary>
     ''' Rebinds the grid to a fresh DataSet holding this invoice's lines. Other handlers read grid
-    ''' column 0 as the INVCALLID passed to TCALLTable.Find, so changes to this field list or to the
+    ''' column 4 as the INVCALLID passed to TCALLTable.Find, so changes to this field list or to the
     ''' grid columns must keep that true.
     ''' </summary>
     Private Sub OpenDatabases()
@@ -452,8 +452,8 @@ Public Class InvServiceCall
             nInvCallId = Nothing
             LoadInvCallRec()
         Else
-            ' The editor starts on the grid's current row, whose id is read from column 0.
-            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0).ToString)
+            ' The editor starts on the grid's current row, whose id is read from column 4.
+            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4).ToString)
             LoadInvCallRec()
         End If
         If cMode.ToString <> "VIEW" Then
@@ -492,7 +492,7 @@ Public Class InvServiceCall
             If DbGSCall.Bookmark >= 0 Then
                 If SysFunc.ScrAccess(6, "W") = True Then
                     If MsgBox("Delete Invoice Service Call Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Invoice Service Call Detail Record") = MsgBoxResult.Yes Then
-                        nLInvDetId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+                        nLInvDetId = Val(DbGSCall(DbGSCall.Bookmark, 4))
 
                         DeleteInt64RecordFromTable("INVCALL", "INVCALLID", nLInvDetId)
                         PostTots()
@@ -504,7 +504,7 @@ Public Class InvServiceCall
                             nInvCallId = Nothing
                             LoadInvCallRec()
                         Else
-                            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+                            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
                             LoadInvCallRec()
                         End If
                         MsgBox("Service Call Detail Record Deleted!", MsgBoxStyle.Critical, "Delete Invoice Service Call Detail Record")
@@ -517,7 +517,7 @@ Public Class InvServiceCall
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If cMode.ToString <> "VIEW" Then
             If DbGSCall.Bookmark >= 0 Then
-                nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+                nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
                 If SysFunc.ScrAccess(6, "W") = True Then
                     lNewRec = False
                     LoadInvCallRec()
@@ -666,7 +666,7 @@ Public Class InvServiceCall
         counter = DbGSCall.Row
         nLoop = (counter + 1) Mod upto
         Do While nLoop <> counter
-            If CLng(Val(DbGSCall(nLoop, 0).ToString)) = nCode Then
+            If CLng(Val(DbGSCall(nLoop, 4).ToString)) = nCode Then
                 Exit Do
             End If
             nLoop = (nLoop + 1) Mod upto
@@ -699,7 +699,7 @@ Public Class InvServiceCall
                 Exit Sub
             End If
             If nCurrentRow <> nLastRow Then
-                nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+                nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
                 LoadInvCallRec()
             End If
         End If
@@ -730,7 +730,7 @@ Public Class InvServiceCall
                 LoadInvCallRec()
                 Exit Sub
             End If
-            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
             LoadInvCallRec()
         End If
     End Sub
@@ -741,7 +741,7 @@ Public Class InvServiceCall
                 LoadInvCallRec()
                 Exit Sub
             End If
-            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 0))
+            nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
             LoadInvCallRec()
         End If
     End Sub
