@@ -1,0 +1,106 @@
+Imports System.ComponentModel
+Imports System.Reflection
+
+''' <summary>The invoice screen's other jobs: payments, void and re-open, printing, work orders, supplies, hours, deductible, notes.</summary>
+Public Class InvoiceMoreTests
+    ''' <summary>What a screen's event handlers threw (the program would show it and go on).</summary>
+    Private ReadOnly errs As New List(Of Exception)
+
+    Public Sub New()
+        AddHandler Application.ThreadException, Sub(s, e)
+                                                    Console.WriteLine(e.Exception.ToString)
+                                                    errs.Add(e.Exception)
+                                                End Sub
+    End Sub
+
+    Private Shared Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New CancelEventArgs})
+    End Sub
+
+    Private Shared Sub Sql(ByVal cSql As String)
+        Call New VistaDB.Provider.VistaDBCommand(cSql, SysVar.TConn).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Answers the next message boxes, one by one, with the buttons of these texts (Yes, No, OK).</summary>
+    Private Shared Sub AnswerMsg(ParamArray cButtons As String())
+        Dim n = 0
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                                        Console.WriteLine("MsgBox: " & f.Text & " / " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                        f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = cButtons(n)).PerformClick()
+                                        n += 1
+                                        If n = cButtons.Length Then tm.Stop()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>An account customer and an open invoice of $105 for it, shown on the invoice screen.</summary>
+    Private Shared Function OpenInvoice() As FrmInvoice
+        Sql("UPDATE SYSVALUE SET GSTRATE = 0.05, PSTRATE = 0.10")
+        Sql("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION) VALUES ('CHEQUE', 'Cheque')")
+        Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ADDR1, CITY, PROVINCE, PHONE, ACTIVE, DUEDAYS) VALUES ('ACME', 'Acme Trucking', '1 Main St', 'Halifax', 'NS', '9025551234', 1, 30)")
+        Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, PARTS, GST, PST, TOTAL, OUTSTAND, ACCT, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 'OPEN', 'DUE', 100, 5, 0, 105, 105, 1, 0)")
+        Sql("INSERT INTO INVPART (DETID, INVOICE, PARTNO, DESCRIPT, QTY, EACH, TOTAL) VALUES (1, 1001, 'FLT100', 'Oil filter', 8, 12.5, 100)")
+        Dim inv As New FrmInvoice(1001)
+        inv.Show()
+        Application.DoEvents()
+        Return inv
+    End Function
+
+    ''' <summary>The open invoice closed (posted) from its Status menu.</summary>
+    Private Shared Function ClosedInvoice() As FrmInvoice
+        Dim inv = OpenInvoice()
+        AnswerMsg("Yes")
+        inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+        Assert.Equal("CLOSED", Scalar("SELECT INVSTAT FROM INVOICE").ToString.Trim)
+        Return inv
+    End Function
+
+    <Fact>
+    Public Sub PaymentOnTheInvoicePaysItOff()
+        OpenCompany()
+        Try
+            Dim inv = ClosedInvoice()
+            Answer(Of OnePay)(Sub(p)
+                                  AnswerMsg("Yes", "No")
+                                  Ctl(Of TextBox)(p, "TxtCheqNo").Text = "555"
+                                  Ctl(Of Button)(p, "BtnSave").PerformClick()
+                              End Sub)
+            inv.MnuInvPaymentOnAccountPaymentOnInvoice.PerformClick()
+            Assert.Equal(-105.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'P' AND INVOICE = 1001")))
+            Assert.Equal("PAID", Scalar("SELECT STATUS FROM INVOICE").ToString.Trim)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ReceiptFromTheInvoiceAppliedToItsInvoices()
+        OpenCompany()
+        Try
+            Dim inv = ClosedInvoice()
+            Answer(Of PayInv)(Sub(p)
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NAmount").Value = 105
+                                  Leave(Ctl(Of Control)(p, "C1NAmount"))
+                                  Ctl(Of Button)(p, "BtnDistribute").PerformClick()
+                                  Ctl(Of Button)(p, "BtnPayAll").PerformClick()
+                                  AnswerMsg("Yes", "No")
+                                  Ctl(Of Button)(p, "BtnPost").PerformClick()
+                                  Ctl(Of Button)(p, "BtnExit").PerformClick()
+                              End Sub)
+            inv.MnuInvPaymentOnAccountReceipts.PerformClick()
+            Assert.Equal(-105.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'P' AND INVOICE = 1001")))
+            Assert.Equal("PAID", Scalar("SELECT STATUS FROM INVOICE").ToString.Trim)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+End Class
