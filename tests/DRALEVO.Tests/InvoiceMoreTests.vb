@@ -103,4 +103,46 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub VoidClosedInvoiceReturnsItsPartsToStock()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYOUT, COST, PRICE, ACTIVE) VALUES ('FLT100', 'Oil filter', 2, 8, 6, 12.5, 1)")
+            Dim inv = ClosedInvoice()
+            AnswerMsg("Yes", "Yes")
+            inv.MnuInvStatusVOIDInvoiceDisplayed.PerformClick()
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM INVOICE WHERE VOID = 1 AND TOTAL = 0 AND INVSTAT = 'CLOSED'")))
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TRANS")))
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM INVPART")))
+            Assert.Equal(10L, CLng(Scalar("SELECT QTY FROM PARTS")))
+            Assert.True(Ctl(Of Label)(inv, "LblVoid").Visible)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReOpenClosedInvoiceOnlyWithTheRight()
+        OpenCompany()
+        Try
+            Dim inv = ClosedInvoice()
+            ' A user with view-only rights to re-opening is refused.
+            SysVar.iUserRight = "V" & New String("W"c, 5) & "V" & New String("W"c, 16)
+            AnswerMsg("OK")
+            inv.MnuInvStatusReOpenClosedInvoice.PerformClick()
+            Assert.Equal("CLOSED", Scalar("SELECT INVSTAT FROM INVOICE").ToString.Trim)
+            SysVar.iUserRight = New String("W"c, 23)
+            AnswerMsg("Yes")
+            inv.MnuInvStatusReOpenClosedInvoice.PerformClick()
+            Assert.Equal("OPEN", Scalar("SELECT INVSTAT FROM INVOICE").ToString.Trim)
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TRANS")))
+            Assert.Equal(105.0, CDbl(Scalar("SELECT TOTAL FROM REOPEN WHERE INVOICE = 1001")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
