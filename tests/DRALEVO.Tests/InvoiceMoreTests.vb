@@ -45,7 +45,7 @@ Public Class InvoiceMoreTests
         Sql("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION) VALUES ('CHEQUE', 'Cheque')")
         Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ADDR1, CITY, PROVINCE, PHONE, ACTIVE, DUEDAYS) VALUES ('ACME', 'Acme Trucking', '1 Main St', 'Halifax', 'NS', '9025551234', 1, 30)")
         Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, PARTS, GST, PST, TOTAL, OUTSTAND, ACCT, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 'OPEN', 'DUE', 100, 5, 0, 105, 105, 1, 0)")
-        Sql("INSERT INTO INVPART (DETID, INVOICE, PARTNO, DESCRIPT, QTY, EACH, TOTAL) VALUES (1, 1001, 'FLT100', 'Oil filter', 8, 12.5, 100)")
+        Sql("INSERT INTO INVPART (DETID, INVOICE, PARTNO, DESCRIPT, QTY, EACH, PRICE, TOTAL) VALUES (1, 1001, 'FLT100', 'Oil filter', 8, 12.5, 100, 100)")
         Dim inv As New FrmInvoice(1001)
         inv.Show()
         Application.DoEvents()
@@ -140,6 +140,36 @@ Public Class InvoiceMoreTests
             Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TRANS")))
             Assert.Equal(105.0, CDbl(Scalar("SELECT TOTAL FROM REOPEN WHERE INVOICE = 1001")))
             inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub PrintInvoiceMenuFindsAndPreviewsTheInvoice()
+        OpenCompany()
+        Try
+            ClosedInvoice().Dispose()
+            Dim m As New FrmMain
+            Dim nRows As Integer = -1
+            Answer(Of PrInv)(Sub(p)
+                                 Ctl(Of Button)(p, "BtnSearch").PerformClick()
+                                 Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(p, "DbGInv")
+                                 nRows = g.RowCount
+                                 g.Bookmark = 0
+                                 Answer(Of PrInvoice)(Sub(r)
+                                                          Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+                                                          Ctl(Of Button)(r, "BtnPreview").PerformClick()
+                                                          Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                                      End Sub)
+                                 Ctl(Of Button)(p, "BtnPrintOne").PerformClick()
+                                 Ctl(Of Button)(p, "BtnExit").PerformClick()
+                             End Sub)
+            m.MnuPrintInvoice.PerformClick()
+            Assert.Equal(1, nRows)
+            Dim cText = C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+            Assert.Contains("Oil filter", cText)
+            Assert.Contains("1001", cText)
             Assert.Empty(errs)
         Finally
             CloseCompany()
