@@ -175,4 +175,38 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub OpenWorkOrderListOpensTheOrderWhichIsInvoiced()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE, DUEDAYS) VALUES ('ACME', 'Acme Trucking', 1, 30)")
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, COMPANY, ORDDATE, INVOICE, CANCELLEDWO, PARTS, TOTAL) VALUES (501, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 0, 0, 25, 25)")
+            Sql("INSERT INTO WOPART (DETID, ORDERNUM, PARTNO, DESCRIPT, QTY, EACH, PRICE, TOTAL) VALUES (1, 501, 'FLT100', 'Oil filter', 2, 12.5, 25, 25)")
+            Dim m As New FrmMain
+            m.MnuWorkOrderOpenWOList.PerformClick()
+            Dim ow = Application.OpenForms.OfType(Of OpenWO).First()
+            Application.DoEvents()
+            Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(ow, "DbGWo")
+            Assert.Equal(1, g.RowCount)
+            g.Bookmark = 0
+            Answer(Of FrmWO)(Sub(w)
+                                 AnswerMsg("Yes")
+                                 Answer(Of FrmInvoice)(Sub(i) i.Close())
+                                 w.MnuWOToInvoice.PerformClick()
+                                 w.Close()
+                             End Sub)
+            Ctl(Of Button)(ow, "BtnSelect").PerformClick()
+            Dim nInv = CLng(Scalar("SELECT INVOICE FROM WORDER WHERE ORDERNUM = 501"))
+            Assert.True(nInv > 0)
+            Assert.Equal("OPEN", Scalar("SELECT INVSTAT FROM INVOICE WHERE INVOICE = " & nInv).ToString.Trim)
+            Assert.Equal(25.0, CDbl(Scalar("SELECT PRICE FROM INVPART WHERE INVOICE = " & nInv & " AND PARTNO = 'FLT100'")))
+            ' An invoiced order leaves the open list.
+            Ctl(Of Button)(ow, "BtnRefresh").PerformClick()
+            Assert.Equal(0, g.RowCount)
+            ow.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
