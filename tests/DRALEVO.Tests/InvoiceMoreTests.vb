@@ -209,4 +209,55 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub ShopSuppliesEnteredOnTheOpenInvoiceOnly()
+        OpenCompany()
+        Try
+            Dim inv = OpenInvoice()
+            Answer(Of FrmSup)(Sub(f)
+                                  Ctl(Of NumericUpDown)(f, "NumSupplies").Value = 20
+                                  Ctl(Of Button)(f, "BtnSave").PerformClick()
+                              End Sub)
+            inv.MnuInvEditShopSupplies.PerformClick()
+            Assert.Equal(20.0, CDbl(Scalar("SELECT SUPPLIES FROM INVOICE")))
+            Assert.True(CDbl(Scalar("SELECT TOTAL FROM INVOICE")) >= 120.0)
+            ' Closed, the invoice's supplies are refused.
+            AnswerMsg("Yes")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            AnswerMsg("OK")
+            inv.MnuInvEditShopSupplies.PerformClick()
+            Assert.Empty(Application.OpenForms.OfType(Of FrmSup))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TechnicianHoursBookedOnTheInvoice()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO STAFF (ID, FIRSTNAME, LASTNAME, HOURRATE, ACTIVE) VALUES ('BOB', 'Bob', 'Smith', 30, 1)")
+            Dim inv = OpenInvoice()
+            Dim cGrid As String = ""
+            Answer(Of EmpHours)(Sub(f)
+                                    Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                    Ctl(Of NumericUpDown)(f, "NumHours").Value = 2.5D
+                                    Ctl(Of TextBox)(f, "TxtEmpId").Text = "BOB"
+                                    Leave(Ctl(Of TextBox)(f, "TxtEmpId"))
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                    Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGEmpHours")
+                                    cGrid = g(0, 0).ToString.Trim & ";" & g.RowCount
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            inv.MnuInvHours.PerformClick()
+            Assert.Equal("BOB;1", cGrid)
+            Assert.Equal(75.0, CDbl(Scalar("SELECT TOTAL FROM EMPHOURS WHERE INVOICE = 1001 AND EMPID = 'BOB'")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
