@@ -260,4 +260,29 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub DeductiblePaidAndItsInvoicePrinted()
+        OpenCompany()
+        Try
+            Dim inv = ClosedInvoice()
+            Sql("UPDATE INVOICE SET INSINV = 1, DEDUCTIBLE = 50, INSURED = 'Jane Doe'")
+            Answer(Of DedPay)(Sub(p)
+                                  AnswerMsg("Yes", "No")
+                                  Ctl(Of Button)(p, "BtnSave").PerformClick()
+                              End Sub)
+            inv.MnuInvDeductiblePayment.PerformClick()
+            Assert.Equal(50.0, CDbl(Scalar("SELECT DEDUCTIBLE FROM TRANS WHERE TRANSTYPE = 'P' AND DEDPAY = 1 AND INVOICE = 1001")))
+            Assert.Equal(-50.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'P' AND INVOICE = 1001")))
+            Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+            inv.MnuInvDeductiblePrintDeductibleInvoice.PerformClick()
+            Dim cText = C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+            Assert.Contains("DEDUCTIBLE INVOICE", cText)
+            Assert.Contains("Jane Doe", cText)
+            Assert.Contains("$50.00", cText)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
