@@ -285,4 +285,89 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub NotesEnteredAndDeleted()
+        OpenCompany()
+        Try
+            Dim inv = OpenInvoice()
+            Answer(Of InvNote)(Sub(f)
+                                   Ctl(Of TextBox)(f, "TxtNotes").Text = "Customer waits for the truck"
+                                   Ctl(Of Button)(f, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNotesEnterEditNotes.PerformClick()
+            Assert.Equal("Customer waits for the truck", Scalar("SELECT NOTES FROM INVNOTE WHERE INVOICE = 1001").ToString)
+            AnswerMsg("No", "Yes", "OK")
+            inv.MnuInvNotesDeleteNotes.PerformClick()
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM INVNOTE")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SubletJobAddedAndEdited()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('GLASS', 'City Glass')")
+            Dim inv = OpenInvoice()
+            Answer(Of SubLet)(Sub(s)
+                                  Answer(Of EditSubLet)(Sub(f)
+                                                            Ctl(Of TextBox)(f, "TxtVendor").Text = "GLASS"
+                                                            Leave(Ctl(Of TextBox)(f, "TxtVendor"))
+                                                            Ctl(Of TextBox)(f, "TxtJobDesc").Text = "Windshield"
+                                                            Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NHours").Value = 2
+                                                            Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPerHour").Value = 50
+                                                            Leave(Ctl(Of Control)(f, "C1NPerHour"))
+                                                            Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                                        End Sub)
+                                  Ctl(Of Button)(s, "BtnAddNew").PerformClick()
+                                  ' Edit opens the selected job by its number.
+                                  Answer(Of EditSubLet)(Sub(f)
+                                                            Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NHours").Value = 3
+                                                            Leave(Ctl(Of Control)(f, "C1NHours"))
+                                                            Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                                        End Sub)
+                                  Ctl(Of Button)(s, "BtnEdit").PerformClick()
+                                  Ctl(Of Button)(s, "BtnExit").PerformClick()
+                              End Sub)
+            inv.MnuInvSubLet.PerformClick()
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM SUBLET WHERE INVOICE = 1001")))
+            Assert.Equal(150.0, CDbl(Scalar("SELECT SUBTOTAL FROM SUBLET WHERE VENDOR = 'GLASS' AND JOBDESC = 'Windshield'")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ServiceCallAddedToTheInvoice()
+        OpenCompany()
+        Try
+            Dim inv = OpenInvoice()
+            Dim cGrid As String = ""
+            Answer(Of InvServiceCall)(Sub(f)
+                                          Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                          Ctl(Of TextBox)(f, "TxtDesc").Text = "Road call"
+                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NHours").Value = 2
+                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPerHour").Value = 60
+                                          Leave(Ctl(Of Control)(f, "C1NPerHour"))
+                                          Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                          Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGSCall")
+                                          cGrid = g(0, 1).ToString.Trim & ";" & Val(g(0, 4).ToString)
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            inv.MnuInvEditInvoiceServiceCall.PerformClick()
+            Dim nId = CLng(Scalar("SELECT INVCALLID FROM INVCALL WHERE INVOICE = 1001"))
+            Assert.Equal("Road call;" & nId, cGrid)
+            Assert.Equal(120.0, CDbl(Scalar("SELECT SUBTOT FROM INVCALL")))
+            Assert.True(CDbl(Scalar("SELECT SERVICECALL FROM INVOICE")) >= 120.0)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
