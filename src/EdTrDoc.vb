@@ -46,7 +46,7 @@ Public Class EdTrDoc
                     ' TxtFileName, which lets an edit be saved without browsing, because the image
                     ' is read back from this file.
                     If File.Exists(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp") Then File.Delete(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp")
-                    TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath.ToString + "DOC.BMP")
+                    TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp")
                     Dim fs As New FileStream(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp", FileMode.Open, FileAccess.Read)
                     PBLogo.Image = Image.FromStream(fs)
                     fs.Close()

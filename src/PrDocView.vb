@@ -33,7 +33,7 @@ Public Class PrDocView
                 If System.IO.File.Exists(SysFunc.ReturnUserDataPath().ToString + "DOC.Bmp") = True Then
                     System.IO.File.Delete(SysFunc.ReturnUserDataPath().ToString + "DOC.Bmp")
                 End If
-                TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath().ToString + "DOC.BMP")
+                TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath().ToString + "DOC.Bmp")
                 ViewRepDoc()
 
             End If
@@ -45,7 +45,7 @@ Public Class PrDocView
                 If System.IO.File.Exists(SysFunc.ReturnUserDataPath().ToString + "DOC2.Bmp") = True Then
                     System.IO.File.Delete(SysFunc.ReturnUserDataPath().ToString + "DOC2.Bmp")
                 End If
-                TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath().ToString + "DOC2.BMP")
+                TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath().ToString + "DOC2.Bmp")
                 ViewRepDoc()
 
             End If
