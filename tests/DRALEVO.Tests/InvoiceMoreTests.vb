@@ -370,4 +370,43 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub VehicleDocumentAddedViewedAndDeletedFromTheInvoice()
+        OpenCompany()
+        Try
+            Dim cImg = IO.Path.Combine(SysVar.iDataFilePath, "scan.png")
+            Using b As New System.Drawing.Bitmap(40, 30)
+                b.Save(cImg, System.Drawing.Imaging.ImageFormat.Png)
+            End Using
+            Sql("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, VEH_ID) VALUES (7, 'ACME', 'U12', '1FTXX123')")
+            Dim inv = OpenInvoice()
+            Sql("UPDATE INVOICE SET TRUCKID = 7")
+            Dim nRows = -1
+            Answer(Of FrmTrDoc)(Sub(d)
+                                    Answer(Of EdTrDoc)(Sub(f)
+                                                           Ctl(Of TextBox)(f, "TxtFileName").Text = cImg
+                                                           Ctl(Of TextBox)(f, "TxtDocName").Text = "Registration"
+                                                           Ctl(Of TextBox)(f, "TxtDocDesc").Text = "Vehicle registration 2026"
+                                                           Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                                       End Sub)
+                                    Ctl(Of Button)(d, "BtnAdd").PerformClick()
+                                    Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGDoc")
+                                    nRows = g.RowCount
+                                    g.Bookmark = 0
+                                    Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+                                    Ctl(Of Button)(d, "BtnView").PerformClick()
+                                    AnswerMsg("Yes")
+                                    Ctl(Of Button)(d, "BtnDel").PerformClick()
+                                    Ctl(Of Button)(d, "BtnExit").PerformClick()
+                                End Sub)
+            inv.MnuInvVehicleDocuments.PerformClick()
+            Assert.Equal(1, nRows)
+            Assert.Contains("Vehicle registration 2026", C1.Win.C1Preview.C1PrintPreviewControl.LastShownText)
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TRDOC")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
