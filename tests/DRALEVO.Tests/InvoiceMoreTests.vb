@@ -409,4 +409,56 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    ''' <summary>Presses Preview on a print screen, closes the preview and the screen; returns the previewed text.</summary>
+    Private Shared Function PreviewOf(Of T As Form)(ByVal cButton As String, ByVal cExit As String, ByVal act As Action) As String
+        Answer(Of T)(Sub(p)
+                         Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+                         Ctl(Of Button)(p, cButton).PerformClick()
+                         Ctl(Of Button)(p, cExit).PerformClick()
+                     End Sub)
+        act()
+        Return C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+    End Function
+
+    <Fact>
+    Public Sub EnvelopePrintedWithTheCustomersAddress()
+        OpenCompany()
+        Try
+            Dim inv = OpenInvoice()
+            Dim cText = PreviewOf(Of FrmEnv)("BtnPrint", "BtnExit", Sub() inv.MnuInvPrintAddressOnEnvelope.PerformClick())
+            Assert.Contains("Acme Trucking", cText)
+            Assert.Contains("1 Main St", cText)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EstimateAndWorkOrderPrinted()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ADDR1, CITY, PROVINCE, ACTIVE) VALUES ('ACME', 'Acme Trucking', '1 Main St', 'Halifax', 'NS', 1)")
+            Sql("INSERT INTO ESTIMATE (ESTNUM, CUST_ID, COMPANY, ESTDATE, PARTS, TOTAL) VALUES (301, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 80, 80)")
+            Sql("INSERT INTO ESTPART (DETID, ESTNUM, PARTNO, DESCRIPT, QTY, EACH, PRICE) VALUES (1, 301, 'BRK200', 'Brake pad set', 1, 80, 80)")
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, COMPANY, ORDDATE, INVOICE, CANCELLEDWO, PARTS, TOTAL) VALUES (501, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 0, 0, 25, 25)")
+            Sql("INSERT INTO WOPART (DETID, ORDERNUM, PARTNO, DESCRIPT, QTY, EACH, PRICE, TOTAL) VALUES (1, 501, 'FLT100', 'Oil filter', 2, 12.5, 25, 25)")
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Dim cText = PreviewOf(Of PrEst)("BtnPreview", "BtnExit", Sub() est.MnuPrintEstimate.PerformClick())
+            Assert.Contains("Brake pad set", cText)
+            est.Dispose()
+            Dim wo As New FrmWO(501)
+            wo.Show()
+            Application.DoEvents()
+            cText = PreviewOf(Of PrWorkOrder)("BtnPreview", "BtnExit", Sub() wo.MnuWOPrintWorkOrder.PerformClick())
+            Assert.Contains("Oil filter", cText)
+            wo.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
