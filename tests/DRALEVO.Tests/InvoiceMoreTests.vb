@@ -461,4 +461,35 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    ''' <summary>
+    ''' Without a licence the 20-invoice demo limit stays: with 19 on file a new one still opens its header.
+    ''' (Past the limit the program opens a web address, so that path is not run here.)
+    ''' </summary>
+    <Fact>
+    Public Sub DemoLimitStillLetsTheTwentiethInvoiceStart()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE) VALUES ('ACME', 'Acme Trucking', 1)")
+            For n = 1 To 19
+                Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVSTAT, STATUS, VOID) VALUES (" & (1000 + n) & ", 'ACME', 'Acme Trucking', 'OPEN', 'DUE', 0)")
+            Next
+            Assert.False(SysVar.iLicense)
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Dim lHead = False
+            AnswerMsg("No")
+            Answer(Of InvHead)(Sub(h)
+                                   lHead = True
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Assert.True(lHead)
+            Assert.Equal(19L, CLng(Scalar("SELECT COUNT(*) FROM INVOICE")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
