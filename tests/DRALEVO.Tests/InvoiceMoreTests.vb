@@ -492,4 +492,32 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub VehicleScreenOpensTheSelectedVehiclesDocuments()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE) VALUES ('ACME', 'Acme Trucking', 1)")
+            Sql("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, VEH_ID) VALUES (7, 'ACME', 'U12', '1FTXX123')")
+            Sql("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, VEH_ID) VALUES (8, 'ACME', 'U14', '1FTXX999')")
+            Sql("INSERT INTO TRDOC (DOCID, TRUCKID, DOCNAME, DOCDESC) VALUES (1, 8, 'Permit', 'Oversize permit')")
+            Dim ct As New CUSTTRUCK("ACME")
+            ct.Show()
+            Application.DoEvents()
+            Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(ct, "DbGTruck")
+            g.Bookmark = 1
+            Dim cDoc As String = ""
+            Answer(Of FrmTrDoc)(Sub(d)
+                                    Dim dg = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGDoc")
+                                    cDoc = Ctl(Of Label)(d, "LblMsg").Text & ";" & dg.RowCount & ";" & dg(0, 0).ToString.Trim
+                                    Ctl(Of Button)(d, "BtnExit").PerformClick()
+                                End Sub)
+            ct.MnuTruckDocs.PerformClick()
+            Assert.Contains("U14", cDoc)
+            Assert.EndsWith(";1;Permit", cDoc)
+            ct.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
