@@ -242,7 +242,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuTablesLabourCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesLabourCategory.Click
-        ShowScreen(2, New LookLabCat(""))
+        ShowScreen(2, New FrmLabCat)
     End Sub
 
     Private Sub MnuTablesVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesVendor.Click
