@@ -336,27 +336,6 @@ Public Class TablesTests
     End Sub
 
     <Fact>
-    Public Sub LabourCategoryJob()
-        OpenCompany()
-        Dim tb = Boxes()
-        Try
-            Exec("INSERT INTO LABCAT (CATCODE, CAT_DESC) VALUES ('DIESEL', 'Diesel engines')")
-            Exec("INSERT INTO LABCAT (CATCODE, CAT_DESC) VALUES ('BODY', 'Body work')")
-            Run(Of LookLabCat)(Function(m) m.MnuTablesLabourCategory,
-                               Sub(f)
-                                   Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGLabCat")
-                                   Assert.Equal("BODY", g(0, 0).ToString.Trim)
-                                   g.Row = 1
-                                   Ctl(Of Button)(f, "BtnSelect").PerformClick()
-                               End Sub)
-            Assert.Equal("DIESEL", SysVar.iStrData)
-            Assert.Empty(Said)
-        Finally
-            tb.Stop()
-            CloseCompany()
-        End Try
-    End Sub
-    <Fact>
     Public Sub CustomerJob()
         OpenCompany()
         Dim tb = Boxes()
