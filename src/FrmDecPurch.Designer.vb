@@ -25,14 +25,6 @@ Partial Class FrmDecPurch
         Me.components = New System.ComponentModel.Container()
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.DbGPurch = New C1.Win.C1TrueDBGrid.C1TrueDBGrid()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.TxtOrderNum = New System.Windows.Forms.TextBox()
-        Me.Label2 = New System.Windows.Forms.Label()
-        Me.DtpPurchDate = New System.Windows.Forms.DateTimePicker()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.TxtFromDecal = New System.Windows.Forms.TextBox()
-        Me.Label4 = New System.Windows.Forms.Label()
-        Me.TxtToDecal = New System.Windows.Forms.TextBox()
         Me.BtnSave = New System.Windows.Forms.Button()
         Me.BtnDel = New System.Windows.Forms.Button()
         Me.BtnPrint = New System.Windows.Forms.Button()
@@ -50,76 +42,13 @@ Partial Class FrmDecPurch
         Me.DbGPurch.Caption = "MVI Decal Purchases"
         Me.DbGPurch.MarqueeStyle = C1.Win.C1TrueDBGrid.MarqueeEnum.HighlightRow
         '
-        'Label1
-        '
-        Me.Label1.Location = New System.Drawing.Point(12, 300)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Text = "Purchase Order #:"
-        Me.Label1.AutoSize = True
-        '
-        'TxtOrderNum
-        '
-        Me.TxtOrderNum.Location = New System.Drawing.Point(150, 297)
-        Me.TxtOrderNum.Name = "TxtOrderNum"
-        Me.TxtOrderNum.Size = New System.Drawing.Size(170, 20)
-        Me.TxtOrderNum.TabIndex = 1
-        Me.TxtOrderNum.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtOrderNum.MaxLength = 20
-        '
-        'Label2
-        '
-        Me.Label2.Location = New System.Drawing.Point(350, 300)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Text = "Purchase Date:"
-        Me.Label2.AutoSize = True
-        '
-        'DtpPurchDate
-        '
-        Me.DtpPurchDate.Location = New System.Drawing.Point(460, 297)
-        Me.DtpPurchDate.Name = "DtpPurchDate"
-        Me.DtpPurchDate.Size = New System.Drawing.Size(130, 20)
-        Me.DtpPurchDate.TabIndex = 2
-        Me.DtpPurchDate.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        '
-        'Label3
-        '
-        Me.Label3.Location = New System.Drawing.Point(12, 330)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Text = "From Decal #:"
-        Me.Label3.AutoSize = True
-        '
-        'TxtFromDecal
-        '
-        Me.TxtFromDecal.Location = New System.Drawing.Point(150, 327)
-        Me.TxtFromDecal.Name = "TxtFromDecal"
-        Me.TxtFromDecal.Size = New System.Drawing.Size(170, 20)
-        Me.TxtFromDecal.TabIndex = 3
-        Me.TxtFromDecal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtFromDecal.MaxLength = 15
-        '
-        'Label4
-        '
-        Me.Label4.Location = New System.Drawing.Point(350, 330)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Text = "To Decal #:"
-        Me.Label4.AutoSize = True
-        '
-        'TxtToDecal
-        '
-        Me.TxtToDecal.Location = New System.Drawing.Point(460, 327)
-        Me.TxtToDecal.Name = "TxtToDecal"
-        Me.TxtToDecal.Size = New System.Drawing.Size(170, 20)
-        Me.TxtToDecal.TabIndex = 4
-        Me.TxtToDecal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TxtToDecal.MaxLength = 15
-        '
         'BtnSave
         '
         Me.BtnSave.Location = New System.Drawing.Point(40, 420)
         Me.BtnSave.Name = "BtnSave"
         Me.BtnSave.Size = New System.Drawing.Size(110, 27)
         Me.BtnSave.TabIndex = 5
-        Me.BtnSave.Text = "&Save Purchase"
+        Me.BtnSave.Text = "&Add Purchase"
         Me.BtnSave.BackColor = System.Drawing.SystemColors.ButtonHighlight
         Me.BtnSave.UseVisualStyleBackColor = False
         '
@@ -160,14 +89,6 @@ Partial Class FrmDecPurch
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(700, 470)
         Me.Controls.Add(Me.DbGPurch)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.TxtOrderNum)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.DtpPurchDate)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.TxtFromDecal)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.TxtToDecal)
         Me.Controls.Add(Me.BtnSave)
         Me.Controls.Add(Me.BtnDel)
         Me.Controls.Add(Me.BtnPrint)
@@ -187,14 +108,6 @@ Partial Class FrmDecPurch
     End Sub
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents DbGPurch As C1.Win.C1TrueDBGrid.C1TrueDBGrid
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents TxtOrderNum As System.Windows.Forms.TextBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents DtpPurchDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents TxtFromDecal As System.Windows.Forms.TextBox
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents TxtToDecal As System.Windows.Forms.TextBox
     Friend WithEvents BtnSave As System.Windows.Forms.Button
     Friend WithEvents BtnDel As System.Windows.Forms.Button
     Friend WithEvents BtnPrint As System.Windows.Forms.Button

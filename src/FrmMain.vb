@@ -95,24 +95,10 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Function LoadDataBaseDef() As Boolean
         Dim cSysPath As String = ReturnUserDataPath()
-        Dim cPath As String = ""
-        Dim cFile As String = ""
         If Not lCloseFiles Then
             iDataFilePath = ""
             iDataFileName = ""
-        End If
-        If Not lCloseFiles AndAlso System.IO.File.Exists(cSysPath & "Path.Txt") Then
-            FileOpen(1, cSysPath & "Path.Txt", OpenMode.Input)
-            Do While Not EOF(1)
-                Input(1, cPath)
-                Input(1, cFile)
-            Loop
-            FileClose(1)
-            If cFile.Trim.Length > 0 AndAlso System.IO.File.Exists(cPath.Trim & cFile.Trim) Then
-                iDataFilePath = cPath.Trim
-                iDataFileName = cFile.Trim
-                Return True
-            End If
+            If GetDataPath(cSysPath).Length > 0 Then Return True
         End If
         Dim frmSel As New SelVdb(cSysPath)
         Dim lOk As Boolean = frmSel.ShowDialog(Me) = DialogResult.OK AndAlso iDataFileName.ToString.Trim.Length > 0

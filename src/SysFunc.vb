@@ -36,7 +36,7 @@ Module SysFunc
     ''' Reads the folder and data file name saved in cPath &amp; "Path.Txt" (cPath ends with a
     ''' backslash) and, when that data file exists, makes them the session's iDataFilePath and
     ''' iDataFileName and returns the folder; otherwise returns "". Module-level twin of the
-    ''' DataPath screen's reader, for FrmMain after a new company file is made.
+    ''' DataPath screen's reader, for FrmMain at the start and after a new company file is made.
     ''' </summary>
     Public Function GetDataPath(ByVal cPath As String) As String
         Dim cFolder As String = ""

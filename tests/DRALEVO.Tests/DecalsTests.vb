@@ -69,10 +69,14 @@ Public Class DecalsTests
             Dim m As New FrmMain
             Using bx As New Boxes
                 ' Purchase three decals.
+                Act(Of EditOrder)(Sub(f)
+                                         f.TxtOrderNum.Text = "PO100"
+                                         f.C1DPurchDate.Value = Now.Date
+                                         f.TxtFromDecal.Text = "AB001500"
+                                         f.TxtToDecal.Text = "AB001502"
+                                         f.BtnSave.PerformClick()
+                                     End Sub)
                 Act(Of FrmDecPurch)(Sub(f)
-                                           f.TxtOrderNum.Text = "PO100"
-                                           f.TxtFromDecal.Text = "A0001500"
-                                           f.TxtToDecal.Text = "A0001502"
                                            f.BtnSave.PerformClick()
                                            f.BtnExit.PerformClick()
                                        End Sub)
@@ -83,7 +87,7 @@ Public Class DecalsTests
                 m.MnuDecalAssignDecal.PerformClick()
                 Dim inv = Application.OpenForms.OfType(Of FrmDecInvent).First()
                 Application.DoEvents()
-                Dim nRow = GridValues(inv.DbGDecals, "DECAL").IndexOf("A0001501")
+                Dim nRow = GridValues(inv.DbGDecals, "DECAL").IndexOf("AB001501")
                 inv.DbGDecals.Row = nRow
                 Act(Of EditDecal)(Sub(f)
                                          f.TxtCust_Id.Text = "CUST1"
@@ -94,7 +98,7 @@ Public Class DecalsTests
                                      End Sub)
                 inv.BtnEdit.PerformClick()
                 inv.Dispose()
-                Assert.Equal("CUST1", Scalar("SELECT CUST_ID FROM DECINV WHERE DECAL = 'A0001501'").ToString.Trim)
+                Assert.Equal("CUST1", Scalar("SELECT CUST_ID FROM DECINV WHERE DECAL = 'AB001501'").ToString.Trim)
 
                 ' Both expiry lists show it.
                 Dim aDecal As List(Of String) = Nothing
@@ -103,7 +107,7 @@ Public Class DecalsTests
                                         f.BtnExit.PerformClick()
                                     End Sub)
                 m.MnuDecaltoExpire.PerformClick()
-                Assert.Equal({"A0001501"}, aDecal)
+                Assert.Equal({"AB001501"}, aDecal)
 
                 Dim aTruck As List(Of String) = Nothing
                 Act(Of FrmDispDecal)(Sub(f)
@@ -115,7 +119,7 @@ Public Class DecalsTests
                                             f.BtnExit.PerformClick()
                                         End Sub)
                 m.MnuDecalExpiryRange.PerformClick()
-                Assert.Equal({"A0001501"}, aTruck)
+                Assert.Equal({"AB001501"}, aTruck)
                 Assert.Empty(bx.Seen.Where(Function(s) s.Contains("Error")))
             End Using
             m.Dispose()
