@@ -182,10 +182,11 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Opens a screen after the access check of its part: 1 system, 2 tables, 3 parts,
-    ''' 4 customers, 5 receipts, 6 invoices, 8 reports, 9 payables.
+    ''' 4 customers, 5 receipts, 6 invoices, 8 reports, 9 payables; view is enough unless cWType
+    ''' asks "W", as the menu neighbours that change records do.
     ''' </summary>
-    Private Sub ShowScreen(ByVal nScreen As Integer, ByVal frmShow As Form)
-        If ScrAccess(nScreen, "WV") = False Then
+    Private Sub ShowScreen(ByVal nScreen As Integer, ByVal frmShow As Form, Optional ByVal cWType As String = "WV")
+        If ScrAccess(nScreen, cWType) = False Then
             frmShow.Dispose()
             Exit Sub
         End If
@@ -240,7 +241,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReceiptsApplyPayments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsApplyPayments.Click
-        ShowScreen(5, New PayInv(""))
+        ShowScreen(5, New PayInv(""), "W")
     End Sub
 
     Private Sub MnuReceiptsOutstandingList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsOutstandingList.Click
@@ -248,7 +249,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReceiptsRevPayment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsRevPayment.Click
-        ShowScreen(5, New Reverse)
+        ShowScreen(5, New Reverse, "W")
     End Sub
 
     Private Sub MnuPayablesInvoices_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesInvoices.Click
@@ -292,24 +293,24 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemUser.Click
-        ShowScreen(1, New FrmUser)
+        ShowScreen(1, New FrmUser, "W")
     End Sub
 
     Private Sub MnuSystemSysDefaults_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemSysDefaults.Click
-        ShowScreen(1, New SysValue)
+        ShowScreen(1, New SysValue, "W")
         LoadDefaults()
     End Sub
 
     Private Sub MnuSystemSalesTax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemSalesTax.Click
-        ShowScreen(1, New TaxDefault)
+        ShowScreen(1, New TaxDefault, "W")
     End Sub
 
     Private Sub MnuSystemEstimatesDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemEstimatesDefault.Click
-        ShowScreen(1, New EstDefault)
+        ShowScreen(1, New EstDefault, "W")
     End Sub
 
     Private Sub MnuSystemLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemLogo.Click
-        ShowScreen(1, New Logo)
+        ShowScreen(1, New Logo, "W")
     End Sub
 
     Private Sub MnuSystemAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemAbout.Click

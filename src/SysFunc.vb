@@ -3508,7 +3508,7 @@ Module SysFunc
     ''' Looks cNum up in a fixed table. Column 1 holds a licence code, and columns 2 to 5 hold up to
     ''' four company-name fragments. The code passes when its row has a fragment found anywhere in
     ''' SysVar.iClientName, ignoring case, or when column 2 is ALL. The first matching fragment ends
-    ''' the search.
+    ''' the search. An empty (or blank) code never passes.
     ''' </summary>
     Public Function GetLicenseNumber(cNum As String) As Boolean
         Dim nI As Integer
@@ -3835,7 +3835,7 @@ Module SysFunc
         Dim lOkay As Boolean = False
         Dim cC As String = SysVar.iClientName.ToString.Trim.ToUpper
         For nI = 1 To 120
-            If aLicNum(nI, 1).ToString.Trim = cNum.ToString.ToString.Trim.ToUpper Then
+            If cNum.ToString.Trim.Length > 0 AndAlso aLicNum(nI, 1).ToString.Trim = cNum.ToString.ToString.Trim.ToUpper Then
                 If aLicNum(nI, 2) = "ALL" Then
                     lOkay = True
                     Exit For

@@ -408,6 +408,21 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub ViewOnlySystemUserIsRefusedUserMaintenance()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            SysVar.iUserRight = "V" & New String("W"c, 22)
+            Ans(Of FrmUser)(Sub(f) f.Dispose())
+            m.MnuSystemUser.PerformClick()
+            Assert.Contains("View / Read Access Only", Said)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CompanyDefaultsAreReadBackAtTheNextStart()
         OpenCompany()
         Try
@@ -538,6 +553,43 @@ Public Class SystemTests
         Finally
             CloseCompany()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CompanyNameWithASpaceAndNoKeyStartsAsDemoAndEmptyKeyIsRefused()
+        NewCompany()
+        Assert.True(DBFOpen.OpenMainVDBFile())
+        Exec("UPDATE SYSVALUE SET COMPANY = 'SYS TRUCK REPAIR LTD'")
+        CloseCompany()
+        Assert.False(File.Exists(SysFunc.ReturnUserDataPath() & "AABSG.Txt"))
+        FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
+        Write(1, SysVar.iDataFilePath)
+        Write(1, SysVar.iDataFileName)
+        FileClose(1)
+        Dim lReminder As Boolean = False
+        Login("ADMINSYS", "ADMINSYS", False)
+        Ans(Of FrmReminder)(Sub(f)
+                                   lReminder = True
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+        Dim m As New FrmMain
+        m.Show()
+        WaitFor(Function() lReminder)
+        Assert.Equal("SYS TRUCK REPAIR LTD", SysVar.iClientName)
+        Assert.False(SysVar.iLicense)
+        m.MnuSystemAbout.PerformClick()
+        Assert.Contains(Said, Function(s) s.Contains("DEMO SYSTEM"))
+
+        ' Save with the four boxes left empty.
+        Ans(Of LicKey)(Sub(f)
+                              Ctl(Of Button)(f, "BtnSave").PerformClick()
+                              If Not f.IsDisposed AndAlso f.Visible Then Ctl(Of Button)(f, "BtnExit").PerformClick()
+                          End Sub)
+        m.MnuSystemLicense.PerformClick()
+        Assert.Contains("Not a Valid License Key", Said)
+        Assert.False(SysVar.iLicense)
+        m.MnuFileExit.PerformClick()
+        WaitFor(Function() m.IsDisposed)
     End Sub
 
     <Fact>
