@@ -84,9 +84,8 @@ Public Class LicKey
 
 
             iAppPath = SysFunc.ReturnUserDataPath.ToString
-            ' Output mode replaces any earlier key file. Windows file names ignore case, so this
-            ' is the same file GetLickey reads.
-            FileOpen(1, iAppPath.ToString & "Aabsg.TXT", OpenMode.Output)
+            ' Output mode replaces any earlier key file: the same file GetLickey reads.
+            FileOpen(1, iAppPath.ToString & "AABSG.Txt", OpenMode.Output)
             Write(1, iCode.ToString)
             FileClose(1)
             SysVar.iLicense = True
