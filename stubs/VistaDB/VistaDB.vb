@@ -154,14 +154,17 @@ Namespace VistaDB
             "^\s*(?<m>[a-z]{3})[a-z]*\.?\s+(?<d>\d{1,2}),?\s+(?<y>\d{4})(?:\s+(?<h>\d{1,2}):(?<n>\d{2})(?::(?<s>\d{2}))?(?:\s*(?<t>[ap])m)?)?\s*$",
             RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         Private ReadOnly DeleteNoFrom As New Regex("^\s*DELETE\s+(?!FROM\b)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
+        Private ReadOnly NumberIntoWord As New Regex("('[^']*')|(?<![\w.@#$])\d+(?:\.\d*)?(?=[a-z_])(?!x[0-9a-f]|e[-+]?\d)", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         Private ReadOnly Months As String() = {"JAN", "FEB", "MAR", "APR", "MAY", "JUN", "JUL", "AUG", "SEP", "OCT", "NOV", "DEC"}
 
         ' Dates are stored as SQLite text 'yyyy-MM-dd HH:mm:ss'; the program writes them as
-        ' 'January 05, 2024' or 'January 05 2024 11:59:59 PM'. DELETE may come without FROM.
+        ' 'January 05, 2024' or 'January 05 2024 11:59:59 PM'. DELETE may come without FROM. A number
+        ' ends at the first letter, as in T-SQL ("= 1001ORDER BY"), outside quoted text, hex and exponents.
         Friend Function Translate(sql As String) As String
             If sql Is Nothing Then Return sql
             sql = DateLiteral.Replace(sql, Function(m) "'" & CStr(ParamValue(m.Groups(1).Value)) & "'")
             sql = DeleteNoFrom.Replace(sql, "DELETE FROM ")
+            sql = NumberIntoWord.Replace(sql, Function(m) If(m.Groups(1).Success, m.Value, m.Value & " "))
             Return sql
         End Function
 

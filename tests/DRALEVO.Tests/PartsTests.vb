@@ -167,6 +167,38 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseOrderPrintedFromItsScreenShowsItsParts()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 5, 9, 1)")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P2', 'Belt', 0, 8, 15, 1)")
+            Sql("INSERT INTO PO (PONUM, VENDOR, PODATE, COMPLETE) VALUES (1001, 'ACME', '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "', 0)")
+            Sql("INSERT INTO PODET (PONUM, PODETID, VENDOR, PARTNO, QTY, PRICE, TOTAL, COMPLETE) VALUES (1001, 1, 'ACME', 'P1', 4, 6, 24, 0)")
+            Sql("INSERT INTO PODET (PONUM, PODETID, VENDOR, PARTNO, QTY, PRICE, TOTAL, COMPLETE) VALUES (1001, 2, 'ACME', 'P2', 3, 8.5, 25.5, 0)")
+            Dim m As New FrmMain
+            Answer(Of POHeader)(Sub(f)
+                                    Answer(Of PrPo)(Sub(p)
+                                                        Answer(Of PreviewNew)(Sub(v) Ctl(Of Button)(v, "BtnExit").PerformClick())
+                                                        Ctl(Of Button)(p, "BtnPreview").PerformClick()
+                                                        Ctl(Of Button)(p, "BtnExit").PerformClick()
+                                                    End Sub)
+                                    Ctl(Of Button)(f, "BtnPrintPO").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsPO.PerformClick()
+            Assert.Empty(Boxes)
+            Dim cText = C1.Win.C1Preview.C1PrintPreviewControl.LastShownText
+            Assert.Contains("Filter", cText)
+            Assert.Contains("Belt", cText)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReceivePartsAsAnAdjustment()
         OpenCompany()
         Dim tb = AnswerBoxes()
