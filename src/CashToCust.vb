@@ -62,7 +62,7 @@ Public Class CashToCust
                         .PutString("Company", DBFOpen.GetStrData(myFile, "Company").ToString.Trim)
                         .PutString("Comp2", DBFOpen.GetStrData(myFile, "Comp2").ToString.Trim)
                         .PutString("Addr1", DBFOpen.GetStrData(myFile, "Addr1").ToString.Trim)
-                        .PutString("Addr2", DBFOpen.GetStrData(myFile, "City").ToString.Trim)
+                        .PutString("Addr2", DBFOpen.GetStrData(myFile, "Addr2").ToString.Trim)
                         .PutString("City", DBFOpen.GetStrData(myFile, "City").ToString.Trim)
                         .PutString("PostalCode", DBFOpen.GetStrData(myFile, "PostalCode").ToString.Trim.ToUpper)
                         .PutString("Province", DBFOpen.GetStrData(myFile, "Province").ToString.Trim.ToUpper)

@@ -18,8 +18,7 @@ Public Class DataInteg
         ToolTip.SetToolTip(Me.BtnExit, "Close and Exit Check Data Integrity Screen")
 
         Cursor.Current = Cursors.Default
-        ' With lGo True the screen runs on open, then sets DialogResult OK, which closes it when
-        ' shown as a dialog.
+        ' With lGo True the screen runs on open, then closes itself through Exit.
         If lUp = True Then
             UpFrmstat = New FrmStatus()
             UpFrmstat.Show("Checking Data Integrity.... Please wait.....")
@@ -53,7 +52,7 @@ Public Class DataInteg
     End Sub
 
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
-        DialogResult = DialogResult.OK
+        Me.Close()
     End Sub
 
     Private Sub CheckPostingIntegrity()

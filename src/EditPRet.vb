@@ -253,6 +253,7 @@ Public Class EditPRet
         TPRETDTable.PutString("ReturnReason", TxtReturnReason.Text.ToString)
         TPRETDTable.PutString("Reference", TxtReference.Text.ToString)
         TPRETDTable.PutInt64("Invoice", C1NInvoice.Value)
+        TPRETDTable.PutInt64("PoNum", C1NPoNum.Value)
         TPRETDTable.PutInt64("Qty", C1NQty.Value)
         TPRETDTable.PutDouble("Total", C1NTotal.Value)
         If Not C1DRetDate.ValueIsDbNull Then

@@ -89,7 +89,7 @@ Public Class PartsDef
 
     End Sub
 
-    Private Sub C1NPONum_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub C1NPONum_Validating(sender As Object, e As CancelEventArgs) Handles C1NPONum.Validating
 
 
         Dim XPOill As Int64 = C1NPONum.Value
@@ -122,7 +122,7 @@ Public Class PartsDef
 
     End Sub
 
-    Private Sub C1NRetNum_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub C1NRetNum_Validating(sender As Object, e As CancelEventArgs) Handles C1NRetNum.Validating
 
         Dim XRetNum As Int64 = CInt(C1NRetNum.Value)
 

@@ -368,9 +368,6 @@ Public Class PrEmpStat
             TblData.Cells(iRow, 2).Text = Format(myDS.Tables("EMPHOURS").Rows(i)("HOURS"), "###,###,##0.00")
             TblData.Cells(iRow, 3).Text = Format(myDS.Tables("EMPHOURS").Rows(i)("RATE"), "$###,###,##0.00")
             TblData.Cells(iRow, 4).Text = Format(myDS.Tables("EMPHOURS").Rows(i)("TOTAL"), "$###,###,##0.00")
-            TblData.Cells(iRow, 2).Text = Format(DBFOpen.GetDoubleData(TInvoiceHours, "Hours"), "###,###,##0.00")
-            TblData.Cells(iRow, 3).Text = Format(DBFOpen.GetDoubleData(TInvoiceHours, "Rate"), "$###,###,##0.00")
-            TblData.Cells(iRow, 4).Text = Format(DBFOpen.GetDoubleData(TInvoiceHours, "Total"), "$###,###,##0.00")
             ' A detail ID above zero takes precedence and matches a single labour line. The
             ' invoice number is used only when the detail ID is zero or less. If neither is
             ' positive, the billed columns stay blank.
@@ -405,15 +402,15 @@ Public Class PrEmpStat
                 Crate(3) += InvHours
                 Crate(4) += InvPrice
             End If
-            InvPrice = InvPrice - DBFOpen.GetDoubleData(TInvoiceHours, "Total")
+            InvPrice = InvPrice - CDbl(myDS.Tables("EMPHOURS").Rows(i)("TOTAL"))
             Crate(5) += InvPrice
             TblData.Cells(iRow, 8).Text = Format(InvPrice, "$###,###,##0.00")
             If VInv > 0 Then
                 ' The customer is shown only when the row has a positive invoice number.
                 TblData.Cells(iRow, 9).Text = DBFOpen.ReturnNameOrDecription64("INVOICE", "INVOICE", VInv, "CUST_ID", "").ToString().Trim()
             End If
-            Crate(1) += DBFOpen.GetDoubleData(TInvoiceHours, "Hours")
-            Crate(2) += DBFOpen.GetDoubleData(TInvoiceHours, "Total")
+            Crate(1) += CDbl(myDS.Tables("EMPHOURS").Rows(i)("HOURS"))
+            Crate(2) += CDbl(myDS.Tables("EMPHOURS").Rows(i)("TOTAL"))
             ' Running totals are rounded to cents after every row so binary error cannot build up;
             ' for example 0.1 + 0.2 gives 0.30000000000000004, which rounds to 0.3.
             For k = 1 To 5 Step 1

@@ -336,6 +336,11 @@ Public Class PrNoLeinInv
         If Not ChkBadDebt.Checked Then
             sData = sData.ToString & " AND BADDEBT = False"
         End If
+        If ChkLien.Checked Then
+            sData = sData.ToString & " AND LEINID > 0"
+        Else
+            sData = sData.ToString & " AND LEINID = 0"
+        End If
         sData = sData.ToString & " ORDER BY CUST_ID, INVOICE"
 
         Dim ad As VistaDB.Provider.VistaDBDataAdapter

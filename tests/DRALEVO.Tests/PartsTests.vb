@@ -139,6 +139,7 @@ Public Class PartsTests
                                          Ctl(Of Button)(d, "BtnSave").PerformClick()
                                          Answer(Of EditPRet)(Sub(r)
                                                                  Type(r, "TxtPartNo", "P1")
+                                                                 Type(r, "C1NPoNum", CStr(nPo))
                                                                  Type(r, "C1NQty", "1")
                                                                  Ctl(Of Button)(r, "BtnSave").PerformClick()
                                                                  Type(r, "TxtPartNo", "P2")
@@ -159,6 +160,7 @@ Public Class PartsTests
             Assert.Equal(5L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
             Assert.Equal(2L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P2'"))
             Assert.Equal("CLOSED", Scalar("SELECT RETSTATUS FROM PARTRET"))
+            Assert.Equal(nPo, Scalar("SELECT PONUM FROM PARTRDET WHERE PARTNO = 'P1'"))
             Assert.Equal(-14.5, Scalar("SELECT TOTAL FROM PAYABLE WHERE VENDOR = 'ACME'"))
         Finally
             tb.Stop()

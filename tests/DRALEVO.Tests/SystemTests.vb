@@ -317,6 +317,7 @@ Public Class SystemTests
         OpenCompany()
         Try
             Exec("INSERT INTO CASHCUST (COMPID, COMPANY, CITY, PHONE) VALUES (7, 'Abel Hauling', 'Regina', '3065550100')")
+            Exec("UPDATE CASHCUST SET ADDR2 = 'Suite 4' WHERE COMPID = 7")
             Dim m As New FrmMain
             Ans(Of CustEdit)(Sub(f) f.Dispose())
             Ans(Of CashToCust)(Sub(f)
@@ -331,6 +332,7 @@ Public Class SystemTests
                                 End Sub)
             m.MnuGlobalTransferOneTimeCustomer.PerformClick()
             Assert.Equal("Abel Hauling", CStr(Scalar("SELECT COMPANY FROM CUSTOMER WHERE CUST_ID = 'ABEL'")))
+            Assert.Equal("Suite 4", CStr(Scalar("SELECT ADDR2 FROM CUSTOMER WHERE CUST_ID = 'ABEL'")))
             Assert.Equal(0L, Count("CASHCUST", "COMPID = 7"))
             m.Dispose()
         Finally
@@ -451,6 +453,16 @@ Public Class SystemTests
             Dim m As New FrmMain
             SaveDefault(Of TaxDefault)(m.MnuSystemSalesTax, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NGstRate").Value = 5, "GSTRATE", 5)
             SaveDefault(Of PartsDef)(m.MnuSystemPartsDefault, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NPMarkup").Value = 0.25, "PMARKUP", 0.25)
+            ' P.O. 5 and return 3 are on file but not the last: leaving each box resets it to the last one.
+            Exec("INSERT INTO PO (PONUM) VALUES (5), (6)")
+            Exec("INSERT INTO PARTRET (RETNUM) VALUES (3), (4)")
+            SaveDefault(Of PartsDef)(m.MnuSystemPartsDefault, Sub(f)
+                                                                  f.C1NPONum.Focus() : f.C1NPONum.Text = "5"
+                                                                  f.C1NRetNum.Focus() : f.C1NRetNum.Text = "3"
+                                                                  f.ChkPoToPayable.Focus()
+                                                              End Sub, "PONUM || ':' || RETNUM", "6:4")
+            Assert.Contains("Parts Purchase Order Number Already on File. Resetting to Last P.O number on File.", Said)
+            Assert.Contains("Parts Returns Request Number Already on File. Resetting to Last R.R number on File.", Said)
             SaveDefault(Of EstDefault)(m.MnuSystemEstimatesDefault, Sub(f) Ctl(Of TextBox)(f, "TxtLegalEst").Text = "Estimate valid 30 days", "LEGALEST", "Estimate valid 30 days")
             SaveDefault(Of WODefault)(m.MnuSystemWODefault, Sub(f) Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NWoLines").Value = 30, "WOLINES", 30)
             SaveDefault(Of FrmSMTP)(m.MnuSystemEMailDef, Sub(f)
@@ -574,6 +586,8 @@ Public Class SystemTests
             m.MnuSystemDataIntegrity.PerformClick()
             WaitFor(Function() Said.Contains("Done"))
             Dim fi = Application.OpenForms.OfType(Of DataInteg).FirstOrDefault
+            Ctl(Of Button)(fi, "BtnExit").PerformClick()
+            Assert.True(fi.IsDisposed)
             If fi IsNot Nothing Then fi.Dispose()
 
             Said.Clear()
