@@ -112,8 +112,9 @@ Public Class DataPath
     End Sub
 
     ''' <summary>
-    ''' Splits the chosen file at its last backslash, e.g. "C:\Repair\Invoice.vdb6" gives
-    ''' "C:\Repair\" and "Invoice.vdb6". The folder keeps its trailing backslash.
+    ''' Splits the chosen file at its last backslash (or slash, as the file dialog gives under Mono),
+    ''' e.g. "C:\Repair\Invoice.vdb6" gives "C:\Repair\" and "Invoice.vdb6". The folder keeps its
+    ''' trailing separator.
     ''' </summary>
     Private Sub ShowFiles()
         Dim cString As String = ""
@@ -137,7 +138,7 @@ Public Class DataPath
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     Dim cFullVDBFile As String = .FileName
                     For nCount As Integer = cFullVDBFile.ToString.Trim.Length To 1 Step -1
-                        If Mid(cFullVDBFile, nCount, 1) = "\" Then
+                        If Mid(cFullVDBFile, nCount, 1) = "\" Or Mid(cFullVDBFile, nCount, 1) = "/" Then
                             cString = Mid(cFullVDBFile, 1, nCount)
                             cVdbFile = Mid(cFullVDBFile, nCount + 1)
                             Exit For

@@ -417,6 +417,21 @@ Namespace C1.Win.C1List
             MyBase.OnDrawItem(e)
         End Sub
 
+        ''' <summary>
+        ''' A DropdownList's text is the row's first column: picking a row changes the row first, then
+        ''' raises TextChanged when the text differs (Mono's ComboBox raises none in this style).
+        ''' </summary>
+        Private _shownText As String = ""
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            If DropDownStyle = ComboBoxStyle.DropDownList AndAlso Text <> _shownText Then OnTextChanged(EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            _shownText = Text
+            MyBase.OnTextChanged(e)
+        End Sub
+
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If CharacterCasing = CharacterCasing.Upper Then e.KeyChar = Char.ToUpper(e.KeyChar)
             If CharacterCasing = CharacterCasing.Lower Then e.KeyChar = Char.ToLower(e.KeyChar)

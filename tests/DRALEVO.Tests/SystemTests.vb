@@ -13,6 +13,8 @@ Public Class SystemTests
     ''' <summary>A message box whose text holds this is answered No; every other one Yes or OK.</summary>
     Private SayNo As String = Nothing
     Private ReadOnly BoxTimer As New Timer With {.Interval = 100}
+    ''' <summary>The file that the next file dialog opens; without it a common dialog is cancelled.</summary>
+    Private FileToPick As String = Nothing
 
     Public Sub New()
         AddHandler BoxTimer.Tick, AddressOf AnswerBoxes
@@ -43,6 +45,11 @@ Public Class SystemTests
                 Dim btns = DirectCast(f.GetType.GetField("buttons", fl).GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToList()
                 Dim btn = If(btns.FirstOrDefault(Function(b) b.DialogResult = want), btns.First())
                 btn.PerformClick()
+            ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible AndAlso FileToPick IsNot Nothing Then
+                ' A file dialog is given FileToPick in its name box and opens it.
+                AllControls(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileToPick
+                FileToPick = Nothing
+                AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
             ElseIf f.GetType.Name = "DialogForm" AndAlso f.Visible Then
                 ' A common dialog (Backup opens a folder browser as it loads) is cancelled; the test types the folder.
                 f.DialogResult = DialogResult.Cancel
@@ -722,6 +729,58 @@ Public Class SystemTests
         Assert.Equal("TEST.VDB6", SysVar.iDataFileName)
         Assert.EndsWith("TEST.VDB6", m.Text)
         Assert.False(SysVar.VDatabase.IsClosed)
+        m.MnuFileExit.PerformClick()
+        WaitFor(Function() m.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub FileOpenExistingSwitchesByBrowseAndByList()
+        Dim cOther = NewCompany()
+        File.Move(cOther & "TEST.VDB6", cOther & "OTHER.VDB6")
+        Dim cFirst = NewCompany()
+        ' As File > Create a New Company Data File leaves them: the list holds the open file only.
+        For Each cTxt In {"Path.Txt", "DataFile.Txt"}
+            FileOpen(1, SysFunc.ReturnUserDataPath() & cTxt, OpenMode.Output)
+            Write(1, cFirst)
+            Write(1, "TEST.VDB6")
+            FileClose(1)
+        Next
+        Dim lReminder As Boolean = False
+        Login("ADMINSYS", "ADMINSYS", False)
+        Ans(Of FrmReminder)(Sub(f)
+                                   lReminder = True
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+        Dim m As New FrmMain
+        m.Show()
+        WaitFor(Function() lReminder)
+
+        ' Browse picks the other file; then the list, which now holds both, picks its first row back.
+        For Each cWant In {"OTHER.VDB6", "TEST.VDB6"}
+            Ans(Of SelVdb)(Sub(f)
+                                  Ctl(Of CheckBox)(f, "ChkExisting").Checked = True
+                                  Ctl(Of Button)(f, "BtnNext").PerformClick()
+                              End Sub)
+            Ans(Of DataPath)(Sub(f)
+                                    If cWant = "OTHER.VDB6" Then
+                                        FileToPick = cOther & "OTHER.VDB6"
+                                        Ctl(Of Button)(f, "BtnBrowse").PerformClick()
+                                    Else
+                                        Ctl(Of C1.Win.C1List.C1Combo)(f, "C1CFilePath").SelectedIndex = 0
+                                    End If
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                    If f.DialogResult = DialogResult.None Then
+                                        ' Refused: the open file is opened again, so the checks below fail.
+                                        Ctl(Of TextBox)(f, "TxtPath").Text = SysVar.iDataFilePath
+                                        Ctl(Of TextBox)(f, "TxtFileName").Text = SysVar.iDataFileName
+                                        Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                    End If
+                                End Sub)
+            Login("ADMINSYS", "ADMINSYS", False)
+            m.MnuFileOpenExisting.PerformClick()
+            Assert.Equal(cWant, SysVar.iDataFileName)
+            Assert.EndsWith(cWant, m.Text)
+        Next
         m.MnuFileExit.PerformClick()
         WaitFor(Function() m.IsDisposed)
     End Sub
