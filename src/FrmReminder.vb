@@ -61,8 +61,8 @@ Public Class FrmReminder
         Dim dToDate As Date
 
         ' Other handlers read grid cells by position: 1 for the customer code, 5 for the truck, 6
-        ' for the maintenance id, and 7 is overwritten with a row number. Reordering this list or
-        ' the grid columns changes what those positions return.
+        ' for the maintenance id; DbGRem_FormatText numbers 7 where the layout marks it for that.
+        ' Reordering this list or the grid columns changes what those positions return.
         cCSCust = "SCHDATE, CUST_ID, MAINTDESC, UNITNO, PLATENO, TRUCK.TRUCKID, MAINTID, MAINTSCH.TRUCKID"
 
         ' Both dates are required, and an empty editor reads as null because EmptyAsNull is set. A
@@ -720,7 +720,6 @@ Public Class FrmReminder
 
         '************* E-Mail TO ********************************
 
-        ToEMail = New System.Net.Mail.MailAddress(cEFrom.ToString)
         lBCEm = False
 
         With msg
@@ -740,6 +739,7 @@ Public Class FrmReminder
 
             ' From is assigned only when the signed-in user has an e-mail address on record.
             If cEFrom.ToString.Trim.Length > 0 Then
+                ToEMail = New System.Net.Mail.MailAddress(cEFrom.ToString)
                 .From = ToEMail
             End If
 

@@ -24,7 +24,7 @@ Public Class LookWorkOrder
         Dim ds As New DataSet()
         Cursor.Current = Cursors.WaitCursor
         ' Grid code reads column 1 as the order number, so ORDERNUM must stay second in this list.
-        ' Column 9 is INVOICE, whose text DbGWo_FormatText replaces.
+        ' Column 9 is INVOICE, which DbGWo_FormatText numbers where the layout marks it for that.
         cField = "CUST_ID, ORDERNUM, COMPANY, ORDDATE, PHONE, UNITNO, PLATENO, REGNO, SIXID, INVOICE, CANCELLEDWO"
         ' Blank input goes to the list-all branch whatever cWhich says, so " " from Browse and
         ' Edit lists every open order by ORDDATE.

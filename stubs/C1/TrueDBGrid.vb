@@ -91,6 +91,9 @@ Namespace C1.Win.C1TrueDBGrid
             End Get
             Set(value As Integer)
                 If value < 2 Then Return
+                ' Under Mono a text cell draws nothing in a row lower than a whole line of its font
+                ' and 4 pixels of border and padding; the real grid draws its text in such a row.
+                value = Math.Max(value, DefaultCellStyle.Font.Height + 5)
                 RowTemplate.Height = value
                 For Each r As DataGridViewRow In MyBase.Rows
                     r.Height = value
@@ -364,7 +367,8 @@ Namespace C1.Win.C1TrueDBGrid
             If row < MyBase.Rows.Count Then InvalidateRow(row)
         End Sub
 
-        ''' <summary>A cell's text as shown: number format, value items, then the FormatText event.</summary>
+        ''' <summary>A cell's text as shown: number format, value items, then the FormatText event, which the
+        ''' real grid raises only for a column whose NumberFormat is "FormatText Event".</summary>
         Friend Function FormatCell(d As C1DataColumn, row As Integer, value As Object) As String
             Dim txt As String
             Dim tr = d.ValueItems.DisplayFor(value)
@@ -381,6 +385,7 @@ Namespace C1.Win.C1TrueDBGrid
             Else
                 txt = value.ToString
             End If
+            If Not d.NumberFormat.Equals("FormatText Event", StringComparison.OrdinalIgnoreCase) Then Return txt
             Dim a As New FormatTextEventArgs(d.Index, row, txt, d)
             RaiseEvent FormatText(Me, a)
             Return If(a.Value, "")
@@ -777,6 +782,7 @@ Namespace C1.Win.C1TrueDBGrid
                     If lc.Caption IsNot Nothing Then c.HeaderText = lc.Caption
                     If lc.Width > 0 Then c.Width = lc.Width
                     c.Visible = lc.Visible
+                    If lc.NumberFormat IsNot Nothing Then DataColumnOf(c).NumberFormat = lc.NumberFormat
                     found.Add(New KeyValuePair(Of Integer, DataGridViewColumn)(lc.Order, c))
                 Next
                 found.Sort(Function(a, b) a.Key.CompareTo(b.Key))
@@ -845,7 +851,7 @@ Namespace C1.Win.C1TrueDBGrid
         End Sub
     End Class
 
-    ''' <summary>A saved column layout: per column its field, caption, width, visibility and order.</summary>
+    ''' <summary>A saved column layout: per column its field, caption, width, visibility, order and number format.</summary>
     Friend Class GridLayout
         Friend Class Col
             Public Field As String
@@ -853,6 +859,7 @@ Namespace C1.Win.C1TrueDBGrid
             Public Width As Integer
             Public Visible As Boolean = True
             Public Order As Integer
+            Public NumberFormat As String
         End Class
         Public FilterBar As Boolean
         Public ReadOnly Cols As New List(Of Col)
@@ -891,7 +898,8 @@ Namespace C1.Win.C1TrueDBGrid
                 Integer.TryParse(e.GetAttribute("Order"), o)
                 l.Cols.Add(New Col With {.Field = e.GetAttribute("Field"),
                            .Caption = If(e.HasAttribute("Caption"), e.GetAttribute("Caption"), Nothing),
-                           .Width = w, .Visible = e.GetAttribute("Visible") <> "0", .Order = o})
+                           .Width = w, .Visible = e.GetAttribute("Visible") <> "0", .Order = o,
+                           .NumberFormat = If(e.HasAttribute("NumberFormat"), e.GetAttribute("NumberFormat"), Nothing)})
             Next
             Return l
         End Function

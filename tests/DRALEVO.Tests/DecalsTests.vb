@@ -287,6 +287,79 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    ''' <summary>Two customers' vehicles, each with a maintenance schedule entry due today.</summary>
+    Private Shared Sub TwoReminders()
+        AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+        AddCustomer("CUST2", "Inland Freight", "ops@inland.test")
+        Dim cDay As String = Now.Date.ToString("yyyy-MM-dd HH:mm:ss")
+        Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (1, 'CUST1', 'U12', 'PL12', 'VIN12'), (2, 'CUST2', 'U77', 'PL77', 'VIN77')")
+        Exec("INSERT INTO MAINTSCH (MAINTID, TRUCKID, SCHDATE, MAINTDESC) VALUES (1, 1, '" & cDay & "', 'Oil change due'), (2, 2, '" & cDay & "', 'Brakes due')")
+    End Sub
+
+    ''' <summary>How many pixels of a cell, as the grid draws it, differ from the cell's background.</summary>
+    Private Shared Function Ink(ByVal g As DataGridView, ByVal nCol As Integer, ByVal nRow As Integer) As Integer
+        Dim bmp As New Drawing.Bitmap(g.Width, g.Height)
+        g.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, g.Width, g.Height))
+        Dim r = g.GetCellDisplayRectangle(nCol, nRow, False)
+        Dim n As Integer = 0
+        For x = r.Left + 2 To r.Right - 3
+            For y = r.Top + 2 To r.Bottom - 3
+                If bmp.GetPixel(x, y) <> bmp.GetPixel(r.Right - 3, r.Top + 2) Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    <Fact>
+    Public Sub ReminderGridShowsCustomerAndDescription()
+        OpenCompany()
+        Try
+            TwoReminders()
+            Dim aSeen As New List(Of String)
+            Dim m As New FrmMain
+            Act(Of FrmReminder)(Sub(f)
+                                    For i As Integer = 0 To f.DbGRem.Splits(0).Rows.Count - 1
+                                        For Each c In {"CUST_ID", "MAINTDESC"}
+                                            Dim nInk = Ink(f.DbGRem, f.DbGRem.Columns(c).Index, i)
+                                            aSeen.Add(f.DbGRem.Columns(c).CellText(i).Trim & If(nInk > 0, "", " (not drawn)"))
+                                        Next
+                                    Next
+                                    f.BtnExit.PerformClick()
+                                End Sub)
+            m.MnuReminder.PerformClick()
+            Assert.Equal({"CUST1", "Oil change due", "CUST2", "Brakes due"}, aSeen)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReminderEmailWithoutUserAddressReturnsToTheScreen()
+        OpenCompany()
+        Try
+            TwoReminders()
+            Dim m As New FrmMain
+            Using sk As New SmtpSink, bx As New Boxes
+                SetMailServer(m, sk.Port)
+                SysVar.iUserEmail = ""
+                Dim lBack As Boolean = False
+                Act(Of FrmReminder)(Sub(f)
+                                        f.DbGRem.Row = 0
+                                        f.BtnEmailOne.PerformClick()
+                                        lBack = f.Visible
+                                        f.BtnExit.PerformClick()
+                                    End Sub)
+                m.MnuReminder.PerformClick()
+                Assert.True(lBack)
+                Assert.Contains("E-Mail Sent", bx.Seen)
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub StatementsReachEachCustomerByEmail()
         OpenCompany()

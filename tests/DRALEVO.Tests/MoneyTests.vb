@@ -345,6 +345,28 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub PayablesTypeTableShowsEachDescription()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('FUEL', 'Fuel'), ('RENT', 'Shop rent')")
+            Dim aSeen As New List(Of String)
+            Dim m As New FrmMain
+            Answer(Of FrmApType)(Sub(f)
+                                     Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPType")
+                                     For i As Integer = 0 To g.Splits(0).Rows.Count - 1
+                                         aSeen.Add(g.Columns("APCODE").CellText(i).Trim & "/" & g.Columns("DESCRIPT").CellText(i).Trim)
+                                     Next
+                                     Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPayablesType.PerformClick()
+            Assert.Equal({"FUEL/Fuel", "RENT/Shop rent"}, aSeen)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OutstandingListShowsCustomersOwing()
         OpenCompany()
         Try
