@@ -114,6 +114,7 @@ Public Class FrmGlCode
     ''' TGLTable is opened in Load, so this close relies on Load having run.
     ''' </summary>
     Private Sub FrmGlCode_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.Cancel Then Exit Sub
         lDClick = False
         lAddErr = False
 

@@ -174,6 +174,7 @@ Public Class FrmPayType
     ''' Closes the PAYTYPE table opened in Load.
     ''' </summary>
     Private Sub FrmPayType_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.Cancel Then Exit Sub
         lDClick = False
         lAddErr = False
 

@@ -123,6 +123,7 @@ Public Class FrmTrMake
     ''' Returns the added make through SysVar.iStrData, then releases the dataset and the table.
     ''' </summary>
     Private Sub FrmTrMake_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.Cancel Then Exit Sub
         If lAdded Then
             SysVar.iStrData = cMake.ToString.Trim
         End If

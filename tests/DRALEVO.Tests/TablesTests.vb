@@ -217,6 +217,39 @@ Public Class TablesTests
         TableJob(Of FrmTrMake)(Function(m) m.MnuTablesVehicleMake, "DbGTrMake", "SELECT COUNT(*) FROM TRMAKE WHERE MAKE = 'KENWORTH'", "1", "TxtMake", "Kenworth")
     End Sub
 
+    ''' <summary>A table screen from the menu: Add, Save, Exit. Under Mono closing checks the disabled
+    ''' code box again, which may keep the screen open: it is then still usable (Add, Cancel), and
+    ''' Exit pressed again closes it.</summary>
+    Private Shared Sub AddSaveExit(Of T As Form)(ByVal item As Func(Of FrmMain, ToolStripMenuItem), ByVal ParamArray fields() As String)
+        Menu(item)
+        Dim f As T = Open(Of T)()
+        AddRec(f, fields)
+        Ctl(Of Button)(f, "BtnExit").PerformClick()
+        If Not f.IsDisposed Then
+            Ctl(Of Button)(f, "BtnAdd").PerformClick()
+            Ctl(Of Button)(f, "BtnCancel").PerformClick()
+        End If
+        For i = 1 To 2
+            If Not f.IsDisposed Then Ctl(Of Button)(f, "BtnExit").PerformClick()
+            Application.DoEvents()
+        Next
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AddSaveExitClosesTheScreen()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            AddSaveExit(Of FrmTrMake)(Function(m) m.MnuTablesVehicleMake, "TxtMake", "Kenworth")
+            AddSaveExit(Of FrmGlCode)(Function(m) m.MnuTablesGLCode, "TxtGlCode", "4000", "TxtDescript", "Sales")
+            Assert.DoesNotContain(Said, Function(s) s.Contains("Table is closed"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CellProviderJob()
         TableJob(Of FrmCellProv)(Function(m) m.MnuTablesCellProvider, "DbGCellProv", "SELECT ATSMTP FROM CELLPROV WHERE CELLPROVIDER = 'ROGERS'", "pcs.rogers.com", "TxtCellProvider", "ROGERS", "TxtCompany", "Rogers", "TxtAtSmtp", "pcs.rogers.com")
