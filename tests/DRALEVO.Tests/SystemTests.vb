@@ -348,6 +348,27 @@ Public Class SystemTests
     End Sub
     ' ---------------------------------------------------------------- System
 
+    ''' <summary>Starts the main window on the open company's file as the start finds it in the user
+    ''' data folder's Path.Txt (or the files named), logs the administrator in and closes the reminders.</summary>
+    Private Function StartMain(ByVal ParamArray cTxtFiles() As String) As FrmMain
+        For Each cTxt In If(cTxtFiles.Length = 0, {"Path.Txt"}, cTxtFiles)
+            FileOpen(1, SysFunc.ReturnUserDataPath() & cTxt, OpenMode.Output)
+            Write(1, SysVar.iDataFilePath)
+            Write(1, SysVar.iDataFileName)
+            FileClose(1)
+        Next
+        Dim lReminder As Boolean = False
+        Login("ADMINSYS", "ADMINSYS", False)
+        Ans(Of FrmReminder)(Sub(f)
+                                   lReminder = True
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+        Dim m As New FrmMain
+        m.Show()
+        WaitFor(Function() lReminder)
+        Return m
+    End Function
+
     ''' <summary>Logs in through FrmPass's own check, answering the posting period it asks for.</summary>
     Private Function Login(ByVal cUser As String, ByVal cPass As String, Optional ByVal lShow As Boolean = True) As DialogResult
         Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
@@ -581,19 +602,7 @@ Public Class SystemTests
         Exec("UPDATE SYSVALUE SET COMPANY = 'SYS TRUCK REPAIR LTD'")
         CloseCompany()
         Assert.False(File.Exists(SysFunc.ReturnUserDataPath() & "AABSG.Txt"))
-        FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
-        Write(1, SysVar.iDataFilePath)
-        Write(1, SysVar.iDataFileName)
-        FileClose(1)
-        Dim lReminder As Boolean = False
-        Login("ADMINSYS", "ADMINSYS", False)
-        Ans(Of FrmReminder)(Sub(f)
-                                   lReminder = True
-                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
-                               End Sub)
-        Dim m As New FrmMain
-        m.Show()
-        WaitFor(Function() lReminder)
+        Dim m = StartMain()
         Assert.Equal("SYS TRUCK REPAIR LTD", SysVar.iClientName)
         Assert.False(SysVar.iLicense)
         m.MnuSystemAbout.PerformClick()
@@ -752,19 +761,7 @@ Public Class SystemTests
     <Fact>
     Public Sub FileCreateNewThenOpenExisting()
         Dim cFirst = NewCompany()
-        FileOpen(1, SysFunc.ReturnUserDataPath() & "Path.Txt", OpenMode.Output)
-        Write(1, SysVar.iDataFilePath)
-        Write(1, SysVar.iDataFileName)
-        FileClose(1)
-        Dim lReminder As Boolean = False
-        Login("ADMINSYS", "ADMINSYS", False)
-        Ans(Of FrmReminder)(Sub(f)
-                                   lReminder = True
-                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
-                               End Sub)
-        Dim m As New FrmMain
-        m.Show()
-        WaitFor(Function() lReminder)
+        Dim m = StartMain()
 
         BesideProgram("Repair.VDB6")
         Dim cNext = Path.Combine(Path.GetTempPath(), "dralevo-" & Guid.NewGuid.ToString("N"))
@@ -803,23 +800,9 @@ Public Class SystemTests
     Public Sub FileOpenExistingSwitchesByBrowseAndByList()
         Dim cOther = NewCompany()
         File.Move(cOther & "TEST.VDB6", cOther & "OTHER.VDB6")
-        Dim cFirst = NewCompany()
+        NewCompany()
         ' As File > Create a New Company Data File leaves them: the list holds the open file only.
-        For Each cTxt In {"Path.Txt", "DataFile.Txt"}
-            FileOpen(1, SysFunc.ReturnUserDataPath() & cTxt, OpenMode.Output)
-            Write(1, cFirst)
-            Write(1, "TEST.VDB6")
-            FileClose(1)
-        Next
-        Dim lReminder As Boolean = False
-        Login("ADMINSYS", "ADMINSYS", False)
-        Ans(Of FrmReminder)(Sub(f)
-                                   lReminder = True
-                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
-                               End Sub)
-        Dim m As New FrmMain
-        m.Show()
-        WaitFor(Function() lReminder)
+        Dim m = StartMain("Path.Txt", "DataFile.Txt")
 
         ' Browse picks the other file; then the list, which now holds both, picks its first row back.
         For Each cWant In {"OTHER.VDB6", "TEST.VDB6"}
