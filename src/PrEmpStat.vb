@@ -334,6 +334,7 @@ Public Class PrEmpStat
                     TblData.Cells(iRow, 7).Text = Format(Crate(4), "$###,###,##0.00")
                     TblData.Cells(iRow, 8).Text = Format(Crate(5), "$###,###,##0.00")
                     TblData.Rows(iRow).Style.Font = New Font("Times New Roman", 8, FontStyle.Bold)
+                    iRow = iRow + 1
                 End If
                 sEmpName = myDS.Tables("EMPHOURS").Rows(i)("EMPID").ToString.Trim
                 LblMsg.Text = "Processing Employee: " & sEmpName.ToString.Trim

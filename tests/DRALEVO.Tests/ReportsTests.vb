@@ -157,6 +157,8 @@ Public Class ReportsTests
         Ins("STAFF", "ID", "E1", "FIRSTNAME", "SAM", "LASTNAME", "TECH", "ACTIVE", True, "HOURRATE", 30.0)
         Ins("EMPHOURS", "EMPID", "E1", "EHID", 1, "INVOICE", 1001, "HOURDATE", d(2024, 3, 5), "HOURS", 2.0, "RATE", 30.0, "TOTAL", 60.0, "SERVICEDESC", "BRAKES")
         Ins("EMPHOURS", "EMPID", "E1", "EHID", 2, "INVOICE", 1002, "HOURDATE", d(2024, 3, 10), "HOURS", 1.0, "RATE", 30.0, "TOTAL", 30.0)
+        Ins("STAFF", "ID", "E2", "FIRSTNAME", "ANN", "LASTNAME", "WELD", "ACTIVE", True, "HOURRATE", 40.0)
+        Ins("EMPHOURS", "EMPID", "E2", "EHID", 3, "INVOICE", 1002, "HOURDATE", d(2024, 3, 10), "HOURS", 1.5, "RATE", 40.0, "TOTAL", 60.0)
         Ins("SUBLET", "SUBLETNO", 1, "INVOICE", 1001, "SUBDATE", d(2024, 3, 5), "HOURS", 1.0, "PERHOUR", 80.0, "SUBTOTAL", 80.0, "GST", 4.0, "PST", 6.4, "TOTAL", 90.4, "VENDOR", "V1", "VENDORINV", "VI1", "JOBDESC", "ALIGNMENT")
         Ins("WORDER", "ORDERNUM", 2001, "CUST_ID", "C1", "COMPANY", "ACME TRUCKING", "PHONE", "9025550101", "ORDDATE", d(2024, 3, 1), "UNITNO", "U7", "PARTS", 10.0, "LABOUR", 20.0, "SUBTOT", 30.0, "GST", 1.5, "PST", 2.4, "TOTAL", 33.9, "PONUM", "PO9", "GLCODE", "G1", "TRUCKID", 1)
         Ins("WORDDET", "ORDERNUM", 2001, "ORDDETNUM", 1, "JOBDET", "CHECK BRAKES")
@@ -188,6 +190,7 @@ Public Class ReportsTests
     <InlineData("MnuReportsBadDebtListbyCust", "C1 ACME TRUCKING (902) 555-0101 JOE $113.00")>
     <InlineData("MnuReportsBadDebtListbyDate", "1003 Feb 01, 2024 Apr 15, 2024 C1 ACME TRUCKING 113.00 0.00 113.00")>
     <InlineData("MnuReportsEmployeeHoursCost", "EMPLOYEE TOTALS: 3.00 $90.00 2.00 $200.00 $110.00")>
+    <InlineData("MnuReportsEmployeeHoursCost", "EMPLOYEE TOTALS: 1.50 $60.00 0.00 $0.00 -$60.00")>
     <InlineData("MnuReportsEmployeeHoursList", "1001 Mar 05, 2024 2.00 $30.00 $60.00 BRAKES")>
     <InlineData("MnuReportsSubLetJobs", "1001 Mar 05, 2024 1.00 $80.00 $80.00 $4.00 $6.40 $90.40 VI1 ALIGNMENT")>
     <InlineData("MnuReportsInvoiceCostProfit", "Mar 05, 2024 1001 $100.00 $40.00 $60.00 60.00% $200.00 $60.00 $80.00 $60.00 30.00% $300.00 $180.00 $120.00 40.00%")>
