@@ -110,16 +110,19 @@ Public Class DecalsTests
                 Assert.Equal({"AB001501"}, aDecal)
 
                 Dim aTruck As List(Of String) = Nothing
+                Dim cCompany As String = Nothing
                 Act(Of FrmDispDecal)(Sub(f)
                                             f.C1DFromDate.Value = Now.Date
                                             f.C1DToDate.Value = Now.Date.AddDays(30)
                                             f.TxtCust_Code.Text = "CUST1"
                                             f.BtnLoad.PerformClick()
                                             aTruck = GridValues(f.DbGTruck, "DECAL")
+                                            cCompany = f.DbGTruck.Columns(7).CellText(0).Trim
                                             f.BtnExit.PerformClick()
                                         End Sub)
                 m.MnuDecalExpiryRange.PerformClick()
                 Assert.Equal({"AB001501"}, aTruck)
+                Assert.Equal("Harbour Haulage", cCompany)
                 Assert.Empty(bx.Seen.Where(Function(s) s.Contains("Error")))
             End Using
             m.Dispose()

@@ -74,6 +74,15 @@ Public Class InvoiceMoreTests
             inv.MnuInvPaymentOnAccountPaymentOnInvoice.PerformClick()
             Assert.Equal(-105.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'P' AND INVOICE = 1001")))
             Assert.Equal("PAID", Scalar("SELECT STATUS FROM INVOICE").ToString.Trim)
+            Dim aType As New List(Of String)
+            Answer(Of ViewReceipt)(Sub(v)
+                                       For i As Integer = 0 To v.DbGInvDet.Splits(0).Rows.Count - 1
+                                           aType.Add(v.DbGInvDet.Columns(4).CellText(i).Trim)
+                                       Next
+                                       v.BtnExit.PerformClick()
+                                   End Sub)
+            inv.MnuInvPaymentAllTransactions.PerformClick()
+            Assert.Contains("PAYMENT", aType)
             inv.Dispose()
             Assert.Empty(errs)
         Finally
