@@ -786,10 +786,10 @@ Namespace C1.Win.C1TrueDBGrid
                     found.Add(New KeyValuePair(Of Integer, DataGridViewColumn)(lc.Order, c))
                 Next
                 found.Sort(Function(a, b) a.Key.CompareTo(b.Key))
-                Dim n = 0
+                ' Mono's setter sorts the columns again with equal indexes in column order (a move onto
+                ' a later column's place lands behind it), so each goes past the last one in turn.
                 For Each p In found
-                    p.Value.DisplayIndex = Math.Min(n, MyBase.Columns.Count - 1)
-                    n += 1
+                    p.Value.DisplayIndex = MyBase.Columns.Count
                 Next
             Finally
                 mApplying = False

@@ -85,4 +85,26 @@ Public Class GridColumnTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SubletGridShowsTheLayoutsFirstColumnsFirst()
+        OpenCompany()
+        Try
+            Dim cSeen As String = ""
+            Answer(Of SubLet)(Sub(s)
+                                  Dim cShown(1) As String
+                                  For Each c As DataGridViewColumn In CType(Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(s, "DbGSubLet"), DataGridView).Columns
+                                      If c.DisplayIndex < 2 Then cShown(c.DisplayIndex) = c.HeaderText
+                                  Next
+                                  cSeen = String.Join("/", cShown)
+                                  Ctl(Of Button)(s, "BtnExit").PerformClick()
+                              End Sub)
+            Dim f As New SubLet(1001)
+            f.ShowDialog()
+            f.Dispose()
+            Assert.Equal("#/Vendor", cSeen)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
