@@ -208,7 +208,7 @@ Namespace C1.Win.C1TrueDBGrid
                 End If
                 For Each c As DataGridViewColumn In MyBase.Columns
                     Dim d As C1DataColumn = Nothing
-                    If c.DataPropertyName IsNot Nothing AndAlso kept.TryGetValue(c.DataPropertyName, d) Then
+                    If c.DataPropertyName IsNot Nothing AndAlso kept.TryGetValue(c.DataPropertyName, d) AndAlso Not MyBase.Columns.Contains(d.Col) Then
                         d.Col = c
                         c.Tag = d
                     End If
@@ -774,7 +774,9 @@ Namespace C1.Win.C1TrueDBGrid
                 Dim found As New List(Of KeyValuePair(Of Integer, DataGridViewColumn))
                 For Each lc In l.Cols
                     Dim c As DataGridViewColumn = Nothing
+                    ' Several columns may show one field: each takes the next of that field's columns.
                     For Each g As DataGridViewColumn In MyBase.Columns
+                        If found.Exists(Function(p) p.Value Is g) Then Continue For
                         If String.Equals(If(g.DataPropertyName, ""), lc.Field, StringComparison.OrdinalIgnoreCase) OrElse
                            (String.IsNullOrEmpty(g.DataPropertyName) AndAlso String.Equals(g.Name, lc.Field, StringComparison.OrdinalIgnoreCase)) Then c = g : Exit For
                     Next
