@@ -1228,6 +1228,7 @@ Partial Class FrmInvoice
         'LnkCreditCard
         '
         Me.LnkCreditCard.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LnkCreditCard.CausesValidation = False
         Me.LnkCreditCard.LinkColor = System.Drawing.Color.Black
         Me.LnkCreditCard.Location = New System.Drawing.Point(1153, 310)
         Me.LnkCreditCard.Name = "LnkCreditCard"

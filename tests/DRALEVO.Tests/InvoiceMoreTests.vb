@@ -409,6 +409,37 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub CreditCardLinkOpensTheCustomersCards()
+        OpenCompany()
+        Try
+            Sql("UPDATE SYSVALUE SET COMPANY = 'CLIENT 10A GARAGE'")
+            SysFunc.LoadDefaults()
+            Sql("INSERT INTO CCNUM (CCNUMBER, EXPIRYDATE, CUST_ID, CCID, NAMEONCARD, PAYTYPE) VALUES ('4111111111111111', '12/30', 'ACME', 1, 'J Smith', 'VISA'), ('5500000000000004', '06/29', 'ACME', 2, 'J Smith', 'MC'), ('4012888888881881', '01/28', 'OTHER', 3, 'A Other', 'VISA')")
+            Dim inv = OpenInvoice()
+            Dim lnk = Ctl(Of LinkLabel)(inv, "LnkCreditCard")
+            Assert.True(lnk.Visible)
+            Dim aCards As New List(Of String)
+            Answer(Of FrmCC)(Sub(f)
+                                 Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGCCNum")
+                                 For r = 0 To g.RowCount - 1
+                                     aCards.Add(g(r, "CCNUMBER").ToString.Trim)
+                                 Next
+                                 Ctl(Of Button)(f, "BtnExit").PerformClick()
+                             End Sub)
+            ' A left click at the middle of the link (WM_LBUTTONDOWN, WM_LBUTTONUP), as the window system hands it to the control.
+            Dim wnd = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim xy = New IntPtr((lnk.Height \ 2) << 16 Or (lnk.Width \ 2))
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H201, New IntPtr(1), xy)})
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H202, IntPtr.Zero, xy)})
+            aCards.Sort()
+            Assert.Equal({"4111111111111111", "5500000000000004"}, aCards)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
     ''' <summary>Presses Preview on a print screen, closes the preview and the screen; returns the previewed text.</summary>
     Private Shared Function PreviewOf(Of T As Form)(ByVal cButton As String, ByVal cExit As String, ByVal act As Action) As String
         Answer(Of T)(Sub(p)
