@@ -737,22 +737,25 @@ Public Class APPay
                     If nAmts < nBal Then
                         MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
-                    ElseIf nAmts > nToApply Then
+                    ElseIf nAmts > nToApply + nOldAmts Then
                         MsgBox("Amount Entered greater then Amount left to apply!", MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
                     Else
-                        nToApply -= nAmts
-                        nApplied += nAmts
+                        nToApply += nOldAmts - nAmts
+                        nApplied += nAmts - nOldAmts
                     End If
+                ElseIf nAmts < 0 Then
+                    MsgBox("Negative Amount allowed only on Credit balances!", MsgBoxStyle.Critical, "Amount Entered Validation")
+                    e.Cancel = True
                 ElseIf nAmts > nBal Then
                     MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                     e.Cancel = True
-                ElseIf nAmts > nToApply Then
+                ElseIf nAmts > nToApply + nOldAmts Then
                     MsgBox("Amount Entered greater then Amount left to apply!", MsgBoxStyle.Critical, "Amount Entered Validation")
                     e.Cancel = True
                 Else
-                    nToApply -= nAmts
-                    nApplied += nAmts
+                    nToApply += nOldAmts - nAmts
+                    nApplied += nAmts - nOldAmts
                 End If
             End If
             nToApply = Math.Round(nToApply, 2)
