@@ -453,8 +453,8 @@ Public Class AgedAr
 
         Dim iDaError As Boolean = True
         iTransDs = New DataSet
-        ' The loop ends only when Fill succeeds. Each failure shows the error and the same query
-        ' runs again.
+        ' The loop ends when Fill succeeds or the user cancels. Each failure shows the error and,
+        ' on Retry, the same query runs again.
         Do While iDaError
             Try
                 iTransDa = New VistaDBDataAdapter
@@ -467,7 +467,11 @@ Public Class AgedAr
                 iDaError = False
                 iTransDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    iDaError = False
+                    iTransDs = New DataSet
+                    iTransDs.Tables.Add("TRANS")
+                End If
             End Try
         Loop
         ' CreateToTTable replaces dsInv with a new DataSet holding an empty INVAGE table, so each
@@ -738,7 +742,7 @@ Public Class AgedAr
     Private Sub PrAged45()
 
         ' Builds the over-days report. It uses the same data pass and filters as PrAgedList, but
-        ' prints only invoices at least the column 3 To value old.
+        ' prints only invoices older than the column 3 To value.
         Dim iCustCode, iCustNam, cCodeCust As String
         ' ----- LINESTRING ARRAY ------------------
         Dim iLine(3), iTotLine(3) As Double
@@ -996,11 +1000,11 @@ Public Class AgedAr
 
             If iBalance <> 0 Then
                 iInvDate = iView.Item(ii)("INVDATE")
-                ' Keeps only invoices dated on or before the as-of date minus the column 3 To
-                ' value. With 60, an invoice exactly 60 days old is kept and one 59 days old is
+                ' Keeps only invoices dated before the as-of date minus the column 3 To
+                ' value. With 60, an invoice 61 days old is kept and one exactly 60 days old is
                 ' left out. iFirst turns True only past this test, so a customer with nothing old
                 ' enough gets no heading, rows or subtotal.
-                If iInvDate.Date <= DateAdd(DateInterval.Day, iColDays, iDate.Date) Then
+                If iInvDate.Date < DateAdd(DateInterval.Day, iColDays, iDate.Date) Then
                     If iFirst = False Then
                         iFirst = True
                         LblMsg.Text = "Processing Customer: " & iCustCode.ToString.Trim
@@ -1157,10 +1161,10 @@ Public Class AgedAr
         ChkBadDebt.Enabled = True
         ChkOver45.Enabled = True
         ChkSummary.Enabled = True
+        BtnEMail.Enabled = False
         If TxtCust_Code.Text.ToString.Trim.Length > 0 Then
             BtnEMail.Enabled = True
         End If
-        BtnEMail.Enabled = False
         Cursor.Current = Cursors.Default
 
     End Sub
@@ -1633,6 +1637,7 @@ Public Class AgedAr
             ' The PDF is always written under the same name in ReturnUserDataPath, and the mail
             ' form is given only the name AGING.PDF.
             Pdoc.Export(ReturnUserDataPath.ToString & "AGING.PDF", True)
+            Pdoc.Clear()
 
             Cursor.Current = Cursors.WaitCursor
             vVStatus.Dispose()
@@ -1664,11 +1669,13 @@ Public Class AgedAr
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
                 End Try
-                For k = 0 To iTransDs.Tables("CUSTOMER").Rows.Count - 1
-                    sEmailAddress1 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL").ToString.Trim
-                    sEmailAddress2 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL2").ToString.Trim
-                    sEmailAddress3 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL3").ToString.Trim
-                Next
+                If iTransDs.Tables.Contains("CUSTOMER") Then
+                    For k = 0 To iTransDs.Tables("CUSTOMER").Rows.Count - 1
+                        sEmailAddress1 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL").ToString.Trim
+                        sEmailAddress2 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL2").ToString.Trim
+                        sEmailAddress3 = iTransDs.Tables("CUSTOMER").Rows(k)("EMAIL3").ToString.Trim
+                    Next
+                End If
                 iTransDs.Dispose()
             End If
             sBodyBody = "A/R Aging List Attached in PDF format"
