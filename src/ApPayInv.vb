@@ -882,13 +882,13 @@ Public Class ApPayInv
                         MsgBox("Amount Entered greater then Amount Outstanding!", _
                             MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
-                    ElseIf nAmount > Me.nToApply Then
+                    ElseIf nAmount > Me.nToApply + oldamt Then
                         MsgBox("Amount Entered greater then Amount left to apply!", _
                             MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
                     Else
-                        Me.nToApply -= nAmount
-                        Me.nApplied += nAmount
+                        Me.nToApply -= nAmount - oldamt
+                        Me.nApplied += nAmount - oldamt
                     End If
                 Else
                     ' For other rows, the entry may not exceed the outstanding amount or what is
@@ -897,13 +897,13 @@ Public Class ApPayInv
                         MsgBox("Amount Entered greater then Amount Outstanding!", _
                             MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
-                    ElseIf nAmount > Me.nToApply Then
+                    ElseIf nAmount > Me.nToApply + oldamt Then
                         MsgBox("Amount Entered greater then Amount left to apply!", _
                             MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
                     Else
-                        Me.nToApply -= nAmount
-                        Me.nApplied += nAmount
+                        Me.nToApply -= nAmount - oldamt
+                        Me.nApplied += nAmount - oldamt
                     End If
                 End If
             End If
