@@ -25,8 +25,8 @@ Public Class ApRev
         Vendor = DRALEVO.SysFunc.FillInSpace(Vendor.ToString, 20)
 
         St = "SELECT * FROM PAYCASH WHERE VENDOR = @Vendor ORDER BY PAYTRANS DESC"
-        ' After each error message the fill is tried again, and the loop leaves only once it
-        ' succeeds.
+        ' After each error message the fill is tried again, and the loop leaves once it
+        ' succeeds or the user chooses Cancel.
         Do While LoadOK = True
             Try
                 DaTaSet = New VistaDBDataAdapter
@@ -37,7 +37,7 @@ Public Class ApRev
                 LoadOK = False
                 DaTaSet.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Payable Payments Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then LoadOK = False
             End Try
         Loop
     End Sub
@@ -135,6 +135,15 @@ Public Class ApRev
                                     Fd_Pay.Post()
                                     Fd_Pay.Unlock(Fd_Pay.CurrentRow.RowId)
                                 End If
+                            Else
+                                Fd.Unlock(Fd.CurrentRow.RowId)
+                                Cursor.Current = Cursors.Default
+                                MsgBox("Payable Payment Detail locked by Another User. CANNOT finish Reverse until lock released from the other users!", MsgBoxStyle.Critical, "Reverse Payable Payment")
+                                BtnReverse.Enabled = True
+                                BtnView.Enabled = True
+                                DbGPayCash.Enabled = True
+                                TxtSchVendor.Enabled = True
+                                GoTo SkipAll
                             End If
                         Else
                             Exit Do
