@@ -18,13 +18,13 @@ Public Class ApVDet
     Private Sub OpenDatabases()
         Dim LbAgain As Boolean = True
 
-        ' Repeats the query after each error message; the loop ends only once Fill and binding
-        ' both succeed.
+        ' Repeats the query after each error message; the loop ends once Fill and binding
+        ' both succeed or the user chooses Cancel.
         Do While LbAgain = True
+            Dim cmdSelect As VistaDBCommand = Nothing
+            Dim dataAdapt As New VistaDBDataAdapter
+            Dim dSet As DataSet
             Try
-                Dim cmdSelect As VistaDBCommand
-                Dim dataAdapt As New VistaDBDataAdapter
-                Dim dSet As DataSet
 
                 'Loads database to data grid
                 cmdSelect = New VistaDBCommand("SELECT * FROM PAYDET WHERE PAYTRANS = " & nTransNo, SysVar.TConn)
@@ -38,9 +38,11 @@ Public Class ApVDet
 
 
                 LbAgain = False
-                dataAdapt.Dispose()
             Catch ExceptionError As Exception
-                MsgBox(ExceptionError.Message, MsgBoxStyle.Critical, "Payable Invoice payment Database Connection - SQL Error")
+                If MsgBox(ExceptionError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Invoice payment Database Connection - SQL Error") = MsgBoxResult.Cancel Then LbAgain = False
+            Finally
+                If cmdSelect IsNot Nothing Then cmdSelect.Dispose()
+                dataAdapt.Dispose()
             End Try
         Loop
     End Sub
