@@ -64,7 +64,17 @@ Public Class Backup
 
         ' The source is built as path plus name, so the data path must end in "\". True replaces
         ' any earlier backup of the same name.
-        System.IO.File.Copy(sDataFilePath.ToString.Trim() + sDataFileName.ToString.Trim(), sBackupPath.ToString, True)
+        Try
+            System.IO.File.Copy(sDataFilePath.ToString.Trim() + sDataFileName.ToString.Trim(), sBackupPath.ToString, True)
+        Catch ex As Exception
+            System.Windows.Forms.Cursor.Current = Cursors.Default
+            BtnBackup.Enabled = True
+            BtnBrowse.Enabled = True
+            BtnExit.Enabled = True
+            LblMsg.Text = ""
+            MsgBox("Backup failed: " + ex.Message, MsgBoxStyle.Critical, "Backup System Data File")
+            Exit Sub
+        End Try
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         MsgBox("Backup Complete", MsgBoxStyle.Information, "Backup System Data File")
