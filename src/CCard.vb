@@ -9,13 +9,13 @@ Public Class CCard
         Dim SqlAdapter As VistaDB.Provider.VistaDBDataAdapter
         Dim CCCstDataset As New DataSet
 
-        ' Repeats until the fill and binding both succeed; each failure shows the error and tries
-        ' again, so the only way out of the loop is a successful load.
+        ' Repeats until the fill and binding both succeed; each failure shows the error and lets
+        ' the user retry or cancel, so the loop ends on a successful load or a cancel.
         Do While trying = True
             Try
                 Dim strSelectCmd = "SELECT * FROM CCNUM ORDER BY CCNUMBER"
                 Dim SqlConnection As VistaDB.Provider.VistaDBConnection = SysVar.TConn
-                Dim SqlCommand As New VistaDB.Provider.VistaDBCommand(strSelectCmd, SqlConnection)
+                Using SqlCommand As New VistaDB.Provider.VistaDBCommand(strSelectCmd, SqlConnection)
 
                 SqlAdapter = New VistaDB.Provider.VistaDBDataAdapter
                 SqlAdapter.SelectCommand = SqlCommand
@@ -25,9 +25,13 @@ Public Class CCard
 
                 trying = False
 
-                SqlAdapter.Dispose()
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    trying = False
+                End If
+            Finally
+                If SqlAdapter IsNot Nothing Then SqlAdapter.Dispose()
             End Try
         Loop
 
@@ -47,8 +51,8 @@ Public Class CCard
         GC.Collect()
     End Sub
     Private Sub CCard_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' KeyPreview is on, so Enter anywhere on the form moves focus like Tab.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so Enter anywhere on the form outside the grid moves focus like Tab.
+        If e.KeyCode = Keys.Enter AndAlso Not Me.DbGCCNum.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
