@@ -28,14 +28,14 @@ Public Class CTInv
         ' may move the values they read.
         cRecFil = "CUST_ID, INVOICE, COMPANY, INVDATE, TOTAL, INVSTAT, OUTSTAND, STATUS, PHONE, UNITNO, PLATENO, REGNO, SIXID, ORDERNUM, VEH_ID"
 
-        ' The query is retried after every error message, and bDbReady is cleared only once Fill
-        ' and SetDataBinding have both succeeded.
+        ' The query is retried after an error message while the user chooses Retry, and bDbReady is
+        ' cleared only once Fill and SetDataBinding have both succeeded.
         While bDbReady = True
             Try
                 Dim sCmd As String = "SELECT " & cRecFil.ToString & " FROM INVOICE Where TRUCKID = " & nTruckId & " ORDER BY INVOICE"
 
-                Dim oCmd As New VistaDB.Provider.VistaDBCommand(sCmd, TConn)
-                Dim oDa As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = oCmd}
+                Using oCmd As New VistaDB.Provider.VistaDBCommand(sCmd, TConn)
+                Using oDa As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = oCmd}
                 With oDa
                     .Fill(oDs, "INVOICE")
                 End With
@@ -44,8 +44,12 @@ Public Class CTInv
 
                 bDbReady = False
                 oDa.Dispose()
+                End Using
+                End Using
             Catch exc As System.Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit While
+                End If
             End Try
         End While
     End Sub
@@ -90,8 +94,9 @@ Public Class CTInv
 
 
     Private Sub CTInv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Enter moves to the next control like Tab. KeyPreview makes the form see the key first.
-        If e.KeyCode = Keys.Enter Then
+        ' Enter moves to the next control like Tab, except in the grid, where it opens the header.
+        ' KeyPreview makes the form see the key first.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
