@@ -39,17 +39,20 @@ Public Class CustEdit
         ' The three updates run one after another. An error shows a message and skips any updates
         ' still to run.
         Try
-            Dim DSQL As New VistaDBDataAdapter
-            DSQL.UpdateCommand = New VistaDBCommand("UPDATE INVOICE SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
-            DSQL.UpdateCommand.ExecuteNonQuery()
-            DSQL = New VistaDBDataAdapter
-            DSQL.UpdateCommand = New VistaDBCommand("UPDATE ESTIMATE SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
-            DSQL.UpdateCommand.ExecuteNonQuery()
-            With New VistaDBDataAdapter
-                .UpdateCommand = New VistaDBCommand("UPDATE WORDER SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
-                .UpdateCommand.ExecuteNonQuery()
-                .Dispose()
-            End With
+            Using DSQL As New VistaDBDataAdapter, UCmd As New VistaDBCommand("UPDATE INVOICE SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
+                DSQL.UpdateCommand = UCmd
+                DSQL.UpdateCommand.ExecuteNonQuery()
+            End Using
+            Using DSQL As New VistaDBDataAdapter, UCmd As New VistaDBCommand("UPDATE ESTIMATE SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
+                DSQL.UpdateCommand = UCmd
+                DSQL.UpdateCommand.ExecuteNonQuery()
+            End Using
+            Using DSQL As New VistaDBDataAdapter, UCmd As New VistaDBCommand("UPDATE WORDER SET PHONE = " & SysFunc.PrepareStr(cPhone.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString), SysVar.TConn)
+                With DSQL
+                    .UpdateCommand = UCmd
+                    .UpdateCommand.ExecuteNonQuery()
+                End With
+            End Using
 
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
@@ -323,7 +326,8 @@ Public Class CustEdit
         Me.C1CCellProvider.AddItemTitles("Provider;Server")
         Me.C1CCellProvider.AddItem(Space(20) & ";" & Space(40))
 
-        ' The query is retried after every failure message. The loop ends only when Fill succeeds.
+        ' The query is retried after a failure message when the user chooses Retry. Cancel leaves
+        ' only the title and blank rows in the combo.
         lLoop = True       'Trap for Active files
         LxTb = New DataSet
         Do While lLoop = True
@@ -334,9 +338,13 @@ Public Class CustEdit
                 lLoop = False
                 LDa.Dispose()
             Catch myerror3 As Exception
-                MsgBox(myerror3.Message, MsgBoxStyle.Critical, "Cellular Provider Database Connection - SQL Error")
+                lLoop = (MsgBox(myerror3.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Cellular Provider Database Connection - SQL Error") = MsgBoxResult.Retry)
             End Try
         Loop
+        If Not LxTb.Tables.Contains("CELLPROV") Then
+            LxTb.Dispose()
+            Exit Sub
+        End If
 
 
         For iNo = 0 To LxTb.Tables("CELLPROV").Rows.Count - 1
@@ -652,7 +660,7 @@ Public Class CustEdit
             g.CopyFromScreen(New Point(Me.Left, Me.Top), New Point(0, 0), mySize)
 
             Dim Frm As New PrScreen(myImage, "Print Customer Screen", True)
-            Frm.Show(Me)
+            Frm.ShowDialog(Me)
             Frm.Dispose()
             g.Dispose()
             myImage.Dispose()
