@@ -33,7 +33,7 @@ Public Class CustTruck
         sFields = "CUST_ID, UNITNO, MAKE, MODEL, PLATENO, VEH_ID, REGNO, SIXID, MVDATE, INVDATE, TRUCKID"
 
         ' Repeats until a fill and bind succeed. Each failure shows its message and then tries
-        ' again, with no way to cancel from here.
+        ' again, unless Cancel is chosen.
         Do While lTryAgain = True
             Try
                 myDA = New VistaDB.Provider.VistaDBDataAdapter
@@ -47,7 +47,9 @@ Public Class CustTruck
                 lTryAgain = False
                 myDA.Dispose()
             Catch Excep As Exception
-                MsgBox(Excep.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Vehicle Database Connection - SQL Error")
+                If MsgBox(Excep.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Customer Vehicle Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
