@@ -25,8 +25,8 @@ Public Class CashCust
             SQLSelect = SQLSelect.ToString & "  ORDER BY COMPANY"
         End If
 
-        ' lOpen is cleared only after Fill and binding succeed; any exception shows the message
-        ' and the query runs again.
+        ' lOpen is cleared after Fill and binding succeed, or when Cancel is chosen; any exception
+        ' shows the message and the query runs again only if Retry is chosen.
         Do While lOpen
             Try
                 tAdapt = New VistaDBDataAdapter With {
@@ -39,7 +39,7 @@ Public Class CashCust
 
                 tAdapt.Dispose()
             Catch Excep As Exception
-                MsgBox(Excep.Message, MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                If MsgBox(Excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "One-Time Customer Database Connection - SQL Error") <> MsgBoxResult.Retry Then lOpen = False
             End Try
         Loop
     End Sub
