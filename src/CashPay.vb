@@ -50,7 +50,7 @@ Public Class CashPay
                 SqlDa = Nothing
 
             Catch ExcepSQL As Exception
-                MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error")
+                If MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then Exit Sub
             End Try
         End While
 
@@ -163,7 +163,7 @@ Public Class CashPay
                 SqlDa.Dispose()
                 SqlDa = Nothing
             Catch ExcepSQL As Exception
-                MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then Return False
             End Try
         End While
 
@@ -292,6 +292,7 @@ Public Class CashPay
             While iReadFlag = True
                 Dim TransPayTable As IVistaDBTable = DBFOpen.OpenOneFile("TRANS")  'file pointer
                 Dim CashPayTable As IVistaDBTable = DBFOpen.OpenOneFile("CASH")
+                Try
 
                 'update CASH data file
                 '*********************
@@ -381,6 +382,7 @@ Public Class CashPay
                 '*************************************************************************
                 If C1NFeeTotal.Value > 0 Then
                     Dim ArFeeTable As IVistaDBTable = DBFOpen.OpenOneFile("FEES")  'file pointer
+                    Try
 
                     ArFeeTable.Insert()
                     ArFeeTable.PutInt64("TransNo", nUniqueID)
@@ -410,17 +412,21 @@ Public Class CashPay
 
                     ArFeeTable.Unlock(ArFeeTable.CurrentRow.RowId)
 
+                    Finally
                     ArFeeTable.Close()
                     ArFeeTable.Dispose()
+                    End Try
 
                 End If
 
 
+                Finally
                 TransPayTable.Close()
                 TransPayTable.Dispose()
 
                 CashPayTable.Close()
                 CashPayTable.Dispose()
+                End Try
 
 
                 If MsgBox("Print Payment Receipt?", MsgBoxStyle.YesNo, "Print Receipt") = MsgBoxResult.Yes Then
@@ -470,6 +476,7 @@ Public Class CashPay
 
         Catch ExcepSQL As Exception
             MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Invoice Database Connection - SQL Error")
+            Exit Sub
         End Try
 
         For i = 0 To dsPST.Tables("INVOICE").Rows.Count - 1
@@ -644,7 +651,7 @@ Public Class CashPay
                     SqlDa.Dispose()
                     SqlDa = Nothing
                 Catch ExcepSQL As Exception
-                    MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Payment Type Database Connection - SQL Error")
+                    If MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then Exit Sub
                 End Try
             End While
 
