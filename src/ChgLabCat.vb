@@ -144,25 +144,47 @@ Public Class ChgLabCat
         BtnExit.Enabled = False
         TxtCatCode.Enabled = False
         TxtToLabCat.Enabled = False
+        Dim oTrans As VistaDBTransaction = Nothing
+        Dim oAdap As VistaDBDataAdapter = Nothing
+        Dim oAdap2 As VistaDBDataAdapter = Nothing
         Try
+            oTrans = TConn.BeginTransaction()
             ' LABOUR rows are moved to the new code before the LABCAT row itself is renamed.
-            Dim oAdap As New VistaDBDataAdapter
+            oAdap = New VistaDBDataAdapter
             'UPDATE TO LABOUR FILE
             oAdap.UpdateCommand = New VistaDBCommand("UPDATE LABOUR SET CATCODE = @ToCat WHERE CATCODE = @FromCat", TConn)
             oAdap.UpdateCommand.Parameters.AddWithValue("@ToCat", ToLabCat.ToString)
             oAdap.UpdateCommand.Parameters.AddWithValue("@FromCat", FromLabCat.ToString)
+            oAdap.UpdateCommand.Transaction = oTrans
             oAdap.UpdateCommand.ExecuteNonQuery()
-            Dim oAdap2 As New VistaDBDataAdapter
+            oAdap2 = New VistaDBDataAdapter
             'UPDATE TO LABCAT FILE
             oAdap2.UpdateCommand = New VistaDBCommand("UPDATE LABCAT SET CATCODE = @ToCat WHERE CATCODE = @FromCat", TConn)
             oAdap2.UpdateCommand.Parameters.AddWithValue("@ToCat", ToLabCat.ToString)
             oAdap2.UpdateCommand.Parameters.AddWithValue("@FromCat", FromLabCat.ToString)
+            oAdap2.UpdateCommand.Transaction = oTrans
             oAdap2.UpdateCommand.ExecuteNonQuery()
-            oAdap2.Dispose()
+            oTrans.Commit()
+            MsgBox(cLabSpell.ToString & " Category Code Change Complete", MsgBoxStyle.OkOnly, "Change " & cLabSpell.ToString & " Category Code")
         Catch ex As Exception
+            If oTrans IsNot Nothing Then
+                Try
+                    oTrans.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, cLabSpell.ToString & " Category Database Connection - SQL Error")
+        Finally
+            If oAdap IsNot Nothing Then
+                If oAdap.UpdateCommand IsNot Nothing Then oAdap.UpdateCommand.Dispose()
+                oAdap.Dispose()
+            End If
+            If oAdap2 IsNot Nothing Then
+                If oAdap2.UpdateCommand IsNot Nothing Then oAdap2.UpdateCommand.Dispose()
+                oAdap2.Dispose()
+            End If
+            If oTrans IsNot Nothing Then oTrans.Dispose()
         End Try
-        MsgBox(cLabSpell.ToString & " Category Code Change Complete", MsgBoxStyle.OkOnly, "Change " & cLabSpell.ToString & " Category Code")
         BtnMerge.Enabled = True
         BtnExit.Enabled = True
         TxtCatCode.Enabled = True
