@@ -187,49 +187,76 @@ Public Class ChgLabNo
         TxtFromLabNo.Enabled = False
         TxtToLabNo.Enabled = False
 
+        Dim cAes00 As VistaDBDataAdapter = Nothing
+        Dim cAes01 As VistaDBDataAdapter = Nothing
+        Dim cAes02 As VistaDBDataAdapter = Nothing
+        Dim cAes03 As VistaDBDataAdapter = Nothing
+        Dim tTrn As VistaDBTransaction = Nothing
+        Dim bDone As Boolean = False
+
         Try
             ' The adapter only holds the command; ExecuteNonQuery runs it directly on
             ' SysVar.TConn, which must already be open.
-            Dim cAes00 As New VistaDBDataAdapter
+            tTrn = SysVar.TConn.BeginTransaction()
+            cAes00 = New VistaDBDataAdapter
             cAes00.UpdateCommand = New VistaDBCommand("UPDATE ESTLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
             cAes00.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
             cAes00.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            cAes00.UpdateCommand.Transaction = tTrn
             cAes00.UpdateCommand.ExecuteNonQuery()
 
-            Dim cAes01 As New VistaDBDataAdapter
+            cAes01 = New VistaDBDataAdapter
             cAes01.UpdateCommand = New VistaDBCommand("UPDATE INVLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
             cAes01.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
             cAes01.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            cAes01.UpdateCommand.Transaction = tTrn
             cAes01.UpdateCommand.ExecuteNonQuery()
 
-            Dim cAes02 As New VistaDBDataAdapter
+            cAes02 = New VistaDBDataAdapter
             cAes02.UpdateCommand = New VistaDBCommand("UPDATE WOLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
             cAes02.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
             cAes02.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            cAes02.UpdateCommand.Transaction = tTrn
             cAes02.UpdateCommand.ExecuteNonQuery()
 
-            Dim cAes03 As New VistaDBDataAdapter
-            ' The linked tables are updated first and LABOUR last. Each UPDATE runs on its own, so
-            ' if one throws, those before it stay applied and those after it are skipped.
+            cAes03 = New VistaDBDataAdapter
+            ' The linked tables are updated first and LABOUR last. All UPDATEs run in one
+            ' transaction, so if one throws, none of them is kept.
             cAes03.UpdateCommand = New VistaDBCommand("UPDATE LABOUR" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
             cAes03.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
             cAes03.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            cAes03.UpdateCommand.Transaction = tTrn
             cAes03.UpdateCommand.ExecuteNonQuery()
+            tTrn.Commit()
+            bDone = True
+            cAes03.UpdateCommand.Dispose()
             cAes03.Dispose()
 
         Catch ex As Exception
+            If Not bDone AndAlso tTrn IsNot Nothing Then
+                Try
+                    tTrn.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, cLabName.ToString & " Database Connection - SQL Error")
+        Finally
+            DisposeAdapter(cAes00)
+            DisposeAdapter(cAes01)
+            DisposeAdapter(cAes02)
+            DisposeAdapter(cAes03)
+            If tTrn IsNot Nothing Then tTrn.Dispose()
         End Try
 
-        MsgBox(cLabName.ToString & " Code Change Complete", MsgBoxStyle.OkOnly, "Change " & cLabName.ToString & " Code")
+        If bDone Then MsgBox(cLabName.ToString & " Code Change Complete", MsgBoxStyle.OkOnly, "Change " & cLabName.ToString & " Code")
 
         BtnMerge.Enabled = True
         BtnExit.Enabled = True
@@ -241,6 +268,12 @@ Public Class ChgLabNo
 
         GC.Collect()
 
+    End Sub
+
+    Private Sub DisposeAdapter(ByVal oAes As VistaDBDataAdapter)
+        If oAes Is Nothing Then Exit Sub
+        If oAes.UpdateCommand IsNot Nothing Then oAes.UpdateCommand.Dispose()
+        oAes.Dispose()
     End Sub
 
 End Class
