@@ -172,26 +172,54 @@ Public Class ChgPartCat
         TxtCatCode.Enabled = False
         TxtToPartCat.Enabled = False
 
+        Dim dlTmpParts As VistaDB.Provider.VistaDBDataAdapter = Nothing
+        Dim dlTmpPartCat As VistaDB.Provider.VistaDBDataAdapter = Nothing
+        Dim TmpTrans As VistaDB.Provider.VistaDBTransaction = Nothing
+        Dim Done As Boolean = False
+
         Try
 
-            ' Parts move before the category row. The two updates run as separate commands, so an
-            ' error in the second leaves the parts already on the new code.
-            Dim dlTmpParts As New VistaDB.Provider.VistaDBDataAdapter With {.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTS SET CATCODE = @ToCode WHERE CATCODE = @FromCode", SysVar.TConn)}
+            ' Parts move before the category row. The two updates share one transaction, so an
+            ' error in the second rolls the parts back to the old code.
+            TmpTrans = SysVar.TConn.BeginTransaction()
+            dlTmpParts = New VistaDB.Provider.VistaDBDataAdapter With {.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTS SET CATCODE = @ToCode WHERE CATCODE = @FromCode", SysVar.TConn)}
+            dlTmpParts.UpdateCommand.Transaction = TmpTrans
             dlTmpParts.UpdateCommand.Parameters.AddWithValue("@ToCode", TmpCode2.ToString)
             dlTmpParts.UpdateCommand.Parameters.AddWithValue("@FromCode", TmpCode.ToString)
             dlTmpParts.UpdateCommand.ExecuteNonQuery()
 
-            Dim dlTmpPartCat As New VistaDB.Provider.VistaDBDataAdapter With {.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTCAT SET CATCODE = @ToCode WHERE CATCODE = @FromCode", SysVar.TConn)}
+            dlTmpPartCat = New VistaDB.Provider.VistaDBDataAdapter With {.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTCAT SET CATCODE = @ToCode WHERE CATCODE = @FromCode", SysVar.TConn)}
+            dlTmpPartCat.UpdateCommand.Transaction = TmpTrans
             dlTmpPartCat.UpdateCommand.Parameters.AddWithValue("@ToCode", TmpCode2.ToString)
             dlTmpPartCat.UpdateCommand.Parameters.AddWithValue("@FromCode", TmpCode.ToString)
             dlTmpPartCat.UpdateCommand.ExecuteNonQuery()
-            dlTmpPartCat.Dispose()
+
+            TmpTrans.Commit()
+            Done = True
 
         Catch ex As Exception
+            If TmpTrans IsNot Nothing Then
+                Try
+                    TmpTrans.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Category Database Connection - SQL Error")
+        Finally
+            If dlTmpParts IsNot Nothing Then
+                dlTmpParts.UpdateCommand.Dispose()
+                dlTmpParts.Dispose()
+            End If
+            If dlTmpPartCat IsNot Nothing Then
+                dlTmpPartCat.UpdateCommand.Dispose()
+                dlTmpPartCat.Dispose()
+            End If
+            If TmpTrans IsNot Nothing Then TmpTrans.Dispose()
         End Try
 
-        MsgBox("Part Category Code Change Complete", MsgBoxStyle.OkOnly, "Change Part Category Code")
+        If Done Then
+            MsgBox("Part Category Code Change Complete", MsgBoxStyle.OkOnly, "Change Part Category Code")
+        End If
 
         BtnMerge.Enabled = True
         BtnExit.Enabled = True
