@@ -192,9 +192,12 @@ Public Class ChgPartNo
             Me.TxtFromPartNo.Enabled = False
             Me.TxtToPartNo.Enabled = False
 
+            Dim PartCodeTrans As VistaDB.Provider.VistaDBTransaction = Nothing
             Try
+                PartCodeTrans = SysVar.TConn.BeginTransaction()
                 ' Update Estimates with Part Code
                 Dim UpdatePartCodeADOCmd As New VistaDB.Provider.VistaDBCommand("UPDATE ESTPART SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 Dim VistaDbDataAdapt1 As New VistaDB.Provider.VistaDBDataAdapter
@@ -205,6 +208,7 @@ Public Class ChgPartNo
 
                 ' Update Parts Adjustments with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE INADJ SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -213,6 +217,7 @@ Public Class ChgPartNo
 
                 ' Update Inventory Detail with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE INVPART SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -221,6 +226,7 @@ Public Class ChgPartNo
 
                 ' Update Repair Orders with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE WOPART SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -229,6 +235,7 @@ Public Class ChgPartNo
 
                 ' Update Purchase Order (Line Item) with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE PODET SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -237,6 +244,7 @@ Public Class ChgPartNo
 
                 ' Update Core Adjustments with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE COREADJ SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -246,6 +254,7 @@ Public Class ChgPartNo
                 ' Each table is updated by the same padded FROM-to-TO pattern. The order matters
                 ' only for PARTS, which comes last.
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE PARTRDET SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -253,6 +262,7 @@ Public Class ChgPartNo
                 VistaDbDataAdapt1.UpdateCommand.ExecuteNonQuery()
 
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE PARTPIC SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -261,6 +271,7 @@ Public Class ChgPartNo
 
                 ' Update Cross Reference by Master Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE CROSSPART SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 ' CROSSPART is updated twice because a code can appear as the master part or as
                 ' the cross-referenced part.
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
@@ -271,6 +282,7 @@ Public Class ChgPartNo
 
                 ' Update Cross Reference by Cross Reference Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE CROSSPART SET CPARTNO = @ToPartNo WHERE CPARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@FromPartNo", fromPartNo.ToString)
                 VistaDbDataAdapt1 = New VistaDB.Provider.VistaDBDataAdapter
@@ -279,6 +291,7 @@ Public Class ChgPartNo
 
                 ' Update Parts Inventory with Part Code
                 UpdatePartCodeADOCmd = New VistaDB.Provider.VistaDBCommand("UPDATE PARTS SET PARTNO = @ToPartNo WHERE PARTNO = @FromPartNo", SysVar.TConn)
+                UpdatePartCodeADOCmd.Transaction = PartCodeTrans
                 ' PARTS is renamed last. A failing statement jumps to the Catch and skips the
                 ' rest, so if a linked table fails, the master record still carries the FROM code.
                 UpdatePartCodeADOCmd.Parameters.AddWithValue("@ToPartNo", toPartNo.ToString)
@@ -287,14 +300,20 @@ Public Class ChgPartNo
                 VistaDbDataAdapt1.UpdateCommand = UpdatePartCodeADOCmd
                 VistaDbDataAdapt1.UpdateCommand.ExecuteNonQuery()
                 VistaDbDataAdapt1.Dispose()
+                PartCodeTrans.Commit()
+
+                ' Message Done
+                MsgBox("Part Code Change Complete", MsgBoxStyle.OkOnly, "Change Part Code")
             Catch Ex As Exception
-                ' The error is shown, and then execution continues to the completion message and
-                ' the interface reset below.
+                ' The error is shown, and then execution continues to the interface reset below.
+                If PartCodeTrans IsNot Nothing Then
+                    Try
+                        PartCodeTrans.Rollback()
+                    Catch
+                    End Try
+                End If
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
             End Try
-
-            ' Message Done
-            MsgBox("Part Code Change Complete", MsgBoxStyle.OkOnly, "Change Part Code")
 
             ' Reset User Iterface
             Me.BtnMerge.Enabled = True
