@@ -144,7 +144,9 @@ Public Class ChgVendor
         TxtToVendor.Enabled = False
 
         'Inventory Database Open*****************************************************************************
+        Dim vTrans As VistaDB.Provider.VistaDBTransaction = Nothing
         Try
+            vTrans = SysVar.TConn.BeginTransaction()
             ' The adapter is used only as a holder for UpdateCommand. Each statement runs at once
             ' through ExecuteNonQuery on SysVar.TConn, and no table is filled.
             Dim sqlSelected As New VistaDB.Provider.VistaDBDataAdapter
@@ -152,61 +154,73 @@ Public Class ChgVendor
             ' carrying the FROM code to the TO code. A table with no matching rows is simply left
             ' unchanged.
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE INADJ SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PAYABLE SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PAYCASH SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PO SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PODET SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTS SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTRET SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTRDET SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE COREADJ SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE SUBLET SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE POSTINGS SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
 
             sqlSelected.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE FEES SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected.UpdateCommand.Transaction = vTrans
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected.UpdateCommand.ExecuteNonQuery()
@@ -217,16 +231,23 @@ Public Class ChgVendor
             ' statement throws, control jumps to the Catch and the master record keeps the FROM
             ' code.
             sqlSelected2.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE VENDOR SET VENDOR = @VendorTo WHERE VENDOR = @VendorFrom", SysVar.TConn)
+            sqlSelected2.UpdateCommand.Transaction = vTrans
             sqlSelected2.UpdateCommand.Parameters.AddWithValue("@VendorTo", iVendorTO.ToString())
             sqlSelected2.UpdateCommand.Parameters.AddWithValue("@VendorFrom", iVendorFrom.ToString())
             sqlSelected2.UpdateCommand.ExecuteNonQuery()
             sqlSelected2.Dispose()
+            vTrans.Commit()
 
+            MsgBox("Vendor Code Change Complete", MsgBoxStyle.OkOnly, "Change Vendor Code")
         Catch ex As Exception
+            If vTrans IsNot Nothing Then
+                Try
+                    vTrans.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
         End Try
-
-        MsgBox("Vendor Code Change Complete", MsgBoxStyle.OkOnly, "Change Vendor Code")
 
         BtnMerge.Enabled = True
         BtnExit.Enabled = True
