@@ -34,6 +34,8 @@ Public Class ChpPartsPrice
             DataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+            AdoLoc.Dispose()
+            Exit Sub
         End Try
         Dim J As Integer
         ' With several SYSVALUE rows the last one wins; with none, the markup boxes keep whatever
@@ -244,7 +246,11 @@ Public Class ChpPartsPrice
                     bResult = False
                     DataAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Category Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        AdoLoc.Dispose()
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                 End Try
             End While
             Dim bOK As Boolean
