@@ -83,7 +83,7 @@ Public Class CoreAdj
             With TabFile
                 ' If no part row matches, the description stays blank and the cost stays 0. With
                 ' several rows, the last one wins.
-                For I = 0 To .Tables("PARTS").Rows.Count - 1
+                For I = 0 To If(.Tables.Contains("PARTS"), .Tables("PARTS").Rows.Count, 0) - 1
                     LblPart.Text = .Tables("PARTS").Rows(I).Item("DESCRIPT").ToString.Trim
                     C1NCost.Value = TabFile.Tables("PARTS").Rows(I).Item("COREPRICE")
                     If .Tables("PARTS").Rows(I).Item("VENDOR").ToString.Trim.Length > 0 Then
