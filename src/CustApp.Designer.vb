@@ -411,7 +411,7 @@ Partial Class CustApp
     Me.TxtGstNo.Name = "TxtGstNo"
     Me.TxtGstNo.Size = New System.Drawing.Size(240, 21)
     Me.TxtGstNo.TabIndex = 47
-    Me.TxtGstNo.Tag = "PSTNO"
+    Me.TxtGstNo.Tag = "GSTNO"
     '
     'lblGstNo
     '
@@ -917,7 +917,7 @@ Partial Class CustApp
     Me.TxtEmployer.Name = "TxtEmployer"
     Me.TxtEmployer.Size = New System.Drawing.Size(681, 21)
     Me.TxtEmployer.TabIndex = 22
-    Me.TxtEmployer.Tag = "PRINCIPALNAME"
+    Me.TxtEmployer.Tag = "EMPLOYER"
     '
     'Label32
     '
@@ -1025,7 +1025,7 @@ Partial Class CustApp
     Me.TxtPrincipalCity.Name = "TxtPrincipalCity"
     Me.TxtPrincipalCity.Size = New System.Drawing.Size(259, 21)
     Me.TxtPrincipalCity.TabIndex = 19
-    Me.TxtPrincipalCity.Tag = "CITY"
+    Me.TxtPrincipalCity.Tag = "PRINCIPALCITY"
     '
     'Label16
     '
@@ -1047,7 +1047,7 @@ Partial Class CustApp
     Me.TxtPrincipalProvince.Name = "TxtPrincipalProvince"
     Me.TxtPrincipalProvince.Size = New System.Drawing.Size(47, 21)
     Me.TxtPrincipalProvince.TabIndex = 20
-    Me.TxtPrincipalProvince.Tag = "PROVINCE"
+    Me.TxtPrincipalProvince.Tag = "PRINCIPALPROVINCE"
     '
     'Label21
     '
@@ -1069,7 +1069,7 @@ Partial Class CustApp
     Me.TxtPrincipalPostalCode.Name = "TxtPrincipalPostalCode"
     Me.TxtPrincipalPostalCode.Size = New System.Drawing.Size(143, 21)
     Me.TxtPrincipalPostalCode.TabIndex = 21
-    Me.TxtPrincipalPostalCode.Tag = "POSTALCODE"
+    Me.TxtPrincipalPostalCode.Tag = "PRINCIPALPOSTALCODE"
     '
     'C1TSinNo
     '
@@ -1112,7 +1112,7 @@ Partial Class CustApp
     Me.C1DDOB.BackColor = System.Drawing.Color.White
     Me.C1DDOB.Calendar.DayNameLength = 1
     Me.C1DDOB.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-    Me.C1DDOB.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+    Me.C1DDOB.Calendar.MinDate = Date.MinValue
     Me.C1DDOB.EmptyAsNull = True
     Me.C1DDOB.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
     Me.C1DDOB.FormatType = C1.Win.C1Input.FormatTypeEnum.ShortDate
