@@ -118,21 +118,26 @@ Public Class CustBDebt
             cSelect = cSelect.ToString & " AND BADDEBT = True"
         End If
 
-        ' Repeats the query until Fill succeeds. Each failure shows its message and runs the same
-        ' query again.
+        ' Repeats the query until Fill succeeds or the user cancels. Each failure shows its message
+        ' and offers to run the same query again.
         While bOpen
             Try                                  ' done if open w/o excepton
-                Dim dtAdapter As New VistaDB.Provider.VistaDBDataAdapter
-
-                dtAdapter.SelectCommand = New VistaDB.Provider.VistaDBCommand _
+                Using dtAdapter As New VistaDB.Provider.VistaDBDataAdapter
+                    Using dtCommand As New VistaDB.Provider.VistaDBCommand _
                                              (cSelect.ToString, SysVar.TConn)
-                dtAdapter.Fill(dsInvoice, "INVOICE")
-                bOpen = False
-                dtAdapter.Dispose()
+                        dtAdapter.SelectCommand = dtCommand
+                        dtAdapter.Fill(dsInvoice, "INVOICE")
+                        bOpen = False
+                    End Using
+                End Using
 
             Catch excp As Exception
-                MsgBox(excp.Message, MsgBoxStyle.Critical, "Invoice " &
-                       "Database Connection - SQL Error")
+                If MsgBox(excp.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Invoice " &
+                       "Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    dsInvoice.Dispose()
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
+                End If
             End Try
         End While
 
