@@ -12,18 +12,19 @@ Public Class CustBalList
         cColumns = "CUST_ID, COMPANY, CONTACT, PHONE, CELLNO, EMAIL, BALANCE"
 
         ' Loops until the query and the binding both succeed; each failure shows the error and
-        ' tries again, so the form stays here until the database answers.
+        ' tries again, unless the user chooses Cancel.
         While cntRetry = True
             Try
-                Dim da As New VistaDB.Provider.VistaDBDataAdapter
-                da.SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT " & cColumns.ToString & " FROM CUSTOMER " & "WHERE BALANCE <> 0 ORDER BY COMPANY", SysVar.TConn)
+                Using da As New VistaDB.Provider.VistaDBDataAdapter, cmd As New VistaDB.Provider.VistaDBCommand("SELECT " & cColumns.ToString & " FROM CUSTOMER " & "WHERE BALANCE <> 0 ORDER BY COMPANY", SysVar.TConn)
+                da.SelectCommand = cmd
                 Dim daTable As New DataSet
                 da.Fill(daTable, "CUSTOMER")
                 DbGCust.SetDataBinding(daTable, "CUSTOMER", True)
                 cntRetry = False
                 da.Dispose()
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical, "Customer Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbCritical + vbRetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then cntRetry = False
             End Try
         End While
     End Sub
@@ -51,7 +52,7 @@ Public Class CustBalList
     End Sub
 
     Private Sub CustBalList_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGCust.ContainsFocus Then
             e.Handled = True
             SendKeys.Send("{Tab}")
         End If
