@@ -4,6 +4,8 @@ Imports System.Data.Common
 
 Public Class CustChg
 
+    Private mTrans As VistaDBTransaction
+
     Private Sub LookFromCustomer()
         ' LookCust returns its selection through SysVar.iStrData. The value is read back only when
         ' the dialog returns OK, so a cancelled browse leaves the text unchanged.
@@ -136,14 +138,15 @@ Public Class CustChg
     End Sub
 
     Private Sub AddCustIdParams(ByVal cmd As VistaDBCommand, ByVal toCustId As String, ByVal fromCustId As String)
+        cmd.Transaction = mTrans
         cmd.Parameters.AddWithValue("@ToCustId", toCustId)
         cmd.Parameters.AddWithValue("@FromCustId", fromCustId)
     End Sub
 
     ''' <summary>
-    ''' Renames the customer code in every listed table, one UPDATE at a time on SysVar.TConn. Each
-    ''' statement runs separately, so if one throws, the remaining tables are skipped while the
-    ''' tables already done keep the new code. The catch only shows the error.
+    ''' Renames the customer code in every listed table, one UPDATE at a time on SysVar.TConn. All
+    ''' statements run in one transaction, so if one throws, the tables already done are rolled
+    ''' back and the catch shows the error.
     ''' </summary>
     Private Sub ChangeCust()
         '
@@ -175,6 +178,7 @@ Public Class CustChg
         '
         Try
             '
+            mTrans = SysVar.TConn.BeginTransaction()
             Dim CmdUpd1 As New VistaDB.Provider.VistaDBDataAdapter
             CmdUpd1.UpdateCommand = New VistaDBCommand("UPDATE CASH SET CUST_ID = @ToCustId WHERE CUST_ID = @FromCustId", SysVar.TConn)
             AddCustIdParams(CmdUpd1.UpdateCommand, strTCustId.ToString, strFCustId.ToString)
@@ -273,12 +277,16 @@ Public Class CustChg
             AddCustIdParams(CmdUpdR.UpdateCommand, strTCustId.ToString, strFCustId.ToString)
             CmdUpdR.UpdateCommand.ExecuteNonQuery()
             CmdUpdR.Dispose()
+            mTrans.Commit()
+            MsgBox("Customer Code Change Complete", MsgBoxStyle.OkOnly, "Change Customer Code")
             '
         Catch ex As Exception
+            If mTrans IsNot Nothing Then mTrans.Rollback()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
         End Try
+        If mTrans IsNot Nothing Then mTrans.Dispose()
+        mTrans = Nothing
         '
-        MsgBox("Customer Code Change Complete", MsgBoxStyle.OkOnly, "Change Customer Code")
         ' The controls are re-enabled after the Try block whether or not an update failed.
         BtnMerge.Enabled = True
         BtnExit.Enabled = True
