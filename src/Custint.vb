@@ -8,6 +8,7 @@ Imports C1.Win.FlexReport
 
 Public Class CustInt
     Private cCustId As String
+    Private cNotes As String = ""
     Private TCHARGESTable As VistaDB.DDA.IVistaDBTable
     Public Sub New()
         InitializeComponent()
@@ -26,8 +27,8 @@ Public Class CustInt
         Dim ds As New DataSet
         cSQLCmd = "SELECT INVOICE, AMOUNT FROM INTEREST WHERE " _
         & "INVOICE = " & CStr(nInv)
-        ' Retries until the query succeeds. Each failure shows a message and runs the query again,
-        ' so a lasting error never returns.
+        ' Retries until the query succeeds or the user cancels. Each failure shows a message and
+        ' offers to run the query again; cancelling keeps the interest stored on the invoice.
         While bText = True
             Try
                 Dim TCharges As New VistaDBDataAdapter
@@ -36,7 +37,7 @@ Public Class CustInt
                 bText = False
                 TCharges.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Overdue Interest Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Overdue Interest Database Connection - SQL Error") = MsgBoxResult.Cancel Then Return GetDoubleData(SysVar.TInvoiceTable, "Interest")
             End Try
         End While
         For nLoop = 0 To ds.Tables("INTEREST").Rows.Count - 1
@@ -157,10 +158,9 @@ Public Class CustInt
                 ' 1.5% for 3 months gives 45.00. OutStand already includes earlier interest, so
                 ' later runs also charge on that.
                 nInt = nInt * nMonths
-                cTemp = TxtNotes.Text.Trim
-                ' TxtNotes is rewritten below, so the next invoice in the same run starts from
-                ' text over 20 characters. It keeps the first invoice's month count and gets no
-                ' count of its own.
+                cTemp = cNotes.Trim
+                ' TxtNotes is rewritten below, so each invoice starts from the notes saved in
+                ' cNotes before the run and gets its own month count.
                 If cTemp.ToString.Length <= 20 Then
                     cTemp = cTemp.ToString & "  " & Str(nMonths).ToString.Trim & " Months of Interest Charges Added"
                     TxtNotes.Text = cTemp.ToString.Trim
@@ -243,11 +243,12 @@ Public Class CustInt
         Me.cCustId = Me.cCustId.ToString.Trim
         Me.cCustId = FillInSpace(Me.cCustId.ToString, 20)
         bAns = True
+        cNotes = TxtNotes.Text.Trim
         dsI = New DataSet
         cSQLCmd = "SELECT CUST_ID, INVOICE, VOID, STATUS, BADDEBT FROM INVOICE WHERE CUST_ID = " & PrepareStr(Me.cCustId.ToString)
         cSQLCmd = cSQLCmd & " AND VOID = False AND STATUS = 'DUE ' AND INVSTAT = 'CLOSED'"
         cSQLCmd = cSQLCmd & " AND BADDEBT = False"
-        ' Same retry-until-success loop as TotalInterestCharged.
+        ' Retries like TotalInterestCharged; cancelling ends the calculation.
         While bAns = True
             Try
                 Dim TINV As New VistaDBDataAdapter()
@@ -256,7 +257,12 @@ Public Class CustInt
                 bAns = False
                 TINV.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    dsI.Dispose()
+                    LblMsg.Visible = False
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
+                End If
             End Try
         End While
         For nI = 0 To dsI.Tables("INVOICE").Rows.Count - 1
