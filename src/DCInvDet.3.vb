@@ -81,19 +81,22 @@ Partial Public Class DCInvDet
 
             Dim cSql As String
             cSql = "SELECT CUST_ID, CELLNO, CONTACT, FAX FROM CUSTOMER WHERE CUST_ID = @CustId"
-            ' The loop ends only after Fill returns. Each failure shows a message box and runs the
-            ' query again.
+            ' The loop ends after Fill returns or when the user cancels. Each failure shows a
+            ' message box and runs the query again on Retry.
             While lMaster = True
                 Try
-                    Dim dCmd As New VistaDB.Provider.VistaDBCommand(cSql.ToString, SysVar.TConn)
-                    dCmd.Parameters.AddWithValue("@CustId", cCust.ToString)
-                    Dim dAdapt As VistaDB.Provider.VistaDBDataAdapter
-                    dAdapt = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = dCmd}
-                    dAdapt.Fill(dCustData, "CUSTOMER")
-                    lMaster = False
-                    dAdapt.Dispose()
+                    Using dCmd As New VistaDB.Provider.VistaDBCommand(cSql.ToString, SysVar.TConn)
+                        dCmd.Parameters.AddWithValue("@CustId", cCust.ToString)
+                        Using dAdapt As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = dCmd}
+                            dAdapt.Fill(dCustData, "CUSTOMER")
+                            lMaster = False
+                        End Using
+                    End Using
                 Catch ExSql As Exception
-                    MsgBox(ExSql.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ExSql.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lMaster = False
+                        If Not dCustData.Tables.Contains("CUSTOMER") Then dCustData.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             End While
 
