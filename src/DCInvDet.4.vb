@@ -10,6 +10,10 @@ Partial Public Class DCInvDet
         Dim nGstAdj, nPstAdj, nOtax1Adj, nOtax2Adj, nOtax3Adj, nOtax4Adj As Double
         Dim nLabourAdj, nPartsAdj, nServiceCallAdj, nSuppliesAdj, nTotAdj As Double
 
+        If MsgBox("Save Adjustment Entered?", MsgBoxStyle.YesNo, "Save Adjustment") = MsgBoxResult.No Then
+            Exit Sub
+        End If
+
         If cWhich = "CREDIT" Then
 
             nPartsAdj = CType(C1NPartsAdj.Value * -1, Double)
@@ -65,10 +69,6 @@ Partial Public Class DCInvDet
             nSuppliesAdj = CType(C1NSuppliesAdj.Value, Double)
             nTotAdj = CType(C1NTotAdj.Value, Double)
 
-        End If
-
-        If MsgBox("Save Adjustment Entered?", MsgBoxStyle.YesNo, "Save Adjustment") = MsgBoxResult.No Then
-            Exit Sub
         End If
 
         Dim bSaved As Boolean = True
@@ -246,7 +246,8 @@ Partial Public Class DCInvDet
     ''' <summary>
     ''' Rebuilds Amt_Paid, Debit, Credit, Total, OutStand and Status of the current invoice from all
     ''' of its TRANS rows instead of adjusting the stored figures. Nothing is written when the
-    ''' invoice is not found or cannot be locked, and the result is always True.
+    ''' invoice is not found, cannot be locked or its transactions cannot be read, and the result
+    ''' is always True.
     ''' </summary>
     Private Function PutInvoiceBalance() As Boolean
 
@@ -263,17 +264,21 @@ Partial Public Class DCInvDet
             Dim bFinished As Boolean = True
             Dim TransDataSet As New DataSet
             Dim TransCmd As String = "SELECT INVOICE, TRANSTYPE, TOTAL FROM TRANS WHERE INVOICE = " & nInvNum
-            ' The query repeats after each error message until the fill succeeds, so the totals
-            ' are never computed without the transaction rows.
+            ' On an error the message is shown, the invoice is unlocked and nothing is written, so
+            ' the totals are never computed without the transaction rows.
             While bFinished
+                Dim TransAdapter As New VistaDBDataAdapter
                 Try
-                    Dim TransAdapter As New VistaDBDataAdapter
                     TransAdapter.SelectCommand = New VistaDBCommand(TransCmd.ToString, TConn)
                     TransAdapter.Fill(TransDataSet, "TRANS")
                     bFinished = False
-                    TransAdapter.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                    TransDataSet.Dispose()
+                    TInvoiceTable.Unlock(TInvoiceTable.CurrentRow.RowId)
+                    Return True
+                Finally
+                    TransAdapter.Dispose()
                 End Try
             End While
 
@@ -368,7 +373,7 @@ Partial Public Class DCInvDet
                 Exit Sub
             End If
         Else
-            If nTotal > GetDoubleData(TInvoiceTable, "Total") Then
+            If Math.Abs(nTotal) > Math.Abs(GetDoubleData(TInvoiceTable, "Total")) Then
                 MsgBox("Please Check Adjustments - Adjustments total more then Total Invoice Amount", MsgBoxStyle.Critical, "Invoice Adjusment")
                 Exit Sub
             End If
@@ -424,6 +429,9 @@ Partial Public Class DCInvDet
         End If
         If nInvSupplies > 0 Then
             nInvSupplies = nInvSupplies * nPercentAllocate
+        End If
+        If nInvService > 0 Then
+            nInvService = nInvService * nPercentAllocate
         End If
 
 
