@@ -28,6 +28,7 @@ Public Class DataInteg
             BtnCheck.Enabled = False
             If SysVar.iUserId.ToString.Trim = "ZZ" Then
             End If
+            CheckPostingIntegrity()
             UpFrmstat.Dispose()
             BtnExit.Enabled = True
             BtnCheck.Enabled = True
@@ -69,11 +70,13 @@ Public Class DataInteg
         ' loaded.
         While lOpen = True
             Try
-                Dim talAdapter As New VistaDB.Provider.VistaDBDataAdapter
-                talAdapter.SelectCommand = New VistaDB.Provider.VistaDBCommand(strInv.ToString, SysVar.TConn)
-                talAdapter.Fill(dsInvoice, "INVOICE")
-                lOpen = False
-                talAdapter.Dispose()
+                Using talAdapter As New VistaDB.Provider.VistaDBDataAdapter
+                    Using talCommand As New VistaDB.Provider.VistaDBCommand(strInv.ToString, SysVar.TConn)
+                        talAdapter.SelectCommand = talCommand
+                        talAdapter.Fill(dsInvoice, "INVOICE")
+                        lOpen = False
+                    End Using
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Transactions Table Connection - SQL Error")
             End Try
