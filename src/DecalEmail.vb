@@ -6,6 +6,7 @@ Imports System.Data.OleDb
 Imports System.Text
 Imports System.Net.Mail
 Imports System.Threading
+Imports System.Collections.Generic
 
 ''' <summary>
 ''' Modal dialog that emails each customer the vehicles listed in the DECTAB rows, then stamps
@@ -86,6 +87,7 @@ Public Class DecalEmail
                     End If
                 End If
 
+                Dim lstIds As New List(Of Long)
                 sb = New StringBuilder
                 sb.AppendLine(dvDec(nn)("COMPANY").ToString.Trim)
                 sb.AppendLine(" ")
@@ -118,9 +120,9 @@ Public Class DecalEmail
 
                     If cEmailTo.ToString.Trim.Length > 0 Then
 
-                        ' NOTIFYDATE is written before the message is sent, so it is set even if
-                        ' sending fails.
-                        UpdateNotified(CType(dvDec(nn)("TRUCKID"), Long))
+                        ' Vehicles are collected here; NOTIFYDATE is written only after the
+                        ' message is sent.
+                        lstIds.Add(CType(dvDec(nn)("TRUCKID"), Long))
 
                     End If
 
@@ -143,6 +145,10 @@ Public Class DecalEmail
 
                     If SendEMailNow(cEmailTo.ToString, sb.ToString) = False Then
                         MsgBox("Error in Sending E-Mail. Please check your e-mail setup - SMTP Server and From e-mail Address", MsgBoxStyle.Critical, "E-Mail Decal Expiry List")
+                    Else
+                        For Each nId As Long In lstIds
+                            UpdateNotified(nId)
+                        Next
                     End If
 
                     ' This runs on the UI thread and blocks it for one second after each message.
@@ -198,7 +204,7 @@ Public Class DecalEmail
         Dim ds As New DataSet
         Dim cPullUpSql As String = "SELECT EMAILSERVER, SMTPUSER, SMTPPASS, SMTPPORT, SMTPSSL, CC_REQEMAIL FROM SYSVALUE"
 
-        ' Repeats until the fill succeeds, showing the SQL error each time.
+        ' Repeats until the fill succeeds or the user cancels, showing the SQL error each time.
         Do While lTryAgain
 
             Try
@@ -212,7 +218,10 @@ Public Class DecalEmail
                 daFuel.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, 16, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    ds.Dispose()
+                    Return False
+                End If
             End Try
 
         Loop
@@ -259,6 +268,8 @@ Public Class DecalEmail
 
         End With
 
+        Dim lSent As Boolean = True
+
         Try
 
             ' The configured port and SSL are applied only when both user and password are set.
@@ -280,15 +291,17 @@ Public Class DecalEmail
             smtpServer.Send(msgMail)
 
         Catch ex As Exception
+            lSent = False
         End Try
 
         msgMail.Dispose()
+        smtpServer.Dispose()
 
         System.GC.Collect()
         Application.DoEvents()
 
-        ' Returns True on every path, because errors from Send are caught above.
-        Return True
+        ' Returns False when Send throws, True otherwise.
+        Return lSent
 
     End Function
 
