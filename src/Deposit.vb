@@ -35,8 +35,8 @@ Public Class Deposit
     End Sub
 
     ''' <summary>
-    ''' Keeps retrying until the query succeeds, so a lasting error shows its message again on each
-    ''' pass.
+    ''' Keeps retrying while Retry is chosen, so a lasting error shows its message again on each
+    ''' pass until Cancel is chosen.
     ''' </summary>
     Private Sub OpenDatabases()
 
@@ -66,7 +66,7 @@ Public Class Deposit
                     LoadDepRec()
                 End If
             Catch oExcept As Exception
-                MsgBox(oExcept.Message & " " & oExcept.StackTrace, MsgBoxStyle.Critical, "Deposit / Pre-payment Database Connection - SQL Error")
+                If MsgBox(oExcept.Message & " " & oExcept.StackTrace, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "Deposit / Pre-payment Database Connection - SQL Error") = MsgBoxResult.Cancel Then lOpen = False
             End Try
         End While
 
