@@ -76,6 +76,9 @@ Public Class DisInvoice
             CustAdapter.Dispose()
         Catch th As Exception
             MsgBox(th.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            ds.Dispose()
+            Cursor.Current = Cursors.Default
+            Exit Sub
         End Try
 
         ' The label text is reassigned on every row, so the last row wins. With no customer row,
@@ -229,7 +232,7 @@ Public Class DisInvoice
     End Sub
 
     Private Sub BtnPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPayment.Click
-        If ScrAccess(5, "W") Then
+        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(5, "W") Then
             Dim cCust As String
             cCust = DbGInv(DbGInv.Bookmark, 14).ToString
             BtnSet(False)
@@ -244,7 +247,7 @@ Public Class DisInvoice
     End Sub
 
     Private Sub BtnPaidList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPaidList.Click
-        If ScrAccess(5, "W") Then
+        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(5, "W") Then
             Dim cCust As String
             cCust = DbGInv(DbGInv.Bookmark, 14).ToString
             BtnSet(False)
