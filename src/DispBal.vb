@@ -46,8 +46,8 @@ Public Class DispBal
     ' The STATUS literal keeps its trailing space. Only closed, non-void invoices of this customer
     ' are read.
     xSQL = "SELECT " & cFields.ToString() & " FROM INVOICE WHERE STATUS = 'DUE ' AND CUST_ID = " & SysFunc.PrepareStr(cCustId.ToString()) & " AND INVSTAT = 'CLOSED' AND VOID = False"
-    ' A failed Fill shows the error and runs the query again; the loop ends only once Fill returns
-    ' without an exception.
+    ' A failed Fill shows the error and runs the query again if the user chooses Retry; Cancel
+    ' leaves without reading the balance.
     Do While lFound
       Try
         Dim da_CustInv = New VistaDB.Provider.VistaDBDataAdapter
@@ -56,7 +56,11 @@ Public Class DispBal
         lFound = False
         da_CustInv.Dispose()
       Catch ex As Exception
-        MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+          Cursor.Current = Cursors.Default
+          dsCustInv.Dispose()
+          Exit Sub
+        End If
       End Try
     Loop
     For nInvCnt = 0 To dsCustInv.Tables("INVOICE").Rows.Count - 1
