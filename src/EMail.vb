@@ -154,8 +154,7 @@ Public Class EMail
         Dim lContinue As Boolean = True
         Dim oDsE As New DataSet
         Dim cSql As String = "SELECT EMAILSERVER, SMTPUSER, SMTPPASS, SMTPPORT, SMTPSSL, CC_REQEMAIL FROM SYSVALUE"
-        ' This retries until the query succeeds. Each failure shows the error and runs the query
-        ' again.
+        ' This runs the query once. A failure shows the error and stops the send.
         While lContinue
             Try
                 Dim oAdapter As New VistaDBDataAdapter With {.SelectCommand = New VistaDBCommand(cSql.ToString, SysVar.TConn)}
@@ -164,6 +163,9 @@ Public Class EMail
                 oAdapter.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                oDsE.Dispose()
+                Cursor.Current = Cursors.Default
+                Exit Sub
             End Try
         End While
         ' If SYSVALUE has several rows, the last row wins. If it has none, the server name stays
@@ -187,8 +189,8 @@ Public Class EMail
 
         Dim cFrom As String = Me.TxtFrom.Text.ToString.Trim
         Dim theMessage As New MailMessage()
-        ' The main attachment is always added, so TxtAttach must hold an existing file path.
-        Dim theAttachment As New Attachment(Me.TxtAttach.Text.ToString.Trim)
+        ' The main attachment is added only when a file name was passed in.
+        Dim theAttachment As Attachment = Nothing
         Dim theMailClient As New SmtpClient()
 
         Dim emailAddress As New System.Net.Mail.MailAddress(cFrom.ToString)
@@ -198,6 +200,7 @@ Public Class EMail
         Dim cCCEmailAddress As String = ""
 
 
+        Try
         theMailClient.Host = cServerName.ToString.Trim
         theMailClient.Port = nSMTPPort
 
@@ -242,7 +245,7 @@ Public Class EMail
                 .Headers.Add("Disposition-Notification-To", "<" + cFrom.ToString.Trim + ">")
             End If
 
-            .Attachments.Add(theAttachment)
+            If cAttachFile.ToString.Trim.Length > 0 Then .Attachments.Add(New Attachment(Me.TxtAttach.Text.ToString.Trim))
 
             nPos = 0
             'File Attachments Used
@@ -263,7 +266,6 @@ Public Class EMail
         End If
 
         ' Do exception handling when sending mail
-        Try
             theMailClient.Send(theMessage)
             MsgBox("E-Mail Sent", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "E-Mail Queued")
         Catch ex As Exception
@@ -271,7 +273,7 @@ Public Class EMail
         End Try
 
         theMessage.Dispose()
-        theAttachment.Dispose()
+        If theAttachment IsNot Nothing Then theAttachment.Dispose()
         theMailClient.Dispose()
         GC.Collect()
         Cursor.Current = Cursors.Default
