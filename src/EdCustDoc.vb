@@ -236,8 +236,13 @@ Public Class EdCustDoc
                     ' only this browse or a record load fills it.
                     TxtFileName.Text = sFilename.ToString
                     Dim fileStream1 As New FileStream(sFilename.ToString, FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fileStream1)
-                    fileStream1.Close()
+                    Try
+                        Using img As Image = Image.FromStream(fileStream1)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Finally
+                        fileStream1.Close()
+                    End Try
                     PBLogo.Show()
                     sFilename = Nothing
                     fileStream1.Dispose()
