@@ -48,9 +48,16 @@ Public Class EdTrDoc
                     If File.Exists(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp") Then File.Delete(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp")
                     TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp")
                     Dim fs As New FileStream(SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp", FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fs)
-                    fs.Close()
-                    fs.Dispose()
+                    Try
+                        Using img As Image = Image.FromStream(fs)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
+                    Finally
+                        fs.Close()
+                        fs.Dispose()
+                    End Try
                     TxtFileName.Text = SysFunc.ReturnUserDataPath.ToString + "DOC.Bmp"
                 End If
             End If
@@ -136,6 +143,7 @@ Public Class EdTrDoc
                 Exit Sub
             End If
         End If
+        Try
         TDOCTable.PutString("DocName", TxtDocName.Text.ToString.Trim)
         ' The description is stored as typed, without trimming, unlike the name.
         TDOCTable.PutString("DocDesc", TxtDocDesc.Text.ToString)
@@ -151,6 +159,10 @@ Public Class EdTrDoc
         TDOCTable.PutString("UserId", SysVar.iUserId.ToString.Trim)
         TDOCTable.PutDateTime("ChgDate", Now)
         TDOCTable.Post()
+        Catch
+            If Not lNewDoc Then TDOCTable.Unlock(TDOCTable.CurrentRow.RowId)
+            Throw
+        End Try
         TDOCTable.Unlock(TDOCTable.CurrentRow.RowId)
         SysVar.iRetNum = nDocId
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -179,8 +191,14 @@ Public Class EdTrDoc
                     TxtFileName.Text = sFileName.ToString
                     'Read image data from file and show it
                     Dim fs As New System.IO.FileStream(sFileName.ToString, FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fs)
-                    fs.Close() : PBLogo.Show() : sFileName = Nothing : fs.Dispose()
+                    Try
+                        Using img As Image = Image.FromStream(fs)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Finally
+                        fs.Close() : fs.Dispose()
+                    End Try
+                    PBLogo.Show() : sFileName = Nothing
                 End If
             End With
         Catch e As Exception
