@@ -84,8 +84,8 @@ Public Class EditDecal
         Dim nCntr As Integer
         Dim bFillTable As Boolean = True
         Dim Adp As VistaDBDataAdapter
-        ' Repeats until the fill succeeds. Each failure shows the error and tries again, so the
-        ' form only goes on with a loaded make list.
+        ' Repeats until the fill succeeds. Each failure shows the error and offers to try again;
+        ' on cancel the list keeps only the blank entry.
         While bFillTable
             Try
                 Adp = New VistaDBDataAdapter()
@@ -94,7 +94,10 @@ Public Class EditDecal
                 bFillTable = False
                 Adp.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Make Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    ds.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
         Dim nEnd As Integer = ds.Tables("TRMAKE").Rows.Count - 1
@@ -475,7 +478,7 @@ Public Class EditDecal
         TDINVTable.Unlock(TDINVTable.CurrentRow.RowId)
         ' cDecal is reset from the text box so UpdateTruckData can find the row just posted. In
         ' ADD mode the field still held the constructor argument.
-        cDecal = TxtDecal.Text.ToString()
+        cDecal = RemoveSpaces()
         If TxtCust_Id.Text.ToString().Trim().Length > 0 Then
             UpdateTruckData()
         End If
@@ -596,6 +599,9 @@ Public Class EditDecal
                 MsgBox("MVI Decal Information Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical, "Save MVI Decal Information Record")
                 Exit Sub
             End If
+        Else
+            MsgBox("MVI Decal Information Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical, "Save MVI Decal Information Record")
+            Exit Sub
         End If
         TDINVTable.PutInt64("TruckId", nTruckId)
         TDINVTable.Post()
@@ -876,7 +882,7 @@ Public Class EditDecal
     ''' </summary>
     Private Sub TxtDecal_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtDecal.Validating
         Dim cDecal As String
-        cDecal = TxtDecal.Text.ToString().Trim()
+        cDecal = RemoveSpaces()
         lAddErr = False
         If cDecal.ToString().Length > 0 Then
             cDecal = SysFunc.FillInSpace(cDecal.ToString(), 15)
@@ -911,14 +917,14 @@ Public Class EditDecal
             'Load Current Make List
             LoadMakeList()
             ' After the list reloads, the name returned by the popup, or failing that the make
-            ' selected before, is padded to 20 and reselected by exact match.
+            ' selected before, is reselected by exact match on its trimmed text.
             If SysVar.iStrData.ToString().Trim().Length > 0 Then
                 SysVar.iStrData = SysFunc.FillInSpace(SysVar.iStrData.ToString(), 20)
-                C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString())
+                C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString().Trim())
             Else
                 If cMake.ToString().Trim().Length > 0 Then
                     cMake = SysFunc.FillInSpace(cMake.ToString(), 20)
-                    C1CMake.SelectedIndex = C1CMake.FindStringExact(cMake.ToString())
+                    C1CMake.SelectedIndex = C1CMake.FindStringExact(cMake.ToString().Trim())
                 End If
             End If
         End If
