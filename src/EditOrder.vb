@@ -26,7 +26,7 @@ Public Class EditOrder
     ''' </summary>
     Private Function ValDecalNum() As Boolean
         ' Check for Decal Order Line on File, else Add
-        Dim cFDec, cTDec, cDecAs, cATo As String
+        Dim cFDec, cTDec, cDecAs, cATo, cOFDec, cOTDec As String
         Dim nLFromDecal, nLToDecal As Long
         Dim nLenAFrom, nCount As Integer
         Dim lNewVal As Boolean
@@ -69,9 +69,9 @@ Public Class EditOrder
         ' Get and Validate Numeric values of From and To Decal numbers
         nLFromDecal = Val(Mid(cFDec.ToString(), 3))
         nLToDecal = Val(Mid(cTDec.ToString(), 3))
-        ' Only the numeric parts are compared. Every generated number uses the From prefix, and
-        ' the To prefix is never compared with it.
-        If nLToDecal < nLFromDecal Then
+        ' The numeric parts are compared, and the To prefix must match the From prefix because
+        ' every generated number uses the From prefix.
+        If nLToDecal < nLFromDecal Or Mid(cTDec.ToString(), 1, 2) <> cDecAs.ToString() Then
             MsgBox("Error in Decal Numbers!", MsgBoxStyle.Critical, "Decal Number Validation")
             ValDecalNum = False
             Exit Function
@@ -88,6 +88,25 @@ Public Class EditOrder
 
         ' Run thru Decal Numbers and Check if these on file
         nLenAFrom = cFDec.ToString.Trim.Length
+
+        ' Reject the range if it overlaps the range of any other order with the same prefix and length.
+        TPURCHTable.ActiveIndex = "DECPURCH_ORDERNUM"
+        TPURCHTable.First()
+        Do While lNewVal And Not TPURCHTable.EndOfTable
+            cOFDec = GetStrData(TPURCHTable, "FromDecal").ToString.Trim()
+            cOTDec = GetStrData(TPURCHTable, "ToDecal").ToString.Trim()
+            If GetStrData(TPURCHTable, "OrderNum").ToString.Trim() <> cOrdNum.ToString.Trim() And Mid(cOFDec, 1, 2) = cDecAs.ToString() And cOFDec.Length = nLenAFrom Then
+                If Val(Mid(cOFDec, 3)) <= nLToDecal And Val(Mid(cOTDec, 3)) >= nLFromDecal Then
+                    MsgBox("Error in Decal Number Range! Decal Number Already on File", MsgBoxStyle.Critical, "Decal Number Validation")
+                    lNewVal = False
+                End If
+            End If
+            TPURCHTable.Next()
+        Loop
+        If lNewVal = False Then
+            ValDecalNum = False
+            Exit Function
+        End If
 
         For nCount = nLFromDecal To nLToDecal
             ' Str puts a leading space before a non-negative number, so Trim must run before the
