@@ -66,6 +66,7 @@ Public Class EditPRet
             MySqlAdapter.Dispose()
         Catch exc As Exception
             MsgBox(exc.Message, MsgBoxStyle.Critical, "Parts Returns Header Database Connection - SQL Error")
+            If Not DSMaster.Tables.Contains("PARTRET") Then DSMaster.Tables.Add("PARTRET")
         End Try
         ' The header query selects a single RETNUM. If no row comes back, cVendor stays empty and
         ' the vendor name is not looked up.
@@ -330,12 +331,13 @@ Public Class EditPRet
                     e.Cancel = True
                     lAddErr = True
                 Else
+                    Dim lOtherLine As Boolean = DBFOpen.GetInt64Data(TPRETDTable, "RetDetId") <> nRetDetId
                     TPRETDTable.Next()
                     ' The row Find lands on may be this line itself, so in edit mode a duplicate
-                    ' is flagged only when the next row in the index carries the same RETNUM,
-                    ' vendor and part. Option Compare Text makes these string tests
-                    ' case-insensitive.
-                    If DBFOpen.GetInt64Data(TPRETDTable, "RetNum") = nRetNum And DBFOpen.GetStrData(TPRETDTable, "Vendor").ToString = cVendor.ToString And DBFOpen.GetStrData(TPRETDTable, "PartNo").ToString = cPartNo.ToString Then
+                    ' is flagged when that row is another line, or when the next row in the index
+                    ' carries the same RETNUM, vendor and part. Option Compare Text makes these
+                    ' string tests case-insensitive.
+                    If lOtherLine OrElse (DBFOpen.GetInt64Data(TPRETDTable, "RetNum") = nRetNum And DBFOpen.GetStrData(TPRETDTable, "Vendor").ToString = cVendor.ToString And DBFOpen.GetStrData(TPRETDTable, "PartNo").ToString = cPartNo.ToString) Then
                         MsgBox("Duplicate Part Code on this Parts Return Request", MsgBoxStyle.Critical, "Duplicate Part Code Check")
                         TxtPartNo.Clear()
                         e.Cancel = True
@@ -496,6 +498,8 @@ Public Class EditPRet
                 MySqlAdapter.Dispose()
             Catch exc As Exception
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+                DSMaster.Dispose()
+                Exit Sub
             End Try
             For j As Integer = 0 To DSMaster.Tables("PODET").Rows.Count - 1
                 lFound = True
