@@ -37,10 +37,12 @@ Public Class EditPartCat
             ' Initialize SELECT command string
             SQLStr = "SELECT PMARKUP, PMARKUP1, PMARKUP2, PMARKUP3 FROM SYSVALUE"
             Try
-                Dim aAdapter As New VistaDBDataAdapter
-                aAdapter.SelectCommand = New VistaDBCommand(SQLStr.ToString(), SysVar.TConn)
-                aAdapter.Fill(aTables, "SYSVALUE")
-                aAdapter.Dispose()
+                Using aAdapter As New VistaDBDataAdapter
+                    Using aCmd As New VistaDBCommand(SQLStr.ToString(), SysVar.TConn)
+                        aAdapter.SelectCommand = aCmd
+                        aAdapter.Fill(aTables, "SYSVALUE")
+                    End Using
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, _
                     "System Defaults Database Connection - SQL Error")
@@ -49,12 +51,14 @@ Public Class EditPartCat
 
             ' Only the last SYSVALUE row survives. With no rows, all four markups stay at the
             ' zeros set above.
+            If aTables.Tables("SYSVALUE") IsNot Nothing Then
             For I = 0 To aTables.Tables("SYSVALUE").Rows.Count - 1
                 C1NPMarkup.Value = aTables.Tables("SYSVALUE").Rows(I)("PMARKUP")
                 C1NPMarkup1.Value = aTables.Tables("SYSVALUE").Rows(I)("PMARKUP1")
                 C1NPMarkup2.Value = aTables.Tables("SYSVALUE").Rows(I)("PMARKUP2")
                 C1NPMarkup3.Value = aTables.Tables("SYSVALUE").Rows(I)("PMARKUP3")
             Next I
+            End If
             aTables.Dispose()
 
             TxtCatCode.Focus()
