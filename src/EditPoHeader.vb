@@ -150,7 +150,7 @@ Public Class EditPoHeader
   Dim lAgain As Boolean = True
   Dim TData As New DataSet
   Dim cSql As String = "SELECT * FROM POINVWO WHERE PONUM = " & nPoNum
-  ' The query is repeated until it succeeds; each failure shows its message first.
+  ' The query is repeated until it succeeds or the user cancels; each failure shows its message first.
   Do While lAgain
    Try
     Dim Adp As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -160,9 +160,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "P/O Linked Records Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "P/O Linked Records Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Exit Sub
+    End If
    End Try
   Loop
   Dim Y As Integer
@@ -245,7 +248,6 @@ Public Class EditPoHeader
                      "Press Delete Key to Delete (Remove) Invoice Number from List")
   ToolTip.SetToolTip(BtnSave, "Save Part PO Record")
   ToolTip.SetToolTip(BtnCancel, "Cancel Changes or Additions")
-  LoadPOTypeList()
   TxtVendor.CharacterCasing = CharacterCasing.Upper
   TxtUserPoNum.CharacterCasing = CharacterCasing.Upper
   LoadPORec()
