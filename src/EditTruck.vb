@@ -161,8 +161,8 @@ Public Class EditTruck
       C1CMake.AddItem(Space(20))
       Dim lLoop As Boolean = True, iCnt As Integer
       Dim SqlDs As New System.Data.DataSet
-      ' The loop ends only when Fill completes. Each failure shows a message and runs the query
-      ' again.
+      ' The loop ends when Fill completes. A failure shows a message and leaves the list with only
+      ' the blank entry.
       Do While lLoop = True
          Try
             'Returns a DataSet of 1 table called TRMAKE loaded with all records
@@ -179,6 +179,8 @@ Public Class EditTruck
             SqlDa.Dispose()
          Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+            SqlDs.Dispose()
+            Exit Sub
          End Try
       Loop
       For iCnt = 0 To SqlDs.Tables("TRMAKE").Rows.Count - 1
@@ -532,10 +534,10 @@ Public Class EditTruck
          ' make that was selected before the dialog is selected again.
          If SysVar.iStrData.ToString.Trim.Length > 0 Then
             SysVar.iStrData = FillInSpace(SysVar.iStrData.ToString, 20)
-            C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString)
+            C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString.Trim)
          ElseIf cMake.ToString.Trim.Length > 0 Then
             cMake = FillInSpace(cMake.ToString, 20)
-            C1CMake.SelectedIndex = C1CMake.FindStringExact(cMake.ToString)
+            C1CMake.SelectedIndex = C1CMake.FindStringExact(cMake.ToString.Trim)
          End If
       End If
       FrmMake.Dispose()
