@@ -218,6 +218,8 @@ Partial Public Class EditWD
 
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                dData.Dispose()
+                Exit Sub
 
             End Try
         Loop
@@ -289,6 +291,8 @@ Partial Public Class EditWD
 
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Critical, "Vehicle Database Connection - SQL Error")
+            dData.Dispose()
+            Exit Sub
 
         End Try
         For i = 0 To dData.Tables("TRUCK").Rows.Count - 1
@@ -389,6 +393,8 @@ Partial Public Class EditWD
 
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                dData.Dispose()
+                Exit Sub
 
             End Try
             For i = 0 To dData.Tables("CUSTOMER").Rows.Count - 1
@@ -462,6 +468,8 @@ Partial Public Class EditWD
 
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                dCData.Dispose()
+                Exit Sub
 
             End Try
             For i = 0 To dCData.Tables("CASHCUST").Rows.Count - 1
