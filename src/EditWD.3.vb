@@ -32,6 +32,8 @@ Partial Public Class EditWD
                 tAdapter.Dispose()
             Catch exc As Exception
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                TmpDs.Dispose()
+                Exit Sub
             End Try
 
             ' When no row matches, the fleet label and contact are left as they were. When several
@@ -69,6 +71,8 @@ Partial Public Class EditWD
                 tAdapter.Dispose()
             Catch exc As Exception
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                TmpDs.Dispose()
+                Exit Sub
             End Try
 
             For i = 0 To TmpDs.Tables("CASHCUST").Rows.Count - 1
@@ -408,8 +412,8 @@ Partial Public Class EditWD
 
         NTime = True
 
-        ' A failing query shows its message and is then retried. The loop only ends once Fill
-        ' succeeds, so the form cannot open with this list unfilled.
+        ' A failing query shows its message and is then retried. The loop ends once Fill
+        ' succeeds, or when the user cancels, leaving the list with only its blank row.
         While NTime = True
 
             Try
@@ -419,7 +423,10 @@ Partial Public Class EditWD
                 NTime = False
                 tAdapter.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "System User Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System User Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    oDataSet.Dispose()
+                    Exit Sub
+                End If
             End Try
 
         End While
