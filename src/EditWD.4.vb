@@ -180,8 +180,8 @@ Partial Public Class EditWD
                 MsgBox("Work Order Header Record Locked by another.  Cannot Save record.", vbCritical, "Save Work Order Header Record")
                 Exit Sub
             End If
-            If Me.TxtCust_Id.Text.ToString.Trim.Length > 0 Then
-                DBFOpen.GetInt64Data(SysVar.TWOrderTable, "TRUCKID")
+            If Me.TxtCust_Id.Text.ToString.Trim.Length > 0 AndAlso nTruckId = 0 Then
+                nTruckId = DBFOpen.GetInt64Data(SysVar.TWOrderTable, "TRUCKID")
             End If
             ' The supplies total is recalculated only when the SupYn setting flips. The stored
             ' flag must be read here, before SupYn is overwritten further down, or no change would
