@@ -63,12 +63,16 @@ Partial Public Class EditWD
                         If DBFOpen.LockRecord(oTrucktbl, "Customer Vehicle record") = False Then
                             MsgBox("Customer Vehicle Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
                             "Save Changes to Customer Vehicle Record")
+                            oTrucktbl.Close()
+                            oTrucktbl.Dispose()
                             Exit Sub
                         End If
                     Else
                         MsgBox("Customer Vehicle Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
                         "Save Changes to Customer Vehicle Record")
 
+                        oTrucktbl.Close()
+                        oTrucktbl.Dispose()
                         Exit Sub
                     End If
                 End If
@@ -119,12 +123,16 @@ Partial Public Class EditWD
                     If DBFOpen.LockRecord(SysVar.TWOrderTable, "Work Order Header Record") = False Then
                         MsgBox("Work Order Header Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
                         "Save Work Order Header Record")
+                        oTrucktbl.Close()
+                        oTrucktbl.Dispose()
                         Exit Sub
                     End If
                 Else
                     MsgBox("Work Order Header Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
                     "Save Work Order Header Record")
 
+                    oTrucktbl.Close()
+                    oTrucktbl.Dispose()
                     Exit Sub
                 End If
 
@@ -181,8 +189,8 @@ Partial Public Class EditWD
 
                 Sql = "SELECT CUST_ID, PHONE, CRLIMIT, BALANCE FROM CUSTOMER WHERE PHONE = @Phone"
 
-                ' The loop ends only when Fill succeeds. Each exception is shown and the same
-                ' query is run again.
+                ' The loop ends when Fill succeeds. Each exception is shown and the same query is
+                ' run again unless the user cancels, which ends the validation.
                 Do While bRetry = True
                     Try
                         Dim oCommand As New VistaDB.Provider.VistaDBCommand(Sql.ToString, SysVar.TConn)
@@ -197,8 +205,12 @@ Partial Public Class EditWD
 
                         oDataAdapter.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, _
-                        "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, _
+                        "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            cOldPhone = ""
+                            Custds.Dispose()
+                            Exit Sub
+                        End If
                     End Try
                 Loop
 
@@ -324,7 +336,11 @@ Partial Public Class EditWD
                         oDataAdapter.Dispose()
 
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            cOldCustCode = ""
+                            Custds.Dispose()
+                            Exit Sub
+                        End If
                     End Try
                 Loop
 
