@@ -89,7 +89,7 @@ Public Class EmailHTM
 
         Dim oDsSysValue As New DataSet
         Dim SqlCmd As String = "SELECT EMAILSERVER, SMTPUSER, " + "SMTPPASS, SMTPPORT, SMTPSSL, " + "CC_REQEMAIL FROM SYSVALUE"
-        ' Repeats the query until Fill succeeds, showing the error after each failed try.
+        ' Repeats the query until Fill succeeds or the user cancels, showing the error after each failed try.
         While lTryAgain
             Try
                 Dim oDaSysValue As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(SqlCmd.ToString, TConn)}
@@ -97,7 +97,11 @@ Public Class EmailHTM
                 lTryAgain = False
                 oDaSysValue.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    oDsSysValue.Dispose()
+                    Cursor.Current = Cursors.Default
+                    Return
+                End If
             End Try
         End While
 
@@ -186,7 +190,15 @@ Public Class EmailHTM
                 End If
             End If
             .Subject = TxtSubject.Text.ToString.Trim
-            .Body = System.IO.File.ReadAllText(cContFileSource)
+            Try
+                .Body = System.IO.File.ReadAllText(cContFileSource)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "E-Mail Content File")
+                mail.Dispose()
+                smtpClient.Dispose()
+                Cursor.Current = Cursors.Default
+                Return
+            End Try
             .IsBodyHtml = True  ' Mark the email as an html email
         End With
 
@@ -216,9 +228,15 @@ Public Class EmailHTM
         ' Both buttons stay disabled until SendEMailNow returns, including on its early returns.
         Me.BtnEmail.Enabled = False
         Me.BtnExit.Enabled = False
-        SendEMailNow()
-        Me.BtnEmail.Enabled = True
-        Me.BtnExit.Enabled = True
+        Try
+            SendEMailNow()
+        Catch ex As FormatException
+            Cursor.Current = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Invalid E-Mail Address")
+        Finally
+            Me.BtnEmail.Enabled = True
+            Me.BtnExit.Enabled = True
+        End Try
     End Sub
 
     Private Sub BtnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnExit.Click
