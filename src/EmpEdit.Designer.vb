@@ -89,7 +89,7 @@ Partial Class EmpEdit
         Me.C1DBirthDate.BackColor = System.Drawing.Color.White
         Me.C1DBirthDate.Calendar.DayNameLength = 1
         Me.C1DBirthDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.C1DBirthDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DBirthDate.Calendar.MinDate = Date.MinValue
         Me.C1DBirthDate.EmptyAsNull = True
         Me.C1DBirthDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.C1DBirthDate.FormatType = CType(18, C1.Win.C1Input.FormatTypeEnum)
@@ -164,7 +164,7 @@ Partial Class EmpEdit
         '
         'TdbSinNo
         '
-        Me.TdbSinNo.DisplayFormat.CustomFormat = "(999) 999-9999"
+        Me.TdbSinNo.DisplayFormat.CustomFormat = "999 999 999"
         Me.TdbSinNo.DisplayFormat.FormatType = C1.Win.C1Input.FormatTypeEnum.CustomFormat
         Me.TdbSinNo.DisplayFormat.Inherit = CType(0, C1.Win.C1Input.FormatInfoInheritFlags)
         Me.TdbSinNo.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
