@@ -43,12 +43,12 @@ Public Class EmpNH
         cSQLCommand = "SELECT * FROM EMPHOURS Where HOURDATE >= '" & SysFunc.RetDBFromDateFormatTime(dFDate.Date) & "'"
 
         ' lDb is cleared only after Fill and SetDataBinding succeed, so a failure shows the error
-        ' and the query runs again.
+        ' and the query runs again unless the user cancels.
         While lDb
             Try
 
-                Dim dCnTrans As New VistaDBDataAdapter
-                dCnTrans.SelectCommand = New VistaDBCommand(cSQLCommand.ToString & " AND EMPID = " & SysFunc.PrepareStr(cEmpId.ToString) & " ORDER BY EMPID, EHID", SysVar.TConn)
+                Using dCnTrans As New VistaDBDataAdapter, dCmd As New VistaDBCommand(cSQLCommand.ToString & " AND EMPID = " & SysFunc.PrepareStr(cEmpId.ToString) & " ORDER BY EMPID, EHID", SysVar.TConn)
+                dCnTrans.SelectCommand = dCmd
 
                 dsEmpHours = New DataSet
 
@@ -56,7 +56,7 @@ Public Class EmpNH
                 DbGEmpHours.SetDataBinding(dsEmpHours, "EMPHOURS", True)
                 lDb = False
 
-                dCnTrans.Dispose()
+                End Using
 
                 If DbGEmpHours.Bookmark >= 0 Then
                     ' Column index 6 is read as the EHID in every handler here, so that column's
@@ -65,7 +65,7 @@ Public Class EmpNH
                     LoadEmpHoursRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Technicians Hours Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "Technicians Hours Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then lDb = False
             End Try
         End While
     End Sub
@@ -125,6 +125,7 @@ Public Class EmpNH
         BtnDel.Enabled = Not lSet
         BtnExit.Enabled = Not lSet
         DbGEmpHours.Enabled = Not lSet
+        C1DFromHourDate.Enabled = Not lSet
         BtnSave.Visible = lSet
         BtnCancel.Visible = lSet
 
@@ -423,8 +424,7 @@ Public Class EmpNH
     ''' <summary>
     ''' Scans the grid in a circle, starting at the row after the current one, and stops at the row
     ''' whose column 6 equals nCode. With 5 rows and the current row 3, it checks 4, 0, 1 and 2, and
-    ''' ends back on 3 when nothing matches. With no rows, Integer Mod 0 raises
-    ''' DivideByZeroException.
+    ''' ends back on 3 when nothing matches. With no rows, it returns without selecting.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim i As Integer
@@ -432,6 +432,7 @@ Public Class EmpNH
         Dim nFirst As Integer
 
         nRow = DbGEmpHours.Splits(0).Rows.Count
+        If nRow = 0 Then Exit Sub
         nFirst = DbGEmpHours.Row
 
         '***** FIND NEXT ROW *****
