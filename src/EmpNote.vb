@@ -22,10 +22,10 @@ Public Class EmpNote
     Private Sub OpenDatabases() ' Load Staff (Employee) Notes
         Dim lTryAgain As Boolean = True
         ' Repeats until Fill and SetDataBinding both succeed. Each failure shows its message and
-        ' then tries again.
+        ' offers to try again.
         Do While lTryAgain = True
             Try
-                Dim daNotes As New VistaDB.Provider.VistaDBDataAdapter With {
+                Using daNotes As New VistaDB.Provider.VistaDBDataAdapter With {
                     .SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM EMPNOTE WHERE " _
                                                                        & "STAFFID = @STAFFID ORDER BY STAFFID", SysVar.TConn)
                 }
@@ -34,9 +34,11 @@ Public Class EmpNote
                 daNotes.Fill(dsNotes, "EMPNOTE")
                 DbGNotes.SetDataBinding(dsNotes, "EMPNOTE", True)
                 lTryAgain = False
-                daNotes.Dispose()
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Notes Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Notes Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
