@@ -120,8 +120,7 @@ Public Class EstHead
         cCursor = "SELECT TRUCKID, CUST_ID, MODELYEAR, MAKE, MODEL, PLATENO, UNITNO, " & _
                   "VEH_ID, REGNO, SIXID, KMMP FROM TRUCK " & _
                   "WHERE TRUCKID = " & nId
-        ' The query is repeated after each error message until the fill succeeds, so the loop
-        ' below always reads a filled TRUCK table.
+        ' If the query fails, the error is shown and the truck fields are left as they were.
         While lCont = True
             Try
                 Dim da As New VistaDB.Provider.VistaDBDataAdapter
@@ -131,6 +130,8 @@ Public Class EstHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "Vehicle Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
         End While
         ' If no row matches, the truck fields stay as they were and cCust stays empty. If several
@@ -192,8 +193,8 @@ Public Class EstHead
                  "PSTNO, INS_POLICY, INS_EXPIRY, FLEETCUST, BALANCE"
             cCursor = "SELECT " & cF.ToString & " FROM CUSTOMER " & _
                       "WHERE CUST_ID = @CustId"
-            ' This read is not retried. After an error message, the loop reads whatever the
-            ' DataSet holds.
+            ' This read is not retried. After an error message, the customer fields are left
+            ' as they were.
             Try
                 Dim da As New VistaDB.Provider.VistaDBDataAdapter
                 da.SelectCommand = New VistaDB.Provider.VistaDBCommand(cCursor.ToString, SysVar.TConn)
@@ -202,6 +203,8 @@ Public Class EstHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
             For i = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
                 cCust = ds.Tables("CUSTOMER").Rows(i).Item("CUST_ID").ToString.Trim
@@ -250,6 +253,8 @@ Public Class EstHead
                 da2.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
             For i = 0 To ds.Tables("CASHCUST").Rows.Count - 1
                 TdbPhone.Value = ds.Tables("CASHCUST").Rows(i).Item("PHONE").ToString.Trim
@@ -301,6 +306,8 @@ Public Class EstHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
             For i = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
                 If ds.Tables("CUSTOMER").Rows(i).Item("FLEETCUST") = True Then
@@ -329,6 +336,8 @@ Public Class EstHead
                 da2.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
             For i = 0 To ds.Tables("CASHCUST").Rows.Count - 1
                 TxtContact.Text = ds.Tables("CASHCUST").Rows(i).Item("CONTACT").ToString.Trim
@@ -505,8 +514,7 @@ Public Class EstHead
         C1CMake.ClearItems()
         C1CMake.AddItem(Space(20))
         ds = New DataSet
-        ' This uses the same retry as the truck read. The fill is repeated after each error
-        ' message until it succeeds.
+        ' If the fill fails, the error is shown and the list keeps only the blank entry.
         While lCont = True
             Try
                 Dim da5 As New VistaDB.Provider.VistaDBDataAdapter
@@ -516,6 +524,8 @@ Public Class EstHead
                 da5.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message(), MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+                ds.Dispose()
+                Exit Sub
             End Try
         End While
         For i = 0 To ds.Tables("TRMAKE").Rows.Count - 1
@@ -806,8 +816,8 @@ Public Class EstHead
             TxtContact.Enabled = False
             Exit Sub   ' Leave customer fields alone
         Else
-            ' cOldCustCode takes the new code before it is checked, so a rejected code that is
-            ' typed again is not re-checked.
+            ' cOldCustCode takes the new code before it is checked, and is cleared again if the
+            ' code is rejected.
             cOldCustCode = cCust.ToString      ' Changed code, so update new data
         End If
         cCust = SysFunc.FillInSpace(cCust.ToString, 20)
@@ -817,6 +827,7 @@ Public Class EstHead
             MsgBox("Customer Code NOT on File. For Account Customer - Press F5 or Double Click to Add New Customer!", MsgBoxStyle.Critical, "Customer Code Validation")
             ' An unknown code is cleared after the message, and the other customer fields keep
             ' their values.
+            cOldCustCode = ""
             TxtCust_Id.Clear()
         End If
         TxtContact.Enabled = False
@@ -924,11 +935,11 @@ Public Class EstHead
             LoadMakeList()
             If SysVar.iStrData.ToString.Trim.Length > 0 Then
                 SysVar.iStrData = SysFunc.FillInSpace(SysVar.iStrData.ToString, 20)
-                C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString)
+                C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString.Trim)
             Else
                 If cWork.ToString.Trim.Length > 0 Then
                     cWork = SysFunc.FillInSpace(cWork.ToString, 20)
-                    C1CMake.SelectedIndex = C1CMake.FindStringExact(cWork.ToString)
+                    C1CMake.SelectedIndex = C1CMake.FindStringExact(cWork.ToString.Trim)
                 End If
             End If
         End If
