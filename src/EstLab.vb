@@ -354,7 +354,7 @@ Public Class EstLab
                     End If
                 End If
             End If
-            If C1NPstAmt.Value = 0 Then C1NPstAmt.Value = Math.Round(C1NHours.Value * C1NEach.Value)
+            If C1NPstAmt.Value = 0 Then C1NPstAmt.Value = Math.Round(C1NHours.Value * C1NEach.Value, 2)
         Else
             ' With zero or negative hours the amount is not scaled; it is hours times
             ' GetLabourPSTAmt for the code and fleet status.
@@ -516,7 +516,7 @@ Public Class EstLab
                 End With
                 lResync = False
                 EstLabDA.Dispose()
-                If DbGEstLab.RowCount < 0 Then
+                If DbGEstLab.RowCount <= 0 Then
                     nDetId = 0
                     LoadEstLabRec()
                 Else
