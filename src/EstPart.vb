@@ -1097,6 +1097,9 @@ Public Class EstPart
                             If cSetPrice = "PRICE 3" Then
                                 C1NEach.Value = .Tables("PARTS").Rows(nRowCnt).Item("PRICE3")
                             End If
+                            If cSetPrice = "FLEET" Then
+                                C1NEach.Value = .Tables("PARTS").Rows(nRowCnt).Item("FLEETPRICE")
+                            End If
                         End If
                         C1NPrice.Value = Math.Round(C1NQty.Value * C1NEach.Value, 2)
                         'Check to see if taxes are over-ridden
