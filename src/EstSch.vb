@@ -123,7 +123,7 @@ Public Class EstSch
     End Sub
 
     Private Sub EstSch_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGEst.ContainsFocus Then
             ' KeyPreview sends Enter here first, where it is turned into Tab to move to the next
             ' field.
             SendKeys.Send("{Tab}")
