@@ -22,8 +22,8 @@ Module EstToInv
         Dim ds As New DataSet
         Dim strselstmt As String = "SELECT LABNO, PARTNO, PRICEINCLUDED, QTY FROM LABPART WHERE LABNO = @LABNO ORDER BY LABNO"
         While lspot
+            Dim adp As New VistaDB.Provider.VistaDBDataAdapter
             Try
-                Dim adp As New VistaDB.Provider.VistaDBDataAdapter
                 adp.SelectCommand = New VistaDB.Provider.VistaDBCommand(strselstmt.ToString, SysVar.TConn)
                 adp.SelectCommand.Parameters.AddWithValue("@LABNO", cLabNo.ToString)
                 adp.Fill(ds, "LABPART")
@@ -31,6 +31,9 @@ Module EstToInv
                 adp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Labor Parts Database Connection - SQL Error")
+                adp.Dispose()
+                ds.Dispose()
+                Return False
             End Try
         End While
 
@@ -336,8 +339,8 @@ Module EstToInv
                 dOtherTax3 = Math.Round(dOtherTax3, 2)
                 dOtherTax4 = Math.Round(dOtherTax4, 2)
                 ' The line Total is the sum of the already rounded Price, the four other taxes,
-                ' GST and the levy.
-                dTot = Math.Round(dLineTotal + dOtherTax1 + dOtherTax2 + dOtherTax3 + dOtherTax4 + dGst + dLevy, 2)
+                ' PST, GST and the levy.
+                dTot = Math.Round(dLineTotal + dOtherTax1 + dOtherTax2 + dOtherTax3 + dOtherTax4 + dPstAmt + dGst + dLevy, 2)
 
                 ' For a price-included part, every money field is zeroed after the sums are worked
                 ' out. Cost is still written and stock is still reduced, so the part is tracked
@@ -847,6 +850,10 @@ Module EstToInv
         End If
         EstTable.Close()
         EstTable.Dispose()
+        EstLabTable.Close()
+        EstLabTable.Dispose()
+        EstPartTable.Close()
+        EstPartTable.Dispose()
         Return nInvoice
     End Function
 
@@ -1024,6 +1031,8 @@ Module EstToInv
 
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+                dsParts.Dispose()
+                Return dCost
             End Try
         End While
 
