@@ -183,8 +183,8 @@ Public Class FrmCrossPart
 
         sql = sql.ToString + " ORDER BY PARTNO"
 
-        ' The loop ends only after a successful fill. Each failure shows the message and tries the
-        ' same query again.
+        ' The loop ends after a successful fill or when the user cancels. Each failure shows the
+        ' message and offers to try the same query again.
         Do While l_OK
 
             Try
@@ -200,7 +200,9 @@ Public Class FrmCrossPart
 
             Catch SqlException As System.Exception
 
-                MsgBox(SqlException.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+                If MsgBox(SqlException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    l_OK = False
+                End If
 
             End Try
 
@@ -469,13 +471,15 @@ Public Class FrmCrossPart
 
                         Next drTSend
 
-                        ' When the lock fails, the record is neither deleted nor skipped, so the
-                        ' loop comes back to the same record.
+                        ' When the lock fails, the record is not deleted and the loop moves on
+                        ' to the next record.
                         If lRecFound Then
                             If DBFOpen.LockRecord(TCROSSTable, "Parts Cross Reference Record") = True Then
                                 TCROSSTable.Delete()
                                 TCROSSTable.Post()
                                 TCROSSTable.Unlock(TCROSSTable.CurrentRow.RowId)
+                            Else
+                                TCROSSTable.Next()
                             End If
                         Else
                             TCROSSTable.Next()
@@ -514,7 +518,7 @@ Public Class FrmCrossPart
             Dim l_OK As Boolean = True
 
             ' Each pass finds the first remaining record for the part and deletes it. The loop
-            ' stops only when Find fails, so a record that cannot be locked is found again.
+            ' stops when Find fails or when a record cannot be locked.
             While l_OK
 
                 If TCROSSTable.Find("PARTNO:" + SysFunc.PrepareStr(cPartNo.ToString), "CROSSPART_PARTNO", False, False) = False Then
@@ -527,6 +531,8 @@ Public Class FrmCrossPart
                         TCROSSTable.Post()
                         TCROSSTable.Unlock(TCROSSTable.CurrentRow.RowId)
 
+                    Else
+                        l_OK = False
                     End If
 
                 End If
