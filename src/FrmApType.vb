@@ -12,7 +12,7 @@ Public Class FrmApType
 
         objDs = New DataSet
         ' Repeats until the fill and the binding both succeed. Each failure shows the error and
-        ' tries again, so the form never goes on without its data.
+        ' tries again unless the user cancels, in which case the form goes on without its data.
         Do While lOK = True
             Try
 
@@ -28,7 +28,9 @@ Public Class FrmApType
                 lOK = False
                 sqlAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                End If
             End Try
         Loop
     End Sub
@@ -151,8 +153,6 @@ Public Class FrmApType
             MsgBox("Payable Type Record Deleted!", MsgBoxStyle.Critical, "Delete Payable Type Record")
 
             OpenDatabases()
-
-            MsgBox("Payable Type Record Deleted!", MsgBoxStyle.Critical, "Delete Payable Type Record")
 
         End If
 
