@@ -75,6 +75,8 @@ Public Class FrmArchive
 
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            Data.Dispose()
+            Exit Sub
         End Try
 
         For IntCount = 0 To Data.Tables("INVOICE").Rows.Count - 1
@@ -129,6 +131,7 @@ Public Class FrmArchive
 
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Receipts Database Connection - SQL Error")
+            If Not Data2.Tables.Contains("CASH") Then Data2.Tables.Add("CASH")
         End Try
 
         ' Every payment dated on or before the cut-off is removed, whatever its status, along with
