@@ -18,8 +18,8 @@ Public Class FrmCC
         ' appending to old ones.
         Dim oTmpTable As New DataSet
 
-        ' After each error message the fill is retried, so this only returns once the select and
-        ' the binding have succeeded.
+        ' After each error message the fill is retried if Retry is chosen, so this returns once the
+        ' select and the binding have succeeded or Cancel is chosen.
         Do While lFileOpen = True
             Try
                 Dim oVistaDBDA As New VistaDBDataAdapter With {
@@ -31,7 +31,9 @@ Public Class FrmCC
                 lFileOpen = False
                 oVistaDBDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Credit Card Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Credit Card Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+                    lFileOpen = False
+                End If
             End Try
         Loop
     End Sub
