@@ -9,7 +9,7 @@ Public Class FrmCCard
     Dim TCCTable As IVistaDBTable
 
     Private Sub LoadPTypeRec()
-        lAddErr = False
+        lAddErr = lNewCCNum
 
         TdbCVV.MaxLength = 4
         TdbCVV.EditMask = "9999"
@@ -18,8 +18,8 @@ Public Class FrmCCard
         '<<<<<< New Customer Credit Card Number  >>>>>>
         If lNewCCNum Then
             TxtCCNumber.Clear()
-            If CmbPayType.Items.Count >= 0 Then
-                CmbPayType.Text = (CmbPayType.SelectedIndex = 0)
+            If CmbPayType.Items.Count > 0 Then
+                CmbPayType.SelectedIndex = 0
             End If
             TxtCCNumber.Clear()
             TxtNameOnCard.Clear()
@@ -70,12 +70,16 @@ Public Class FrmCCard
                 daPayType.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If daPayType IsNot Nothing Then daPayType.Dispose()
+                lFound = False
             End Try
         Loop
 
-        For i = 0 To ds.Tables("PAYTYPE").Rows.Count - 1 Step 1
-            CmbPayType.Items.Add(ds.Tables("PAYTYPE").Rows(i).Item("PAYTYPE").ToString)
-        Next i
+        If ds.Tables.Contains("PAYTYPE") Then
+            For i = 0 To ds.Tables("PAYTYPE").Rows.Count - 1 Step 1
+                CmbPayType.Items.Add(ds.Tables("PAYTYPE").Rows(i).Item("PAYTYPE").ToString)
+            Next i
+        End If
         ds.Dispose()
 
         iFirstYr = 2020
