@@ -11,6 +11,7 @@ Public Class FrmCeFile
     Private nCollNum As Long
     Private ReadOnly nWhich As Integer
     Private TCOLLECTTable As IVistaDBTable
+    Private imgLogo As Image
 
     ''' <summary>
     ''' nW picks letter 1, 2 or 3. Any other value loads no letter, leaves the title as "Collection
@@ -37,7 +38,7 @@ Public Class FrmCeFile
             Dim nStringType As StringComparison = IIf(matchCase, StringComparison.Ordinal, StringComparison.OrdinalIgnoreCase)
             nIndex = RTLetter.Text.IndexOf(lookFor.ToString(), nStringType)
 
-            If nIndex = 0 OrElse nIndex < 0 Then
+            If nIndex < 0 Then
                 Exit Sub
             End If
 
@@ -160,11 +161,11 @@ Public Class FrmCeFile
     End Sub
 
     ''' <summary>
-    ''' KeyPreview lets the form see Enter before the focused control. The key is swallowed and
-    ''' replaced by a Tab keystroke.
+    ''' KeyPreview lets the form see Enter before the focused control. Outside the letter editor,
+    ''' the key is swallowed and replaced by a Tab keystroke.
     ''' </summary>
     Private Sub FrmCeFile_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not RTLetter.Focused Then
             ' Prevent the annoying "ding"!
             e.Handled = True
             SendKeys.Send("{Tab}")
@@ -211,6 +212,7 @@ Public Class FrmCeFile
         ' PDoc.Body keeps the RenderRichText added above. Clearing it stops the next print from
         ' showing the letter twice.
         PDoc.Clear()
+        imgLogo.Dispose()
         GC.Collect()
         Me.Focus()
     End Sub
@@ -310,8 +312,9 @@ Public Class FrmCeFile
 
         ' The user data path is joined straight to "Logo.Bmp", so it must end with a separator.
         ' Image.FromFile throws if the file is missing, and nothing here catches it.
+        imgLogo = Image.FromFile(nLogoLocation.ToString & "Logo.Bmp")
         Dim img As New RenderImage With {
-            .Image = Image.FromFile(nLogoLocation.ToString & "Logo.Bmp")
+            .Image = imgLogo
         }
 
         img.Height = "2.25cm"
@@ -335,16 +338,19 @@ Public Class FrmCeFile
         Dim x As Integer
 
         nSQLQuery = "SELECT ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE FROM SYSVALUE"
-        ' The query is repeated after each error message. The loop ends only when Fill succeeds.
+        ' The query is repeated after each error message until Fill succeeds or the user cancels.
         While (bReadSuccessful)
             Try
-                Dim mSysValueAdapter As New VistaDBDataAdapter()
-                mSysValueAdapter.SelectCommand = New VistaDBCommand(nSQLQuery.ToString(), SysVar.TConn)
-                mSysValueAdapter.Fill(tSysValueDataSet, "SYSVALUE")
-                bReadSuccessful = False
-                mSysValueAdapter.Dispose()
+                Using mSysValueAdapter As New VistaDBDataAdapter(), mSysValueCommand As New VistaDBCommand(nSQLQuery.ToString(), SysVar.TConn)
+                    mSysValueAdapter.SelectCommand = mSysValueCommand
+                    mSysValueAdapter.Fill(tSysValueDataSet, "SYSVALUE")
+                    bReadSuccessful = False
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    If Not tSysValueDataSet.Tables.Contains("SYSVALUE") Then tSysValueDataSet.Tables.Add("SYSVALUE")
+                    bReadSuccessful = False
+                End If
             End Try
         End While
 
