@@ -22,8 +22,8 @@ Public Class FrmCellProv
         ' matches codes that start with it. For example, "ver" becomes "VER%". A single space, as
         ' passed by Load, View All, delete and save, trims to empty and lists every carrier.
         cSQL = cSearch.ToString.Trim.ToUpper
-        ' lMoreRecs is cleared only after the fill and bind succeed, so a failure shows the
-        ' message and runs the query again.
+        ' lMoreRecs is cleared after the fill and bind succeed, or after a failure has shown the
+        ' message, so the query runs once.
         While lMoreRecs
             Try
                 DaVDB = New VistaDBDataAdapter
@@ -56,6 +56,8 @@ Public Class FrmCellProv
 
             Catch Ex As System.Exception
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "Cellular Provider Database Connection - SQL Error")
+                If DaVDB IsNot Nothing Then DaVDB.Dispose()
+                lMoreRecs = False
             End Try
         End While
     End Sub
