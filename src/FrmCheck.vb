@@ -123,16 +123,25 @@ Public Class FrmCheck
         Sql = "SELECT CUST_ID, INVOICE, SUM(TOTAL) AS TOTBAL FROM TRANS GROUP BY CUST_ID, INVOICE " _
                 & "HAVING SUM(TOTAL) > .01 AND SUM(TOTAL) <= 1.00"
         Sql = Sql.ToString & " ORDER BY INVOICE"
-        ' The query repeats after each error until the fill succeeds, with no limit on attempts.
+        ' The query repeats after each error until the fill succeeds or the user cancels.
         While Done = True
             Try
                 xAdapter = New VistaDB.Provider.VistaDBDataAdapter
                 xAdapter.SelectCommand = New VistaDB.Provider.VistaDBCommand(Sql.ToString, SysVar.TConn)
                 xAdapter.Fill(xDs, "TRANS")
                 Done = False
-                xAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    xDs.Dispose()
+                    Cursor.Current = Cursors.Default
+                    Exit Function
+                End If
+            Finally
+                If xAdapter IsNot Nothing Then
+                    If xAdapter.SelectCommand IsNot Nothing Then xAdapter.SelectCommand.Dispose()
+                    xAdapter.Dispose()
+                    xAdapter = Nothing
+                End If
             End Try
         End While
 
