@@ -23,8 +23,8 @@ Public Class FrmCollet
 
 		lCont = True
 		cFields = "CUST_ID, FIRSTLETTERDATE, SECONDLETTERDATE, THIRDLETTERDATE, COLLNUM, OUTSTANDING"
-		' The whole load is repeated after each error message and ends only when the fill and
-		' binding succeed.
+		' The whole load is repeated after each error message while Retry is chosen, and ends when
+		' the fill and binding succeed or Cancel is chosen.
 		While lCont
 			Try
 				dAdapter = New VistaDB.Provider.VistaDBDataAdapter
@@ -49,8 +49,10 @@ Public Class FrmCollet
 					.Dispose()
 				End With
 			Catch exSQL As Exception
-				MsgBox(exSQL.Message & " " & exSQL.StackTrace, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly,
-					   "ICollection Letter Database Connection - SQL Error")
+				If MsgBox(exSQL.Message & " " & exSQL.StackTrace, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel,
+					   "ICollection Letter Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+					lCont = False
+				End If
 			End Try
 		End While
 	End Sub
@@ -131,10 +133,10 @@ Public Class FrmCollet
 	End Sub
 
 	''' <summary>
-	''' Enter acts as Tab for the whole form, which works because KeyPreview is on.
+	''' Enter acts as Tab for the whole form except the collection grid, which works because KeyPreview is on.
 	''' </summary>
 	Private Sub FrmCollet_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-		If e.KeyCode = Keys.Enter Then
+		If e.KeyCode = Keys.Enter AndAlso Not DbGColl.ContainsFocus Then
 			SendKeys.Send("{Tab}")
 			e.SuppressKeyPress = True
 			e.Handled = True
