@@ -17,6 +17,7 @@ Public Class FrmCorrespond
     Private cCellServer As String
     Private cCellNum As String
     Private TMSGTable As VistaDB.DDA.IVistaDBTable
+    Private lSMSFailed As Boolean
 
     ''' <summary>
     ''' cCust is the customer id and cM is the mode; both are trimmed and upper-cased. A positive
@@ -360,6 +361,7 @@ Public Class FrmCorrespond
         End If
 
         cMsg = TxtMessage.Text.ToString.Trim
+        lSMSFailed = False
 
         If cCellNum.ToString.Length > 0 Then
 
@@ -388,14 +390,14 @@ Public Class FrmCorrespond
 
         End If
 
-        SetupSMSText = True
+        SetupSMSText = Not lSMSFailed
 
     End Function
 
     ''' <summary>
     ''' Sends one piece by SMTP to the cell number followed by the gateway suffix. The sender is the
-    ''' system SMS return address. A port of 0 means 25. Errors are shown here and not returned to
-    ''' the caller.
+    ''' system SMS return address. A port of 0 means 25. Errors are shown here and flagged in
+    ''' lSMSFailed for the caller.
     ''' </summary>
     Private Sub SendSMSText(ByVal cMsg As String)
 
@@ -450,11 +452,13 @@ Public Class FrmCorrespond
 
         Catch ex As Exception
             MsgBox("There was an error sending the message: " & ex.Message)
+            lSMSFailed = True
         End Try
 
         Message.Dispose()
         lcServer = Nothing
         lcFromAddress = Nothing
+        smtp.Dispose()
         smtp = Nothing
         ToAddress = Nothing
         lcPassword = Nothing
@@ -570,6 +574,7 @@ Public Class FrmCorrespond
             End If
 
             smtp.Send(Message)
+            SendEmailNowToCust = True
 
             MsgBox("E-Mail Sent", MsgBoxStyle.Information, "E-Mail Queued")
 
@@ -584,7 +589,6 @@ Public Class FrmCorrespond
 
         smtp.Dispose()
         ToAddress = Nothing
-        SendEmailNowToCust = True
 
         GC.Collect()
 
