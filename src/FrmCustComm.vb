@@ -32,6 +32,8 @@ Public Class FrmCustComm
             aDataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            aDataSet.Dispose()
+            Exit Sub
         End Try
         Dim cTabName As String = "CUSTOMER"
         ' With no matching row the labels stay blank; with several, the last row's values remain.
@@ -53,21 +55,23 @@ Public Class FrmCustComm
        Dim lDoneSw As Boolean = True
        Dim aDataSet As New DataSet()
 
-       ' Repeats the query after each error message and leaves only once the fill and the binding
-       ' both succeed.
+       ' Repeats the query after each error message while Retry is chosen, and leaves once the fill
+       ' and the binding both succeed or Cancel is chosen.
        Do While lDoneSw
           Try
-             Dim aDataAdapter As VistaDBDataAdapter = New VistaDBDataAdapter()
-             aDataAdapter.SelectCommand = New VistaDBCommand("SELECT * FROM CUSTMSG WHERE CUST_ID = " &
-                  PrepareStr(cCustId.ToString) & " ORDER BY MSGDATE", TConn)
-             aDataAdapter.Fill(aDataSet, "CUSTMSG")
-             ' True keeps the grid's designed columns, which the code reads by index: 4 is the
-             ' message key and 5 the row number.
-             DbGCustMsg.SetDataBinding(aDataSet, "CUSTMSG", True)
-             lDoneSw = False
-             aDataAdapter.Dispose()
+             Using aDataAdapter As VistaDBDataAdapter = New VistaDBDataAdapter(),
+                   aCommand As VistaDBCommand = New VistaDBCommand("SELECT * FROM CUSTMSG WHERE CUST_ID = " &
+                     PrepareStr(cCustId.ToString) & " ORDER BY MSGDATE", TConn)
+                aDataAdapter.SelectCommand = aCommand
+                aDataAdapter.Fill(aDataSet, "CUSTMSG")
+                ' True keeps the grid's designed columns, which the code reads by index: 4 is the
+                ' message key and 5 the row number.
+                DbGCustMsg.SetDataBinding(aDataSet, "CUSTMSG", True)
+                lDoneSw = False
+             End Using
           Catch ex As Exception
-             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Correspondence Database Connection - SQL Error")
+             If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel,
+                  "Customer Correspondence Database Connection - SQL Error") = MsgBoxResult.Cancel Then lDoneSw = False
           End Try
        Loop
     End Sub
@@ -153,6 +157,7 @@ Public Class FrmCustComm
             ' Val then CLng turns a blank or non-numeric cell into 0.
             Dim nKey As Int64 = CLng(Val(DbGCustMsg(DbGCustMsg.Bookmark, 4).ToString))
             DeleteInt64RecordFromTable("CUSTMSG", "CUSTMSGID", nKey)
+            OpenCustMsgData()
         End If
 
         BtnSet(True)
@@ -164,6 +169,7 @@ Public Class FrmCustComm
     End Sub
 
     Private Sub BtnView_Click(sender As Object, e As EventArgs) Handles BtnView.Click
+        If DbGCustMsg.Bookmark < 0 Then Exit Sub
         Dim lReply As Boolean = ScrAccess(4, "WV")
         If lReply = False Then Exit Sub
 
