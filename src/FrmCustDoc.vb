@@ -19,8 +19,8 @@ Public Class FrmCustDoc
         While lError
             Try
                 Dim tAdapt As New VistaDB.Provider.VistaDBDataAdapter
-                ' Retries until Fill succeeds; every failure shows the error and tries again, so
-                ' the form cannot open without the list loading.
+                ' Retries until Fill succeeds; every failure shows the error and lets the user
+                ' retry or cancel, in which case the list is left unloaded.
                 TmpStr = "SELECT * FROM CUSTDOC WHERE CUST_ID = " + PrepareStr(cCustCode.ToString) + " ORDER BY DOCDATE"
                 tAdapt.SelectCommand = New VistaDB.Provider.VistaDBCommand(TmpStr.ToString, SysVar.TConn)
                 tAdapt.Fill(tData, "CUSTDOC")
@@ -28,7 +28,9 @@ Public Class FrmCustDoc
                 lError = False
                 tAdapt.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Document Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Customer Document Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lError = False
+                End If
             End Try
         End While
     End Sub
@@ -63,7 +65,7 @@ Public Class FrmCustDoc
 
     'Key Down
     Private Sub FrmCustDoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGDoc.ContainsFocus Then
             ' Enter moves focus like Tab. KeyPreview lets the form see the key first.
             SendKeys.Send("{Tab}")
 
