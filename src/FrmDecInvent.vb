@@ -71,20 +71,23 @@ Public Class FrmDecInvent
         End If
 
         While lOpened
+            Dim TAdp As New VistaDB.Provider.VistaDBDataAdapter
+            Dim TCmd As VistaDB.Provider.VistaDBCommand = Nothing
             Try
-                Dim TAdp As New VistaDB.Provider.VistaDBDataAdapter
-
-                TAdp.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLcmd.ToString, SysVar.TConn)
+                TCmd = New VistaDB.Provider.VistaDBCommand(cSQLcmd.ToString, SysVar.TConn)
+                TAdp.SelectCommand = TCmd
                 TAdp.Fill(DRec, "DECINV")
                 Me.DbGDecals.SetDataBinding(DRec, "DECINV", True)
                 lOpened = False
 
-                TAdp.Dispose()
-
             Catch myerror As Exception
 
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "MVI Decal Database Connection - SQL Error")
+                lOpened = False
 
+            Finally
+                If TCmd IsNot Nothing Then TCmd.Dispose()
+                TAdp.Dispose()
             End Try
         End While
 
@@ -191,7 +194,7 @@ Public Class FrmDecInvent
         ' A negative bookmark means no row is selected.
         If Me.DbGDecals.Bookmark >= 0 Then
 
-            If SysFunc.ScrAccess(1, "W") = True Then
+            If SysFunc.ScrAccess(11, "W") = True Then
                 BtnSet(False)
 
                 If MsgBox("Delete MVI Decal Selected?", MsgBoxStyle.YesNo, "Delete MVI Decal Record") = MsgBoxResult.Yes Then
