@@ -27,8 +27,8 @@ Public Class FrmDecal
         ' Defaults are reset first so that reading no rows leaves a blank server and 0 days.
         nDecalDays = 0
         TempSQLString = "SELECT EMAILSERVER, DECALDAYS FROM SYSVALUE"
-        ' The loop ends only when Fill succeeds; each failure shows the error and tries the same
-        ' query again.
+        ' The loop ends when Fill succeeds or the user cancels; each failure shows the error and
+        ' offers to try the same query again.
         While lLoadRetry
             Try
                 Dim TempCommand As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -39,7 +39,10 @@ Public Class FrmDecal
                 lLoadRetry = False
                 TempCommand.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoadRetry = False
+                    If Not TempDataSet.Tables.Contains("SYSVALUE") Then TempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         ' With several SYSVALUE rows the last one wins; with none, the server stays blank and the
@@ -238,8 +241,8 @@ Public Class FrmDecal
                         "MVDATE <= '" & SysFunc.RetDBDateFormatTime(TempMoveDate.Date) & "')"
         'Build Sort by the Move Date
         TempSQLString += " ORDER BY CUST_ID, MVDATE"
-        ' The loop ends only when Fill succeeds; each failure shows the error and runs the same
-        ' query again.
+        ' The loop ends when Fill succeeds or the user cancels; each failure shows the error and
+        ' offers to run the same query again.
         While lLoadRetry
             Try
                 Dim TempCommand As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -250,7 +253,10 @@ Public Class FrmDecal
                 lLoadRetry = False
                 TempCommand.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "MVI Decal Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "MVI Decal Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoadRetry = False
+                    If Not TempDataSet.Tables.Contains("DECINV") Then TempDataSet.Tables.Add("DECINV")
+                End If
             End Try
         End While
         Dim dRow As DataRow
