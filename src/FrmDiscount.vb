@@ -27,8 +27,9 @@ Public Class FrmDiscount
         End If
         Cursor.Current = Cursors.Hand
         Try
-            Dim UpdI As New VistaDB.Provider.VistaDBDataAdapter
-            UpdI.UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE INVOICE SET DISCOUNT = @DISCOUNT, DISPPER = @DISPPER WHERE INVOICE = @INVOICE", SysVar.TConn)
+            Using UpdI As New VistaDB.Provider.VistaDBDataAdapter
+            Using UpdCmd As New VistaDB.Provider.VistaDBCommand("UPDATE INVOICE SET DISCOUNT = @DISCOUNT, DISPPER = @DISPPER WHERE INVOICE = @INVOICE", SysVar.TConn)
+            UpdI.UpdateCommand = UpdCmd
             UpdI.UpdateCommand.Parameters.AddWithValue("@DISCOUNT", nDiscount)
             UpdI.UpdateCommand.Parameters.AddWithValue("@DISPPER", nDispPer)
             UpdI.UpdateCommand.Parameters.AddWithValue("@INVOICE", nInvoice)
@@ -37,13 +38,17 @@ Public Class FrmDiscount
                 .UpdateCommand.ExecuteNonQuery()
                 .Dispose()
             End With
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Discount Database Connection - SQL Error")
+            Cursor.Current = Cursors.Default
+            Return False
         End Try
         Cursor.Current = Cursors.Default
 
-        ' Invoice totals are recalculated after the update, including when the update raised,
-        ' because the Catch only shows a message.
+        ' Invoice totals are recalculated only after the update succeeds; when it raised,
+        ' the Catch shows a message and returns False.
         SysFunc.TotalInvoiceDetailRecords(nInvoice)
 
         Return True
@@ -55,7 +60,7 @@ Public Class FrmDiscount
         Dim lOpen As Boolean = True
         Dim dsI As New DataSet
         Dim sSQL As String = "SELECT INVOICE, DISPPER, DISCOUNT, LABOUR, PARTS FROM INVOICE WHERE INVOICE = @INVOICE"
-        ' The loop repeats until Fill succeeds, showing each error and retrying.
+        ' The loop repeats until Fill succeeds or the user cancels, showing each error and retrying.
         While lOpen = True
             Try
                 Dim dInvoice As New VistaDB.Provider.VistaDBDataAdapter
@@ -65,7 +70,11 @@ Public Class FrmDiscount
                 lOpen = False
                 dInvoice.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Header Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    dsI.Dispose()
+                    BtnSave.Enabled = False
+                    Exit Sub
+                End If
             End Try
         End While
 
@@ -151,8 +160,9 @@ Public Class FrmDiscount
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles BtnSave.Click
-        PostTots()
-        DialogResult = Windows.Forms.DialogResult.OK
+        If PostTots() Then
+            DialogResult = Windows.Forms.DialogResult.OK
+        End If
     End Sub
 
     Private Sub C1NDiscount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1NDiscount.Validating
