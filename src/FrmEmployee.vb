@@ -11,14 +11,14 @@ Partial Public Class FrmEmployee
     ''' <summary>
     ''' Rebinds the grid to a new DataSet on every call. A blank or all-space cSearch lists every
     ''' row ordered by last name and ignores cWhich. Otherwise "%" is appended for a prefix match,
-    ''' so "SM" becomes "SM%". After a failed query the message is shown and the query runs again,
-    ''' and the loop only ends once Fill succeeds.
+    ''' so "SM" becomes "SM%". After a failed query the message is shown and the user may run the
+    ''' query again or cancel, which leaves the grid as it was.
     ''' </summary>
     Private Sub OpenDatabases(ByVal cSearch As String, ByVal cWhich As String)
         Dim lTryAgain As Boolean = True
         Dim cSQLStr As String
         Dim cColNames As String
-        Dim adapter As VistaDB.Provider.VistaDBDataAdapter
+        Dim adapter As VistaDB.Provider.VistaDBDataAdapter = Nothing
         Dim tDs As New DataSet
         cColNames = "ID, LASTNAME, FIRSTNAME, ADDR1, CITY, PHONE, CELLNO, EMAIL"
         cSearch = cSearch.ToString.Trim.ToUpper
@@ -49,9 +49,16 @@ Partial Public Class FrmEmployee
                 adapter.Fill(tDs, "STAFF")
                 DbGEmp.SetDataBinding(tDs, "STAFF", True)
                 lTryAgain = False
-                adapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "Employee Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+                    lTryAgain = False
+                End If
+            Finally
+                If adapter IsNot Nothing Then
+                    If adapter.SelectCommand IsNot Nothing Then adapter.SelectCommand.Dispose()
+                    adapter.Dispose()
+                    adapter = Nothing
+                End If
             End Try
         End While
 
@@ -90,9 +97,9 @@ Partial Public Class FrmEmployee
     End Sub
 
     Private Sub FrmEmployee_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' KeyPreview is on, so Enter anywhere on the form moves focus as Tab does, and the key
-        ' itself is suppressed.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so Enter anywhere on the form except the grid moves focus as Tab does,
+        ' and the key itself is suppressed.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGEmp.Focused Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
