@@ -48,29 +48,33 @@ Public Class FrmEst
             Dim bcustLock As Boolean = True
             Dim DS_CustComments As New DataSet
             Dim cSelect1 As String = "SELECT CUST_ID, CELLNO, CONTACT, PSTNO, EMAIL, FAX, BALANCE FROM CUSTOMER WHERE CUST_ID = @CustId"
-            ' The loop ends only after Fill succeeds. Each failure shows the SQL error and the
-            ' query runs again, so the screen stays here until the customer lookup works.
+            ' The loop ends when Fill succeeds or the user cancels. Each failure shows the SQL error
+            ' and the query runs again if the user chooses Retry.
             Do While bcustLock = True
+                Dim TRDA_Cust As New VistaDBDataAdapter
                 Try
-                    Dim TRDA_Cust As New VistaDBDataAdapter
                     TRDA_Cust.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect1.ToString, SysVar.TConn)
                     TRDA_Cust.SelectCommand.Parameters.AddWithValue("@CustId", CStr(cCustCode.ToString))
                     TRDA_Cust.Fill(DS_CustComments, "CUSTOMER")
                     bcustLock = False
-                    TRDA_Cust.Dispose()
                     Exit Do
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then Exit Do
+                Finally
+                    If TRDA_Cust.SelectCommand IsNot Nothing Then TRDA_Cust.SelectCommand.Dispose()
+                    TRDA_Cust.Dispose()
                 End Try
             Loop
 
             ' If several rows match, the last one wins. If none match, the four labels stay blank.
-            For i As Integer = 0 To DS_CustComments.Tables("CUSTOMER").Rows.Count - 1
-                Me.LblCellNo.Text = SysFunc.ReturnPhoneFormat(DS_CustComments.Tables("CUSTOMER").Rows(i).Item("CELLNO").ToString).ToString.Trim
-                Me.LblContact.Text = DS_CustComments.Tables("CUSTOMER").Rows(i).Item("CONTACT").ToString.Trim
-                Me.LblFax.Text = SysFunc.ReturnPhoneFormat(DS_CustComments.Tables("CUSTOMER").Rows(i).Item("FAX").ToString).ToString.Trim
-                Me.LblPstNo.Text = DS_CustComments.Tables("CUSTOMER").Rows(i).Item("PSTNO").ToString
-            Next
+            If DS_CustComments.Tables.Contains("CUSTOMER") Then
+                For i As Integer = 0 To DS_CustComments.Tables("CUSTOMER").Rows.Count - 1
+                    Me.LblCellNo.Text = SysFunc.ReturnPhoneFormat(DS_CustComments.Tables("CUSTOMER").Rows(i).Item("CELLNO").ToString).ToString.Trim
+                    Me.LblContact.Text = DS_CustComments.Tables("CUSTOMER").Rows(i).Item("CONTACT").ToString.Trim
+                    Me.LblFax.Text = SysFunc.ReturnPhoneFormat(DS_CustComments.Tables("CUSTOMER").Rows(i).Item("FAX").ToString).ToString.Trim
+                    Me.LblPstNo.Text = DS_CustComments.Tables("CUSTOMER").Rows(i).Item("PSTNO").ToString
+                Next
+            End If
             DS_CustComments.Dispose()
         Else
             ' With no customer code, the contact comes from CASHCUST by phone, which goes through
