@@ -11,20 +11,22 @@ Public Class FrmGetLetter
         Dim sSQLSelect As String = "LETTERID, LETTERNAME, CHGDATE, USERID"
         Dim iDataSet As New DataSet
         Dim sSQLSort As String = "SELECT " & sSQLSelect.ToString & " FROM LETTERS ORDER BY LETTERNAME"
-        ' After each error message the query is retried, until a fill succeeds.
+        ' After each error message the query is retried, until a fill succeeds or the user cancels.
         While (lOK)
             Try
-                Dim iDataAdapter As New VistaDB.Provider.VistaDBDataAdapter With { _
-                    .SelectCommand = New VistaDB.Provider.VistaDBCommand(sSQLSort.ToString, SysVar.TConn) _
-                }
-                iDataAdapter.Fill(iDataSet, "LETTERS")
-                ' True keeps the grid's designed columns instead of rebuilding them from the
-                ' table.
-                DbGLetters.SetDataBinding(iDataSet, "LETTERS", True)
-                lOK = False
-                iDataAdapter.Dispose()
+                Using iCommand As New VistaDB.Provider.VistaDBCommand(sSQLSort.ToString, SysVar.TConn)
+                    Using iDataAdapter As New VistaDB.Provider.VistaDBDataAdapter With { _
+                        .SelectCommand = iCommand _
+                    }
+                        iDataAdapter.Fill(iDataSet, "LETTERS")
+                        ' True keeps the grid's designed columns instead of rebuilding them from the
+                        ' table.
+                        DbGLetters.SetDataBinding(iDataSet, "LETTERS", True)
+                        lOK = False
+                    End Using
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "Letters/Documents database Connection - SQL Error")
+                If MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, MsgBoxStyle), "Letters/Documents database Connection - SQL Error") = MsgBoxResult.Cancel Then lOK = False
             End Try
         End While
     End Sub
