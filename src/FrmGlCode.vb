@@ -15,19 +15,20 @@ Public Class FrmGlCode
     Private Sub OpenDatabases()
         Dim lReOpen As Boolean = True
 
-        ' Repeats the load after each error message; lReOpen is cleared only once Fill and
-        ' SetDataBinding have both succeeded.
+        ' Repeats the load after each error message while the user chooses Retry; lReOpen is
+        ' cleared once Fill and SetDataBinding have both succeeded or the user cancels.
         While lReOpen = True
             Try
-                Dim daGCode As New VistaDBDataAdapter()
-                daGCode.SelectCommand = New VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
-                ' A fresh DataSet on every pass makes a reload replace the grid rows instead of
-                ' appending to them.
-                dsGCode = New DataSet
-                daGCode.Fill(dsGCode, "GCODE")
-                DbGLCode.SetDataBinding(dsGCode, "GCODE", True)
-                lReOpen = False
-                daGCode.Dispose()
+                Using daGCode As New VistaDBDataAdapter(), cmdGCode As New VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
+                    daGCode.SelectCommand = cmdGCode
+                    ' A fresh DataSet on every pass makes a reload replace the grid rows instead of
+                    ' appending to them.
+                    dsGCode = New DataSet
+                    daGCode.Fill(dsGCode, "GCODE")
+                    DbGLCode.SetDataBinding(dsGCode, "GCODE", True)
+                    lReOpen = False
+                    daGCode.Dispose()
+                End Using
 
                 ' A negative Bookmark means the grid has no current row (empty table or filter),
                 ' so a blank code is looked up and the fields end up cleared.
@@ -41,7 +42,9 @@ Public Class FrmGlCode
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "GL Code Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "GL Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReOpen = False
+                End If
             End Try
         End While
 
@@ -265,8 +268,8 @@ Public Class FrmGlCode
 
         If cGlCode.ToString.Length > 0 Then
 
-            If cGlCode.ToString.Length < 20 Then
-                cGlCode = SysFunc.FillInSpace(cGlCode.ToString, 20)
+            If cGlCode.ToString.Length < 10 Then
+                cGlCode = SysFunc.FillInSpace(cGlCode.ToString, 10)
             End If
 
             Dim cSearchKey As String = "GLCODE:" + SysFunc.PrepareStr(cGlCode.ToString)
@@ -330,14 +333,14 @@ Public Class FrmGlCode
             ' Check Invoices
             If DBFOpen.CheckIfRecordExists("INVOICE", "GLCODE", "", "", cGlCode.ToString, "", "") Then
                 MsgBox("GL Code Record Linked to Invoice Records. Cannot Delete!", MsgBoxStyle.Critical, "Delete GL Code Record")
-                BtnSet(True)
+                BtnSet(False)
                 Exit Sub
             End If
 
             ' Check Work Order
             If DBFOpen.CheckIfRecordExists("WORDER", "GLCODE", "", "", cGlCode.ToString, "", "") Then
                 MsgBox("GL Code Record Linked to Work Order Records. Cannot Delete!", MsgBoxStyle.Critical, "Delete GL Code Record")
-                BtnSet(True)
+                BtnSet(False)
                 Exit Sub
             End If
 
@@ -356,6 +359,9 @@ Public Class FrmGlCode
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
 
         If SysFunc.ScrAccess(2, "W") = False Then
+            Exit Sub
+        End If
+        If DbGLCode.Bookmark < 0 Then
             Exit Sub
         End If
         Dim cSearchKey As String = DbGLCode(DbGLCode.Bookmark, 0).ToString.Trim().ToUpper()
