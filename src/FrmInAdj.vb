@@ -25,13 +25,13 @@ Public Class FrmInAdj
       Dim l_Continue As Boolean = True
       Dim lods As New DataSet()
 
-      ' Repeats until the fill and binding succeed; each failure shows the error and tries again.
+      ' Repeats until the fill and binding succeed; each failure shows the error and tries again unless cancelled.
       While l_Continue
          Try
 
-            Dim loAda As New VistaDBDataAdapter()
-            loAda.SelectCommand = New VistaDBCommand("SELECT * FROM INADJ WHERE " & _
+            Using loAda As New VistaDBDataAdapter(), loCmd As New VistaDBCommand("SELECT * FROM INADJ WHERE " & _
                "PARTNO = @PARTNO ORDER BY DATEREC", SysVar.TConn)
+            loAda.SelectCommand = loCmd
             loAda.SelectCommand.Parameters.AddWithValue("@PARTNO", cPartNo.ToString())
             loAda.Fill(lods, "INADJ")
             DbGInAdj.SetDataBinding(lods, "INADJ", True)
@@ -42,10 +42,13 @@ Public Class FrmInAdj
             With loAda
                .Dispose()
             End With
+            End Using
 
          Catch excp As Exception
 
-            MsgBox(excp.Message, MsgBoxStyle.Critical, "Receive / Adjust Parts Inventory Database Connection - SQL Error")
+            If MsgBox(excp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Receive / Adjust Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+               l_Continue = False
+            End If
 
          End Try
 
