@@ -40,7 +40,7 @@ Public Class FrmInt
 
         TINTTable.ActiveIndex = "INTEREST_INVOICE"
         If TINTTable.Find("INVOICE:" & nInvoice, "INTEREST_INVOICE", False, False) Then
-            nDate = DBFOpen.GetDateData(TINTTable, "IntDate")
+            nDate = Date.MinValue
             ' Walks the INTEREST_INVOICE index from the first match and stops when the invoice
             ' number changes or the table ends, so it depends on that index grouping rows by
             ' invoice.
@@ -183,7 +183,7 @@ Public Class FrmInt
 
     Private Sub OpenDatabases()
         Dim FoundIt As Boolean = True
-        ' Repeats the query after each error message and returns only once the grid is bound.
+        ' Repeats the query after each error message while Retry is chosen; Cancel stops trying.
         While FoundIt
             Try
                 Dim TINTAdapter As New VistaDB.Provider.VistaDBDataAdapter
@@ -205,7 +205,9 @@ Public Class FrmInt
                     LoadInvIntRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Invoice Surcharge Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Surcharge Database Connection - SQL Error") <> MsgBoxResult.Retry Then
+                    FoundIt = False
+                End If
             End Try
         End While
     End Sub
