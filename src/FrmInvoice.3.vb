@@ -23,6 +23,7 @@ Partial Public Class FrmInvoice
         LblContact.ResetText()
         LblPhone.ResetText()
         LblCellNo.ResetText()
+        LblFax.ResetText()
         LblWarrantyDate.ResetText()
         LblReferredBy.ResetText()
         LblFleet.Visible = False
