@@ -402,24 +402,30 @@ Partial Public Class FrmInvoice
                 cValues += GetDoubleData(TInvoiceTable, "Gst").ToString & "," & GetDoubleData(TInvoiceTable, "Pst").ToString & "," & GetDoubleData(TInvoiceTable, "OtherTax1").ToString & ", " & GetDoubleData(TInvoiceTable, "OtherTax2").ToString
                 cValues += ", " & GetDoubleData(TInvoiceTable, "OtherTax3").ToString & ", " & GetDoubleData(TInvoiceTable, "OtherTax4").ToString
                 cValues += ", " & GetDoubleData(TInvoiceTable, "Levy").ToString & ", " & GetDoubleData(TInvoiceTable, "ServiceCall").ToString
-                ' CHGDATE is formatted from Now.Date, whose time part is midnight, so the time
-                ' always reads 12:00 AM. PAYTYPE and CHEQNO are single blanks, DEDPAY and REOPEN
+                ' CHGDATE is formatted from Now, so it carries the current date and time.
+                ' PAYTYPE and CHEQNO are single blanks, DEDPAY and REOPEN
                 ' are False, and DEDUCTIBLE is 0.
-                cValues += ", " & GetDoubleData(TInvoiceTable, "Total").ToString & ",' ',' ','Invoice Posting', False, 0, False, '" & Format(Now.Date, "MMMM dd, yyyy hh:mm tt") & "', " & PrepareStr(iUserId.ToString.Trim) & ")"
+                cValues += ", " & GetDoubleData(TInvoiceTable, "Total").ToString & ",' ',' ','Invoice Posting', False, 0, False, '" & Format(Now, "MMMM dd, yyyy hh:mm tt") & "', " & PrepareStr(iUserId.ToString.Trim) & ")"
                 cSql = "INSERT INTO TRANS " + cFields.ToString.Trim + " " + cValues.ToString
-                ' The same INSERT is repeated until it succeeds, with each error shown to the
-                ' user. The invoice row stays locked the whole time.
+                ' Each error is shown to the user, who may retry the same INSERT or cancel.
+                ' Cancelling unlocks the invoice row and leaves it open.
                 While lPost
+                    Dim DS As New VistaDB.Provider.VistaDBDataAdapter
                     Try
-                        Dim DS As New VistaDB.Provider.VistaDBDataAdapter
                         DS.InsertCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString, TConn)
                         DS.InsertCommand.ExecuteNonQuery()
                         ' lPost is cleared only after ExecuteNonQuery returns, so a failed insert
                         ' is never counted as posted.
                         lPost = False
-                        DS.Dispose()
                     Catch Exp As Exception
-                        MsgBox(Exp.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                        If MsgBox(Exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            TInvoiceTable.Unlock(TInvoiceTable.CurrentRow.RowId)
+                            dPostDate = dPDate
+                            Cursor.Current = Cursors.Default
+                            Exit Sub
+                        End If
+                    Finally
+                        DS.Dispose()
                     End Try
                 End While
                 'Set call status to Closed
