@@ -47,6 +47,9 @@ Partial Public Class FrmInvoice
         TransAdapter.Dispose()
       Catch ex As Exception
         MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+        TransDS.Dispose()
+        Cursor.Current = Cursors.Default
+        Exit Sub
       End Try
     Loop
 
@@ -325,6 +328,8 @@ Partial Public Class FrmInvoice
             End If
           End If
         End If
+      Else
+        Exit Do
       End If
     Loop
 
@@ -447,6 +452,9 @@ Partial Public Class FrmInvoice
       TempAdapter.Dispose()
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+      OutstandInvDS.Dispose()
+      Cursor.Current = Cursors.Default
+      Exit Sub
     End Try
     Cursor.Current = Cursors.Default
 
