@@ -104,6 +104,13 @@ Partial Public Class FrmInvoice
                 DBFOpen.DeleteInt64RecordFromTable("CASH", "TRANSNO", nTransNo)
                 DBFOpen.DeleteInt64RecordFromTable("OFFSET", "TRANSNO", nTransNo)
                 DeleteFeesRec(nTransNo)
+            Else
+                TransTable.Close()
+                TransTable.Dispose()
+                SysVar.TInvoiceTable.Unlock(SysVar.TInvoiceTable.CurrentRow.RowId)
+                System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+                MsgBox("A/R Transactions Record locked by another user. Cannot Reverse Payment", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Reverse One-Time Customer Invoice Payment")
+                Exit Sub
             End If
         Loop
         TransTable.Close()
@@ -152,7 +159,10 @@ Partial Public Class FrmInvoice
                 End With
                 [Continue] = False : ProdAdapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Offset Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "A/R Offset Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Ds.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
         ' Each OFFSET row gives one payment number. Its CASH, TRANS and A/R fee rows are deleted
@@ -191,7 +201,9 @@ Partial Public Class FrmInvoice
                 End With
                 [Continue] = False : ProdAdapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Offset Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "A/R Offset Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         Loop
     End Sub
@@ -212,7 +224,9 @@ Partial Public Class FrmInvoice
                 End With
                 [Continue] = False : ProdAdapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         Loop
     End Sub
@@ -353,9 +367,9 @@ Partial Public Class FrmInvoice
                 Dim Rpt As New PrDedInv(nInv)
                 Rpt.ShowDialog(Me)
                 Rpt.Dispose()
+            Else
+                MsgBox("This option if for Insurance Claim Invoice only", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Print Deductible Invoice")
             End If
-        Else
-            MsgBox("This option if for Insurance Claim Invoice only", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Print Deductible Invoice")
         End If
     End Sub
 
