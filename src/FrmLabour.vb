@@ -52,7 +52,7 @@ Public Class FrmLabour
         End If
         cSQLStr = cSQLStr.ToString + " ORDER BY LABNO"
 
-        ' Retries until Fill succeeds, showing the error text after each failed attempt.
+        ' Retries until Fill succeeds or the user cancels, showing the error text after each failed attempt.
         While lLoadTable
             Try
                 Dim LabAdp As New VistaDB.Provider.VistaDBDataAdapter
@@ -64,7 +64,7 @@ Public Class FrmLabour
                 lLoadTable = False
                 LabAdp.Dispose()
             Catch exSQL As Exception
-                MsgBox(exSQL.Message, MsgBoxStyle.Critical, cLabSpell.ToString + " Rates Database Connection - SQL Error")
+                If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cLabSpell.ToString + " Rates Database Connection - SQL Error") = MsgBoxResult.Cancel Then lLoadTable = False
             End Try
         End While
         '
@@ -101,7 +101,7 @@ Public Class FrmLabour
                 lCatTab = False
                 cCatAdp.Dispose()
             Catch ExSql3 As Exception
-                MsgBox(ExSql3.Message, MsgBoxStyle.Critical, "Labor Category Table Connection - SQL Error")
+                If MsgBox(ExSql3.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Category Table Connection - SQL Error") = MsgBoxResult.Cancel Then Exit Sub
             End Try
         End While
 
@@ -126,7 +126,7 @@ Public Class FrmLabour
             C1CCatCode.SelectedIndex = 0
         Else
             If cDefCode.ToString.Trim.Length > 0 Then
-                cDefCode = FillInSpace(cDefCode.ToString, 20)
+                cDefCode = cDefCode.ToString.Trim
                 ' lFirst makes C1CCatCode_TextChanged skip the reload this selection triggers.
                 ' Callers call OpenDatabases themselves afterwards. The branch at 396 does not set
                 ' lFirst.
