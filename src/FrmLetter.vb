@@ -63,6 +63,7 @@ Public Class FrmLetter
         Select Case sTool
             Case "TSMENUNEW"
                 lNewDoc = True
+                nLetterId = 0
                 C1EditorLetter.Document = New Xml.XmlDocument()
                 TxtLetterName.Focus()
             Case "TSMENUOPEN"
@@ -366,6 +367,7 @@ Public Class FrmLetter
 
         C1RepLetter.Dispose()
         C1RepLetter = Nothing
+        bmpImage.Dispose()
 
         PrintDocumentLetter = sHTMFilePdfExt.ToString.Trim
     End Function
