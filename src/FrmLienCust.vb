@@ -63,6 +63,8 @@ Public Class FrmLienCust
                 STAFFCmd.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Lien Invoice List Database Connection - SQL Error")
+                lOK = False
+                If STAFFDTA.Tables("INVOICE") Is Nothing Then STAFFDTA.Tables.Add("INVOICE")
             End Try
         End While
         ' Each INVOICE whose LEINID equals the given lien id is added to the list.
@@ -87,6 +89,8 @@ Public Class FrmLienCust
                 TRUCKCmd.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle Database Connection - SQL Error")
+                lOK = False
+                If TRUCKDTA.Tables("TRUCK") Is Nothing Then TRUCKDTA.Tables.Add("TRUCK")
             End Try
         End While
         ' If several rows match, the last row's values are the ones left in the fields.
@@ -103,6 +107,7 @@ Public Class FrmLienCust
         ' When no truck matches, the vehicle fields are blanked and the model year is set to 0.
         If Not lMatched Then
             TxtMake.Clear()
+            TxtPlateNo.Clear()
             TxtModel.Clear()
             TxtUnitNo.Clear()
             TxtVeh_Id.Clear()
@@ -137,6 +142,7 @@ Public Class FrmLienCust
             C1DToDate.Clear()
             C1NAmount.Value = 0
             TxtMake.Clear()
+            TxtPlateNo.Clear()
             TxtModel.Clear()
             TxtUnitNo.Clear()
             TxtVeh_Id.Clear()
@@ -153,7 +159,7 @@ Public Class FrmLienCust
             cStrCustId = SysFunc.FillInSpace(cStrCustId.ToString, 20)
         End If
         iStrField = "TRUCKID, TROWNID, CUST_ID, COMPANY, NOTES, FROMDATE, TODATE, AMOUNT"
-        ' The query repeats until Fill succeeds, showing the error after each failed attempt.
+        ' The query runs once; a failed attempt shows the error and ends the loop.
         While lOK
             Try
                 Dim cmd As VistaDBDataAdapter = New VistaDBDataAdapter()
@@ -176,6 +182,7 @@ Public Class FrmLienCust
                 cmd.Dispose()
             Catch myerror As System.Exception
                 MsgBox(myerror.Message & " " & myerror.StackTrace, MsgBoxStyle.Critical, "Vehicle Owners Database Connection - SQL Error")
+                lOK = False
             End Try
         End While
         ' Clearing lFirst here lets later customer validations reload the grid.
@@ -190,7 +197,7 @@ Public Class FrmLienCust
     Private Sub FrmLienCust_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         nTrOwnId = 0
         cCustId = Nothing
-        dsTrOwn.Dispose()
+        If dsTrOwn IsNot Nothing Then dsTrOwn.Dispose()
         lFirst = False
         TTOWNTable.Close()
         TTOWNTable.Dispose()
@@ -222,6 +229,8 @@ Public Class FrmLienCust
             LblCustomer.Text = DBFOpen.ReturnNameOrDecription("CUSTOMER", "CUST_ID", cCustId.ToString, "COMPANY", "").ToString.Trim
             OpenLeinCust()
             DbGTrOwn.Focus()
+        Else
+            lFirst = False
         End If
         C1SpellCheck.SetActiveSpellChecking(TxtNotes, True)
         Cursor.Current = Cursors.Default
