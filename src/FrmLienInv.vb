@@ -18,8 +18,8 @@ Public Class FrmLienInv
         Dim lGood As Boolean = True
         Dim cColumns As String = "TRUCKID, TROWNID, COMPANY, ADDR1, CITY, PHONE, FROMDATE, TODATE, AMOUNT"
 
-        ' Repeats the query after each error message and leaves the loop only once the fill
-        ' succeeds.
+        ' Runs the query once and leaves the loop after the fill succeeds or after an error
+        ' message.
         While lGood
             Try
                 Dim obDa As New VistaDBDataAdapter
@@ -35,6 +35,7 @@ Public Class FrmLienInv
                 obDa.Dispose()
             Catch excE As Exception
                 MsgBox(excE.Message + " " + excE.StackTrace, MsgBoxStyle.Critical, "Vehicle Owners Lein Holders Database Connection - SQL Error")
+                lGood = False
             End Try
         End While
     End Sub
@@ -81,9 +82,9 @@ Public Class FrmLienInv
         Cursor.Current = Cursors.Default
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdd.Click
-        ' Nothing happens unless ScrAccess(4, "W") passes and a row is highlighted, so an empty
-        ' grid leaves the button inert.
-        If ScrAccess(4, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
+        ' Nothing happens unless ScrAccess(4, "W") passes; an empty grid can still add its first
+        ' record.
+        If ScrAccess(4, "W") Then
             Dim ofrm As New FrmTrOwn(nTruckId, cCustId.ToString) 'Calls Up the FrmTrOwn to Add Information
             ' Disables this screen's controls while the dialog is open and enables them again
             ' after it closes.
@@ -91,6 +92,7 @@ Public Class FrmLienInv
             ofrm.ShowDialog(Me)
             BtnSet(True)
             ofrm.Dispose()
+            OpenDatabases()
         End If
     End Sub
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnEdit.Click
@@ -101,6 +103,7 @@ Public Class FrmLienInv
             ofrm.ShowDialog(Me)
             BtnSet(True)
             ofrm.Dispose()
+            OpenDatabases()
         End If
     End Sub
     Private Sub BtnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnExit.Click
