@@ -106,8 +106,8 @@ Partial Public Class FrmMain
         SqlCommand = "SELECT VENDOR, PAYID, AMT_PAID, STATUS, OUTSTAND, " &
                      "TOTAL FROM PAYABLE WHERE VENDOR = 'WESTCAN'"
 
-        ' After each error message the query runs again, and the loop ends only once Fill
-        ' succeeds. Start-up waits here for as long as the database cannot be read.
+        ' After each error message the query runs again when Retry is chosen. Cancel ends the
+        ' loop with an empty table, so no payable is changed.
         Do While Valid = True
             Try
                 Connection = New VistaDB.Provider.VistaDBDataAdapter With {
@@ -115,9 +115,17 @@ Partial Public Class FrmMain
                 }
                 Connection.Fill(Paydet, "PAYABLE")
                 Valid = False
-                Connection.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Payment Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payment Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Valid = False
+                    If Not Paydet.Tables.Contains("PAYABLE") Then Paydet.Tables.Add("PAYABLE")
+                End If
+            Finally
+                If Connection IsNot Nothing Then
+                    Connection.SelectCommand.Dispose()
+                    Connection.Dispose()
+                    Connection = Nothing
+                End If
             End Try
         Loop
 
@@ -409,10 +417,16 @@ Partial Public Class FrmMain
             Dim frm As CheqDesign
             Cursor.Current = Cursors.WaitCursor
             ' The default layout is copied from the program folder only when the data folder has
-            ' none, so an edited layout is never overwritten. File.Copy throws if the program
-            ' folder copy is missing.
+            ' none, so an edited layout is never overwritten. If the copy fails the form is not
+            ' opened.
             If File.Exists(iDataFilePath + "CHEQ_VSI.FLXR") = False Then
-                File.Copy(Application.StartupPath + "\CHEQ_VSI.FLXR", iDataFilePath + "CHEQ_VSI.FLXR")
+                Try
+                    File.Copy(Application.StartupPath + "\CHEQ_VSI.FLXR", iDataFilePath + "CHEQ_VSI.FLXR")
+                Catch ex As Exception
+                    Cursor.Current = Cursors.Default
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Cheque Layout")
+                    Exit Sub
+                End Try
             End If
 
             frm = New CheqDesign
@@ -564,7 +578,10 @@ Partial Public Class FrmMain
                 Retry = False
                 Connection.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System User Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System User Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    If Not Passwd.Tables.Contains("PASSWD") Then Passwd.Tables.Add("PASSWD")
+                End If
             End Try
         Loop
 
