@@ -174,9 +174,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemResetInventory_Click(sender As Object, e As EventArgs) Handles MnuSystemResetInventory.Click
-        ' No access check or wait cursor is applied here. The window is modeless and disposes
-        ' itself when closed.
-        With New ResetInventory : .Show() : End With
+        ' Write access to area 1 is required, and no wait cursor is applied here. The window is
+        ' modeless and disposes itself when closed.
+        If ScrAccess(1, "W") Then
+            With New ResetInventory : .Show() : End With
+        End If
     End Sub
 
     Private Sub MnuReportsEmailOutStandingList_Click(sender As Object, e As EventArgs) Handles MnuReportsEmailOutStandingList.Click
