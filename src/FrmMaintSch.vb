@@ -12,8 +12,8 @@ Public Class FrmMaintSch
     Private Sub OpenDatabases()
         Dim lTryAgain As Boolean = True
         Dim dsR As New DataSet
-        ' Retries until Fill succeeds. Each failure shows its message and tries again, so a
-        ' lasting error keeps prompting.
+        ' Retries until Fill succeeds or the user cancels. Each failure shows its message and
+        ' asks whether to try again.
         While lTryAgain = True
             Try
                 Dim adp As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -24,7 +24,7 @@ Public Class FrmMaintSch
                 lTryAgain = False
                 adp.Dispose()
             Catch EXCEP As Exception
-                MsgBox(EXCEP.Message, MsgBoxStyle.Critical, "Customer Vehicle Maintenance Schedule Database Connection - SQL Error")
+                If MsgBox(EXCEP.Message, MsgBoxStyle.RetryCancel Or MsgBoxStyle.Critical, "Customer Vehicle Maintenance Schedule Database Connection - SQL Error") = MsgBoxResult.Cancel Then lTryAgain = False
             End Try
         End While
     End Sub
@@ -151,6 +151,7 @@ Public Class FrmMaintSch
 
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nTot As Integer = DbGTruckMaint.Splits(0).Rows.Count
+        If nTot = 0 Then Exit Sub
         Dim nSNo As Integer = DbGTruckMaint.Row
         ' Circular scan that starts at the row after the current one. With 5 rows and current row
         ' 3 it checks 4, 0, 1, 2 and stops at 3, so the current row stays selected when no row
