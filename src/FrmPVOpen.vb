@@ -26,7 +26,7 @@ Public Class FrmPVOpen
                 myconnected = False
                 TmpSelItem.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Receive / Adjust Parts Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Receive / Adjust Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then myconnected = False
             End Try
         End While
     End Sub
@@ -40,7 +40,7 @@ Public Class FrmPVOpen
         GC.Collect()
     End Sub
     Private Sub FrmPVOpen_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGOV.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
