@@ -10,15 +10,18 @@ Public Class FrmPartCat
         ' adding to it.
         Dim DCustom As DataSet = New DataSet()
 
-        ' Repeats until the query and the binding succeed. Each failure shows its message and
-        ' tries again, so the form never gets past this point with an unbound grid.
+        ' Repeats until the query and the binding succeed or the user cancels. Each failure shows
+        ' its message and offers to try again.
         While (lFOpened)
 
+            Dim SCmd As VistaDB.Provider.VistaDBCommand = Nothing
+            Dim SDA As VistaDB.Provider.VistaDBDataAdapter = Nothing
             Try
-                Dim SDA As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.
+                SCmd = New VistaDB.Provider.
+                                   VistaDBCommand("SELECT * FROM PARTCAT ORDER BY CATCODE", TConn)
+                SDA = New VistaDB.Provider.
                                 VistaDBDataAdapter With {
-                                  .SelectCommand = New VistaDB.Provider.
-                                   VistaDBCommand("SELECT * FROM PARTCAT ORDER BY CATCODE", TConn)}
+                                  .SelectCommand = SCmd}
                 SDA.Fill(DCustom, "PARTCAT")
 
                 DbGPartCat.SetDataBinding(DCustom, "PARTCAT", True)
@@ -27,7 +30,13 @@ Public Class FrmPartCat
                 SDA.Dispose()
 
             Catch excpt As Exception
-                MsgBox(excpt.Message, MsgBoxStyle.Critical, "Part Category Database Connection - SQL Error")
+                If MsgBox(excpt.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel,
+                          "Part Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFOpened = False
+                End If
+            Finally
+                If SDA IsNot Nothing Then SDA.Dispose()
+                If SCmd IsNot Nothing Then SCmd.Dispose()
             End Try
 
         End While
