@@ -249,6 +249,23 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The over-60-days aging list leaves out an invoice exactly 60 days old and lists it a day later.</summary>
+    <Fact>
+    Public Sub AgingOverDaysStartsAfterColumnThree()
+        OpenCompany()
+        Try
+            Seed()
+            Dim run = Function(days As Integer) RunReport("MnuReportsAgedAr", Sub(f)
+                                                                                  Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DToDate").Value = New Date(2024, 3, 5).AddDays(days)
+                                                                                  Ctl(Of CheckBox)(f, "ChkOver45").Checked = True
+                                                                              End Sub)
+            Assert.DoesNotContain("1001", run(60))
+            Assert.Contains("1001", run(61))
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The lien box keeps the invoices linked to a lien when ticked, the others when not.</summary>
     <Fact>
     Public Sub LienBoxSplitsTheInvoices()
