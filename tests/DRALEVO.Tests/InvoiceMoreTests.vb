@@ -449,6 +449,36 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub CreditCardAddedWithTheFirstCardType()
+        OpenCompany()
+        Try
+            Sql("UPDATE SYSVALUE SET COMPANY = 'CLIENT 10A GARAGE'")
+            SysFunc.LoadDefaults()
+            Sql("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION, REQNUMBER) VALUES ('MC', 'MasterCard', 1), ('VISA', 'Visa', 1)")
+            Dim inv = OpenInvoice()
+            Dim lnk = Ctl(Of LinkLabel)(inv, "LnkCreditCard")
+            Answer(Of FrmCC)(Sub(f)
+                                 Answer(Of FrmCCard)(Sub(c)
+                                                         Dim t = Ctl(Of TextBox)(c, "TxtCCNumber")
+                                                         t.Text = "4111111111111111"
+                                                         Leave(t)
+                                                         Ctl(Of Button)(c, "BtnSave").PerformClick()
+                                                     End Sub)
+                                 Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                 Ctl(Of Button)(f, "BtnExit").PerformClick()
+                             End Sub)
+            Dim wnd = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim xy = New IntPtr((lnk.Height \ 2) << 16 Or (lnk.Width \ 2))
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H201, New IntPtr(1), xy)})
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H202, IntPtr.Zero, xy)})
+            Assert.Equal("MC", Scalar("SELECT PAYTYPE FROM CCNUM WHERE CCNUMBER = '4111111111111111'").ToString.Trim)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
     ''' <summary>Presses Preview on a print screen, closes the preview and the screen; returns the previewed text.</summary>
     Private Shared Function PreviewOf(Of T As Form)(ByVal cButton As String, ByVal cExit As String, ByVal act As Action) As String
         Answer(Of T)(Sub(p)
