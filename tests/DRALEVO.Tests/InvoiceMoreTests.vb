@@ -479,6 +479,33 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub FirstLienHolderAddedFromTheInvoice()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO) VALUES (7, 'ACME', 'U12')")
+            Dim inv = OpenInvoice()
+            Sql("UPDATE INVOICE SET TRUCKID = 7")
+            Dim nRows = -1
+            Answer(Of FrmLienInv)(Sub(l)
+                                      Answer(Of FrmTrOwn)(Sub(o)
+                                                              Ctl(Of Button)(o, "BtnAdd").PerformClick()
+                                                              Ctl(Of TextBox)(o, "TxtCompany").Text = "First Bank"
+                                                              Ctl(Of Button)(o, "BtnSave").PerformClick()
+                                                              Ctl(Of Button)(o, "BtnExit").PerformClick()
+                                                          End Sub)
+                                      Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                      nRows = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(l, "DbGTrOwn").RowCount
+                                      Ctl(Of Button)(l, "BtnExit").PerformClick()
+                                  End Sub)
+            inv.MnuInvVehicleLienHolders.PerformClick()
+            Assert.Equal(1, nRows)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
     ''' <summary>Presses Preview on a print screen, closes the preview and the screen; returns the previewed text.</summary>
     Private Shared Function PreviewOf(Of T As Form)(ByVal cButton As String, ByVal cExit As String, ByVal act As Action) As String
         Answer(Of T)(Sub(p)
