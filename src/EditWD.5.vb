@@ -373,6 +373,7 @@ Partial Public Class EditWD
 
                     ' An unknown code is cleared from the box. The customer fields already on the
                     ' form are left as they were.
+                    cOldCustCode = ""
                     TxtCust_Id.Clear()
                 End If
             Else
