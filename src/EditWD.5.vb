@@ -760,11 +760,11 @@ Partial Public Class EditWD
                     ' text. If no item matches, FindStringExact returns -1, which clears the
                     ' selection.
                     SysVar.iStrData = SysFunc.FillInSpace(SysVar.iStrData.ToString, 20)
-                    C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString)
+                    C1CMake.SelectedIndex = C1CMake.FindStringExact(SysVar.iStrData.ToString.Trim)
                 Else
                     If sData.ToString.Trim.Length > 0 Then
                         sData = SysFunc.FillInSpace(sData.ToString, 20)
-                        C1CMake.SelectedIndex = C1CMake.FindStringExact(sData.ToString)
+                        C1CMake.SelectedIndex = C1CMake.FindStringExact(sData.ToString.Trim)
                     End If
                 End If
             End If
