@@ -267,4 +267,40 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EstimateLabourTaxedOnHoursTimesRateToTheCent()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO LABOUR (LABNO, DESCRIPT, HOURS, PRICE, CHGGST, CHGPST) VALUES ('DIAG', 'Diagnose', 1, 90.3, 1, 1)")
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Answer(Of EstHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            est.MnuNewEstimate.PerformClick()
+            Answer(Of EstLab)(Sub(l)
+                                  ' Hours first, then the code, as the screen's tab order has them.
+                                  Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 1.2
+                                  Leave(Ctl(Of Control)(l, "C1NHours"))
+                                  Ctl(Of TextBox)(l, "TxtLabNo").Text = "DIAG"
+                                  Leave(Ctl(Of TextBox)(l, "TxtLabNo"))
+                                  Ctl(Of Button)(l, "BtnSave").PerformClick()
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            est.MnuEditEstLabour.PerformClick()
+            ' 1.2 h x 90.30 = 108.36 taxable, PST at 10% = 10.84.
+            Assert.Equal(10.84, CDbl(Scalar("SELECT PST FROM ESTLAB")))
+            est.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
 End Class
