@@ -303,4 +303,29 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub EstimateRefusesAnUnknownCustomerCodeTypedTwice()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Dim cCust As String = Nothing
+            AnswerMsg("OK", "OK")
+            Answer(Of EstHead)(Sub(h)
+                                   For k = 1 To 2
+                                       Ctl(Of TextBox)(h, "TxtCust_Id").Text = "NOSUCH"
+                                       Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Next
+                                   cCust = Ctl(Of TextBox)(h, "TxtCust_Id").Text
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            est.MnuNewEstimate.PerformClick()
+            Assert.Equal("", cCust)
+            est.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
