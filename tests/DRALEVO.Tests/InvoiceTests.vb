@@ -328,4 +328,36 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PartsLinkedToALabourCodeTotalTheirPst()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE PARTS SET CHGPST = 1 WHERE PARTNO = 'FLT100'")
+            Sql("INSERT INTO LABPART (LABNO, PARTNO, QTY, PRICEINCLUDED) VALUES ('OILCHG', 'FLT100', 1, 0)")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            AnswerMsg("OK")
+            Answer(Of InvLab)(Sub(l)
+                                  AddLine(l, "TxtLabNo", "OILCHG", "C1NHours", 1)
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            inv.MnuInvLabour.PerformClick()
+            ' 12.50 + GST 0.62 + PST 1.25.
+            Assert.Equal(1.25, CDbl(Scalar("SELECT PST FROM INVPART")))
+            Assert.Equal(14.37, CDbl(Scalar("SELECT TOTAL FROM INVPART")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
