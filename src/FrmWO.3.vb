@@ -11,6 +11,7 @@ Partial Public Class FrmWO
         LblContact.ResetText()
         LblPhone.ResetText()
         LblCellNo.ResetText()
+        LblFax.ResetText()
         LblFleet.Visible = False
         LblCustBal.Visible = False
         ' This text is reset on every load because the user id and change date are appended to it
