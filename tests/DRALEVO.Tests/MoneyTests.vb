@@ -307,6 +307,71 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub CreditNoteSavedAfterANoKeepsItsSign()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "No", "Yes")
+            Dim tn = Answer(Of DCInvDet)(Sub(f)
+                                             Dim n = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotAdj")
+                                             n.Value = 20D
+                                             Leave(n)
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                         End Sub)
+            Dim ta = Answer(Of DbCrInv)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtSchId").Text = "ACME"
+                                            Leave(Ctl(Of TextBox)(f, "TxtSchId"))
+                                            Ctl(Of Button)(f, "BtnCredit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuReceiptsDBCR.PerformClick()
+            tb.Stop()
+            Assert.Equal(80.0, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
+            Assert.Equal(-20.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'Y'")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteTotalSharesTheServiceCall()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Exec("UPDATE INVOICE SET PARTS = 50, LABOUR = 25, SERVICECALL = 20, GST = 5 WHERE INVOICE = 1001")
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim nCall, nLab As Double
+            Dim tn = Answer(Of DCInvDet)(Sub(f)
+                                             Dim n = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotAdj")
+                                             n.Value = 20D
+                                             Leave(n)
+                                             nCall = CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NServiceCallAdj").Value)
+                                             nLab = CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NLabourAdj").Value)
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                         End Sub)
+            Dim ta = Answer(Of DbCrInv)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtSchId").Text = "ACME"
+                                            Leave(Ctl(Of TextBox)(f, "TxtSchId"))
+                                            Ctl(Of Button)(f, "BtnCredit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuReceiptsDBCR.PerformClick()
+            tb.Stop()
+            Assert.Equal(4.0, nCall)
+            Assert.Equal(5.0, nLab)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PayablesTypeAddedAndADuplicateRefused()
         OpenCompany()
         Try
