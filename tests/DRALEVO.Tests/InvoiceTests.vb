@@ -360,4 +360,23 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ClosingAnInvoiceStampsItsPostingWithTheTime()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'OPEN', 'DUE', 50, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            AnswerMsg("Yes")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            Assert.True(CDate(Scalar("SELECT CHGDATE FROM TRANS")) > Now.AddMinutes(-5))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
