@@ -388,28 +388,28 @@ Public Class FrmPayType
         'Check if there are Cash Records linked to the PAYTYPE
         If DBFOpen.CheckIfRecordExists("CASH", "PAYTYPE", "", "", PayTypeDel.ToString, "", "") Then
             MsgBox("Payment Type Record Linked to Receipts Records. Cannot Delete!", vbCritical, "Delete Payment Type Record")
-            BtnSet(True)
+            BtnSet(False)
             Exit Sub
         End If
 
         'Check if there are Paycash Records linked to the PAYTYPE
         If DBFOpen.CheckIfRecordExists("PAYCASH", "PAYTYPE", "", "", PayTypeDel.ToString, "", "") Then
             MsgBox("Payment Type Record Linked to Payables Payment Records. Cannot Delete!", vbCritical, "Delete Payment Type Record")
-            BtnSet(True)
+            BtnSet(False)
             Exit Sub
         End If
 
         'Check if there are Transaction Records linked to the PAYTYPE
         If DBFOpen.CheckIfRecordExists("TRANS", "PAYTYPE", "", "", PayTypeDel.ToString, "", "") Then
             MsgBox("Payment Type Record Linked to A/R Transaction Records. Cannot Delete!", vbCritical, "Delete Payment Type Record")
-            BtnSet(True)
+            BtnSet(False)
             Exit Sub
         End If
 
         'Check if there are Credit Card Records linked to the PAYTYPE
         If DBFOpen.CheckIfRecordExists("CCNUM", "PAYTYPE", "", "", PayTypeDel.ToString, "", "") Then
             MsgBox("Payment Type Record Linked to Customer Credit Card Records. Cannot Delete!", vbCritical, "Delete Payment Type Record")
-            BtnSet(True)
+            BtnSet(False)
             Exit Sub
         End If
 
@@ -417,7 +417,7 @@ Public Class FrmPayType
         'Check if there are Fees Records linked to the PAYTYPE
         If DBFOpen.CheckIfRecordExists("FEES", "PAYTYPE", "", "", PayTypeDel.ToString, "", "") Then
             MsgBox("Payment Type Record Linked to Credit Card Processing Fees Records. Cannot Delete!", vbCritical, "Delete Payment Type Record")
-            BtnSet(True)
+            BtnSet(False)
             Exit Sub
         End If
 
