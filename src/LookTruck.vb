@@ -225,6 +225,9 @@ Public Class LookTruck
         Dim cCust As String
         Dim TruckId As EditTruck
 
+        If DbGTruck.Bookmark < 0 Then
+            Exit Sub
+        End If
         If ScrAccess(4, "W") Then
             ' Grid columns 10 (TRUCKID) and 0 (CUST_ID) are read by index as the record id and the
             ' customer value. HighlightRec and BtnSelect_Click use the same indexes, so all of them
