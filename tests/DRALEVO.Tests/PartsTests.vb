@@ -393,4 +393,40 @@ Public Class PartsTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ReturnLineEditedToThePartOfAnotherLineIsRefused()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 5, 9, 1)")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P2', 'Belt', 2, 8, 15, 1)")
+            Sql("INSERT INTO PARTRET (RETNUM, VENDOR, RETSTATUS, AMOUNT, RETURNDATE) VALUES (1, 'ACME', 'OPEN', 0, '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "')")
+            Sql("INSERT INTO PARTRDET (RETNUM, RETDETID, VENDOR, PARTNO, QTY) VALUES (1, 1, 'ACME', 'P1', 1)")
+            Sql("INSERT INTO PARTRDET (RETNUM, RETDETID, VENDOR, PARTNO, QTY) VALUES (1, 2, 'ACME', 'P2', 1)")
+            Dim m As New FrmMain
+            m.MnuPartsReturnsCore.PerformClick()
+            Dim rp As FrmRetPart = Application.OpenForms.OfType(Of FrmRetPart).Single
+            ' The second line (P2) is edited to P1, the part of the first line.
+            Answer(Of FrmRetPartDet)(Sub(d)
+                                         Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                         Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGPRet").Bookmark = 1
+                                         Answer(Of EditPRet)(Sub(r)
+                                                                 Type(r, "TxtPartNo", "P1")
+                                                                 Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                                                 If r.Visible Then Ctl(Of Button)(r, "BtnCancel").PerformClick()
+                                                             End Sub)
+                                         Ctl(Of Button)(d, "BtnEdit").PerformClick()
+                                         Ctl(Of Button)(d, "BtnExit").PerformClick()
+                                     End Sub)
+            Ctl(Of Button)(rp, "BtnEdit").PerformClick()
+            rp.Dispose()
+            Assert.Contains("Duplicate Part Code Check: Duplicate Part Code on this Parts Return Request", Boxes)
+            Assert.Equal("P2", Scalar("SELECT PARTNO FROM PARTRDET WHERE RETDETID = 2").ToString.Trim)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
