@@ -304,16 +304,16 @@ Partial Public Class InvHead
             frmMake = New FrmTrMake(strPassCode.ToString)
             If frmMake.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 LoadMakeList()
-                ' FindStringExact needs the exact text, so the make is padded to 20 characters
-                ' before the search. A make returned in iStrData takes priority over the one
+                ' The list holds trimmed names, so FindStringExact is given the trimmed make. A
+                ' make returned in iStrData takes priority over the one
                 ' passed in.
                 If iStrData.ToString.Trim.Length > 0 Then
                     iStrData = FillInSpace(iStrData.ToString, 20)
-                    Me.C1CMake.SelectedIndex = Me.C1CMake.FindStringExact(iStrData.ToString)
+                    Me.C1CMake.SelectedIndex = Me.C1CMake.FindStringExact(iStrData.ToString.Trim)
                 Else
                     If strPassCode.ToString.Trim.Length > 0 Then
                         strPassCode = FillInSpace(strPassCode.ToString, 20)
-                        Me.C1CMake.SelectedIndex = Me.C1CMake.FindStringExact(strPassCode.ToString)
+                        Me.C1CMake.SelectedIndex = Me.C1CMake.FindStringExact(strPassCode.ToString.Trim)
                     End If
                 End If
             End If
