@@ -767,6 +767,7 @@ Public Class FrmReminder
             End With
 
         Catch ex As Exception
+            lError = True
         End Try
 
         msg.Dispose()
@@ -775,7 +776,7 @@ Public Class FrmReminder
         GC.Collect()
         Application.DoEvents()
 
-        Return True
+        Return Not lError
     End Function
 
     Private Sub BtnEmailOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEmailOne.Click
