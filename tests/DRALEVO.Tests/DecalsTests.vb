@@ -427,6 +427,35 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DecalNoticeThatFailsToSendLeavesVehicleUnnotified()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+            Dim cDay As String = Now.Date.AddDays(5).ToString("yyyy-MM-dd HH:mm:ss")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (1, 'CUST1', 'U12', 'PL12', 'VIN12')")
+            Exec("INSERT INTO DECINV (DECAL, CUST_ID, TRUCKID, UNITNO, MVDATE) VALUES ('AB001501', 'CUST1', 1, 'U12', '" & cDay & "')")
+            Dim nPort As Integer
+            Using sk As New SmtpSink
+                nPort = sk.Port
+            End Using
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                SetMailServer(m, nPort)
+                Act(Of FrmDecal)(Sub(f)
+                                     f.BtnEmailOne.PerformClick()
+                                     f.BtnExit.PerformClick()
+                                 End Sub)
+                m.MnuDecaltoExpire.PerformClick()
+                Assert.Contains(bx.Seen, Function(x) x.StartsWith("Error in Sending E-Mail"))
+                Assert.True(IsDBNull(Scalar("SELECT NOTIFYDATE FROM TRUCK WHERE TRUCKID = 1")))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
         Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
