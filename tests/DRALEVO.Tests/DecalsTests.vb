@@ -456,6 +456,35 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DecalOrderInsideAnotherOrdersRangeIsRefused()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                For Each a In {New With {.Ord = "PO100", .From = "AB001500", .To = "AB001510"}, New With {.Ord = "PO200", .From = "AB001502", .To = "AB001505"}}
+                    Act(Of EditOrder)(Sub(f)
+                                          f.TxtOrderNum.Text = a.Ord
+                                          f.C1DPurchDate.Value = Now.Date
+                                          f.TxtFromDecal.Text = a.From
+                                          f.TxtToDecal.Text = a.To
+                                          f.BtnSave.PerformClick()
+                                      End Sub)
+                    Act(Of FrmDecPurch)(Sub(f)
+                                            f.BtnSave.PerformClick()
+                                            f.BtnExit.PerformClick()
+                                        End Sub)
+                    m.MnuDecalPurchase.PerformClick()
+                Next
+                Assert.Contains(bx.Seen, Function(x) x.StartsWith("Error in Decal Number Range!"))
+                Assert.Equal("PO100", Scalar("SELECT ORDERNUM FROM DECINV WHERE DECAL = 'AB001503'").ToString.Trim)
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
         Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
