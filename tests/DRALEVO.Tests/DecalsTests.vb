@@ -485,6 +485,31 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DecalTypedWithSpacesIsRefusedWhenOnFile()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO DECINV (DECAL, CUST_ID, TRUCKID) VALUES ('AB001501', ' ', 0)")
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                m.MnuDecalAssignDecal.PerformClick()
+                Dim inv = Application.OpenForms.OfType(Of FrmDecInvent).First()
+                Act(Of EditDecal)(Sub(f)
+                                      f.TxtDecal.Text = "AB 001501"
+                                      f.ValidateChildren()
+                                      f.BtnSave.PerformClick()
+                                  End Sub)
+                inv.BtnAdd.PerformClick()
+                inv.Dispose()
+                Assert.Contains("Duplicate Decal Number Entered. Please Enter a Unique Decal Number", bx.Seen)
+                Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM DECINV")))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
         Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
