@@ -581,10 +581,23 @@ Namespace C1.Win.C1Input
     Public Class DropDownCalendar
         Inherits MonthCalendar
         Public Property DayNameLength As Integer
+        Private _minDate As Date = Date.MinValue
         Public Sub New()
             MyBase.New()
             MaxSelectionCount = 1
         End Sub
+
+        ''' <summary>As C1's calendar: any date, DateTime.MinValue by default. The MonthCalendar
+        ''' below it starts no earlier than its own first date (1753).</summary>
+        Public Shadows Property MinDate As Date
+            Get
+                Return _minDate
+            End Get
+            Set(value As Date)
+                _minDate = value
+                MyBase.MinDate = If(value < DateTimePicker.MinimumDateTime, DateTimePicker.MinimumDateTime, value)
+            End Set
+        End Property
     End Class
 
     ''' <summary>A date box. Value is a Date, or DBNull when empty.</summary>
@@ -712,7 +725,7 @@ Namespace C1.Win.C1Input
             Dim cur As Object = Value
             Dim cal As DropDownCalendar = Calendar
             Dim d As Date = If(TypeOf cur Is Date, DirectCast(cur, Date).Date, Date.Today)
-            If d < cal.MinDate Then d = cal.MinDate
+            If d < DirectCast(cal, MonthCalendar).MinDate Then d = DirectCast(cal, MonthCalendar).MinDate
             If d > cal.MaxDate Then d = cal.MaxDate
             cal.SetDate(d)
             If _popup Is Nothing Then
