@@ -259,6 +259,7 @@ Public Class FrmRetPart
         Dim nTot As Integer
 
         nTot = DbGPartRet.Splits(0).Rows.Count
+        If nTot = 0 Then Exit Sub
         nStart = DbGPartRet.Row
         nNext = (nStart + 1) Mod nTot
 
