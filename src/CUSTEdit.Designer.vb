@@ -976,7 +976,7 @@ Partial Class CustEdit
         Me.C1DBDate.BackColor = System.Drawing.Color.White
         Me.C1DBDate.Calendar.DayNameLength = 1
         Me.C1DBDate.Calendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.C1DBDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
+        Me.C1DBDate.Calendar.MinDate = Date.MinValue
         Me.C1DBDate.EmptyAsNull = True
         Me.C1DBDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.C1DBDate.FormatType = C1.Win.C1Input.FormatTypeEnum.ShortDate
