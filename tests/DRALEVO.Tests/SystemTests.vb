@@ -566,6 +566,31 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub DocumentEditorNewThenDeleteKeepsTheSavedLetter()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Dim lDone As Boolean = False
+            Ans(Of FrmLetter)(Sub(f)
+                                     Ctl(Of TextBox)(f, "TxtLetterName").Text = "THANK YOU"
+                                     Ctl(Of C1.Win.C1Editor.C1Editor)(f, "C1EditorLetter").Text = "Thank you for your business."
+                                     ClickTool(f.TSMenuSave)
+                                     ClickTool(f.TSMenuNew)
+                                     Ctl(Of TextBox)(f, "TxtLetterName").Text = "DRAFT"
+                                     ClickTool(f.TSMenuDelete)
+                                     f.Dispose()
+                                     lDone = True
+                                 End Sub)
+            m.MnuSystemDocumentEditor.PerformClick()
+            WaitFor(Function() lDone)
+            Assert.Equal(1L, Count("LETTERS", "LETTERNAME = 'THANK YOU'"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChequeLayoutGridResetLicenceAndAbout()
         OpenCompany()
         Try
