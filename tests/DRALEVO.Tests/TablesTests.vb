@@ -287,6 +287,35 @@ Public Class TablesTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeHoursDatedBeforeTheListSave()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim fault As Exception = Nothing
+        Try
+            Exec("INSERT INTO STAFF (ID, LASTNAME, HOURRATE) VALUES ('JS', 'Smith', 30)")
+            Run(Of FrmEmployee)(Function(m) m.MnuTablesEmployee,
+                                Sub(f)
+                                    Answer(Of EmpNH)(Sub(d)
+                                                         fault = Record.Exception(Sub()
+                                                                                      Ctl(Of Button)(d, "BtnAdd").PerformClick()
+                                                                                      Type(Ctl(Of Control)(d, "C1NHours"), "2")
+                                                                                      Type(Ctl(Of Control)(d, "C1DHourDate"), Now.Date.AddDays(-200).ToString("d"))
+                                                                                      Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                                                                  End Sub)
+                                                         d.Dispose()
+                                                     End Sub)
+                                    f.MnuEmpTime.PerformClick()
+                                End Sub)
+            Assert.Null(fault)
+            Assert.Equal(60.0, CDbl(Scalar("SELECT TOTAL FROM EMPHOURS WHERE EMPID = 'JS'")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VendorJob()
         OpenCompany()
         Dim tb = Boxes()
