@@ -80,7 +80,7 @@ Public Class DbCrInv
     End Sub
 
     Private Sub DbCrInv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             ' With KeyPreview on, Enter moves to the next control. Leaving a search box then fires
             ' its Validating handler, which runs the search.
             SendKeys.Send("{Tab}")

@@ -57,7 +57,7 @@ Public Class FrmLabCat
 #Region "Enter Key Press = TAB Key Press"
     Private Sub FrmLabCat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGLabCat.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -142,7 +142,7 @@ Public Class FrmPOType
 
     Private Sub FrmPOType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
                                         Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPOType.ContainsFocus Then
             ' With KeyPreview on, Enter moves to the next control like Tab. Suppressing the key
             ' keeps it from also reaching the focused control.
             SendKeys.Send("{Tab}")

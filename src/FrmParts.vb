@@ -449,11 +449,11 @@ Public Class FrmParts
     End Sub
 
     ''' <summary>
-    ''' With KeyPreview on, Enter anywhere on the form moves focus on. This fires the search boxes'
+    ''' With KeyPreview on, Enter anywhere on the form but the grid moves focus on. This fires the search boxes'
     ''' Validating handlers, so Enter runs a search.
     ''' </summary>
     Private Sub FrmParts_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPart.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -188,11 +188,11 @@ Public Class FrmPayType
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter in any control moves focus to the next control like Tab.
+    ''' KeyPreview is on, so Enter in any control but the grid moves focus to the next control like Tab.
     ''' </summary>
     Private Sub FrmPayType_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         'Enter Key Code
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPType.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True 'Use to remove beep when using Enter to tab
             e.Handled = True

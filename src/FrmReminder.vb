@@ -162,10 +162,10 @@ Public Class FrmReminder
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter in any control is turned into Tab and the key is suppressed.
+    ''' KeyPreview is on, so Enter in any control but the grid is turned into Tab and the key is suppressed.
     ''' </summary>
     Private Sub FrmReminder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGRem.ContainsFocus Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

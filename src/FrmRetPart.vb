@@ -106,11 +106,11 @@ Public Class FrmRetPart
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter anywhere on the form moves to the next control instead of
+    ''' KeyPreview is on, so Enter anywhere on the form but the grid moves to the next control instead of
     ''' reaching it.
     ''' </summary>
     Private Sub FrmRetPart_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPartRet.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

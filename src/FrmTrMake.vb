@@ -140,7 +140,7 @@ Public Class FrmTrMake
     End Sub
 
     Private Sub FrmTrMake_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTrMake.ContainsFocus Then
             ' Enter moves to the next control like Tab. KeyPreview lets the form see the key
             ' first.
             SendKeys.Send("{Tab}")

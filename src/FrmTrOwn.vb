@@ -210,9 +210,9 @@ Public Class FrmTrOwn
 
     End Sub
     Private Sub FrmTrOwn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' KeyPreview is on, so Enter moves to the next control like Tab anywhere on the form.
+        ' KeyPreview is on, so Enter moves to the next control like Tab anywhere on the form but the grid.
         ' SuppressKeyPress stops Enter from also reaching the focused control.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTrOwn.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -108,10 +108,10 @@ Public Class FrmTxtMsg
     End Sub
 
     Private Sub FrmTxtMsg_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' Enter acts as Tab everywhere except the multiline message box, where it must insert a
+        ' Enter acts as Tab everywhere except the grid and the multiline message box, where it must insert a
         ' line break. KeyPreview lets the form see the key first.
         If Not (Me.ActiveControl.Name.ToString.ToUpper = "TXTTEXTMESSAGE") Then
-            If e.KeyCode = Keys.Enter Then
+            If e.KeyCode = Keys.Enter AndAlso Not DbGTxtMsg.ContainsFocus Then
                 SendKeys.Send("{Tab}")
                 e.SuppressKeyPress = True
                 e.Handled = True

@@ -231,7 +231,7 @@ Public Class FrmUpdatePartsPrice
     Private Sub FrmUpdatePartsPrice_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Enter moves to the next control. The designer sets KeyPreview, so the form sees keys
         ' before its controls.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPart.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -102,10 +102,10 @@ Public Class FrmVendor
         GC.Collect()
     End Sub
     ''' <summary>
-    ''' KeyPreview is on, so Enter anywhere on the form moves to the next control as Tab would.
+    ''' KeyPreview is on, so Enter anywhere on the form but the grid moves to the next control as Tab would.
     ''' </summary>
     Private Sub FrmVendor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGVendor.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -143,7 +143,7 @@ Public Class FrmWOTable
 
     Private Sub FrmWOTable_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so this handler sees keys before the focused control.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGWoReq.ContainsFocus Then
             ' Enter acts as Tab
             SendKeys.Send("{Tab}") ' Allows for tab to next box
             e.SuppressKeyPress = True 'Mark Event as Handled (suppress default sound)

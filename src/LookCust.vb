@@ -100,9 +100,9 @@ Public Class LookCust
 
     Private Sub LookCust_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        ' KeyPreview is on, so Enter in any field becomes Tab. Leaving the field fires its
+        ' KeyPreview is on, so Enter in any field but the grid becomes Tab. Leaving the field fires its
         ' Validating handler, which runs the search.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbgCust.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -84,7 +84,7 @@ Exit_Sub:
         lColChg = False
     End Sub
     Private Sub LookEmp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = System.Windows.Forms.Keys.Return Then
+        If e.KeyCode = System.Windows.Forms.Keys.Return AndAlso Not DbGEmp.ContainsFocus Then
             ' With KeyPreview on, Enter moves focus to the next control as Tab would.
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

@@ -131,7 +131,7 @@ Public Class LookInv
     Private Sub LookInv_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' With KeyPreview on, Enter becomes Tab, so leaving a search box fires its Validating
         ' search.
-        If e.KeyCode = Keys.Enter Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
     End Sub
     Private Sub LookInv_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'initialize components

@@ -62,7 +62,7 @@ Public Class LookLabCat
         GC.Collect()
     End Sub
     Private Sub LookLabCat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return AndAlso Not DbGLabCat.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -66,7 +66,7 @@ Public Class LookMsg
     End Sub
     '===============================================================================================================
     Private Sub LookMsg_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTxtMsg.ContainsFocus Then
             Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -57,7 +57,7 @@ Public Class LookPCat
         GC.Collect()
     End Sub
     Private Sub LookPCat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPartCat.ContainsFocus Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
     End Sub
     Private Sub LookPCat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ToolTip.SetToolTip(Me.BtnSelect, "Select Parts Category Code Record Highlighted and Exit")

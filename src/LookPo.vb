@@ -121,7 +121,7 @@ Public Class LookPo
     ''' </summary>
     Private Sub LookPo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        If e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return AndAlso Not DbGLkPo.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

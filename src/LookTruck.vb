@@ -168,8 +168,8 @@ Public Class LookTruck
     End Sub
 
     Private Sub LookTruck_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' KeyPreview is on, so Enter pressed in any control moves focus on as Tab would.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so Enter pressed in any control but the grid moves focus on as Tab would.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTruck.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -119,7 +119,7 @@ Public Class LookURSP
     End Sub
 
     Private Sub LookURSP_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return AndAlso Not DbgInvSch.ContainsFocus Then
             ' Return moves focus to the next control, as Tab would.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

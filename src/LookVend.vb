@@ -85,7 +85,7 @@ Public Class LookVend
         lDClick = False ' added 12/16/2017
     End Sub
     Private Sub LookVend_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbgVend.ContainsFocus Then
             ' With KeyPreview on, Enter moves focus like Tab, which raises Validating on the
             ' search boxes and runs the search.
             SendKeys.Send("{Tab}")

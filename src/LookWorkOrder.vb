@@ -110,7 +110,7 @@ Public Class LookWorkOrder
     End Sub
 
     Private Sub LookWorkOrder_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGWo.ContainsFocus Then
             ' Moving focus with Tab fires the field's Validating handler, which runs the search.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

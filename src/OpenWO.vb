@@ -90,7 +90,7 @@ Public Class OpenWO
     '       Short Description:  Key Down Event
     '********************************************************
     Private Sub OpenWO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = System.Windows.Forms.Keys.Enter Then
+        If e.KeyCode = System.Windows.Forms.Keys.Enter AndAlso Not DbGWo.ContainsFocus Then
             ' KeyPreview is on, so Enter reaches the form first and acts as Tab.
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

@@ -194,7 +194,7 @@ Public Class POHeader
     Private Sub POHeader_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' With KeyPreview on, Enter moves focus like Tab. Leaving a search box this way fires its
         ' Validating search.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPO.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True : e.Handled = True
         End If

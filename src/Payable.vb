@@ -479,11 +479,11 @@ Public Class Payable
         GC.Collect()
     End Sub
     ''' <summary>
-    ''' KeyPreview is on, so Enter anywhere on the form moves focus to the next control, as Tab
+    ''' KeyPreview is on, so Enter anywhere on the form but the grid moves focus to the next control, as Tab
     ''' does.
     ''' </summary>
     Private Sub Payable_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPayable.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

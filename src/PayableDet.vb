@@ -543,7 +543,7 @@ Public Class PayableDet
     ''' KeyPreview is on, so Enter moves to the next control as Tab does.
     ''' </summary>
     Private Sub PayableDet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPayDet.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -295,8 +295,8 @@ Public Class PrInv
     End Sub
 
     Private Sub PrInv_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            ' KeyPreview is on, so Enter anywhere on the form becomes Tab. The key itself is
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
+            ' KeyPreview is on, so Enter anywhere on the form but the grid becomes Tab. The key itself is
             ' suppressed.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

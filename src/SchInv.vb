@@ -110,11 +110,11 @@ Public Class SchInv
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter anywhere moves focus like Tab. That fires the Validating
+    ''' KeyPreview is on, so Enter anywhere but the grid moves focus like Tab. That fires the Validating
     ''' handlers, which run the searches.
     ''' </summary>
     Private Sub SchInv_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

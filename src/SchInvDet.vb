@@ -261,8 +261,8 @@ Public Class SchInvDet
     End Sub
 
     Private Sub SchInvDet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            ' The form has KeyPreview on, so Enter in any control moves to the next one instead of
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
+            ' The form has KeyPreview on, so Enter in any control but the grid moves to the next one instead of
             ' triggering a button.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

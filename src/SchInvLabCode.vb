@@ -266,7 +266,7 @@ Public Class SchInvLabCode
     ''' turns it into Tab. Suppressing the key stops the control from also acting on it.
     ''' </summary>
     Private Sub SchInvLabCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

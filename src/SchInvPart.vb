@@ -200,7 +200,7 @@ Public Class SchInvPart
     End Sub
 
     Private Sub SchInvPart_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             ' KeyPreview is on, so the form sees Enter first and turns it into Tab for every
             ' control.
             SendKeys.Send("{Tab}")

@@ -224,11 +224,11 @@ Public Class SchInvWarranty
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter in any control moves focus to the next control instead of being
+    ''' KeyPreview is on, so Enter in any control but the grid moves focus to the next control instead of being
     ''' passed on.
     ''' </summary>
     Private Sub SchInvWarranty_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -56,8 +56,8 @@ Public Class SubLet
     End Sub
 
     Private Sub SubLet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' KeyPreview is on, so Enter in any control moves focus to the next one, as Tab would.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so Enter in any control but the grid moves focus to the next one, as Tab would.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGSubLet.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -89,7 +89,7 @@ Public Class VEmpHours
 
     Private Sub VEmpHours_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'Treat enter as a Tab
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGEmpHours.ContainsFocus Then
             ' KeyPreview is set, so the form sees Enter first and turns it into a Tab; suppressing
             ' the key stops the focused control from also handling Enter.
             SendKeys.Send("{Tab}")

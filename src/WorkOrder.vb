@@ -190,7 +190,7 @@ Public Class WorkOrder
     ''' control instead of reaching it.
     ''' </summary>
     Private Sub WorkOrder_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGWo.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
