@@ -326,6 +326,16 @@ Public Class TablesTests
             Run(Of FrmVendor)(Function(m) m.MnuTablesVendor,
                               Sub(f)
                                   Assert.Equal("ACME", Ctl(Of C1TrueDBGrid)(f, "DbGVendor")(0, 0).ToString.Trim)
+                                  ' Enter on the list (WM_KEYDOWN, as the window system hands it to the grid) opens the record too.
+                                  Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGVendor"), cName As String = Nothing
+                                  Answer(Of Vendor)(Sub(d)
+                                                        cName = d.Controls.Find("TxtName", True)(0).Text
+                                                        d.DialogResult = DialogResult.Cancel
+                                                    End Sub)
+                                  g.Focus()
+                                  GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {Message.Create(g.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)})
+                                  Application.DoEvents()
+                                  Assert.Equal("Acme Parts", cName)
                                   Assert.Equal({"ACME", "Acme Parts"}, Shown(Of Vendor)(f, "TxtVendor", "TxtName"))
                               End Sub)
             Assert.Empty(Said)
