@@ -97,7 +97,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub CustTruck_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTruck.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -164,7 +164,7 @@ Public Class EmpNH
     End Sub
 
     Private Sub EmpNH_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGEmpHours.ContainsFocus Then
             ' KeyPreview lets the form see Enter first and turn it into Tab.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

@@ -83,7 +83,7 @@ Public Class EmpNote
     End Sub
 
     Private Sub EmpNote_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) AndAlso Not DbGNotes.ContainsFocus Then
             ' With KeyPreview on, Enter moves to the next control instead of being typed,
             ' including in the multiline notes box.
             SendKeys.Send("{Tab}")

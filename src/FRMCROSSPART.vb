@@ -233,7 +233,7 @@ Public Class FrmCrossPart
     Private Sub FrmCrossPart_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' Because KeyPreview is on, Enter moves focus like Tab across the whole form.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPart.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -130,7 +130,7 @@ Public Class FrmCellProv
     End Sub
 
     Private Sub FrmCellProv_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) AndAlso Not DbGCellProv.ContainsFocus Then
             ' Enter moves focus like Tab through the entry fields.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

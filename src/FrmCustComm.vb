@@ -96,7 +96,7 @@ Public Class FrmCustComm
     ''' Enter acts like Tab to move between controls.
     ''' </summary>
     Private Sub FrmCustComm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGCustMsg.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

@@ -120,7 +120,7 @@ Public Class FrmDecInvent
     End Sub
     Private Sub FrmDecInvent_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Enter is turned into Tab for every control on the form.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGDecals.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

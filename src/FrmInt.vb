@@ -282,7 +282,7 @@ Public Class FrmInt
     End Sub
 
     Private Sub FrmInt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInvInt.ContainsFocus Then
             ' With KeyPreview on, Enter moves focus to the next control as Tab does.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

@@ -298,7 +298,7 @@ Public Class FrmLabour
     Private Sub FrmLabour_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         '-------------------------------------------------
-        If e.KeyCode = Windows.Forms.Keys.Enter Then
+        If e.KeyCode = Windows.Forms.Keys.Enter AndAlso Not DbGLab.ContainsFocus Then
             ' Enter moves focus like Tab. KeyPreview is on, so the form sees the key first.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True

@@ -69,7 +69,7 @@ Public Class FrmPartCat
     Private Sub FrmPartCat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         ' Enter moves focus like Tab. KeyPreview lets the form see the key first.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPartCat.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
