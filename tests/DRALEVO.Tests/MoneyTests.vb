@@ -201,6 +201,37 @@ Public Class MoneyTests
         Exec("INSERT INTO PAYDET (PAYTRANS, PAYID, INVOICENUM, PAYDATE, AMOUNT) VALUES (1, 1, 'V-77', '" & d & "', 150)")
     End Sub
 
+    <Fact>
+    Public Sub PayableReversalStopsAtADetailAnotherUserHolds()
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tDet = other.OpenTable("PAYDET", False, False)
+            tDet.First()
+            tDet.Lock(tDet.CurrentRow.RowId)
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim ta = Answer(Of ApRev)(Sub(f)
+                                          Ctl(Of TextBox)(f, "TxtSchVendor").Text = "PARTSCO"
+                                          Leave(Ctl(Of TextBox)(f, "TxtSchVendor"))
+                                          Ctl(Of Button)(f, "BtnReverse").PerformClick()
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            m.MnuPayablesReverse.PerformClick()
+            tb.Stop()
+            Assert.Equal("Payable Payment Detail locked by Another User. CANNOT finish Reverse until lock released from the other users!", said.Last)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYCASH")))
+            Assert.Equal(150.0, CDbl(Scalar("SELECT AMT_PAID FROM PAYABLE WHERE PAYID = 1")))
+            tDet.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("MnuPayablesReportListbyInvDate", "PrPayList", "V-77")>
     <InlineData("MnuPayablesReportsDetail", "PrPayDetail", "V-77")>
