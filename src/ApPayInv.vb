@@ -893,7 +893,11 @@ Public Class ApPayInv
                 Else
                     ' For other rows, the entry may not exceed the outstanding amount or what is
                     ' left to apply.
-                    If nAmount > nrem Then
+                    If nAmount < 0 Then
+                        MsgBox("Negative Amount allowed only on Credit balances!", _
+                            MsgBoxStyle.Critical, "Amount Entered Validation")
+                        e.Cancel = True
+                    ElseIf nAmount > nrem Then
                         MsgBox("Amount Entered greater then Amount Outstanding!", _
                             MsgBoxStyle.Critical, "Amount Entered Validation")
                         e.Cancel = True
