@@ -138,6 +138,9 @@ Partial Public Class PayInv
                                 nToApply -= nToPayThis
                                 nApplied += nToPayThis
                             End If
+                        ElseIf nToPayThis < 0 Then
+                            MsgBox("Negative Amount allowed only on Credit balances!", MsgBoxStyle.Critical, "Amount Entered Validation")
+                            e.Cancel = True
                         ElseIf nToPayThis > nAmtToPay Then
                             MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                             e.Cancel = True
