@@ -136,8 +136,8 @@ Public Class Reverse
                     Dim VProcess As Boolean = True
 
                     ' Each pass finds the next detail line for this transaction number and removes
-                    ' it. The loop ends only when no line is left, so a line that cannot be locked
-                    ' is tried again on the next pass.
+                    ' it. The loop ends when no line is left, or at a line that cannot be locked,
+                    ' which stops the reversal.
                     Do While VProcess
                         If Not VTtable.Find("TRANSNO:" & nTrans.ToString, "TRANS_TRANSNO", _
                                         False, False) Then
@@ -158,6 +158,16 @@ Public Class Reverse
                             ' The invoice balance is recalculated only after its paid line is
                             ' removed, so the reversed amount is counted back onto the invoice.
                             Call SysFunc.PostInvoiceBalanceAmt(ninv, Now.Date, True)
+                        Else
+                            VistaDBTable.Unlock(VistaDBTable.CurrentRow.RowId)
+                            Cursor.Current = Cursors.Default
+                            MsgBox("Payment Detail locked by Another User. CANNOT finish Reverse until " & _
+                                   "lock released from the other user!", MsgBoxStyle.Critical, "Reverse Payment")
+                            Me.BtnReverse.Enabled = True
+                            Me.BtnView.Enabled = True
+                            Me.DbGCash.Enabled = True
+                            Me.TxtSchCustCode.Enabled = True
+                            GoTo SkipAll
                         End If
                     Loop
 
@@ -185,6 +195,7 @@ Public Class Reverse
                     ' Reloading drops the reversed payment from the grid.
                     Call LoadData()
                 End If
+SkipAll:
                 VTtable.Close()
                 VistaDBTable.Close()
                 VTtable.Dispose()
