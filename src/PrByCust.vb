@@ -422,6 +422,7 @@ Public Class PrByCust
             Pdoc.Generate()
             ' This file name must match the attachment name passed to EMail below.
             Pdoc.Export(ReturnUserDataPath().ToString() + "OUTSTAND.PDF", True)
+            Pdoc.Clear()
             Cursor.Current = Cursors.WaitCursor
             oFS.Dispose()
 

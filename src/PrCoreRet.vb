@@ -141,6 +141,7 @@ Public Class PrCoreRet
             ' A fixed file name in the user data path, overwritten on every e-mail. The EMail form
             ' gets only the name "PARTRET.PDF".
             Pdoc.Export(SysFunc.ReturnUserDataPath().ToString & "PARTRET.PDF")
+            Pdoc.Clear()
             Cursor.Current = Cursors.WaitCursor
             FrmStat.Dispose()
             Dim strVend As String, Email As String = ""

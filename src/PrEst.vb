@@ -248,6 +248,7 @@ Public Class PrEst
             ' The file name must match the attachment name passed to EMail below. The same path is
             ' overwritten on every export.
             Pdoc.Export(ReturnUserDataPath().ToString + "ESTIMATE.PDF", True)
+            Pdoc.Clear()
             Cursor.Current = Cursors.WaitCursor
             lFrmStatus.Dispose()
             Dim cCust_Id As String

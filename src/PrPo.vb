@@ -276,6 +276,7 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
             ' The PDF is always written to the same file name in the user data folder, so each
             ' export overwrites the previous one. The e-mail form is given that same name.
             Pdoc.Export(SysFunc.ReturnUserDataPath.ToString & "PO.PDF", True)
+            Pdoc.Clear()
 
             Cursor.Current = Cursors.WaitCursor
 

@@ -107,6 +107,7 @@ Public Class PrRecDet
 
         'Save the file as PDF file 
         Pdoc.Export(SysFunc.ReturnUserDataPath.ToString & "CUSTREC.PDF", True)
+        Pdoc.Clear()
         iWork.Dispose()
 
         'Find Customer EMail
