@@ -383,7 +383,8 @@ Partial Public Class InvHead
                 Else
                     MsgBox("Customer Code NOT on File. For Account Customer - Press F5 or Double Click to Add New Customer!", _
                            MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Customer Code Validation")
-                    ' An unknown code is cleared from the field but stays in cOldCustCode.
+                    ' An unknown code is cleared from the field and from cOldCustCode.
+                    cOldCustCode = ""
                     Me.TxtCust_Id.Clear()
                 End If
             Else
