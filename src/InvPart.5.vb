@@ -79,6 +79,7 @@ Partial Public Class InvPart
                         ' Option Compare Text makes these price tier comparisons case-insensitive.
                         If cSetPrice = "PRICE 2" Then C1NEach.Value = oDataSet.Tables("PARTS").Rows(K).Item("PRICE2")
                         If cSetPrice = "PRICE 3" Then C1NEach.Value = oDataSet.Tables("PARTS").Rows(K).Item("PRICE3")
+                        If cSetPrice = "FLEET" Then C1NEach.Value = oDataSet.Tables("PARTS").Rows(K).Item("FLEETPRICE")
                     End If
                     ' Checked after the fleet defaults. A part with OVERRIDETAX replaces all six
                     ' tax flags with its own values, including any fleet PST and GST set above.
@@ -97,8 +98,8 @@ Partial Public Class InvPart
                     ' nTemp holds the price already on the line, so it can be compared with the
                     ' stock price.
                     Dim nTemp As Double = C1NEach.Value
-                    ' Here a cSetPrice of "FLEET" also selects the fleet price. The new-line
-                    ' branch uses lFleet alone.
+                    ' Here a cSetPrice of "FLEET" also selects the fleet price, as in the new-line
+                    ' branch.
                     If lFleet Or cSetPrice = "FLEET" Then
                         If Not (oDataSet.Tables("PARTS").Rows(K).Item("FLEETPRICE") = nTemp) Then
                             'Price difference. Get which One wants to use

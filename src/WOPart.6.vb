@@ -102,12 +102,15 @@ Partial Public Class WOPart
                     Else
                         C1NEach.Value = ds.Tables("PARTS").Rows(i).Item("PRICE")
                         ' With Option Compare Text these comparisons ignore case. Any value other
-                        ' than "PRICE 2" or "PRICE 3" leaves the base PRICE.
+                        ' than "PRICE 2", "PRICE 3" or "FLEET" leaves the base PRICE.
                         If cSetPrice = "PRICE 2" Then
                             C1NEach.Value = ds.Tables("PARTS").Rows(i).Item("PRICE2")
                         End If
                         If cSetPrice = "PRICE 3" Then
                             C1NEach.Value = ds.Tables("PARTS").Rows(i).Item("PRICE3")
+                        End If
+                        If cSetPrice = "FLEET" Then
+                            C1NEach.Value = ds.Tables("PARTS").Rows(i).Item("FLEETPRICE")
                         End If
                     End If
                     ' OVERRIDETAX makes the part's own six flags replace everything set above,
@@ -125,8 +128,8 @@ Partial Public Class WOPart
                 Else
                     lCalc = False
                     Dim nTemp As Double = C1NEach.Value
-                    ' On an existing line, a cSetPrice of "FLEET" also selects the fleet price.
-                    ' The new-line branch checks only lFleet.
+                    ' On an existing line, a cSetPrice of "FLEET" also selects the fleet price, as
+                    ' on a new line.
                     If lFleet Or cSetPrice = "FLEET" Then
                         If Not ds.Tables("PARTS").Rows(i).Item("FLEETPRICE") = nTemp Then
                             ' Style 4 is Yes/No, and 6 is the Yes result. Answering No keeps the
