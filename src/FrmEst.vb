@@ -25,10 +25,11 @@ Public Class FrmEst
         Me.LblContact.ResetText()
         Me.LblPhone.ResetText()
         Me.LblCellNo.ResetText()
+        Me.LblFax.ResetText()
         Me.LblFleet.Visible = False
 
-        ' Off either end of the table the method returns early. Only contact, phone and cell were
-        ' cleared, so every other label keeps the previous estimate's values.
+        ' Off either end of the table the method returns early. Only contact, phone, cell and fax
+        ' were cleared, so every other label keeps the previous estimate's values.
         If TESTTable.EndOfTable = True Or TESTTable.StartOfTable = True Then Return
 
         ' The active index is reapplied on every load, so an index chosen through Find also sets
