@@ -83,9 +83,16 @@ Public Class EdCustDoc
                     End If
                     TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath.ToString & "DOC1.BMP")
                     Dim fileStream1 As New FileStream(SysFunc.ReturnUserDataPath.ToString & "DOC1.Bmp", FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fileStream1)
-                    fileStream1.Close()
-                    fileStream1.Dispose()
+                    Try
+                        Using img As Image = Image.FromStream(fileStream1)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
+                    Finally
+                        fileStream1.Close()
+                        fileStream1.Dispose()
+                    End Try
                     ' The temporary copy's path goes into the file name box, so Save passes its
                     ' file check and stores the same image again when no new file is picked. An
                     ' existing record without a stored image cannot be saved until a file is
