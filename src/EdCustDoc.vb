@@ -194,6 +194,7 @@ Public Class EdCustDoc
         End If
         'Update Document Information
         'Document Name
+        Try
         TDOCTable.PutString("DocName", TxtDocName.Text.ToString.Trim)
         'Document Description
         TDOCTable.PutString("DocDesc", TxtDocDesc.Text.ToString)
@@ -214,6 +215,10 @@ Public Class EdCustDoc
         ' The row is posted before it is unlocked, so other users cannot take it until the new
         ' values are written.
         TDOCTable.Post()  ' post buffer write
+        Catch
+            If Not lNewDoc Then TDOCTable.Unlock(TDOCTable.CurrentRow.RowId)
+            Throw
+        End Try
         TDOCTable.Unlock(TDOCTable.CurrentRow.RowId) ' unlock the current row
         SysVar.iRetNum = nDocId
         DialogResult = Windows.Forms.DialogResult.OK
