@@ -379,4 +379,33 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub InvoiceHeaderRefusesAnUnknownCustomerCodeTypedTwice()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'OPEN', 'DUE', 0, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Dim cCust As String = Nothing
+            AnswerMsg("OK", "OK")
+            Answer(Of InvHead)(Sub(h)
+                                   For k = 1 To 2
+                                       Ctl(Of TextBox)(h, "TxtCust_Id").Text = "NOSUCH"
+                                       Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Next
+                                   cCust = Ctl(Of TextBox)(h, "TxtCust_Id").Text
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            inv.MnuInvEditInvoiceHeader.PerformClick()
+            Assert.Equal("", cCust)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
 End Class
