@@ -408,4 +408,32 @@ Public Class InvoiceTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FleetPriceTierPricesANewInvoicePartLine()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE CUSTOMER SET SETPRICE = 'FLEET', FLEETCUST = 0 WHERE CUST_ID = 'ACME'")
+            Sql("UPDATE PARTS SET FLEETPRICE = 10 WHERE PARTNO = 'FLT100'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Answer(Of InvPart)(Sub(p)
+                                   AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.Equal(10.0, CDbl(Scalar("SELECT EACH FROM INVPART")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
