@@ -32,7 +32,8 @@ Public Class ChgPOType
         Retry = True
         Dst = New DataSet
         SqlCommand = "SELECT * FROM POTYPE ORDER BY TYPECODE"
-        ' The fill is retried after each error message, and the loop ends only once Fill succeeds.
+        ' The fill is retried after each error message, and the loop ends once Fill succeeds or the
+        ' user cancels.
         Do While Retry = True
             Try
 
@@ -47,7 +48,10 @@ Public Class ChgPOType
                 Dsc.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Purchase Order Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    If Not Dst.Tables.Contains("POTYPE") Then Dst.Tables.Add("POTYPE")
+                End If
 
             End Try
 
