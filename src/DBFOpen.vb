@@ -446,7 +446,9 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message(), MsgBoxStyle.Critical, "A/R Offset Database Connection - SQL Error")
+                If MsgBox(ex.Message(), MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Offset Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
 
             End Try
 
@@ -492,7 +494,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -543,7 +548,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -592,7 +600,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -635,7 +646,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -677,7 +691,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -718,7 +735,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Processing Fees Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("FEES") Then dSet.Tables.Add("FEES")
+                End If
 
             End Try
 
@@ -760,7 +780,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("STAFF") Then dSet.Tables.Add("STAFF")
+                End If
 
             End Try
 
@@ -800,7 +823,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("WORDER") Then dSet.Tables.Add("WORDER")
+                End If
 
             End Try
 
@@ -871,7 +897,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle (Truck) Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle (Truck) Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("TRUCK") Then dSet.Tables.Add("TRUCK")
+                End If
 
             End Try
 
@@ -944,7 +973,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle (Truck) Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle (Truck) Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("INVOICE") Then dSet.Tables.Add("INVOICE")
+                End If
 
             End Try
 
@@ -1027,7 +1059,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("TRUCK") Then dSet.Tables.Add("TRUCK")
+                End If
 
             End Try
 
@@ -1109,7 +1144,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -1163,7 +1201,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -1215,7 +1256,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -1268,7 +1312,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payable Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("PAYABLE") Then dSet.Tables.Add("PAYABLE")
+                End If
 
             End Try
 
@@ -1312,7 +1359,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("WORDER") Then dSet.Tables.Add("WORDER")
+                End If
 
             End Try
 
@@ -1356,7 +1406,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("INVOICE") Then dSet.Tables.Add("INVOICE")
+                End If
 
             End Try
 
@@ -1422,7 +1475,9 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
 
             End Try
 
@@ -1454,7 +1509,9 @@ Module DBFOpen
 
                 Catch ex As Exception
 
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
 
                 End Try
 
@@ -1487,7 +1544,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("INVOICE") Then dSet.Tables.Add("INVOICE")
+                End If
 
             End Try
 
@@ -1543,7 +1603,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("INVOICE") Then dSet.Tables.Add("INVOICE")
+                End If
 
             End Try
 
@@ -1613,6 +1676,7 @@ Module DBFOpen
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return False
 
         End Try
 
@@ -1653,6 +1717,7 @@ Module DBFOpen
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return False
 
         End Try
         nAmount = 0.0
@@ -1782,6 +1847,7 @@ Module DBFOpen
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Detail Database Connection - SQL Error")
+            Return False
 
         End Try
 
@@ -1815,6 +1881,7 @@ Module DBFOpen
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return 0
 
         End Try
 
@@ -1861,7 +1928,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -1909,7 +1979,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cTableName.ToString.Trim.ToUpper + " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains(cTableName.ToString.Trim.ToUpper) Then dSet.Tables.Add(cTableName.ToString.Trim.ToUpper)
+                End If
 
             End Try
 
@@ -1951,7 +2024,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "P/O Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "P/O Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("PODET") Then dSet.Tables.Add("PODET")
+                End If
 
             End Try
 
@@ -1988,7 +2064,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "PO Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("POINVWO") Then dSet.Tables.Add("POINVWO")
+                End If
 
             End Try
 
@@ -2028,7 +2107,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("SYSVALUE") Then dSet.Tables.Add("SYSVALUE")
+                End If
 
             End Try
 
@@ -2065,7 +2147,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("SYSVALUE") Then dSet.Tables.Add("SYSVALUE")
+                End If
 
             End Try
 
@@ -2102,7 +2187,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("SYSVALUE") Then dSet.Tables.Add("SYSVALUE")
+                End If
 
             End Try
 
@@ -2151,7 +2239,10 @@ Module DBFOpen
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not dSet.Tables.Contains("CUSTOMER") Then dSet.Tables.Add("CUSTOMER")
+                End If
 
             End Try
 
