@@ -47,7 +47,10 @@ Public Class DedPay
                 bOpenFile = False
                 DaTaCnt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpenFile = False
+                    If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
+                End If
             End Try
         Loop
 
@@ -115,7 +118,9 @@ Public Class DedPay
                 bOpenFile = False
                 DaTaCnt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         Loop
 
@@ -204,7 +209,10 @@ Public Class DedPay
                 bOpenFile = False
                 DaTaCnt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpenFile = False
+                    If Not ds.Tables.Contains("CCNUM") Then ds.Tables.Add("CCNUM")
+                End If
             End Try
         Loop
 
@@ -237,7 +245,10 @@ Public Class DedPay
                 bOpenFile = False
                 DaTaCnt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpenFile = False
+                    If Not ds.Tables.Contains("PAYTYPE") Then ds.Tables.Add("PAYTYPE")
+                End If
             End Try
         Loop
         For CC = 0 To ds.Tables("PAYTYPE").Rows.Count - 1
@@ -465,7 +476,10 @@ Public Class DedPay
                     bOpenFile = False
                     DaTaCnt.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        bOpenFile = False
+                        If Not ds.Tables.Contains("PAYTYPE") Then ds.Tables.Add("PAYTYPE")
+                    End If
                 End Try
             Loop
 
