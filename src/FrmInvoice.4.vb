@@ -15,8 +15,8 @@ Partial Public Class FrmInvoice
         Dim ds As New DataSet
         Dim cSQLString As String = "SELECT TRANSNO, TRANSTYPE, INVOICE, TOTAL FROM TRANS WHERE INVOICE = @INVOICE"
 
-        ' The query is retried until the fill succeeds. Each failure shows the error and tries
-        ' again, so the method does not return before the rows are loaded.
+        ' The query is retried until the fill succeeds or the user cancels. Each failure shows the
+        ' error and, on Retry, tries again; on Cancel the totals are worked out from no rows.
         While lOpen = True
             Try
                 Dim da As New VistaDBDataAdapter
@@ -27,7 +27,10 @@ Partial Public Class FrmInvoice
                 lOpen = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message(), vbOKOnly + vbCritical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message(), vbCritical + vbRetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpen = False
+                    If Not ds.Tables.Contains("TRANS") Then ds.Tables.Add("TRANS")
+                End If
             End Try
         End While
         Dim nTransNo As Int64
@@ -196,7 +199,7 @@ Partial Public Class FrmInvoice
         'get system set defaults 
         Dim lOpen As Boolean = True
         ' This retries the same way as in TotalFeesInv, and loading does not continue until
-        ' SYSVALUE is read.
+        ' SYSVALUE is read or the user cancels.
         While lOpen = True
             cSQLString = "SELECT PARTSDISCOUNT, LABOURDISCOUNT FROM SYSVALUE"
             Try
@@ -206,7 +209,10 @@ Partial Public Class FrmInvoice
                 lOpen = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message(), vbOKOnly + vbCritical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message(), vbCritical + vbRetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpen = False
+                    If Not ds.Tables.Contains("SYSVALUE") Then ds.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         lPartsDiscount = False
