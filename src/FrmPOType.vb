@@ -39,8 +39,8 @@ Public Class FrmPOType
         ' Callers pass " " to mean no filter; after Trim it is empty and the unfiltered query is
         ' used.
         cStartKey = cSearch.ToString.Trim.ToUpper
-        ' lOpened is cleared only after a successful fill and bind. Any exception shows the
-        ' message and the whole query is run again.
+        ' lOpened is cleared after a successful fill and bind, or when the user cancels. Any
+        ' exception shows the message and, on Retry, the whole query is run again.
         Do While lOpened
             Try
                 TPOTDBAdapt = New VistaDBDataAdapter
@@ -70,7 +70,9 @@ Public Class FrmPOType
                     Call LoadPOTypeRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "PO (Purchase Order) Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "PO (Purchase Order) Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpened = False
+                End If
             End Try
         Loop
 
