@@ -105,8 +105,8 @@ Public Class FrmParts
             End If
         End If
         cSqlString = cSqlString.ToString & cOrderBy.ToString
-        ' A failed fill shows the error and runs the same query again. The loop ends only after a
-        ' fill succeeds.
+        ' A failed fill shows the error and runs the same query again on Retry. The loop ends after
+        ' a fill succeeds or when the user cancels.
         Do While lTryAgain
             Try
                 Dim dTAdapter As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -125,7 +125,9 @@ Public Class FrmParts
                 lTryAgain = False
                 dTAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
         System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -224,7 +226,10 @@ Public Class FrmParts
                     lTryAgain = False
                     dTAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTryAgain = False
+                        If Not dsMPPart.Tables.Contains("PARTS") Then dsMPPart.Tables.Add("PARTS")
+                    End If
                 End Try
             Loop
             Dim nMCnt As Integer
@@ -270,7 +275,10 @@ Public Class FrmParts
                 lTryAgain = False
                 dTAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Cross Reference Part Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Cross Reference Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not dsCrossPart.Tables.Contains("CROSSPART") Then dsCrossPart.Tables.Add("CROSSPART")
+                End If
             End Try
         Loop
         For nCCnt = 0 To dsCrossPart.Tables("CROSSPART").Rows.Count - 1
@@ -357,7 +365,10 @@ Public Class FrmParts
                 lTryAgain = False
                 dTAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Category Table Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Category Table Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not dsPCat.Tables.Contains("PARTCAT") Then dsPCat.Tables.Add("PARTCAT")
+                End If
             End Try
         Loop
         For nRow = 0 To dsPCat.Tables("PARTCAT").Rows.Count - 1
