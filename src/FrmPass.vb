@@ -26,7 +26,10 @@ Public Class FrmPass
                 iFlag = False
                 TDataAdapter.Dispose()
             Catch er As Exception
-                MsgBox(er.Message, MsgBoxStyle.Critical, "System Security Database Connection - SQL Error")
+                If MsgBox(er.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Security Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    iFlag = False
+                    If Not DataSet1.Tables.Contains("PASSWD") Then DataSet1.Tables.Add("PASSWD")
+                End If
             End Try
         Loop
         If DataSet1.Tables("PASSWD").Rows.Count - 1 = 0 Then
@@ -64,7 +67,9 @@ Public Class FrmPass
                 iFlag = False
                 TDataAdapter.Dispose()
             Catch er As Exception
-                MsgBox(er.Message, MsgBoxStyle.Critical, "System Security Database Connection - SQL Error")
+                If MsgBox(er.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Security Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         Loop
         For i = 0 To DataSet1.Tables("PASSWD").Rows.Count - 1
@@ -108,7 +113,9 @@ Public Class FrmPass
                 Flag = False
                 TDataAdapter.Dispose()
             Catch er As Exception
-                MsgBox(er.Message, MsgBoxStyle.Critical, "System Security Database Connection - SQL Error")
+                If MsgBox(er.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Security Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Flag = False
+                End If
             End Try
         Loop
     End Sub
