@@ -356,6 +356,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -428,6 +429,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -495,6 +497,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -673,7 +676,8 @@ Public Class FrmReminder
         Dim cSqlStr As String
         cSqlStr = "SELECT EMAILSERVER, SMTPUSER, SMTPPASS, SMTPPORT, SMTPSSL, CC_REQEMAIL FROM SYSVALUE"
 
-        ' Repeats the settings query until the fill succeeds, showing each error as it happens.
+        ' Repeats the settings query until the fill succeeds or the user cancels, showing each
+        ' error as it happens.
         While lError
             Try
                 Dim Oadp As New VistaDBDataAdapter
@@ -682,7 +686,9 @@ Public Class FrmReminder
                 lError = False
                 Oadp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         End While
 
@@ -818,6 +824,7 @@ Public Class FrmReminder
                     Oadp.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
                 End Try
 
                 Dim nCurRow As Integer
@@ -937,6 +944,7 @@ Public Class FrmReminder
                         Oadp.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
                     End Try
 
                     Dim nLCurRow As Integer
