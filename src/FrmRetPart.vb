@@ -364,8 +364,8 @@ Public Class FrmRetPart
 
         Dim ds As New DataSet
         Dim cStringSql As String = "SELECT * FROM PARTRDET WHERE RETNUM = " & nRetNum
-        ' Repeats the detail read until Fill succeeds; each failure shows the error and tries
-        ' again.
+        ' Repeats the detail read until Fill succeeds or the user cancels; each failure shows the
+        ' error and, on Retry, tries again.
         While lopen = True
             Try
                 With New VistaDB.Provider.VistaDBDataAdapter
@@ -375,7 +375,13 @@ Public Class FrmRetPart
                     .Dispose()
                 End With
             Catch Excep As Exception
-                MsgBox(Excep.Message, MsgBoxStyle.Critical, "Parts Returns Detail Database Connection - SQL Error")
+                If MsgBox(Excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Returns Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    tbInAdj.Close()
+                    tbInAdj.Dispose()
+                    tbCoreAdj.Close()
+                    tbCoreAdj.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
 
@@ -581,6 +587,7 @@ Public Class FrmRetPart
                 End With
             Catch Excep As Exception
                 MsgBox(Excep.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If Not ds.Tables.Contains("VENDOR") Then ds.Tables.Add("VENDOR")
             End Try
 
             With ds.Tables("VENDOR")
