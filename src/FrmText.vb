@@ -42,6 +42,7 @@ Public Class FrmText
           Dad3.Dispose()
         Catch ex As Exception
           MsgBox(ex.Message, MsgBoxStyle.Critical, "Cellular Provider Database Connection - SQL Error")
+          If Not dsCProv.Tables.Contains("CELLPROV") Then dsCProv.Tables.Add("CELLPROV")
         End Try
         Dim X As Integer
         For X = 0 To dsCProv.Tables("CELLPROV").Rows.Count - 1
@@ -173,7 +174,8 @@ Public Class FrmText
     "SMTPPASS, SMTPPORT, SMTPSSL FROM SYSVALUE"
     Dim X As Integer
     Dim Dad2 As VistaDBDataAdapter
-    ' Reruns the query after each error message and only leaves the loop once the fill succeeds.
+    ' Reruns the query after each error message and only leaves the loop once the fill succeeds
+    ' or the user cancels, which ends this chunk without sending.
     Do While lDone = True
       Try
         Dad2 = New VistaDBDataAdapter
@@ -182,7 +184,10 @@ Public Class FrmText
         lDone = False
         Dad2.Dispose()
       Catch ex As Exception
-        MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+          Cursor.Current = Cursors.Default
+          Return
+        End If
       End Try
     Loop
     ' If there are several SYSVALUE rows, the last one's settings are used. A row with no return
