@@ -32,8 +32,8 @@ Public Class FrmTrOwn
 
         cSqlStrg = "TRUCKID, TROWNID, COMPANY, ADDR1, CITY, PHONE"
 
-        ' The loop repeats until the query succeeds. Each failure shows the error and tries again,
-        ' so the form never goes on without a grid source.
+        ' The loop repeats until the query succeeds or the user cancels. Each failure shows the
+        ' error and, on Retry, tries again; on Cancel the form goes on without a grid source.
         While lOpenDBase
             Try
                 Dim SqlAdapter As New VistaDB.Provider.VistaDBDataAdapter
@@ -57,7 +57,9 @@ Public Class FrmTrOwn
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Vehicle Owners Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Owners Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpenDBase = False
+                End If
             End Try
         End While
 
@@ -81,6 +83,7 @@ Public Class FrmTrOwn
             SqlAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Lien Holders on Invoice Database Connection - SQL Error")
+            Exit Sub
         End Try
 
         For nPos = 0 To CInvoiceDataSet.Tables("INVOICE").Rows.Count - 1 Step 1
