@@ -49,8 +49,8 @@ Public Class FrmUpdatePartsPrice
         cSqlStrIn = cSqlStrIn.ToString & " AND VENDOR = @VENDOR" &
                 " ORDER BY PARTNO"
 
-        ' Each error shows a message and then runs the query again. The loop ends only after the
-        ' fill and the grid binding succeed.
+        ' Each error shows a message and then runs the query again on Retry. The loop ends after the
+        ' fill and the grid binding succeed, or when the user cancels.
         Do While lStat
             Try
                 Dim dAdapter As New VistaDBDataAdapter With {.SelectCommand = New VistaDBCommand(cSqlStrIn.ToString, SysVar.TConn)}
@@ -75,7 +75,9 @@ Public Class FrmUpdatePartsPrice
                 End If
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lStat = False
+                End If
             End Try
         Loop
         Cursor.Current = Cursors.Default
