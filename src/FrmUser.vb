@@ -26,8 +26,8 @@ Public Class FrmUser
         Else
             cSql = "SELECT * FROM PASSWD ORDER BY LOGINID"
         End If
-        ' On failure the error is shown and the query runs again; the loop ends only when the fill
-        ' and binding succeed.
+        ' On failure the error is shown and the query runs again on Retry; the loop ends when the
+        ' fill and binding succeed or the user cancels.
         Do While lTrap
             Try
                 Dim dataAdapTer As New VistaDBDataAdapter
@@ -39,7 +39,9 @@ Public Class FrmUser
                 DbGUser.SetDataBinding(dS, "PASSWD", True)
                 lTrap = False
             Catch myException As Exception
-                MsgBox(myException.Message, MsgBoxStyle.Critical, "System User Database Connection - SQL Error")
+                If MsgBox(myException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System User Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrap = False
+                End If
             End Try
         Loop
     End Sub
