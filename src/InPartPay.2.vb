@@ -29,8 +29,8 @@ Partial Public Class InPartPay
 
         Dim cSQLCommand As String = "SELECT GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, GSTONLEVY, PSTONLEVY FROM SYSVALUE"
         lSysFound = True
-        ' The query is retried until it succeeds. Each failure shows the error and tries again, so
-        ' this method does not return while the connection keeps failing.
+        ' The query is retried until it succeeds or the user cancels. Each failure shows the error
+        ' and, on Retry, tries again; on Cancel the defaults below are read from no rows.
         Do While lSysFound = True
             Try
                 Dim dbSysAdapter As New VistaDBDataAdapter With {
@@ -40,7 +40,10 @@ Partial Public Class InPartPay
                 lSysFound = False
                 dbSysAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lSysFound = False
+                    If Not oSysData.Tables.Contains("SYSVALUE") Then oSysData.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         ' With several SYSVALUE rows, the last row's values win. With no rows, both rates stay 0
@@ -153,6 +156,7 @@ Partial Public Class InPartPay
             oAdapt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Payable Invoice Database Connection - SQL Error")
+            If Not oInvAdj.Tables.Contains("INADJ") Then oInvAdj.Tables.Add("INADJ")
         End Try
         For iRecCnt = 0 To oInvAdj.Tables("INADJ").Rows.Count - 1
             nTotal += oInvAdj.Tables("INADJ").Rows(iRecCnt)("TOTAL")
@@ -188,7 +192,7 @@ Partial Public Class InPartPay
         C1CApCode.AddItemTitles("CODE;PAYABLES TYPE")
         Dim cSQLCommand As String = "SELECT * FROM APTYPE ORDER BY APCODE"
         lSysFound = True
-        ' Retried until the query succeeds, as with the tax defaults.
+        ' Retried until the query succeeds or the user cancels, as with the tax defaults.
         Do While lSysFound = True
             Try
                 Dim dbUserAdp As New VistaDBDataAdapter With {
@@ -198,7 +202,10 @@ Partial Public Class InPartPay
                 lSysFound = False
                 dbUserAdp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lSysFound = False
+                    If Not oApType.Tables.Contains("APTYPE") Then oApType.Tables.Add("APTYPE")
+                End If
             End Try
         Loop
         For iCnt = 0 To oApType.Tables("APTYPE").Rows.Count - 1
