@@ -4,7 +4,7 @@ Partial Public Class InPartPay
     ''' <summary>
     ''' Loads the invoice's unposted part lines into the grid, then shows the first row (or blank
     ''' fields when there are none). The loop runs the query again after each error message and ends
-    ''' only after a fill and bind succeed.
+    ''' after a fill and bind succeed, or when the user cancels.
     ''' </summary>
     Private Sub OpenDatabases()
         Dim bAgain As Boolean = True
@@ -47,7 +47,9 @@ Partial Public Class InPartPay
                     LoadInAdjRec()
                 End If
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Parts Inventory Receive Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Receive Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bAgain = False
+                End If
             End Try
         Loop
     End Sub
@@ -148,6 +150,7 @@ Partial Public Class InPartPay
                 daTransact.Dispose()
             Catch Ex As Exception
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                Exit Sub
             End Try
             For nCount = 0 To dsVendor.Tables("VENDOR").Rows.Count - 1 Step 1
                 lVendGst = CType(dsVendor.Tables("VENDOR").Rows(nCount).Item("CHGGST"), Boolean)
