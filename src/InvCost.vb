@@ -36,6 +36,7 @@ Public Class InvCost
       tda.Dispose()
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Parts Database Connection - SQL Error")
+      Return 0
     End Try
 
     For i = 0 To Ds.Tables("INVPART").Rows.Count - 1
@@ -117,6 +118,7 @@ Public Class InvCost
       tda.Dispose()
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Tech Hours Database Connection - SQL Error")
+      Return 0
     End Try
 
     For i = 0 To Ds.Tables("EMPHOURS").Rows.Count - 1
@@ -144,6 +146,7 @@ Public Class InvCost
       tda.Dispose()
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Sublet Database Connection - SQL Error")
+      Return 0
     End Try
 
     For i = 0 To Ds.Tables("SUBLET").Rows.Count - 1
