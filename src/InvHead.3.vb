@@ -31,6 +31,7 @@ Partial Public Class InvHead
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            Exit Sub
         End Try
 
         For i As Integer = 0 To ds.Tables("INVOICE").Rows.Count - 1
@@ -117,6 +118,7 @@ Partial Public Class InvHead
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle Database Connection - SQL Error")
+            Exit Sub
         End Try
 
         For i As Integer = 0 To ds.Tables("TRUCK").Rows.Count - 1
@@ -228,6 +230,7 @@ Partial Public Class InvHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
             Dim i As Integer
 
@@ -336,6 +339,7 @@ Partial Public Class InvHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
             Dim i As Integer
 
@@ -389,6 +393,7 @@ Partial Public Class InvHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
             Dim i As Integer
 
@@ -423,6 +428,7 @@ Partial Public Class InvHead
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "One-Time Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
             Dim i As Integer
 
