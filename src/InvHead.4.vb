@@ -322,7 +322,8 @@ Partial Public Class InvHead
         Dim lOpenTable As Boolean = True
         Dim k As Integer
         Dim GLCodeTable As New DataSet
-        ' The loop only ends once Fill succeeds; each failure shows the SQL error and tries again.
+        ' The loop ends once Fill succeeds or the user cancels; each failure shows the SQL error
+        ' and, on Retry, tries again.
         While lOpenTable
             Try
                 Dim VistaDBCode As New VistaDBDataAdapter
@@ -331,7 +332,10 @@ Partial Public Class InvHead
                 lOpenTable = False
                 VistaDBCode.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "GL Code Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "GL Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpenTable = False
+                    If Not GLCodeTable.Tables.Contains("GCODE") Then GLCodeTable.Tables.Add("GCODE")
+                End If
             End Try
         End While
         For k = 0 To GLCodeTable.Tables("GCODE").Rows.Count - 1
@@ -355,7 +359,7 @@ Partial Public Class InvHead
         ' A blank row at index 0 stands for "no make" and is what new invoices select.
         C1CMake.AddItem(Space(20))
         Dim lOpenTable As Boolean = True
-        ' Retries until Fill succeeds, showing the error each time.
+        ' Retries until Fill succeeds or the user cancels, showing the error each time.
         While lOpenTable
             Try
                 Dim VistaDBCode As New VistaDBDataAdapter
@@ -364,7 +368,10 @@ Partial Public Class InvHead
                 lOpenTable = False
                 VistaDBCode.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Make Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpenTable = False
+                    If Not GLCodeTable.Tables.Contains("TRMAKE") Then GLCodeTable.Tables.Add("TRMAKE")
+                End If
             End Try
         End While
         For k = 0 To GLCodeTable.Tables("TRMAKE").Rows.Count - 1
