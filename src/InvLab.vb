@@ -118,8 +118,8 @@ Public Class InvLab
 
         [cStr] = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         [cStr] = [cStr] + "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, OPENHOURS FROM SYSVALUE"
-        ' This loop and the other query loops in the form retry until the fill succeeds, showing
-        ' the error each time. Nothing after them runs while the database is unreachable.
+        ' This loop and the other query loops in the form retry until the fill succeeds or the
+        ' user cancels, showing the error each time. On Cancel the code after runs on no rows.
         While lFd
             Try
                 cmdHead = New VistaDB.Provider.VistaDBDataAdapter()
@@ -130,7 +130,10 @@ Public Class InvLab
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFd = False
+                    If Not dsHead.Tables.Contains("SYSVALUE") Then dsHead.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         For i = 0 To dsHead.Tables("SYSVALUE").Rows.Count - 1
@@ -417,7 +420,10 @@ Public Class InvLab
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Header Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFd = False
+                    If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
+                End If
             End Try
         End While
         For i = 0 To ds.Tables("INVOICE").Rows.Count - 1
@@ -454,7 +460,10 @@ Public Class InvLab
                         .Dispose()
                     End With
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lFd = False
+                        If Not ds.Tables.Contains("CUSTOMER") Then ds.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             End While
             For i = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
@@ -505,7 +514,9 @@ Public Class InvLab
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Invoice Detail - " & cLabSpell.ToString & " Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - " & cLabSpell.ToString & " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFd = False
+                End If
             End Try
         End While
     End Sub
@@ -555,7 +566,10 @@ Public Class InvLab
                             .Dispose()
                         End With
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lfd = False
+                            If Not ds.Tables.Contains("CUSTOMER") Then ds.Tables.Add("CUSTOMER")
+                        End If
                     End Try
                 End While
                 For i = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
@@ -587,7 +601,10 @@ Public Class InvLab
                             .Dispose()
                         End With
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lfd = False
+                            If Not ds.Tables.Contains("LABOUR") Then ds.Tables.Add("LABOUR")
+                        End If
                     End Try
                 End While
                 For i = 0 To ds.Tables("LABOUR").Rows.Count - 1
@@ -617,7 +634,10 @@ Public Class InvLab
                             .Dispose()
                         End With
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lfd = False
+                            If Not ds.Tables.Contains("SYSVALUE") Then ds.Tables.Add("SYSVALUE")
+                        End If
                     End Try
                 End While
                 For i = 0 To ds.Tables("SYSVALUE").Rows.Count - 1
@@ -1304,7 +1324,10 @@ Public Class InvLab
                         .Dispose()
                     End With
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lFd = False
+                        If Not ds.Tables.Contains("LABOUR") Then ds.Tables.Add("LABOUR")
+                    End If
                 End Try
             End While
             For i = 0 To ds.Tables("LABOUR").Rows.Count - 1
