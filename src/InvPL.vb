@@ -16,8 +16,8 @@ Public Class InvPL
     Private Sub OpenPartsDatabases()
         Dim lError As Boolean = True
         Dim sInvPartFile As String = "DETID, INVOICE, DESCRIPT, PARTNO, TOTAL, QTY, WARRANTYTODATE, WARRANTYREPLACEMENT, PARTGROUP"
-        ' The query is retried after each error message. lError is cleared only once the grid has
-        ' been bound, so the form does not finish loading until both queries succeed.
+        ' The query is retried after each error message unless the user cancels. lError is cleared
+        ' once the grid has been bound or on Cancel, which leaves that grid empty.
         Do While lError = True
             Try
                 Dim vdS As New VistaDBDataAdapter
@@ -32,7 +32,9 @@ Public Class InvPL
                 lError = False
                 vdS.Dispose()
             Catch ex As System.Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Invoice Detail - Part Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lError = False
+                End If
 
             End Try
         Loop
@@ -53,7 +55,9 @@ Public Class InvPL
                 lError = False
                 vdS.Dispose()
             Catch ex As System.Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Invoice Detail Labor Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lError = False
+                End If
 
             End Try
         Loop
