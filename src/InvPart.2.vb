@@ -52,8 +52,8 @@ Partial Public Class InvPart
         Dim MyDataSet As New DataSet
         cMySql = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         cMySql = cMySql & "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, GSTONLEVY, PSTONLEVY FROM SYSVALUE"
-        ' This repeats until Fill succeeds and shows the error on each failure, so the sub does
-        ' not return while the query keeps failing.
+        ' This repeats until Fill succeeds or the user cancels and shows the error on each
+        ' failure; on Cancel the defaults set above stay.
         Do While lRetry = True
             Try
                 Dim vdaD As New VistaDBDataAdapter
@@ -62,7 +62,10 @@ Partial Public Class InvPart
                 lRetry = False
                 vdaD.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not MyDataSet.Tables.Contains("SYSVALUE") Then MyDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
