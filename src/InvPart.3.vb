@@ -34,22 +34,25 @@ Partial Public Class InvPart
 
         cSQLStr = "SELECT INVOICE, INVDATE, DISPPER, CHGPST, FLEETCUST, CUST_ID FROM INVOICE WHERE INVOICE = " & nInvoice
 
-        ' Runs the query again until Fill returns. Each failure shows its message, and the same
-        ' SQL is tried again.
+        ' Runs the query again until Fill returns or the user cancels. Each failure shows its
+        ' message, and on Retry the same SQL is tried again.
         Do While lDB_OK
             Try
                 Dim xAdapt As New VistaDBDataAdapter
                 xAdapt.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 With xAdapt
                     .Fill(xDataSet, "INVOICE")
-                    ' The flag is cleared only after Fill returns, so a Fill that throws leaves it
-                    ' True and the loop repeats.
+                    ' The flag is cleared here after Fill returns, so a Fill that throws leaves it
+                    ' True and the loop repeats unless the user cancels.
                     lDB_OK = False
                     .Dispose()
                 End With
 
             Catch SqlExcept As Exception
-                MsgBox(SqlExcept.Message, MsgBoxStyle.Critical, "Invoice Header Database Connection - SQL Error")
+                If MsgBox(SqlExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDB_OK = False
+                    If Not xDataSet.Tables.Contains("INVOICE") Then xDataSet.Tables.Add("INVOICE")
+                End If
             End Try
         Loop
 
@@ -99,7 +102,10 @@ Partial Public Class InvPart
                         .Dispose()
                     End With
                 Catch SqlExcept As Exception
-                    MsgBox(SqlExcept.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(SqlExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lDB_OK = False
+                        If Not xDataSet.Tables.Contains("CUSTOMER") Then xDataSet.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             Loop
 
@@ -155,7 +161,9 @@ Partial Public Class InvPart
                 End With
 
             Catch SqlExcept As Exception
-                MsgBox(SqlExcept.Message + " " + SqlExcept.StackTrace, MsgBoxStyle.Critical, "Invoice Detail - Part Database Connection - SQL Error")
+                If MsgBox(SqlExcept.Message + " " + SqlExcept.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDB_OK = False
+                End If
             End Try
         Loop
 
