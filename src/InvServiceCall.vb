@@ -44,8 +44,8 @@ Public Class InvServiceCall
         nPstPer = 0.0
         dsTaxDefaults = New DataSet
         cSQLCmd = "SELECT  GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE FROM SYSVALUE"
-        ' After each error message the query is run again, and the loop only ends once the fill
-        ' succeeds.
+        ' After each error message the query is run again, and the loop ends once the fill
+        ' succeeds or the user cancels.
         Do While bOK = True
             Try
                 Dim DaTaxDefaults As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLCmd.ToString, SysVar.TConn)}
@@ -53,7 +53,10 @@ Public Class InvServiceCall
                 bOK = False
                 DaTaxDefaults.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOK = False
+                    If Not dsTaxDefaults.Tables.Contains("SYSVALUE") Then dsTaxDefaults.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         For nRow = 0 To dsTaxDefaults.Tables("SYSVALUE").Rows.Count - 1
@@ -196,7 +199,9 @@ Public Class InvServiceCall
                 bOK = False
                 DaInvCall.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Invoice Servoce Calls Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Servoce Calls Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOK = False
+                End If
             End Try
         Loop
 
@@ -221,7 +226,10 @@ Public Class InvServiceCall
                 bOK = False
                 DaInvoice.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Header Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOK = False
+                    If Not dsInvoice.Tables.Contains("INVOICE") Then dsInvoice.Tables.Add("INVOICE")
+                End If
             End Try
         Loop
         For nLRow = 0 To dsInvoice.Tables("INVOICE").Rows.Count - 1
