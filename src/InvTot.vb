@@ -35,8 +35,8 @@ Public Class InvTot
         Dim CmdStr As String
         Dim n As Integer
         CmdStr = "SELECT INVOICE, PARTS, LABOUR, SUPPLIES, LEVY, SERVICECALL, DISCOUNT, SUBTOT, GST, PST, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, TOTAL, INTEREST, DEBIT, CREDIT, AMT_PAID, OUTSTAND, INVDATE FROM INVOICE WHERE INVOICE = @INVOICE"
-        ' Each failed Fill shows the error and runs the query again; the method goes past this
-        ' loop only after a Fill succeeds.
+        ' Each failed Fill shows the error and runs the query again on Retry; the method goes past
+        ' this loop after a Fill succeeds, or on Cancel with no rows.
         Do While xLock
             Try
                 Dim xAdapt As New VistaDB.Provider.VistaDBDataAdapter
@@ -46,7 +46,10 @@ Public Class InvTot
                 xLock = False
                 xAdapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    xLock = False
+                    If Not xSet.Tables.Contains("INVOICE") Then xSet.Tables.Add("INVOICE")
+                End If
             End Try
         Loop
         ' Each row overwrites the labels, so with more than one matching row the last one is
