@@ -84,6 +84,7 @@ Public Class LabEdit
                 Da1.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If Not Ds.Tables.Contains("SYSVALUE") Then Ds.Tables.Add("SYSVALUE")
             End Try
 
             ' Every SYSVALUE row overwrites the same fields, so the last row wins. With no rows,
