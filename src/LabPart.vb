@@ -38,7 +38,7 @@ Public Class LabPart
         cSQLCmd = cSQLCmd.ToString & _
                   " ORDER BY PARTNO"
         ' Retries until the fill succeeds. Each failure shows the SQL error and then runs the same
-        ' query again, so there is no way out of the loop except a successful fill.
+        ' query again on Retry; Cancel leaves the loop without the list.
         While lRetry
             Try
                 Dim LabPartCMD As New VistaDBDataAdapter()
@@ -63,8 +63,10 @@ Public Class LabPart
                     LoadLabPartRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, cLabSpell.ToString.Trim & _
-                       " - Parts Included Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cLabSpell.ToString.Trim & _
+                       " - Parts Included Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
             End Try
         End While
     End Sub
@@ -483,7 +485,10 @@ Public Class LabPart
                 lRetry = False
                 LabPartCMD.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Labour Parts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labour Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not ds.Tables.Contains("LABPART") Then ds.Tables.Add("LABPART")
+                End If
             End Try
         End While
 
