@@ -82,7 +82,9 @@ Public Class LookLab
                 sdaDBReader.Dispose()
 
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, cLabSpell.ToString & " Rates Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cLabSpell.ToString & " Rates Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrapError = False
+                End If
             End Try
         Loop
 
@@ -123,7 +125,10 @@ Public Class LookLab
                 sdaCat.Dispose()
 
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "Labor Category Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrapError = False
+                    If Not sdsCat.Tables.Contains("LABCAT") Then sdsCat.Tables.Add("LABCAT")
+                End If
             End Try
         Loop
 
