@@ -34,8 +34,8 @@ Public Class LookLabCat
             cRateSQL = "SELECT * FROM LABCAT ORDER BY CATCODE"
         End If
 
-        ' Only a successful fill and bind ends this loop. Each failure shows the error and then
-        ' runs the same query again.
+        ' A successful fill and bind, or Cancel, ends this loop. Each failure shows the error and
+        ' on Retry runs the same query again.
         Do While lLoad
             Try
                 ''''''
@@ -49,7 +49,9 @@ Public Class LookLabCat
                     .Dispose()
                 End With
             Catch exSQL As Exception
-                MsgBox(exSQL.Message, MsgBoxStyle.Critical, "Parts Inventory Category Database Connection - SQL Error")
+                If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoad = False
+                End If
             End Try
 
         Loop
