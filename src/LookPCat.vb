@@ -40,7 +40,9 @@ Public Class LookPCat
                 myCmd.Fill(dSet, "PARTCAT") : Me.DbGPartCat.SetDataBinding(dSet, "PARTCAT", True)
                 lRetry = False : myCmd.Dispose()
             Catch exSQL As Exception
-                MsgBox(exSQL.Message, MsgBoxStyle.Critical, "Parts Inventory Category Database Connection - SQL Error")
+                If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
             End Try
         Loop
     End Sub
