@@ -128,8 +128,8 @@ Public Class LookParts
         End If
         ' ORDER BY must be appended last, after every WHERE part.
         cSelStr = cSelStr.ToString & cOrder.ToString
-        ' On failure the message is shown and the same query runs again; the loop ends only after
-        ' a Fill succeeds.
+        ' On failure the message is shown and the same query runs again on Retry; the loop ends
+        ' after a Fill succeeds or on Cancel.
         While lTryAgain
             Try
                 Dim mDataAdapter As New VistaDBDataAdapter With {
@@ -151,7 +151,9 @@ Public Class LookParts
                 lTryAgain = False
                 mDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical, "Parts Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         End While
         Cursor.Current = Cursors.Default
@@ -252,7 +254,10 @@ Public Class LookParts
                     lTryAgain = False
                     mDataAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, vbCritical, "Parts Database Connection - SQL Error")
+                    If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTryAgain = False
+                        If Not dsMain.Tables.Contains("PARTS") Then dsMain.Tables.Add("PARTS")
+                    End If
                 End Try
             End While
             For y = 0 To dsMain.Tables("PARTS").Rows.Count - 1
@@ -298,7 +303,10 @@ Public Class LookParts
                 lTryAgain = False
                 mDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical, "Cross Reference Part Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Cross Reference Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not dsSub.Tables.Contains("CROSSPART") Then dsSub.Tables.Add("CROSSPART")
+                End If
             End Try
         End While
         For x = 0 To dsSub.Tables("CROSSPART").Rows.Count - 1
@@ -388,7 +396,10 @@ Public Class LookParts
                 lTryAgain = False
                 mDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical, "Parts Category Table Connection - SQL Error")
+                If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Category Table Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not dsCat.Tables.Contains("PARTCAT") Then dsCat.Tables.Add("PARTCAT")
+                End If
             End Try
         End While
         For x = 0 To dsCat.Tables("PARTCAT").Rows.Count - 1
