@@ -66,8 +66,8 @@ Public Class LookPo
 
         End If
 
-        ' The loop ends only after Fill and binding succeed. Each failure shows the message and
-        ' runs the same query again.
+        ' The loop ends after Fill and binding succeed or on Cancel. Each failure shows the message
+        ' and on Retry runs the same query again.
         Do While lLoop
             Try
 
@@ -81,7 +81,9 @@ Public Class LookPo
                 cAdapter.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Purchase Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Purchase Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoop = False
+                End If
             End Try
 
         Loop
