@@ -37,8 +37,8 @@ Public Class LookTruck
         Dim cSort   As String
 
         [cStr] = "CUST_ID, UNITNO, MAKE, MODEL, PLATENO, VEH_ID, REGNO, SIXID, MVDATE, INVDATE, TRUCKID, DECAL"
-        ' The loop ends only when Fill and binding both succeed. After an error the message is
-        ' shown and the same query runs again.
+        ' The loop ends when Fill and binding both succeed or on Cancel. After an error the
+        ' message is shown and on Retry the same query runs again.
         Do While lTryAgain
             Try
                 ' View All button path: lists every vehicle of this customer, ignoring the search
@@ -132,7 +132,9 @@ Public Class LookTruck
                 lTryAgain = False
                 DataAdapter.Dispose()
             Catch Exc As Exception
-                MsgBox(Exc.Message, MsgBoxStyle.Critical, "Customer Vehicle Database Connection - SQL Error")
+                If MsgBox(Exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Vehicle Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
