@@ -93,8 +93,8 @@ Public Class LookURSP
         If cSql.ToString().Trim().Length = 0 Then
             cSql = "SELECT " & cFields & " FROM INVOICE ORDER BY INVOICE DESC"
         End If
-        ' Reruns the same query after each error message and only leaves once the grid is bound,
-        ' so the form never opens with an unbound grid.
+        ' Reruns the same query after each error message and leaves once the grid is bound, or on
+        ' Cancel with the grid left unbound.
         Do While lErr
             Try
                 Dim daInvoice As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString(), SysVar.TConn)}
@@ -105,7 +105,9 @@ Public Class LookURSP
                 lErr = False
                 daInvoice.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lErr = False
+                End If
             End Try
         Loop
         System.Windows.Forms.Cursor.Current = Cursors.Default
