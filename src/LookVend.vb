@@ -41,7 +41,8 @@ Public Class LookVend
             ' to empty and lists every vendor ordered by code, whatever cWhich says.
             cSqlcmd = "SELECT " + cFields + " FROM VENDOR ORDER BY VENDOR"
         End If
-        ' After each error message, the query is run again until the fill and binding succeed.
+        ' After each error message, the query is run again until the fill and binding succeed or
+        ' the user cancels.
         Do While lTryAgain
             Try
                 Dim TCmd As VistaDB.Provider.VistaDBCommand
@@ -59,7 +60,9 @@ Public Class LookVend
                 lTryAgain = False
                 TAdp.Dispose()
             Catch myexception As Exception
-                MsgBox(myexception.Message, MsgBoxStyle.Critical, "Vendor (Supplier) Database Connection - SQL Error")
+                If MsgBox(myexception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor (Supplier) Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
