@@ -25,7 +25,8 @@ Public Class LookWOReq
         Else
             cSql = "SELECT * FROM WREQUEST ORDER BY  WREQID"
         End If
-        ' After each error message the same query is run again, until a fill succeeds.
+        ' After each error message the same query is run again, until a fill succeeds or the user
+        ' cancels.
         Do While lPMode = True
             Try
                 Dim thisDataAdapter As New VistaDBDataAdapter
@@ -36,7 +37,9 @@ Public Class LookWOReq
                 lPMode = False
                 thisDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Request List Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Request List Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lPMode = False
+                End If
             End Try
         Loop
 
