@@ -47,7 +47,10 @@ Public Class OnePay
                 lReadDefaultOK = False
                 dadDefault.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReadDefaultOK = False
+                    If Not dsDefault.Tables.Contains("SYSVALUE") Then dsDefault.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
 
@@ -131,7 +134,10 @@ Public Class OnePay
                 lReadOk = False
                 dad.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    ds.Dispose()
+                    Return False
+                End If
             End Try
         End While
 
@@ -213,7 +219,10 @@ Public Class OnePay
                 lReadOk = False
                 dad.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Credit Card Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Credit Card Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReadOk = False
+                    If Not ds.Tables.Contains("CCNUM") Then ds.Tables.Add("CCNUM")
+                End If
             End Try
         End While
 
@@ -242,7 +251,10 @@ Public Class OnePay
                 lReadOk = False
                 dad.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReadOk = False
+                    If Not ds.Tables.Contains("PAYTYPE") Then ds.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
 
@@ -504,7 +516,10 @@ Public Class OnePay
                 lReadOk = False
                 dad.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Deposits/Pre-Payments Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Deposits/Pre-Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReadOk = False
+                    If Not ds.Tables.Contains("DEPOSIT") Then ds.Tables.Add("DEPOSIT")
+                End If
             End Try
         End While
 
@@ -553,6 +568,7 @@ Public Class OnePay
             dad.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Invoice Database Connection - SQL Error")
+            Exit Sub
         End Try
         For nCount = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
             LblCompany.Text = ds.Tables("CUSTOMER").Rows(nCount)("COMPANY").ToString.Trim
@@ -741,7 +757,10 @@ Public Class OnePay
                     lReadOk = False
                     dad.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Payment Type Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lReadOk = False
+                        If Not ds.Tables.Contains("PAYTYPE") Then ds.Tables.Add("PAYTYPE")
+                    End If
                 End Try
             End While
 
