@@ -34,6 +34,7 @@ Public Class PODetail
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
                 "Purchase Order Linked Invoices Database Connection - SQL Error")
+            Exit Sub
         End Try
         ' Each linked row may carry an invoice, a work order or both, and a value of 0 means that
         ' link is absent. For each link, the vehicle id is appended.
@@ -69,6 +70,7 @@ Public Class PODetail
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
                 "Purchase Order Header Database Connection - SQL Error")
+            If Not DSPO.Tables.Contains("PO") Then DSPO.Tables.Add("PO")
         End Try
         ' If the PO header is missing, the header fields keep their current values and no vendor
         ' name is looked up.
@@ -342,6 +344,7 @@ Public Class PODetail
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
                     "Parts Database Connection - SQL Error")
+                If Not DSPARTS.Tables.Contains("PARTS") Then DSPARTS.Tables.Add("PARTS")
             End Try
             ' PartOK becomes True only if PARTS returns a row, so zero rows give the "not on file"
             ' message. On a duplicate, PartOK is already True, so only the duplicate message
@@ -437,8 +440,11 @@ Public Class PODetail
                 ReadFile = False
                 AD2.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
-                       "P/O Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical,
+                       "P/O Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    ReadFile = False
+                    If Not DSINVDETAIL.Tables.Contains("PODET") Then DSINVDETAIL.Tables.Add("PODET")
+                End If
             End Try
         Loop
         For nCtr = 0 To DSINVDETAIL.Tables("PODET").Rows.Count - 1
