@@ -80,8 +80,8 @@ Public Class POHeader
             cQString = cQString & " ORDER BY PONUM"
         End If
 
-        ' The loop ends only after the fill and binding succeed. Each failure shows the message
-        ' and runs the same query again.
+        ' The loop ends after the fill and binding succeed or on Cancel. Each failure shows the
+        ' message and on Retry runs the same query again.
         While lDBerror
             Try
                 sqlAdapter = New VistaDB.Provider.VistaDBDataAdapter()
@@ -104,7 +104,9 @@ Public Class POHeader
                     LoadPoInvWo(Val(DbGPO(DbGPO.Bookmark, 0).ToString))
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Purchase Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Purchase Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDBerror = False
+                End If
             End Try
         End While
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -126,7 +128,9 @@ Public Class POHeader
                 sqlAdapter.Dispose()
                 lDBerror = False
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Purchase Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Purchase Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDBerror = False
+                End If
             End Try
         End While
 
@@ -147,7 +151,9 @@ Public Class POHeader
                 sqlAdapter.Dispose()
                 lDBerror = False
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Purchase Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Purchase Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDBerror = False
+                End If
             End Try
         End While
 
@@ -368,6 +374,7 @@ Public Class POHeader
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return False
         End Try
 
         Dim i As Integer
@@ -499,6 +506,7 @@ Public Class POHeader
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return False
         End Try
 
         Dim i As Integer
@@ -684,6 +692,7 @@ Public Class POHeader
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            Return False
         End Try
 
         Dim i As Integer
