@@ -10,6 +10,7 @@ Public Class POInvWo
 
     Private nPoNum As Long
     Private cVendor As String
+    Private lWriteCancelled As Boolean
 
     Public Sub New(ByVal nPo As Long, cVend As String)
         MyBase.New()
@@ -55,7 +56,10 @@ Public Class POInvWo
                 Retry = False
                 Da.Dispose()
             Catch Myexception As Exception
-                MsgBox(Myexception.Message, MsgBoxStyle.Critical, "P/O Linked Records Database Connection - SQL Error")
+                If MsgBox(Myexception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "P/O Linked Records Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    If Not PayInvDs.Tables.Contains("POINVWO") Then PayInvDs.Tables.Add("POINVWO")
+                End If
             End Try
         Loop
 
@@ -122,12 +126,15 @@ Public Class POInvWo
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
         ' The delete must run before the inserts. In the other order it would also remove the rows
         ' just written. Afterwards each list entry is its own row.
+        lWriteCancelled = False
         UpdatePOPayableInvoiceTable()
+        If lWriteCancelled Then Exit Sub
         UpdateLstAPInvoiceToDB()
         UpdateLstInvoiceToDB()
 
         ' OK is set only after every write has succeeded. Each write loop shows the error and
-        ' retries, and leaves only on success.
+        ' retries, and leaves on success or on Cancel, which keeps the form open to save again.
+        If lWriteCancelled Then Exit Sub
         Me.DialogResult = DialogResult.OK
     End Sub
 
@@ -143,7 +150,10 @@ Public Class POInvWo
                 Retry = False
                 Da.Dispose()
             Catch Myexception As Exception
-                MsgBox(Myexception.Message, MsgBoxStyle.Critical, "Purchase Order Header Database Connection - SQL Error")
+                If MsgBox(Myexception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    lWriteCancelled = True
+                End If
             End Try
         Loop
     End Sub
@@ -187,7 +197,10 @@ Public Class POInvWo
                 Retry = False
                 Da.Dispose()
             Catch Myexception As Exception
-                MsgBox(Myexception.Message, MsgBoxStyle.Critical, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error")
+                If MsgBox(Myexception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    lWriteCancelled = True
+                End If
             End Try
         Loop
     End Sub
@@ -310,7 +323,10 @@ Public Class POInvWo
                 Retry = False
                 Da.Dispose()
             Catch Myexception As Exception
-                MsgBox(Myexception.Message, MsgBoxStyle.Critical, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error")
+                If MsgBox(Myexception.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Retry = False
+                    lWriteCancelled = True
+                End If
             End Try
         Loop
     End Sub
