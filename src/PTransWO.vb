@@ -37,8 +37,8 @@ Public Class PTransWO
                             & "OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, " _
                             & "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, " _
                             & "SHOWDOLLARSWO, GSTONLEVY, PSTONLEVY FROM SYSVALUE"
-        ' The loop repeats until the query succeeds. Each failure shows a message and then tries
-        ' again.
+        ' The loop repeats until the query succeeds or the user cancels. Each failure shows a
+        ' message and then, on Retry, tries again.
         Do While TRetry
             Try
                 Dim da As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -48,7 +48,10 @@ Public Class PTransWO
                 TRetry = False
                 da.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    TRetry = False
+                    If Not XSDat.Tables.Contains("SYSVALUE") Then XSDat.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         For X = 0 To XSDat.Tables("SYSVALUE").Rows.Count - 1
@@ -131,7 +134,9 @@ Public Class PTransWO
                 TRetry = False
                 da.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Parts Inventory Receive Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Receive Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         Loop
         ' FetchCellStyle fires only for columns with FetchStyle set, and it locks any such column
@@ -324,7 +329,12 @@ Public Class PTransWO
                 TRetry = False
                 da.Dispose()
             Catch Ex As Exception
-                MsgBox(Ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    CorePart.Close() : CorePart.Dispose()
+                    TParts.Close() : TParts.Dispose()
+                    TINADJ.Close() : TINADJ.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
         For X = 0 To XSDat.Tables("CUSTOMER").Rows.Count - 1
