@@ -34,8 +34,8 @@ Public Class PartDetWOInv
         cField = "PARTNO, WORDERNUM, ADJID"
         cSQLCmd = "SELECT " + cField.ToString + " FROM INADJ WHERE PARTNO = @PARTNO"
         cSQLCmd = cSQLCmd.ToString + " AND WORDERNUM = " + CStr(nWorderNum)
-        ' Only a successful fill ends this loop. Every exception shows the message and runs the
-        ' same query again.
+        ' A successful fill or Cancel ends this loop. Every exception shows the message and on
+        ' Retry runs the same query again; on Cancel nAdjid stays 0.
         Do While nRetry
             Try
                 VMDataAdapter = New VistaDBDataAdapter
@@ -53,7 +53,9 @@ Public Class PartDetWOInv
                 nRetry = False
                 VMDataAdapter.Dispose()
             Catch myerror As Exception
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "Parts Inventory Receive Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Receive Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    nRetry = False
+                End If
             End Try
         Loop
         VMDataSet.Dispose()
