@@ -296,6 +296,7 @@ Public Class PartsHist
                         cmdmfg.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Part Receipts Database Connection - SQL Error")
+                        If Not Dataset1.Tables.Contains("INADJ") Then Dataset1.Tables.Add("INADJ")
                     End Try
                     ' INADJ rows come sorted by DATEREC ascending, so every receipt on or before
                     ' the cutoff is seen before any later one, and the last "IN" row decides. With
