@@ -25,8 +25,8 @@ Public Class PayHist
 
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        ' Repeats the query after each error message; nTry is cleared only once Fill and
-        ' SetDataBinding both succeed.
+        ' Repeats the query after each error message; nTry is cleared once Fill and
+        ' SetDataBinding both succeed, or on Cancel.
         Do While nTry
             Try
                 Dim cSelect As String
@@ -43,7 +43,9 @@ Public Class PayHist
                 da.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    nTry = False
+                End If
             End Try
         Loop
 
