@@ -49,8 +49,8 @@ Partial Public Class PayInv
         Dim cSQL As String
         Dim nRecs As Integer
         cSQL = "SELECT GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE FROM SYSVALUE"
-        ' The query is retried until Fill succeeds. Each failure shows the error, and the loop has
-        ' no other way out.
+        ' The query is retried until Fill succeeds. Each failure shows the error, and Cancel is
+        ' the only other way out, leaving both rates at 0.
         Do While lData
             Try
                 adpT2 = New VistaDBDataAdapter
@@ -59,7 +59,10 @@ Partial Public Class PayInv
                 lData = False
                 adpT2.Dispose()
             Catch myError As Exception
-                MsgBox(myError.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(myError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lData = False
+                    If Not dsT1.Tables.Contains("SYSVALUE") Then dsT1.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         ' If SYSVALUE has several rows, the last row's rates win. With no rows, both rates stay 0.
@@ -109,6 +112,7 @@ Partial Public Class PayInv
             adpY1.Dispose()
         Catch mySQLError As Exception
             MsgBox(mySQLError.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
         End Try
         ' If more than one row matches, the last one fills the fields. If none match, the fields
         ' keep their current values.
@@ -272,7 +276,10 @@ Partial Public Class PayInv
                 lData = False
                 adpType.Dispose()
             Catch myerror As Exception
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lData = False
+                    If Not dsType.Tables.Contains("PAYTYPE") Then dsType.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
         For nCount = 0 To dsType.Tables("PAYTYPE").Rows.Count - 1
@@ -376,7 +383,10 @@ Partial Public Class PayInv
                 lLoad = False
                 adpInv.Dispose()
             Catch mySQLError As Exception
-                MsgBox(mySQLError.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(mySQLError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoad = False
+                    If Not dsInvoice.Tables.Contains("INVOICE") Then dsInvoice.Tables.Add("INVOICE")
+                End If
             End Try
         End While
         For nCount = 0 To dsInvoice.Tables("INVOICE").Rows.Count - 1
@@ -487,7 +497,10 @@ Partial Public Class PayInv
                 lLoad = False
                 adpInv.Dispose()
             Catch mySQLError As Exception
-                MsgBox(mySQLError.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(mySQLError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoad = False
+                    If Not dsInvoice.Tables.Contains("INVOICE") Then dsInvoice.Tables.Add("INVOICE")
+                End If
             End Try
         End While
         ' Unlike LoadData, this total adds the raw OUTSTAND values with no rounding and no 0.05
@@ -532,7 +545,10 @@ Partial Public Class PayInv
                 lLoad = False
                 adpInv.Dispose()
             Catch mySQLError As Exception
-                MsgBox(mySQLError.Message, MsgBoxStyle.Critical, "A/R Deposits Database Connection - SQL Error")
+                If MsgBox(mySQLError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Deposits Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoad = False
+                    If Not dsInvoice.Tables.Contains("DEPOSIT") Then dsInvoice.Tables.Add("DEPOSIT")
+                End If
             End Try
         End While
         For nCount = 0 To dsInvoice.Tables("DEPOSIT").Rows.Count - 1
