@@ -43,7 +43,10 @@ Partial Public Class PayInv
                 repeat = False
                 VdaDebt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, Title:="Credit Card Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, Title:="Credit Card Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    repeat = False
+                    If Not dsCardNum.Tables.Contains("CCNUM") Then dsCardNum.Tables.Add("CCNUM")
+                End If
             End Try
         End While
 
