@@ -27,6 +27,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -232,6 +233,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -315,6 +317,7 @@ Partial Public Class PayInv
             oDast.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
         End Try
         lFound = False
 
@@ -380,6 +383,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -472,7 +476,8 @@ Partial Public Class PayInv
             cTmpPayType = FillInSpace(cTmpPayType.ToString, 20)
 
             lTrans = True
-            ' The query is retried after each error message until Fill succeeds.
+            ' The query is retried after each error message until Fill succeeds or the user
+            ' cancels.
             While lTrans = True
                 cFieldStr = ""
                 cFieldStr = "*"
@@ -484,7 +489,10 @@ Partial Public Class PayInv
                     lTrans = False
                     oDast.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTrans = False
+                        If Not oDaset.Tables.Contains("PAYTYPE") Then oDaset.Tables.Add("PAYTYPE")
+                    End If
                 End Try
             End While
             ' The fee and tax fields are cleared first, so a pay type with no matching row leaves
