@@ -28,8 +28,8 @@ Public Class PayOnePay
         Dim ds As DataSet = New DataSet
         Dim ad As VistaDBDataAdapter
 
-        ' Repeats until Fill succeeds; each failed attempt shows the error and then runs the query
-        ' again.
+        ' Repeats until Fill succeeds or the user cancels; each failed attempt shows the error and
+        ' then, on Retry, runs the query again.
         While bRepeatLoop
             Try
                 sSQLCmd = "SELECT * FROM PAYTYPE ORDER BY PAYTYPE"
@@ -40,7 +40,10 @@ Public Class PayOnePay
 
                 ad.Dispose()
             Catch sqlEx As Exception
-                MsgBox(sqlEx.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Payment Type Database Connection - SQL Error")
+                If MsgBox(sqlEx.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bRepeatLoop = False
+                    If Not ds.Tables.Contains("PAYTYPE") Then ds.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
 
