@@ -65,7 +65,10 @@ Public Class Payable
                 lTrySQL = False
                 AdapO.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrySQL = False
+                    If Not dsTax.Tables.Contains("SYSVALUE") Then dsTax.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         ' Each tax uses its current rate when its effective date is null or has been reached, and
@@ -240,7 +243,9 @@ Public Class Payable
                 lTrySql = False
                 AdapO.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Payables Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrySql = False
+                End If
             End Try
         Loop
     End Sub
@@ -444,7 +449,10 @@ Public Class Payable
                 lTrySQL = False
                 AdapO.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/P Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/P Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrySQL = False
+                    If Not dsApTp.Tables.Contains("APTYPE") Then dsApTp.Tables.Add("APTYPE")
+                End If
             End Try
         Loop
         For iLoop = 0 To dsApTp.Tables("APTYPE").Rows.Count - 1
@@ -947,6 +955,7 @@ Public Class Payable
                 AdapVend.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If Not dsVend.Tables.Contains("VENDOR") Then dsVend.Tables.Add("VENDOR")
             End Try
             lFound = False
             For iLoop = 0 To dsVend.Tables("VENDOR").Rows.Count - 1
