@@ -90,6 +90,7 @@ Public Class PayableHold
             tList.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Payable Invoice Database Connection - SQL Error")
+            If Not tdt.Tables.Contains("INADJ") Then tdt.Tables.Add("INADJ")
         End Try
         Dim I As Integer
 
