@@ -138,8 +138,8 @@ Public Class PayablePO
         Dim cQryString As String
         cQryString = "SELECT VENDOR, NAME, CHGGST, CHGPST"
         cQryString = cQryString.ToString & " FROM VENDOR WHERE VENDOR = @VENDOR"
-        ' The query is retried until the fill succeeds, showing the error message after each
-        ' failure.
+        ' The query is retried until the fill succeeds or the user cancels, showing the error
+        ' message after each failure.
         While bTrying = True
             Try
                 Vendb = New VistaDBDataAdapter
@@ -149,7 +149,10 @@ Public Class PayablePO
                 bTrying = False
                 Vendb.Dispose()
             Catch myException As Exception
-                MsgBox(myException.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If MsgBox(myException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bTrying = False
+                    If Not VNdb.Tables.Contains("VENDOR") Then VNdb.Tables.Add("VENDOR")
+                End If
             End Try
         End While
 
@@ -180,7 +183,10 @@ Public Class PayablePO
                 bTrying = False
                 APtdb.Dispose()
             Catch myException As Exception
-                MsgBox(myException.Message, MsgBoxStyle.Critical, "A/P Type Database Connection - SQL Error")
+                If MsgBox(myException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/P Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bTrying = False
+                    If Not AcNdb.Tables.Contains("APTYPE") Then AcNdb.Tables.Add("APTYPE")
+                End If
             End Try
         End While
 
