@@ -33,8 +33,8 @@ Public Class PoInAdj
         lds = New DataSet
 
         lsql = "SELECT * FROM POINVWO WHERE PONUM = " & nPoNum
-        ' The query is repeated after each error message. The loop ends only when the fill
-        ' succeeds.
+        ' The query is repeated after each error message. The loop ends when the fill succeeds
+        ' or the user cancels.
         While linerror = True
             Try
                 Dim ldba As VistaDBDataAdapter = New VistaDBDataAdapter With {.SelectCommand = New VistaDBCommand(lsql.ToString, TConn)}
@@ -42,7 +42,10 @@ Public Class PoInAdj
                 linerror = False
                 ldba.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "P/O Linked Records Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "P/O Linked Records Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    linerror = False
+                    If Not lds.Tables.Contains("POINVWO") Then lds.Tables.Add("POINVWO")
+                End If
             End Try
         End While
 
@@ -277,7 +280,9 @@ Public Class PoInAdj
                 linerror = False
                 ldba.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Purchase Order Header Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         End While
 
@@ -321,7 +326,9 @@ Public Class PoInAdj
                 linerror = False
                 ldba.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    linerror = False
+                End If
             End Try
         End While
     End Sub
