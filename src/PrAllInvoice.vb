@@ -335,6 +335,7 @@ Public Class PrAllInvoice
             lIBkAdptr.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not lInvList.Tables.Contains("INVOICE") Then lInvList.Tables.Add("INVOICE")
         End Try
         For lRowCount = 0 To lInvList.Tables("INVOICE").Rows.Count - 1
             rpt2.Cells(rowIndx, 0).Text = lInvList.Tables("INVOICE").Rows(lRowCount).Item("COMPANY").ToString.Trim
