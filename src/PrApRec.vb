@@ -250,8 +250,8 @@ Public Class PrApRec
 
         ' open table using SQL Select instead of Vistadb Open Table
         While lDataRead = True
-            ' The loop ends only when Fill succeeds. Each failure shows its message and the same
-            ' query runs again.
+            ' The loop ends when Fill succeeds or the user cancels. Each failure shows its message
+            ' and on Retry the same query runs again.
             Try
 
                 Dim DataAdapter As New VistaDB.Provider.VistaDBDataAdapter
@@ -263,7 +263,10 @@ Public Class PrApRec
                 End With
 
             Catch ExcepErr As Exception
-                MsgBox(ExcepErr.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ExcepErr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDataRead = False
+                    If Not dSysValue.Tables.Contains("SYSVALUE") Then dSysValue.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         With dSysValue
@@ -414,7 +417,7 @@ Public Class PrApRec
 
         ' open table using SQL
         While lData2 = True
-            ' As in MakeHeader, the query repeats until Fill succeeds.
+            ' As in MakeHeader, the query repeats until Fill succeeds or the user cancels.
             Try
                 Dim DataAdapter As New VistaDB.Provider.VistaDBDataAdapter
                 With DataAdapter
@@ -424,7 +427,10 @@ Public Class PrApRec
                     .Dispose()
                 End With
             Catch ExcepErr As Exception
-                MsgBox(ExcepErr.Message, MsgBoxStyle.Critical, "Payables Payment Detail Database Connection - SQL Error")
+                If MsgBox(ExcepErr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payment Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lData2 = False
+                    If Not dPayDet.Tables.Contains("PAYDET") Then dPayDet.Tables.Add("PAYDET")
+                End If
             End Try
         End While
 
@@ -499,7 +505,7 @@ Public Class PrApRec
 
         ' open table using SQL
         While lData = True
-            ' As in MakeHeader, the query repeats until Fill succeeds.
+            ' As in MakeHeader, the query repeats until Fill succeeds or the user cancels.
             Try
                 Dim DataAdapter As New VistaDB.Provider.VistaDBDataAdapter
                 With DataAdapter
@@ -509,7 +515,10 @@ Public Class PrApRec
                     .Dispose()
                 End With
             Catch ExcepErr As Exception
-                MsgBox(ExcepErr.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If MsgBox(ExcepErr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lData = False
+                    If Not dVendor.Tables.Contains("VENDOR") Then dVendor.Tables.Add("VENDOR")
+                End If
             End Try
         End While
 
