@@ -324,6 +324,7 @@ Public Class PrAppointments
             vDbSched.Dispose()
         Catch ex As Exception           '   VistaDB.VistaDBException
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Appointments Database Connection - SQL Error")
+            If Not VtblS.Tables.Contains("SCHED") Then VtblS.Tables.Add("SCHED")
         End Try
 
         For i = 0 To VtblS.Tables("SCHED").Rows.Count - 1
