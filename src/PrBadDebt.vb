@@ -203,6 +203,7 @@ Public Class PrBadDebt
             DACustomer.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            If Not DtSet.Tables.Contains("CUSTOMER") Then DtSet.Tables.Add("CUSTOMER")
         End Try
 
         For j = 0 To DtSet.Tables("CUSTOMER").Rows.Count - 1
@@ -230,6 +231,7 @@ Public Class PrBadDebt
                 DAInvoice.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If Not DtSetI.Tables.Contains("INVOICE") Then DtSetI.Tables.Add("INVOICE")
             End Try
             For i = 0 To DtSetI.Tables("INVOICE").Rows.Count - 1
                 DblAmt += DtSetI.Tables("INVOICE").Rows(i).Item("OUTSTAND")
