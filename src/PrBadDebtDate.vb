@@ -283,6 +283,7 @@ Public Class PrBadDebtDate
             DBAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not DSetINVMAIN.Tables.Contains("INVOICE") Then DSetINVMAIN.Tables.Add("INVOICE")
         End Try
 
         For Row = 0 To DSetINVMAIN.Tables("INVOICE").Rows.Count - 1
