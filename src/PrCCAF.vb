@@ -116,6 +116,7 @@ Public Class PrCCAF
                 MyDA.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not cDs.Tables.Contains("CUSTOMER") Then cDs.Tables.Add("CUSTOMER")
             End Try
 
             ' With more than one matching row the last row's addresses win. With no rows all three
