@@ -92,8 +92,8 @@ Partial Public Class PrCRunTot
         Dim Sure As Boolean = False
         Dim VDataSet As New DataSet
 
-        ' The query is retried after every error message, and the loop ends only once Fill
-        ' succeeds.
+        ' The query is retried after every error message, and the loop ends once Fill
+        ' succeeds or the user cancels.
         While Sure = False
             Try
                 Dim VDataAdapter2 As New VistaDBDataAdapter
@@ -102,7 +102,10 @@ Partial Public Class PrCRunTot
                 Sure = True
                 VDataAdapter2.Dispose()
             Catch exSQL As Exception
-                MsgBox(exSQL.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Sure = True
+                    If Not VDataSet.Tables.Contains("CUSTOMER") Then VDataSet.Tables.Add("CUSTOMER")
+                End If
             End Try
         End While
 
@@ -347,6 +350,7 @@ Partial Public Class PrCRunTot
             End With
         Catch exSQL As Exception
             MsgBox(exSQL.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not VDataSet.Tables.Contains("INVOICE") Then VDataSet.Tables.Add("INVOICE")
         End Try
 
         If VDataSet.Tables("INVOICE").Rows.Count > 0 Then
