@@ -304,6 +304,7 @@ Public Class PrCashCust
             DbAdp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not invDs.Tables.Contains("INVOICE") Then invDs.Tables.Add("INVOICE")
         End Try
 
         For ii = 0 To invDs.Tables("INVOICE").Rows.Count - 1
@@ -544,6 +545,7 @@ Public Class PrCashCust
             DbAdp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not invDs.Tables.Contains("INVOICE") Then invDs.Tables.Add("INVOICE")
         End Try
 
         For ii = 0 To invDs.Tables("INVOICE").Rows.Count - 1
