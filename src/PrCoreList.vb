@@ -283,6 +283,7 @@ Public Class PrCoreList
         Catch ex As Exception
             ' The error is shown but not rethrown, and processing carries on after it.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not Ds.Tables.Contains("PARTS") Then Ds.Tables.Add("PARTS")
         End Try
 
         For j As Integer = 0 To Ds.Tables("PARTS").Rows.Count - 1
