@@ -850,8 +850,8 @@ Public Class PrCreditApp
         Dim L1 As Boolean = True
         Dim mDataSet As New DataSet()
         Dim mysql As String = "SELECT ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE  FROM SYSVALUE"
-        ' After each failed fill the query runs again and shows the error every time. The header
-        ' text is built only once a fill has succeeded.
+        ' After each failed fill the error is shown and, on Retry, the query runs again. On
+        ' Cancel the header text is built from no rows.
         While L1
             Try
                 Dim myAdapter As New VistaDBDataAdapter
@@ -860,7 +860,10 @@ Public Class PrCreditApp
                 L1 = False
                 myAdapter.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    L1 = False
+                    If Not mDataSet.Tables.Contains("SYSVALUE") Then mDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         ' If SYSVALUE has several rows, cT1, cT2 and cT3 keep the last row's values. cT4 keeps
@@ -982,6 +985,7 @@ Public Class PrCreditApp
                     myAdapter.Dispose()
                 Catch exc As Exception
                     MsgBox(exc.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not mDataSet.Tables.Contains("CUSTOMER") Then mDataSet.Tables.Add("CUSTOMER")
                 End Try
                 ' If several CUSTOMER rows match, the last row's addresses are used.
                 For I As Integer = 0 To mDataSet.Tables("CUSTOMER").Rows.Count - 1
