@@ -245,6 +245,7 @@ Public Class PrCustList
             End With
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Customer Database Connection - SQL Error")
+            If Not ds.Tables.Contains("CUSTOMER") Then ds.Tables.Add("CUSTOMER")
         End Try
 
         ' With no matching customers the loop is skipped, and the report shows only the header,
