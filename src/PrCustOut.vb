@@ -199,8 +199,8 @@ Public Class PrCustOut
         End If
         cSQL = cSQL.ToString & cTempStr.ToString
 
-        ' The fill is repeated until it succeeds. Each failure shows the error and then retries
-        ' the same query.
+        ' The fill is repeated until it succeeds or the user cancels. Each failure shows the error
+        ' and, on Retry, runs the same query again.
         While BULState = True
 
             Try
@@ -214,7 +214,10 @@ Public Class PrCustOut
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    BULState = False
+                    If Not InvDs.Tables.Contains("CUSTOMER") Then InvDs.Tables.Add("CUSTOMER")
+                End If
 
             End Try
 
@@ -259,7 +262,10 @@ Public Class PrCustOut
 
                     Catch ex As Exception
 
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Receipts Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            BULState = False
+                            If Not POpk.Tables.Contains("CASH") Then POpk.Tables.Add("CASH")
+                        End If
 
                     End Try
 
@@ -364,7 +370,10 @@ Public Class PrCustOut
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not INVOk.Tables.Contains("INVOICE") Then INVOk.Tables.Add("INVOICE")
+                End If
 
             End Try
 
