@@ -337,6 +337,7 @@ Public Class PrCustSales
 
         Catch TmpEx As Exception
             MsgBox(TmpEx.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not DsInvTmp.Tables.Contains("INVOICE") Then DsInvTmp.Tables.Add("INVOICE")
         End Try
 
 
