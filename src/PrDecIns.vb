@@ -297,6 +297,7 @@ Public Class PrDecIns
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MVI Decal Database Connection - SQL Error")
+            If Not oDs.Tables.Contains("DECINV") Then oDs.Tables.Add("DECINV")
 
         End Try
 
