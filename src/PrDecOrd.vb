@@ -150,6 +150,7 @@ Public Class PrDecOrd
             dAdapter.Dispose()
         Catch SQLexcept As Exception
             VB.MsgBox(SQLexcept.Message, vbCritical, "Decal Inventory Database Connection - SQL Error")
+            If Not dsData.Tables.Contains("DECINV") Then dsData.Tables.Add("DECINV")
         End Try
 
         ' With no matching decals the loop does not run, and the table prints only its heading
