@@ -265,6 +265,7 @@ Public Class PrDeposit
             tadp1.Dispose()
         Catch emsg1 As Exception
             MsgBox(emsg1.Message, MsgBoxStyle.Critical, "Deposits Database Connection - SQL Error")
+            If Not DS15.Tables.Contains("DEPOSIT") Then DS15.Tables.Add("DEPOSIT")
         End Try
         For i = 1 To 3
             CallTotal(i) = 0.0
