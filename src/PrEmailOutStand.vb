@@ -26,8 +26,8 @@ Public Class PrEmailOutStand
 
         Dim cSqlDefaults As String = "SELECT EMAILSERVER, SMTPUSER, SMTPPASS, SMTPPORT, SMTPSSL, CC_REQEMAIL FROM SYSVALUE"
 
-        ' After each error message the query is retried, and the loop only ends once it succeeds.
-        ' The same pattern is used for every other While lTrySQL loop here.
+        ' After each error message the query is retried, and the loop ends once it succeeds or the
+        ' user cancels. The same pattern is used for every other While lTrySQL loop here.
         While lTrySQL
             Try
                 Dim DataAdpt As New VistaDBDataAdapter With {
@@ -37,7 +37,10 @@ Public Class PrEmailOutStand
                 lTrySQL = False
                 DataAdpt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrySQL = False
+                    If Not SQLTrapDefaults.Tables.Contains("SYSVALUE") Then SQLTrapDefaults.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
 
@@ -90,7 +93,9 @@ Public Class PrEmailOutStand
                 lTrySQL = False
                 DataAdpt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error")
+                If MsgBox(ex.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         End While
         ' FetchCellStyle is raised only for display columns with FetchStyle set, which here is
@@ -243,7 +248,10 @@ Public Class PrEmailOutStand
                                 lTrySQL = False
                                 DataAdpt.Dispose()
                             Catch ex As Exception
-                                MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error")
+                                If MsgBox(ex.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                                    lTrySQL = False
+                                    If Not InvDataSet.Tables.Contains("CUSTOMER") Then InvDataSet.Tables.Add("CUSTOMER")
+                                End If
                             End Try
                         End While
 
@@ -387,7 +395,10 @@ Public Class PrEmailOutStand
                                 lTrySQL = False
                                 DataAdpt.Dispose()
                             Catch ex As Exception
-                                MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error")
+                                If MsgBox(ex.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                                    lTrySQL = False
+                                    If Not InvDataSet.Tables.Contains("CUSTOMER") Then InvDataSet.Tables.Add("CUSTOMER")
+                                End If
                             End Try
                         End While
 
@@ -688,6 +699,7 @@ Public Class PrEmailOutStand
             DataAdpt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Invoice Database Connection - SQL Error")
+            If Not oInvDataSet.Tables.Contains("INVOICE") Then oInvDataSet.Tables.Add("INVOICE")
         End Try
         ' Every customer after the first starts on a new page, so a combined preview or print run
         ' keeps each customer's statement separate.
@@ -976,7 +988,10 @@ Public Class PrEmailOutStand
                 lTrySQL = False
                 DataAdpt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, CType(MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, MsgBoxStyle), "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTrySQL = False
+                    If Not oSet.Tables.Contains("SYSVALUE") Then oSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         For nRows = 0 To oSet.Tables("SYSVALUE").Rows.Count - 1
@@ -1119,6 +1134,7 @@ Public Class PrEmailOutStand
             DataAdpt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Customer Database Connection - SQL Error")
+            If Not oDataSet.Tables.Contains("CUSTOMER") Then oDataSet.Tables.Add("CUSTOMER")
         End Try
 
         ' If several rows match, each overwrites the slots from 1 onward, and slots it does not
