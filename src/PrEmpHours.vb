@@ -299,6 +299,7 @@ Public Class PrEmpHours
             DA.Dispose()
         Catch ex As Exception
             VB.MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Hours Database Connection - SQL Error")
+            If Not DS.Tables.Contains("EMPHOURS") Then DS.Tables.Add("EMPHOURS")
         End Try
 
         saveUserId = ""
