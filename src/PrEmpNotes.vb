@@ -189,6 +189,7 @@ Public Class PrEmpNotes
             da0.Dispose()
         Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Critical, "Employee Notes/Comments Database Connection - SQL Error")
+            If Not ds0.Tables.Contains("EMPNOTE") Then ds0.Tables.Add("EMPNOTE")
         End Try
         For iCount = 0 To ds0.Tables("EMPNOTE").Rows.Count - 1
             ' A note with no date keeps a blank date cell but still gets a row and is still
