@@ -318,6 +318,7 @@ Public Class PrEmpStat
             custDataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Hours Database Connection - SQL Error")
+            If Not myDS.Tables.Contains("EMPHOURS") Then myDS.Tables.Add("EMPHOURS")
         End Try
         sEmpName = ""
         ' With no matching rows, no employee section is written and the grand totals print as
