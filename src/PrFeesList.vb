@@ -134,6 +134,7 @@ Public Class PrFeesList
                         tAdapt.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If Not tCustEMaildbs.Tables.Contains("CUSTOMER") Then tCustEMaildbs.Tables.Add("CUSTOMER")
                     End Try
                     ' If several rows match, the last row's addresses are used.
                     For i = 0 To tCustEMaildbs.Tables("CUSTOMER").Rows.Count - 1
@@ -247,8 +248,8 @@ Public Class PrFeesList
         End If
         Dim tPaydbs As DataSet = New DataSet
         Dim lGotPay As Boolean = True
-        ' The loop ends only after the PAYTYPE fill succeeds. Each failure shows the message and
-        ' runs the query again.
+        ' The loop ends after the PAYTYPE fill succeeds or the user cancels. Each failure shows the
+        ' message and, on Retry, runs the query again.
         Do While lGotPay
             Try
                 Dim tAdapt As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter
@@ -257,7 +258,10 @@ Public Class PrFeesList
                 lGotPay = False
                 tAdapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lGotPay = False
+                    If Not tPaydbs.Tables.Contains("PAYTYPE") Then tPaydbs.Tables.Add("PAYTYPE")
+                End If
             End Try
         Loop
         For i = 0 To tPaydbs.Tables("PAYTYPE").Rows.Count - 1
@@ -388,6 +392,7 @@ Public Class PrFeesList
                 tAdapt.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Connection - SQL Error")
+                If Not FeesDBs.Tables.Contains("FEES") Then FeesDBs.Tables.Add("FEES")
             End Try
             For i = 0 To FeesDBs.Tables("FEES").Rows.Count - 1
                 sName = ""
