@@ -228,6 +228,7 @@ Public Class PrInv
             DAdp.Dispose()
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not dsInv.Tables.Contains("INVOICE") Then dsInv.Tables.Add("INVOICE")
         End Try
 
         ' A negative Bookmark means the grid has no current row, that is, nothing was found.
@@ -572,6 +573,7 @@ Public Class PrInv
                 DAdp.Dispose()
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not dsRec.Tables.Contains("CUSTOMER") Then dsRec.Tables.Add("CUSTOMER")
             End Try
 
             lFound = False
@@ -657,6 +659,7 @@ Public Class PrInv
                 DAdp.Dispose()
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not dsRec.Tables.Contains("CUSTOMER") Then dsRec.Tables.Add("CUSTOMER")
             End Try
 
             lFound = False
@@ -729,6 +732,7 @@ Public Class PrInv
                 DAdp.Dispose()
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not dsRec.Tables.Contains("CUSTOMER") Then dsRec.Tables.Add("CUSTOMER")
             End Try
 
             lFound = False
@@ -912,6 +916,7 @@ Public Class PrInv
                 DAdp.Dispose()
             Catch myerror As Exception
                 MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not dsRec.Tables.Contains("CUSTOMER") Then dsRec.Tables.Add("CUSTOMER")
             End Try
 
             lFound = False
