@@ -346,6 +346,7 @@ Public Class PrInvByDueDate
             adapter.Dispose()
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
         End Try
 
         iCustID = ""
