@@ -22,8 +22,8 @@ Public Class PrInvByGl
         ' filter is left out of the invoice query.
         C1CGLCode.AddItem(Space(10) & ";" & Space(40))
 
-        ' This loop repeats until the fill succeeds. After each failure the error is shown and the
-        ' query runs again.
+        ' This loop repeats until the fill succeeds or the user cancels. After each failure the
+        ' error is shown and, on Retry, the query runs again.
         Do While LaGCode = True
             Try
                 '/// Open and Fill DataSet with G/L codes
@@ -34,7 +34,10 @@ Public Class PrInvByGl
                 LaGCode = False
                 MyGCodeDA.Dispose()
             Catch myerror As Exception
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "G/L Code Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "G/L Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    LaGCode = False
+                    If Not MyGCodeDS.Tables.Contains("GCODE") Then MyGCodeDS.Tables.Add("GCODE")
+                End If
             End Try
         Loop
 
@@ -404,6 +407,7 @@ Public Class PrInvByGl
             MyInvDA.Dispose()
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not MyInvDS.Tables.Contains("INVOICE") Then MyInvDS.Tables.Add("INVOICE")
         End Try
 
 
