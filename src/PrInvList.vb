@@ -315,6 +315,7 @@ Public Class PrInvList
             tmpAdaptor.Dispose()
         Catch oErr As Exception
             MsgBox(oErr.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not tmpDs.Tables.Contains("INVOICE") Then tmpDs.Tables.Add("INVOICE")
         End Try
         sCust = ""
         For iTmp = 0 To tmpDs.Tables("INVOICE").Rows.Count - 1
