@@ -291,6 +291,7 @@ Public Class PrInvNumList
             ad.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not tds.Tables.Contains("INVOICE") Then tds.Tables.Add("INVOICE")
         End Try
 
         For j As Integer = 0 To tds.Tables("INVOICE").Rows.Count - 1
