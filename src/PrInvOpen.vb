@@ -322,6 +322,7 @@ Public Class PrInvOpen
             vsaAdp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
         End Try
         lInvCustId = ""
         For iRec = 0 To ds.Tables("INVOICE").Rows.Count - 1
