@@ -400,6 +400,7 @@ Public Class PrInvOutUnit
             xAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not xDs.Tables.Contains("INVOICE") Then xDs.Tables.Add("INVOICE")
         End Try
         Dim xPrintCust, xPreviousInvoice As String
         xInvCust = ""
