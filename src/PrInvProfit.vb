@@ -358,6 +358,7 @@ Public Class PrInvProfit
             ADOcmd.Dispose()
         Catch Myerror As Exception
             MsgBox(Myerror.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not AdoDs.Tables.Contains("INVOICE") Then AdoDs.Tables.Add("INVOICE")
         End Try
 
 
@@ -643,7 +644,7 @@ Public Class PrInvProfit
 
         ' One query per invoice; an invoice with no part lines gives a cost of 0.
         cSQLCommand = "SELECT INVOICE, QTY, COST FROM INVPART WHERE INVOICE = " & CStr(nInvoice)
-        ' Fill is repeated until it succeeds; each failure shows its message first.
+        ' Fill is repeated until it succeeds or the user cancels; each failure shows its message first.
         While FirstTime
             Try
                 Dim ADOcmd As New VistaDB.Provider.VistaDBDataAdapter
@@ -652,7 +653,10 @@ Public Class PrInvProfit
                 FirstTime = False
                 ADOcmd.Dispose()
             Catch Myerror As Exception
-                MsgBox(Myerror.Message, MsgBoxStyle.Critical, "Parts Detail Database Connection - SQL Error")
+                If MsgBox(Myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    FirstTime = False
+                    If Not AdoDs.Tables.Contains("INVPART") Then AdoDs.Tables.Add("INVPART")
+                End If
             End Try
         End While
 
@@ -686,7 +690,10 @@ Public Class PrInvProfit
                 FirstTime = False
                 ADOcmd.Dispose()
             Catch Myerror As Exception
-                MsgBox(Myerror.Message, MsgBoxStyle.Critical, "Hours Detail Database Connection - SQL Error")
+                If MsgBox(Myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Hours Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    FirstTime = False
+                    If Not AdoDs.Tables.Contains("EMPHOURS") Then AdoDs.Tables.Add("EMPHOURS")
+                End If
             End Try
         End While
         For rRow = 0 To AdoDs.Tables("EMPHOURS").Rows.Count - 1
@@ -713,7 +720,10 @@ Public Class PrInvProfit
                 FirstTime = False
                 ADOcmd.Dispose()
             Catch Myerror As Exception
-                MsgBox(Myerror.Message, MsgBoxStyle.Critical, "Sublet Detail Database Connection - SQL Error")
+                If MsgBox(Myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Sublet Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    FirstTime = False
+                    If Not AdoDs.Tables.Contains("SUBLET") Then AdoDs.Tables.Add("SUBLET")
+                End If
             End Try
         End While
 
