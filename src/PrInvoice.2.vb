@@ -425,8 +425,8 @@ Partial Public Class PrInvoice
         cLegalInv = ""
         cInvTextBold = ""
         cDataSql = "SELECT INVOICEHORIZONTAL, WOREQ_INVOICE, ARCOPY, OFFCOPY, CHKBALANCE, INVFORMAT, TERMS, PIF_NO, LEGALINV, INVTEXTBOLD, PRCUSTIDONINVOICE FROM SYSVALUE"
-        ' The query is retried until Fill succeeds, and every failure shows its message first. The
-        ' form cannot finish loading while the query keeps failing.
+        ' The query is retried until Fill succeeds or the user cancels, and every failure shows its
+        ' message first. On Cancel the form loads with the defaults set above.
         Do While lCheckSql
             Try
                 Dim SysDralevoAdpt As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -436,7 +436,10 @@ Partial Public Class PrInvoice
                 lCheckSql = False
                 SysDralevoAdpt.Dispose()
             Catch myerror As Exception
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lCheckSql = False
+                    If Not DsTable.Tables.Contains("SYSVALUE") Then DsTable.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
         ' With more than one row, the last row's values win.
@@ -662,6 +665,7 @@ Partial Public Class PrInvoice
                     SysCustAdpt.Dispose()
                 Catch myerror As Exception
                     MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not ds.Tables.Contains("CUSTOMER") Then ds.Tables.Add("CUSTOMER")
                 End Try
                 ' If the customer id matches several rows, the last row's addresses are used.
                 For nptr = 0 To ds.Tables("CUSTOMER").Rows.Count - 1
