@@ -443,8 +443,8 @@ Partial Public Class PrInvoice
         ' nOrdNum is a Long, so only digits are placed into the SQL text.
         Dim cSql As String = "SELECT * FROM WORDDET WHERE ORDERNUM = " & nOrdNum
 
-        ' Repeats the query until it succeeds. Each failure shows a message box, and nothing else
-        ' ends the loop.
+        ' Repeats the query until it succeeds or the user cancels. Each failure shows a message box
+        ' offering to retry.
         While lError = True
             Try
                 Dim dataadapter As New VistaDBDataAdapter()
@@ -453,7 +453,10 @@ Partial Public Class PrInvoice
                 lError = False
                 dataadapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lError = False
+                    If Not ds.Tables.Contains("WORDDET") Then ds.Tables.Add("WORDDET")
+                End If
             End Try
         End While
 
