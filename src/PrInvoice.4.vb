@@ -24,8 +24,8 @@ Partial Public Class PrInvoice
             Dim r As Integer
 
 
-            ' The loop ends only after Fill succeeds. Each failure shows a message box and then
-            ' retries the same query.
+            ' The loop ends after Fill succeeds or the user cancels. Each failure shows a message box
+            ' and, on Retry, runs the same query again.
             Do While lTryAgain
                 Try
                     Dim InvPartDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With _
@@ -34,7 +34,10 @@ Partial Public Class PrInvoice
                     lTryAgain = False
                     InvPartDataAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Parts Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTryAgain = False
+                        If Not InvPartDataSet.Tables.Contains("INVPART") Then InvPartDataSet.Tables.Add("INVPART")
+                    End If
                 End Try
             Loop
 
@@ -63,7 +66,10 @@ Partial Public Class PrInvoice
                     lTryAgain = False
                     InvLabDataAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Labor Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTryAgain = False
+                        If Not InvLabDataSet.Tables.Contains("INVLAB") Then InvLabDataSet.Tables.Add("INVLAB")
+                    End If
                 End Try
             Loop
 
@@ -143,7 +149,10 @@ Partial Public Class PrInvoice
                 lTryAgain = False
                 InvLabDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Labor Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not InvLabDataSet.Tables.Contains("INVLAB") Then InvLabDataSet.Tables.Add("INVLAB")
+                End If
             End Try
         Loop
 
@@ -292,7 +301,10 @@ Partial Public Class PrInvoice
                 lTryAgain = False
                 InvPartDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Parts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not InvPartDataSet.Tables.Contains("INVPART") Then InvPartDataSet.Tables.Add("INVPART")
+                End If
             End Try
         Loop
 
@@ -321,7 +333,10 @@ Partial Public Class PrInvoice
                 lTryAgain = False
                 InvLabDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Labor Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not InvLabDataSet.Tables.Contains("INVLAB") Then InvLabDataSet.Tables.Add("INVLAB")
+                End If
             End Try
         Loop
 
@@ -453,7 +468,10 @@ Partial Public Class PrInvoice
                 lTryAgain = False
                 InvCallDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Service Call Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Service Call Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    If Not InvCallDataSet.Tables.Contains("INVCALL") Then InvCallDataSet.Tables.Add("INVCALL")
+                End If
             End Try
         Loop
 
