@@ -76,8 +76,8 @@ Partial Public Class PrInvoice
                         ", PRICE " &
                         "FROM " & "INVLAB WHERE INVOICE = " & nInvoice
 
-        ' Only a successful Fill ends this loop. An error that keeps happening shows the message
-        ' box again on every pass.
+        ' Only a successful Fill or the user's Cancel ends this loop. An error that keeps happening
+        ' shows the message box again on every Retry.
         Do While lTryNow
             Try
                 With New VistaDBDataAdapter() With {
@@ -91,7 +91,10 @@ Partial Public Class PrInvoice
                 End With
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Labour Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryNow = False
+                    If Not Sqldv_i.Tables.Contains("INVLAB") Then Sqldv_i.Tables.Add("INVLAB")
+                End If
             End Try
         Loop
 
@@ -201,7 +204,10 @@ Partial Public Class PrInvoice
                 End With
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Parts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryNow = False
+                    If Not Sqldv_i.Tables.Contains("INVPART") Then Sqldv_i.Tables.Add("INVPART")
+                End If
             End Try
         Loop
 
@@ -310,6 +316,7 @@ Partial Public Class PrInvoice
 
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not Sqldv_i.Tables.Contains("CUSTOMER") Then Sqldv_i.Tables.Add("CUSTOMER")
             End Try
 
 
