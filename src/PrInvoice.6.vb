@@ -198,8 +198,8 @@ Partial Public Class PrInvoice
         Dim strSql As String = "SELECT TRANSNO, TRANSTYPE, INVOICE, TOTAL "
         strSql = strSql & "FROM TRANS "
         strSql = strSql & "WHERE INVOICE = " & nInvoice
-        ' Only a successful Fill ends this loop. Each failure shows a message and runs the query
-        ' again.
+        ' Only a successful Fill or the user's Cancel ends this loop. Each failure shows a message
+        ' and, on Retry, runs the query again.
         While fOpen = True
             Try
                 daTrans = New VistaDBDataAdapter
@@ -208,7 +208,10 @@ Partial Public Class PrInvoice
                 fOpen = False
                 daTrans.Dispose()
             Catch exc As System.Exception
-                MsgBox(exc.Message, vbCritical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(exc.Message, vbCritical Or vbRetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    fOpen = False
+                    If Not objDs.Tables.Contains("TRANS") Then objDs.Tables.Add("TRANS")
+                End If
             End Try
         End While
         For I = 1 To 3
