@@ -59,8 +59,8 @@ Partial Public Class PrInvoice
         ' This padding keeps the values in column 3 off the right-aligned labels in column 2.
         rt.Cols(3).CellStyle.Padding.Left = "2mm"
 
-        ' Fill is retried until it succeeds. Each failure shows the SQL error in a message box and
-        ' then loops back, so myRetryFlag is cleared only after Fill returns without throwing.
+        ' Fill is retried until it succeeds or the user cancels. Each failure shows the SQL error in a
+        ' message box and, on Retry, loops back; on Cancel the header is built from no rows.
         Do While myRetryFlag = True
             Try
                 Dim objAdapter1 As New VistaDBDataAdapter
@@ -69,7 +69,10 @@ Partial Public Class PrInvoice
                 myRetryFlag = False
                 objAdapter1.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    myRetryFlag = False
+                    If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -351,7 +354,10 @@ Partial Public Class PrInvoice
                 myRetryFlag = False
                 objAdapter1.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    myRetryFlag = False
+                    If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
