@@ -91,6 +91,7 @@ Public Class PrLabList
       DaLabels.SelectCommand = (New VistaDBCommand("SELECT * FROM LABOUR ORDER BY LABNO", TConn)) : DaLabels.Fill(DsLabels, "LABOUR") : DaLabels.Dispose()
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Labour Codes Database Connection - SQL Error")
+      If Not DsLabels.Tables.Contains("LABOUR") Then DsLabels.Tables.Add("LABOUR")
     End Try
 
     For x1 = 0 To DsLabels.Tables("LABOUR").Rows.Count - 1
