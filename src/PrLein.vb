@@ -249,6 +249,7 @@ Public Class PrLein
             Cmd.Dispose()
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "LIen HolderS Database Connection - SQL Error")
+            If Not CustData.Tables.Contains("TROWN") Then CustData.Tables.Add("TROWN")
         End Try
         Dim CustId As String = ""
         Dim CustName As String
@@ -277,6 +278,7 @@ Public Class PrLein
                 Cmd.Dispose()
             Catch Ex As Exception
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If Not LeinData.Tables.Contains("TRUCK") Then LeinData.Tables.Add("TRUCK")
             End Try
             ' If no TRUCK row matches, this lien prints no row. If several trucks match, the lien
             ' details are repeated once for each truck.
