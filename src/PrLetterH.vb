@@ -98,8 +98,8 @@ Public Class PrLetterH
         Dim TBool As Boolean = True
         Dim SDs As New DataSet()                                                'creste dataset for query
         Dim SQLQuery2 As String = "SELECT COMP2, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE FROM SYSVALUE"
-        ' The loop ends only when Fill succeeds, so a lasting connection or SQL error shows this
-        ' message again on every pass.
+        ' The loop ends when Fill succeeds or the user cancels, so a lasting connection or SQL error
+        ' shows this message again on every Retry.
         While TBool = True                                                      'loop untiul get connection
             Try
                 Dim VData As New VistaDBDataAdapter()                           'create data adapter
@@ -108,7 +108,10 @@ Public Class PrLetterH
                 TBool = False                                                   'get out
                 VData.Dispose()                                                 'dispose of of connection
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    TBool = False
+                    If Not SDs.Tables.Contains("SYSVALUE") Then SDs.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
 
