@@ -141,6 +141,7 @@ Public Class PrMvCustTruckList
                 Custv.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oCustomerDS.Tables.Contains("CUSTOMER") Then oCustomerDS.Tables.Add("CUSTOMER")
             End Try
             ' If more than one customer row matches, the addresses of the last row win. If none
             ' match, all three stay empty and the e-mail dialog still opens.
@@ -290,6 +291,7 @@ Public Class PrMvCustTruckList
             Truckv.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Truck - Vehicle Database Connection - SQL Error")
+            If Not oTruckDS.Tables.Contains("TRUCK") Then oTruckDS.Tables.Add("TRUCK")
         End Try
         For I As Integer = 0 To oTruckDS.Tables("TRUCK").Rows.Count - 1
             nTotal = nTotal + 1
@@ -337,8 +339,8 @@ Public Class PrMvCustTruckList
             Dim oDS As New DataSet
             Dim sSQL As String
             sSQL = "SELECT INVOICE, TRUCKID, INVDATE FROM INVOICE WHERE TRUCKID = " + nTruckId.ToString + " ORDER BY INVDATE DESC"
-            ' The invoice query is retried, with a message each time, until Fill succeeds. lValid
-            ' is cleared only on success.
+            ' The invoice query is retried, with a message each time, until Fill succeeds or the
+            ' user cancels. lValid is cleared on success or Cancel.
             While lValid = True
                 Try
                     Dim oVB As New VistaDB.Provider.VistaDBDataAdapter
@@ -347,7 +349,10 @@ Public Class PrMvCustTruckList
                     lValid = False
                     oVB.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lValid = False
+                        If Not oDS.Tables.Contains("INVOICE") Then oDS.Tables.Add("INVOICE")
+                    End If
                 End Try
             End While
             For I As Integer = 0 To oDS.Tables("INVOICE").Rows.Count - 1
