@@ -183,6 +183,7 @@ Public Class PrMvDec
                     CDA.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not CDS.Tables.Contains("CUSTOMER") Then CDS.Tables.Add("CUSTOMER")
                 End Try
 
                 Dim I As Integer
@@ -393,6 +394,7 @@ Public Class PrMvDec
             CDA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Decal Database Connection - SQL Error")
+            If Not CDS.Tables.Contains("DECINV") Then CDS.Tables.Add("DECINV")
         End Try
 
         Dim I As Integer
