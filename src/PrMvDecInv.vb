@@ -193,6 +193,7 @@ Public Class PrMvDecInv
                 CUSTDA.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not CUSTData.Tables.Contains("CUSTOMER") Then CUSTData.Tables.Add("CUSTOMER")
             End Try
 
             ' If several rows match, the last row's addresses are used. If none match, all three
@@ -370,6 +371,7 @@ Public Class PrMvDecInv
             TRKDA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Truck - Vehicle Database Connection - SQL Error")
+            If Not TRKData.Tables.Contains("TRUCK") Then TRKData.Tables.Add("TRUCK")
         End Try
         Dim CustID As String
         For iRec As Integer = 0 To TRKData.Tables("TRUCK").Rows.Count - 1
