@@ -354,6 +354,7 @@ Public Class PrNoLeinInv
             ad.Dispose()
         Catch err As Exception
             MsgBox(err.Message.ToString, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not dsx.Tables.Contains("INVOICE") Then dsx.Tables.Add("INVOICE")
         End Try
 
 
