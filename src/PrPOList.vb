@@ -337,8 +337,9 @@ Public Class PrPOList
             PODA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Purchase Order Database Connection - SQL Error")
+            If Not PODS.Tables.Contains("PO") Then PODS.Tables.Add("PO")
         End Try
-        ' A PO table exists only when the fill above succeeded.
+        ' If the fill above failed, the PO table is empty and no P.O. is listed.
         For ipo = 0 To PODS.Tables("PO").Rows.Count - 1
             sPOVendor = PODS.Tables("PO").Rows(ipo).Item("VENDOR").ToString.Trim
             lPONum = PODS.Tables("PO").Rows(ipo).Item("PONUM").ToString.Trim
