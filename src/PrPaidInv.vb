@@ -292,6 +292,7 @@ Public Class PrPaidInv
             adapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Transactions Database Connection - SQL Error")
+            If Not dsTrans.Tables.Contains("TRANS") Then dsTrans.Tables.Add("TRANS")
         End Try
 
         strCust_Key = ""
@@ -338,6 +339,7 @@ Public Class PrPaidInv
                 adapter.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Transactions Database Connection - SQL Error")
+                If Not dsINVOICE.Tables.Contains("INVOICE") Then dsINVOICE.Tables.Add("INVOICE")
             End Try
             LblMsg.Text = "Processing Customer: " & strCust_Key.ToString.Trim
             LblMsg.Refresh()
