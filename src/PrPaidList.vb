@@ -393,6 +393,7 @@ Public Class PrPaidList
             selectadapter1.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
         End Try
 
         ' If no invoice matches, the loop is skipped and the totals row lands in row 1 with every
