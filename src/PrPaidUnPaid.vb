@@ -344,7 +344,7 @@ Public Class PrPaidUnPaid
         ' The break logic below depends on this ORDER BY. Without CUST_ID first, one customer
         ' could appear in several groups, each with its own partial totals.
         tSQLStr = tSQLStr.ToString + " ORDER BY CUST_ID, INVOICE"
-        ' If the query fails, the error is shown and dsinv has no INVOICE table.
+        ' If the query fails, the error is shown and dsinv gets an empty INVOICE table.
         Try
             qryInvoice = New VistaDBCommand(tSQLStr.ToString, SysVar.TConn)
             daInvoice = New VistaDBDataAdapter
@@ -355,6 +355,7 @@ Public Class PrPaidUnPaid
             daInvoice = Nothing
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not dsinv.Tables.Contains("INVOICE") Then dsinv.Tables.Add("INVOICE")
             qryInvoice = Nothing
             daInvoice = Nothing
         End Try
