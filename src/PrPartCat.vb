@@ -299,6 +299,7 @@ Public Class PrPartCat
             DA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+            If Not DSet.Tables.Contains("PARTS") Then DSet.Tables.Add("PARTS")
         End Try
 
         CatCodeStr = ""
