@@ -172,6 +172,7 @@ Public Class PrPartSold
                         SoCustAdapter.Dispose()
                     Catch myerror As Exception
                         MsgBox(myerror.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If Not SoCustAdataSet.Tables.Contains("CUSTOMER") Then SoCustAdataSet.Tables.Add("CUSTOMER")
                     End Try
                     Dim SoCustArow As Integer
                     ' If no customer row matches, all three addresses stay empty. If several
