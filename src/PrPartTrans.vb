@@ -425,6 +425,7 @@ Public Class PrPartTrans
             SQLAdp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not ds.Tables.Contains("PARTS") Then ds.Tables.Add("PARTS")
         End Try
 
         For I = 0 To ds.Tables("PARTS").Rows.Count - 1
@@ -458,6 +459,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner1.Tables.Contains("INADJ") Then dsInner1.Tables.Add("INADJ")
             End Try
 
             For X = 0 To dsInner1.Tables("INADJ").Rows.Count - 1
@@ -523,6 +525,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner2.Tables.Contains("PARTRDET") Then dsInner2.Tables.Add("PARTRDET")
             End Try
 
             For X = 0 To dsInner2.Tables("PARTRDET").Rows.Count - 1
@@ -582,6 +585,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner3.Tables.Contains("INVPART") Then dsInner3.Tables.Add("INVPART")
             End Try
 
             For X = 0 To dsInner3.Tables("INVPART").Rows.Count - 1
@@ -805,6 +809,7 @@ Public Class PrPartTrans
             SQLAdp.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not ds.Tables.Contains("PARTS") Then ds.Tables.Add("PARTS")
         End Try
 
         For I = 0 To ds.Tables("PARTS").Rows.Count - 1
@@ -832,6 +837,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner1.Tables.Contains("INADJ") Then dsInner1.Tables.Add("INADJ")
             End Try
 
             For X = 0 To dsInner1.Tables("INADJ").Rows.Count - 1
@@ -857,6 +863,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner2.Tables.Contains("PARTRDET") Then dsInner2.Tables.Add("PARTRDET")
             End Try
 
             For X = 0 To dsInner2.Tables("PARTRDET").Rows.Count - 1
@@ -883,6 +890,7 @@ Public Class PrPartTrans
                 SQLAdp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Transactions - SQL Error")
+                If Not dsInner3.Tables.Contains("INVPART") Then dsInner3.Tables.Add("INVPART")
             End Try
 
             For X = 0 To dsInner3.Tables("INVPART").Rows.Count - 1
