@@ -273,6 +273,7 @@ Public Class PrParts
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+            If Not TParts.Tables.Contains("PARTS") Then TParts.Tables.Add("PARTS")
         End Try
         Dim dPrice As Double
         With TParts.Tables("PARTS")
@@ -442,6 +443,7 @@ Public Class PrParts
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+            If Not TParts.Tables.Contains("PARTS") Then TParts.Tables.Add("PARTS")
         End Try
         Dim dPrice As Double
         With TParts.Tables("PARTS")
@@ -528,6 +530,7 @@ Public Class PrParts
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+            If Not TWOrder.Tables.Contains("INADJ") Then TWOrder.Tables.Add("INADJ")
         End Try
         For lPart = 0 To TWOrder.Tables("INADJ").Rows.Count - 1
             ' Adds each QTY into a Long, so the sum has no fractional part.
@@ -562,6 +565,7 @@ Public Class PrParts
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Invoiced Database Connection - SQL Error")
+            If Not TWOrder.Tables.Contains("INVPART") Then TWOrder.Tables.Add("INVPART")
         End Try
         For lPart = 0 To TWOrder.Tables("INVPART").Rows.Count - 1
             lQty = lQty + TWOrder.Tables("INVPART").Rows(lPart)("QTY")
@@ -595,6 +599,7 @@ Public Class PrParts
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+            If Not TWOrder.Tables.Contains("WOPART") Then TWOrder.Tables.Add("WOPART")
         End Try
         For lPart = 0 To TWOrder.Tables("WOPART").Rows.Count - 1
             lQty = lQty + TWOrder.Tables("WOPART").Rows(lPart)("QTY")
