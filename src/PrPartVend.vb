@@ -331,6 +331,7 @@ Public Class PrPartVend
             Tcmd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not Tdst.Tables.Contains("INADJ") Then Tdst.Tables.Add("INADJ")
         End Try
         '
         iLastRow = Tdst.Tables("INADJ").Rows.Count - 1
