@@ -311,8 +311,8 @@ Public Class PrPartsPayInv
 
         Dim Tdf As Boolean = True
         Dim Rs As New DataSet
-        ' The fill is retried until it succeeds, and each failure shows the error and runs the
-        ' query again.
+        ' The fill is retried until it succeeds or the user cancels, and each failure shows the
+        ' error and, on Retry, runs the query again.
         While Tdf = True
             Try
                 Dim MyCommand As New VistaDBDataAdapter()
@@ -326,7 +326,10 @@ Public Class PrPartsPayInv
                 Tdf = False
                 MyCommand.Dispose()
             Catch ex As System.Exception
-                MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Vendor Payables Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Vendor Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Tdf = False
+                    If Not Rs.Tables.Contains("INADJ") Then Rs.Tables.Add("INADJ")
+                End If
             End Try
         End While
 
