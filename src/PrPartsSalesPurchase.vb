@@ -386,6 +386,7 @@ Public Class PrPartsSalesPurchase
             tAdapt.Dispose()
         Catch tExc As Exception
             MsgBox(tExc.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not tTransData.Tables.Contains("PARTS") Then tTransData.Tables.Add("PARTS")
         End Try
 
         With tTransData
@@ -484,8 +485,8 @@ Public Class PrPartsSalesPurchase
         ' counted as purchases.
         strS = strS + " AND TYPE = 'IN '"
 
-        ' This loop ends only when Fill succeeds. Each failure shows the message and runs the same
-        ' query again.
+        ' This loop ends when Fill succeeds or the user cancels. Each failure shows the message and,
+        ' on Retry, runs the same query again.
         While lContinue
             Try
                 Dim tAdapt As New VistaDBDataAdapter
@@ -495,7 +496,10 @@ Public Class PrPartsSalesPurchase
                 lContinue = False
                 tAdapt.Dispose()
             Catch tExc As Exception
-                MsgBox(tExc.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Processing Parts Purchase Database Connection - SQL Error")
+                If MsgBox(tExc.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Processing Parts Purchase Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lContinue = False
+                    If Not tData.Tables.Contains("INADJ") Then tData.Tables.Add("INADJ")
+                End If
             End Try
         End While
 
@@ -525,7 +529,10 @@ Public Class PrPartsSalesPurchase
                 lContinue = False
                 tAdapt.Dispose()
             Catch tExc As Exception
-                MsgBox(tExc.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Processing Parts Sales Database Connection - SQL Error")
+                If MsgBox(tExc.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Processing Parts Sales Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lContinue = False
+                    If Not tData.Tables.Contains("INVPART") Then tData.Tables.Add("INVPART")
+                End If
             End Try
         End While
 
