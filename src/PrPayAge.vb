@@ -304,6 +304,7 @@ Public Class PrPayAge
             adapt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Payable Database Connection - SQL Error")
+            If Not pDs.Tables.Contains("PAYABLE") Then pDs.Tables.Add("PAYABLE")
         End Try
 
         For i = 1 To 6
@@ -469,8 +470,8 @@ Public Class PrPayAge
         ' the balance as it stood then.
         PaySqlStr = "SELECT PAYID, SUM(AMOUNT) AS TOTBAL FROM PAYDET WHERE PAYID = " & CStr(nPayId) & " AND (PAYDATE <= '" & RetDBDateFormatTime(dToDate.Date) & "')"
         PaySqlStr = PaySqlStr & " GROUP BY PAYID"
-        ' The query repeats until Fill succeeds. Each failure shows the message and tries again
-        ' with the same SQL.
+        ' The query repeats until Fill succeeds or the user cancels. Each failure shows the
+        ' message and, on Retry, tries again with the same SQL.
         While bSqlErr = True
             Try
                 Dim adapt As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(PaySqlStr.ToString, TConn)}
@@ -478,7 +479,10 @@ Public Class PrPayAge
                 bSqlErr = False
                 adapt.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical, "A/P Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbCritical + vbRetryCancel, "A/P Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bSqlErr = False
+                    If Not pDs.Tables.Contains("PAYDET") Then pDs.Tables.Add("PAYDET")
+                End If
             End Try
         End While
 
@@ -622,6 +626,7 @@ Public Class PrPayAge
             adapt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Payable Database Connection - SQL Error")
+            If Not pDs.Tables.Contains("PAYABLE") Then pDs.Tables.Add("PAYABLE")
         End Try
 
         For i = 1 To 6
