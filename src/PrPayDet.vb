@@ -235,8 +235,8 @@ Public Class PrPayDet
         'GET PAY COUNT
         lSDate = True
         Dim PayTypeRec As New DataSet
-        ' The pay type query is retried after each error message until it succeeds. lSDate only
-        ' serves as the loop flag here.
+        ' The pay type query is retried after each error message until it succeeds; Cancel ends
+        ' the report. lSDate only serves as the loop flag here.
         While lSDate
             Try
                 Dim PayTypeAdapter As New VistaDB.Provider.VistaDBDataAdapter
@@ -245,7 +245,10 @@ Public Class PrPayDet
                 lSDate = False
                 PayTypeAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    PayTypeRec.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
         For I = 0 To PayTypeRec.Tables("PAYTYPE").Rows.Count - 1
@@ -366,6 +369,7 @@ Public Class PrPayDet
             CashAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "A/P Payments Database Connection - SQL Error")
+            If Not CashRec.Tables.Contains("PAYCASH") Then CashRec.Tables.Add("PAYCASH")
         End Try
 
         For J = 0 To CashRec.Tables("PAYCASH").Rows.Count - 1
@@ -429,7 +433,10 @@ Public Class PrPayDet
                         lSDate = False
                         CashDetRecAdapter.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment DetailType Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment DetailType Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lSDate = False
+                            If Not CashDetRec1.Tables.Contains("PAYDET") Then CashDetRec1.Tables.Add("PAYDET")
+                        End If
                     End Try
                 End While
 
