@@ -414,7 +414,10 @@ Public Class PrPayDetail
                 daT.Dispose()
             Catch ex As Exception
                 '   T-SQL error Message
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lReadFile = False
+                    If Not tSet.Tables.Contains("PAYABLE") Then tSet.Tables.Add("PAYABLE")
+                End If
             End Try
         End While
 
