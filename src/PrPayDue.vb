@@ -337,9 +337,9 @@ Public Class PrPayDue
         Dim bResult As Boolean = True
         Dim ds As DataSet = New DataSet()
         Dim found As Integer
-        ' Any exception shows the message and tries the query again. The loop only ends when Fill
-        ' succeeds.
-        While bResult        'repeat until database:PAYABLE not Busy
+        ' Any exception shows the message and, on Retry, tries the query again. The loop ends when
+        ' Fill succeeds or the user cancels.
+        While bResult        'repeat until database:PAYABLE not Busy or Cancel
             Try
                 Dim PayDA As New VistaDB.Provider.VistaDBDataAdapter()
                 PayDA.SelectCommand = New VistaDB.Provider.VistaDBCommand(sSQL.ToString, TConn)
@@ -354,7 +354,10 @@ Public Class PrPayDue
 
             Catch ex As Exception
 
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bResult = False
+                    If Not ds.Tables.Contains("PAYABLE") Then ds.Tables.Add("PAYABLE")
+                End If
 
             End Try
         End While
