@@ -326,8 +326,8 @@ Public Class PrPayList
         '---------------------------------------------------------------------------
         Dim lOK As Boolean = True
         Dim TmpDs As New DataSet
-        ' Fill is retried until it succeeds. Each failure shows the message and loops again with
-        ' the same SQL, so this method does not return while the query keeps failing.
+        ' Fill is retried until it succeeds or the user cancels. Each failure shows the message and,
+        ' on Retry, loops again with the same SQL; on Cancel the list is built from no rows.
         While lOK = True
             Try
                 Dim TmpDa As New VistaDB.Provider.VistaDBDataAdapter
@@ -337,7 +337,10 @@ Public Class PrPayList
                 lOK = False
                 TmpDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not TmpDs.Tables.Contains("PAYABLE") Then TmpDs.Tables.Add("PAYABLE")
+                End If
             End Try
         End While
         ' Row 0 is the column heading, repeated on every page by the RowGroups setting, so data
@@ -592,8 +595,8 @@ Public Class PrPayList
         '---------------------------------------------------------------------------
         Dim lOK As Boolean = True
         Dim TmpDs As New DataSet
-        ' Same retry rule as the detail list: the loop exits only after Fill succeeds, and each
-        ' error is shown before the next try.
+        ' Same retry rule as the detail list: the loop exits after Fill succeeds or on Cancel, and
+        ' each error is shown before the next try.
         While lOK = True
             Try
                 Dim TmpDa As New VistaDB.Provider.VistaDBDataAdapter
@@ -603,7 +606,10 @@ Public Class PrPayList
                 lOK = False
                 TmpDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Invoice Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOK = False
+                    If Not TmpDs.Tables.Contains("PAYABLE") Then TmpDs.Tables.Add("PAYABLE")
+                End If
             End Try
         End While
         ' lCnt was used to clear lGrnTot above and must restart at 1 below the heading row.
