@@ -8,8 +8,8 @@ Public Class PrPayPAT
         Dim lExit As Boolean = True
         Dim iCtr As Integer
         Dim dSet As New DataSet
-        ' This loop ends only after a successful Fill, which guarantees the APTYPE table exists
-        ' when the combo is filled below.
+        ' This loop ends after a successful Fill or on Cancel, which adds an empty APTYPE table,
+        ' so the table exists when the combo is filled below.
         While lExit
             Try
                 Dim DsCommand As New VistaDB.Provider.VistaDBDataAdapter
@@ -19,7 +19,10 @@ Public Class PrPayPAT
                 lExit = False
                 DsCommand.Dispose()
             Catch eSQL As Exception
-                MsgBox(eSQL.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(eSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lExit = False
+                    If Not dSet.Tables.Contains("APTYPE") Then dSet.Tables.Add("APTYPE")
+                End If
             End Try
         End While
         For iCtr = 0 To dSet.Tables("APTYPE").Rows.Count - 1
@@ -283,8 +286,8 @@ Public Class PrPayPAT
             sSQL = sSQL.ToString & " ORDER BY APCODE, VENDOR, INVOICENUM"
             Dim lExit As Boolean = True
             Dim iCountRow As Integer
-            ' This loop exits only after Fill succeeds; each failure shows the error and retries,
-            ' so the rows below always come from a completed Fill.
+            ' This loop exits after Fill succeeds or on Cancel; each failure shows the error and
+            ' offers a retry. On Cancel the rows below come from an empty table.
             While lExit
                 Try
                     Dim DsCommand As New VistaDB.Provider.VistaDBDataAdapter
@@ -298,7 +301,10 @@ Public Class PrPayPAT
                     lExit = False
                     DsCommand.Dispose()
                 Catch eSQL As Exception
-                    MsgBox(eSQL.Message, MsgBoxStyle.Critical, "Payables Invoice Database Connection - SQL Error")
+                    If MsgBox(eSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lExit = False
+                        If Not dSet.Tables.Contains("PAYABLE") Then dSet.Tables.Add("PAYABLE")
+                    End If
                 End Try
             End While
 
