@@ -136,8 +136,8 @@ Public Class PrPayPayType
         Dim lPrintTotal As Boolean = True
         Dim ctR As Long
         Dim tDsTable As New DataSet
-        ' After each error the query runs again, so the code below always gets a filled PAYTYPE
-        ' table.
+        ' After each error the query runs again unless the user cancels, which ends the report,
+        ' so the code below always gets a filled PAYTYPE table.
         While lPrintTotal = True
             Try
                 Dim tAdapter As VistaDBDataAdapter
@@ -147,7 +147,10 @@ Public Class PrPayPayType
                 lPrintTotal = False
                 tAdapter.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    tDsTable.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
         For I = 0 To (tDsTable.Tables("PAYTYPE").Rows.Count - 1)
@@ -265,7 +268,10 @@ Public Class PrPayPayType
                 lSearch = False
                 tAdapter232.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "Payables Payments Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lSearch = False
+                    If Not tDsT2.Tables.Contains("PAYCASH") Then tDsT2.Tables.Add("PAYCASH")
+                End If
             End Try
         End While
         For ctR = 0 To (tDsT2.Tables("PAYCASH").Rows.Count - 1)
