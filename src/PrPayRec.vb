@@ -187,7 +187,10 @@ Public Class PrPayRec
                 bOpen = False
                 sysDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpen = False
+                    If Not rSY.Tables.Contains("SYSVALUE") Then rSY.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
 
@@ -364,7 +367,10 @@ Public Class PrPayRec
                 bOpen = False
                 sysDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpen = False
+                    If Not rFee.Tables.Contains("FEES") Then rFee.Tables.Add("FEES")
+                End If
             End Try
         End While
 
@@ -470,6 +476,7 @@ Public Class PrPayRec
                     sysDA.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                    If Not rInvoice.Tables.Contains("INVOICE") Then rInvoice.Tables.Add("INVOICE")
                 End Try
                 ' If the query returns several rows, the last row's values are the ones kept.
                 For I2 = 0 To rInvoice.Tables("INVOICE").Rows.Count - 1
@@ -531,6 +538,7 @@ Public Class PrPayRec
                         sysDA.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                        If Not rInvoice1.Tables.Contains("INVOICE") Then rInvoice1.Tables.Add("INVOICE")
                     End Try
                     For I2 = 0 To rInvoice1.Tables("INVOICE").Rows.Count - 1
                         K1 = 1
@@ -569,6 +577,7 @@ Public Class PrPayRec
                     sysDA.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not rCust1.Tables.Contains("CUSTOMER") Then rCust1.Tables.Add("CUSTOMER")
                 End Try
                 For I2 = 0 To rCust1.Tables("CUSTOMER").Rows.Count - 1
                     K1 = 1
@@ -659,6 +668,7 @@ Public Class PrPayRec
             sysDA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not rInvoice3.Tables.Contains("INVOICE") Then rInvoice3.Tables.Add("INVOICE")
         End Try
         For I2 = 0 To rInvoice3.Tables("INVOICE").Rows.Count - 1
             sPST1 = rInvoice3.Tables("INVOICE").Rows(I2)("PSTNO").ToString.Trim
@@ -796,6 +806,7 @@ Public Class PrPayRec
                     sysDA.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not rCust3.Tables.Contains("CUSTOMER") Then rCust3.Tables.Add("CUSTOMER")
                 End Try
                 For i2 = 0 To rCust3.Tables("CUSTOMER").Rows.Count - 1
                     sToEmail = rCust3.Tables("CUSTOMER").Rows(i2)("EMAIL").ToString.Trim
