@@ -240,6 +240,7 @@ Public Class PrReOrder
             Adapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+            If Not dParts.Tables.Contains("PARTS") Then dParts.Tables.Add("PARTS")
         End Try
 
         Dim x1 As Integer
@@ -346,7 +347,10 @@ Public Class PrReOrder
                 lFound = False
                 Adapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not dParts.Tables.Contains("INADJ") Then dParts.Tables.Add("INADJ")
+                End If
             End Try
         End While
         cLVendor = ""
