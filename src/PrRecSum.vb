@@ -179,7 +179,7 @@ Public Class PrRecSum
         'Get Number of Rows
         lTDBOk = True
         ' Repeats the PAYTYPE query after each error message and leaves the loop only once Fill
-        ' succeeds.
+        ' succeeds; Cancel on the message ends the report.
         While lTDBOk = True
             Try
                 Dim MyCmd1 = New VistaDBDataAdapter
@@ -188,7 +188,10 @@ Public Class PrRecSum
                 lTDBOk = False
                 MyCmd1.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    ds1.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
         iPType = 0
@@ -305,6 +308,7 @@ Public Class PrRecSum
             MyCmd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "A/R Transactions Database Connection - SQL Error")
+            If Not ds.Tables.Contains("CASH") Then ds.Tables.Add("CASH")
         End Try
         ' Each receipt takes one row, plus one for notes and one for a card fee, so iR can advance
         ' by up to three per receipt.
