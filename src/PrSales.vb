@@ -304,6 +304,7 @@ Public Class PrSales
             TMPDataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not myTrans.Tables.Contains("INVOICE") Then myTrans.Tables.Add("INVOICE")
         End Try
 
         Dim lCustID As String = ""
@@ -477,6 +478,7 @@ Public Class PrSales
             TMPDataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Database Connection - SQL Error")
+            If Not myTrans.Tables.Contains("TRANS") Then myTrans.Tables.Add("TRANS")
         End Try
 
         For X = 0 To myTrans.Tables("TRANS").Rows.Count - 1
