@@ -273,6 +273,7 @@ Public Class PrSchMaint
             da.Dispose()
         Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Critical, "Maintenance Schedule Database Connection - SQL Error")
+            If Not rst.Tables.Contains("MAINTSCH") Then rst.Tables.Add("MAINTSCH")
         End Try
 
         Dim i, j As Integer, DesUnitNo As String
@@ -307,6 +308,7 @@ Public Class PrSchMaint
                         da.Dispose()
                     Catch exp As Exception
                         MsgBox(exp.Message, MsgBoxStyle.Critical, "Truck Maintenance Schedule Database Connection - SQL Error")
+                        If Not rsd.Tables.Contains("TRUCK") Then rsd.Tables.Add("TRUCK")
                     End Try
 
                     ' When the customer or unit filter excludes this truck, the table has no rows,
