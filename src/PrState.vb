@@ -215,6 +215,7 @@ Public Class PrState
                             DaInv.Dispose()
                         Catch sqlExc As Exception
                             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                            If Not DsFax.Tables.Contains("CUSTOMER") Then DsFax.Tables.Add("CUSTOMER")
                         End Try
 
                         ' If the customer is not found, the three addresses stay empty. If several
@@ -373,6 +374,7 @@ Public Class PrState
             blank.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Invoice Transaction Database Connection - SQL Error")
+            Return False
         End Try
 
         ' With no transactions in range and a zero balance forward, there is nothing to print.
@@ -669,8 +671,8 @@ Public Class PrState
         Dim lOpen As Boolean = True
         Dim VSDset As New DataSet
         Dim sSelText As String = "SELECT COMP2, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE FROM SYSVALUE"
-        ' This loops until the fill succeeds. Every failure shows a message box and tries again,
-        ' with no limit.
+        ' This loops until the fill succeeds or the user cancels. Every failure shows a message box
+        ' and, on Retry, tries again.
         While lOpen
             Try
                 Dim c As New VistaDB.Provider.VistaDBDataAdapter
@@ -679,7 +681,10 @@ Public Class PrState
                 lOpen = False
                 c.Dispose()
             Catch sqlExc As Exception
-                MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(sqlExc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpen = False
+                    If Not VSDset.Tables.Contains("SYSVALUE") Then VSDset.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         ' If SYSVALUE has several rows, the address and phone come from the last one.
@@ -879,6 +884,7 @@ Public Class PrState
             c.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            If Not VSDCust.Tables.Contains("CUSTOMER") Then VSDCust.Tables.Add("CUSTOMER")
         End Try
         For I = 0 To VSDCust.Tables("CUSTOMER").Rows.Count - 1
             J = 1
