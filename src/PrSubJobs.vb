@@ -322,6 +322,7 @@ Public Class PrSubJobs
             tDataAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Sublet Database Connection - SQL Error")
+            If Not tJOB.Tables.Contains("SUBLET") Then tJOB.Tables.Add("SUBLET")
         End Try
 
         Dim s As Integer = 0
