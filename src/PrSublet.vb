@@ -394,8 +394,8 @@ Public Class PrSublet
         cSQLStr = "SELECT SUBLETNO, HOURS, JOBDESC, PERHOUR, SUBTOTAL FROM SUBLET WHERE SUBLETNO = " & nSubLetId
 
         Dim nCurrent As Integer
-        ' The query is retried after each error message until the fill succeeds; the method does
-        ' not return before then.
+        ' The query is retried after each error message until the fill succeeds or the user
+        ' cancels; on Cancel no job lines are printed.
         While xQ = True
             Try
                 Dim da1 As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)}
@@ -403,7 +403,10 @@ Public Class PrSublet
                 xQ = False
                 da1.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Sublet Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    xQ = False
+                    If Not oDb.Tables.Contains("SUBLET") Then oDb.Tables.Add("SUBLET")
+                End If
             End Try
         End While
 
@@ -467,6 +470,7 @@ Public Class PrSublet
             da2.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+            If Not oCust.Tables.Contains("VENDOR") Then oCust.Tables.Add("VENDOR")
         End Try
 
         Dim xCalc As Integer = oCust.Tables("VENDOR").Rows.Count - 1
@@ -681,7 +685,7 @@ Public Class PrSublet
                     " FROM SYSVALUE"
             xQ9 = True
             ' As in FillPartsDetail, the fill is retried after each error message until it
-            ' succeeds.
+            ' succeeds or the user cancels.
             While xQ9 = True
                 Try
                     Dim da As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)}
@@ -689,7 +693,10 @@ Public Class PrSublet
                     xQ9 = False
                     da.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        xQ9 = False
+                        If Not oDbSysVal.Tables.Contains("SYSVALUE") Then oDbSysVal.Tables.Add("SYSVALUE")
+                    End If
                 End Try
             End While
             Dim xCalc As Integer = oDbSysVal.Tables("SYSVALUE").Rows.Count - 1
