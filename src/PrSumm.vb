@@ -298,6 +298,7 @@ Public Class PrSumm
             Vdasales.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not lDs.Tables.Contains("INVOICE") Then lDs.Tables.Add("INVOICE")
         End Try
         For lX As Integer = 0 To (lDs.Tables("INVOICE").Rows.Count - 1)
             ' The count includes only invoices from the main query. Bad-debt invoices lower the
@@ -343,6 +344,7 @@ Public Class PrSumm
             Vdasales.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice A/R Transaction Database Connection - SQL Error")
+            If Not lDsTrans.Tables.Contains("TRANS") Then lDsTrans.Tables.Add("TRANS")
         End Try
         For lX As Integer = 0 To (lDsTrans.Tables("TRANS").Rows.Count - 1)
             ' TRANS totals are negated before being added, so the amount paid is the sign-flipped
@@ -368,6 +370,7 @@ Public Class PrSumm
             Vdasales.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not lDsPaidInv.Tables.Contains("INVOICE") Then lDsPaidInv.Tables.Add("INVOICE")
         End Try
         ' Bad-debt invoices are picked by ASOFBD inside the range, not by INVDATE, so their share
         ' is taken off the totals even when the invoice itself was dated outside the range.
