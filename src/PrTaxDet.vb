@@ -355,6 +355,7 @@ Public Class PrTaxDet
             ODa.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not lDs.Tables.Contains("INVOICE") Then lDs.Tables.Add("INVOICE")
         End Try
 
         lCust_Key = ""
