@@ -282,6 +282,7 @@ Public Class PrTaxSub
             oDb.Fill(iInvoice, "INVOICE") : oDb.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not iInvoice.Tables.Contains("INVOICE") Then iInvoice.Tables.Add("INVOICE")
         End Try
 
         ' Loop for Invoices
@@ -327,6 +328,7 @@ Public Class PrTaxSub
             oDb.Fill(iFee, "FEES") : oDb.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error")
+            If Not iFee.Tables.Contains("FEES") Then iFee.Tables.Add("FEES")
         End Try
 
         ' Loop for Card Processing Fee(s) for the period.
@@ -361,6 +363,7 @@ Public Class PrTaxSub
             oDb.Fill(iOffset, "OFFSET") : oDb.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+            If Not iOffset.Tables.Contains("OFFSET") Then iOffset.Tables.Add("OFFSET")
         End Try
 
         ' Loop for Offset
@@ -417,6 +420,7 @@ Public Class PrTaxSub
             oDb.Fill(iBad, "INVOICE") : oDb.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not iBad.Tables.Contains("INVOICE") Then iBad.Tables.Add("INVOICE")
         End Try
 
         Dim bBadAmtMult As Double ' Bad Debt Multiplier Value
@@ -508,6 +512,7 @@ Public Class PrTaxSub
             oDb.Fill(iCash, "CASH") : oDb.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice A/R Transaction Database Connection - SQL Error")
+            If Not iCash.Tables.Contains("CASH") Then iCash.Tables.Add("CASH")
         End Try
 
         Dim I5, lCh As Integer
