@@ -259,6 +259,7 @@ Public Class PrTopSales
             da.Dispose()
         Catch oErr As Exception
             MsgBox(oErr.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not dsInvoices.Tables.Contains("INVOICE") Then dsInvoices.Tables.Add("INVOICE")
         End Try
 
         Dim nInv As Integer
@@ -461,6 +462,7 @@ Public Class PrTopSales
             da.Dispose()
         Catch oErr As Exception
             MsgBox(oErr.Message, MsgBoxStyle.Critical, "A/R Database Connection - SQL Error")
+            If Not dsTot.Tables.Contains("TRANS") Then dsTot.Tables.Add("TRANS")
         End Try
 
         Dim i As Integer
