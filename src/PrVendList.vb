@@ -170,6 +170,7 @@ Public Class PrVendList
             myAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+            If Not TblVendor.Tables.Contains("VENDOR") Then TblVendor.Tables.Add("VENDOR")
         End Try
         ' X counts grid rows and ddCount counts vendors, so with detail on the two differ. A
         ' vendor with both address lines and a city line uses four rows.
