@@ -87,8 +87,8 @@ Public Class PrWO
         Dim i As Int32
 
 
-        ' The query is retried until it succeeds, and each failure shows the message before the
-        ' next attempt.
+        ' The query is retried until it succeeds or the user cancels, and each failure shows the
+        ' message before the next attempt.
         lRetry = True
         sSql1 = "SELECT WOLINES, WOFORMAT, WOHORIZONTAL FROM SYSVALUE"
         While lRetry = True
@@ -99,7 +99,10 @@ Public Class PrWO
                 lRetry = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not dTemp.Tables.Contains("SYSVALUE") Then dTemp.Tables.Add("SYSVALUE")
+                End If
 
             End Try
         End While
@@ -373,7 +376,10 @@ Public Class PrWO
                 lRetry = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not dTemp.Tables.Contains("WORDDET") Then dTemp.Tables.Add("WORDDET")
+                End If
             End Try
         End While
 
@@ -513,7 +519,10 @@ Public Class PrWO
                 lRetry = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not dTemp.Tables.Contains("WORDDET") Then dTemp.Tables.Add("WORDDET")
+                End If
             End Try
         End While
 
@@ -671,6 +680,7 @@ Public Class PrWO
 
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not dTemp.Tables.Contains("CUSTOMER") Then dTemp.Tables.Add("CUSTOMER")
             End Try
 
             ' If several customer rows match, the last one wins. With no match, the address, phone
@@ -910,7 +920,10 @@ Public Class PrWO
                 lRetry = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not dTemp.Tables.Contains("SYSVALUE") Then dTemp.Tables.Add("SYSVALUE")
+                End If
 
             End Try
         End While
@@ -1055,7 +1068,10 @@ Public Class PrWO
                 lRetry = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                    If Not dTemp.Tables.Contains("SYSVALUE") Then dTemp.Tables.Add("SYSVALUE")
+                End If
 
             End Try
         End While
