@@ -263,6 +263,7 @@ Public Class PrWOToInvoice
             da.Fill(DS1, "WORDER") : da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+            If Not DS1.Tables.Contains("WORDER") Then DS1.Tables.Add("WORDER")
         End Try
         For j = 0 To DS1.Tables("WORDER").Rows.Count - 1
             Dim xOrderNo As Long = DS1.Tables("WORDER").Rows(j).Item("ORDERNUM")
