@@ -329,6 +329,7 @@ Public Class PrWoList
          da1.Dispose()
       Catch ex As Exception
          MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+         If Not ds1.Tables.Contains("WORDER") Then ds1.Tables.Add("WORDER")
       End Try
 
       For mCount As Integer = 0 To ds1.Tables("WORDER").Rows.Count - 1
