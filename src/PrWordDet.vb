@@ -403,6 +403,7 @@ Public Class PrWordDet
             '
         Catch ErrorObject As Exception
             MsgBox(ErrorObject.Message, MsgBoxStyle.Critical, "Work Orders Database Connection - SQL Error")
+            If Not CurDs.Tables.Contains("WORDER") Then CurDs.Tables.Add("WORDER")
         End Try
         '
         TotRowCount = CurDs.Tables("WORDER").Rows.Count - 1
