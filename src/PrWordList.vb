@@ -427,6 +427,7 @@ Public Class PrWordList
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Orders Database Connection - SQL Error")
+            If Not ds.Tables.Contains("WORDER") Then ds.Tables.Add("WORDER")
         End Try
 
         For j = 0 To ds.Tables("WORDER").Rows.Count - 1
