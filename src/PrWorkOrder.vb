@@ -98,8 +98,8 @@ Public Class PrWorkOrder
         lShowDollars = True
 
         cSysValue = "SELECT SHOWDOLLARSWO, WOFORMAT, WOHORIZONTAL FROM SYSVALUE"
-        ' Retries until Fill succeeds, showing the error each time. Success is the only way out of
-        ' the loop.
+        ' Retries until Fill succeeds, showing the error each time. Success or Cancel on the error
+        ' ends the loop.
         Do While flagus
             Try
                 SysDA = New VistaDBDataAdapter
@@ -109,7 +109,10 @@ Public Class PrWorkOrder
                 flagus = False
                 SysDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    flagus = False
+                    If Not SysValueSet.Tables.Contains("SYSVALUE") Then SysValueSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -263,6 +266,7 @@ Public Class PrWorkOrder
                 CustDA.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
+                If Not CustSet1.Tables.Contains("CUSTOMER") Then CustSet1.Tables.Add("CUSTOMER")
             End Try
 
             For iCount = 0 To CustSet1.Tables("CUSTOMER").Rows.Count - 1
@@ -561,7 +565,7 @@ Public Class PrWorkOrder
         Dim cSql As String
         cSql = "SELECT * FROM WORDDET WHERE ORDERNUM = " & nOrdNum
         ' Same retry-until-success loop as the other queries. Each failure shows a message and
-        ' tries again.
+        ' tries again unless the user cancels.
         Do While lDo
             Try
                 WoDA = New VistaDBDataAdapter
@@ -571,7 +575,10 @@ Public Class PrWorkOrder
                 lDo = False
                 WoDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Work Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDo = False
+                    If Not WoSet.Tables.Contains("WORDDET") Then WoSet.Tables.Add("WORDDET")
+                End If
             End Try
         Loop
 
@@ -657,7 +664,10 @@ Public Class PrWorkOrder
                     lDo = False
                     WoDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Work Order Parts Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lDo = False
+                        If Not WoPartSet.Tables.Contains("WOPART") Then WoPartSet.Tables.Add("WOPART")
+                    End If
                 End Try
             Loop
             Dim iCount As Integer
@@ -687,7 +697,10 @@ Public Class PrWorkOrder
                     lDo = False
                     WoDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Work Order Labor Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lDo = False
+                        If Not WoLabSet.Tables.Contains("WOLAB") Then WoLabSet.Tables.Add("WOLAB")
+                    End If
                 End Try
             Loop
 
@@ -789,7 +802,10 @@ Public Class PrWorkOrder
                 lDo = False
                 WoDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Work Order Parts Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDo = False
+                    If Not PartSet.Tables.Contains("WOPART") Then PartSet.Tables.Add("WOPART")
+                End If
             End Try
         Loop
 
@@ -826,7 +842,10 @@ Public Class PrWorkOrder
                 lDo = False
                 WoDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Work Order Labor Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDo = False
+                    If Not labSet.Tables.Contains("WOLAB") Then labSet.Tables.Add("WOLAB")
+                End If
             End Try
         Loop
 
@@ -936,6 +955,7 @@ Public Class PrWorkOrder
                 CustDA.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
+                If Not CustSet1.Tables.Contains("CUSTOMER") Then CustSet1.Tables.Add("CUSTOMER")
             End Try
 
             ' When there is no matching row, the address, phone and contact stay blank. When there
@@ -1313,7 +1333,10 @@ Public Class PrWorkOrder
                 lSV = False
                 SysDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lSV = False
+                    If Not SysSet.Tables.Contains("SYSVALUE") Then SysSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -1527,7 +1550,10 @@ Public Class PrWorkOrder
                 lSV = False
                 SysDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lSV = False
+                    If Not SysSet.Tables.Contains("SYSVALUE") Then SysSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -1817,6 +1843,7 @@ Public Class PrWorkOrder
             CustDA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
+            If Not CustSet.Tables.Contains("CUSTOMER") Then CustSet.Tables.Add("CUSTOMER")
         End Try
         Dim iCount As Integer
 
