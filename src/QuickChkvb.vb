@@ -111,8 +111,8 @@ Public Class QuickChkvb
         Dim SQLStr As String = "SELECT VENDOR, NAME, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE " & _
                                 "FROM VENDOR " & _
                                 "WHERE VENDOR = @VENDOR"
-        ' The query repeats until Fill succeeds, and each failure shows its message before
-        ' retrying.
+        ' The query repeats until Fill succeeds or the user cancels, and each failure shows its
+        ' message before retrying.
         While dbOK = True
             Try
                 Dim da As New VistaDB.Provider.VistaDBDataAdapter()
@@ -122,7 +122,9 @@ Public Class QuickChkvb
                 dbOK = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Table Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor Table Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         End While
 
