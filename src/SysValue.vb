@@ -233,8 +233,8 @@ Public Class SysValue
             SysVar.iClientCountry = TxtCountry.Text.ToString.Trim
 
         End If
-        ' The DECAL list is cleared only when the decal day count changed. The loop ends only when
-        ' the delete succeeds, so each failure shows the error and then tries again.
+        ' The DECAL list is cleared only when the decal day count changed. The loop ends when the
+        ' delete succeeds or the user cancels; each failure shows the error and offers to try again.
         If bDeleteDecalRecs Then
             Dim bRetry As Boolean = True
             Dim sql As String = "DELETE FROM DECAL"
@@ -247,7 +247,9 @@ Public Class SysValue
                     bRetry = False
                     dataAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Decal Expiry List Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Decal Expiry List Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        bRetry = False
+                    End If
                 End Try
             Loop
         End If
