@@ -20,8 +20,8 @@ Public Class VPayDet
     Private Sub OpenDatabases()
         Dim CheckDatabase As Boolean = True
         Dim ds As New DataSet
-        ' Repeats the query after each error message until the fill succeeds, so the window does
-        ' not show until the receipts load.
+        ' Repeats the query after each error message until the fill succeeds or the user cancels,
+        ' so the window does not show until the receipts load or the user gives up.
         Do While CheckDatabase = True
             Try
                 Dim da As New VistaDBDataAdapter
@@ -32,7 +32,9 @@ Public Class VPayDet
                 CheckDatabase = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    CheckDatabase = False
+                End If
             End Try
         Loop
     End Sub
@@ -52,7 +54,9 @@ Public Class VPayDet
                 CheckDatabase = False
                 da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    CheckDatabase = False
+                End If
             End Try
         Loop
     End Sub
