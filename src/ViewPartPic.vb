@@ -24,8 +24,8 @@ Public Class ViewPartPic
         Dim lNoImage As Boolean = False
 
         Cursor.Current = Cursors.WaitCursor
-        ' The query is repeated after each error message until one pass runs without an exception,
-        ' because lFlag is cleared only on that path.
+        ' The query is repeated after each error message until one pass runs without an exception
+        ' or the user cancels, because lFlag is cleared only on those paths.
         Do While lFlag = True
             Try
                 oAdapter = New VistaDBDataAdapter()
@@ -48,7 +48,9 @@ Public Class ViewPartPic
                 oAdapter.Dispose()
                 oAdapter = Nothing
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Image Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Image Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFlag = False
+                End If
             End Try
         Loop
         Cursor.Current = Cursors.Default
