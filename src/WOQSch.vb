@@ -58,7 +58,7 @@ Public Class WOQSch
                 Dim bFoundOne As Boolean = False
 
                 sql1 = "SELECT ORDERNUM, ASSIGNEDUSER FROM WORDER WHERE ASSIGNEDUSER = " & SysFunc.PrepareStr(cWUsr.ToString) & " AND ORDERNUM = " & nOrdNum
-                ' The query runs again after each error message until Fill succeeds.
+                ' The query runs again after each error message until Fill succeeds or the user cancels.
                 While bQuery
                     Try
                         Dim SDApp1 As New VistaDBDataAdapter
@@ -68,7 +68,10 @@ Public Class WOQSch
                         bQuery = False
                         SDApp1.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            dSet.Dispose()
+                            Exit Sub
+                        End If
                     End Try
                 End While
 
