@@ -49,8 +49,8 @@ Public Class WOTot
     Dim myDataSet As New DataSet
     Dim sSQLStr As String = "SELECT ORDERNUM, PARTS, LABOUR, SUPPLIES, LEVY, SUBTOT, GST, PST, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, TOTAL, ORDDATE FROM WORDER WHERE ORDERNUM = @ORDERNUM"
 
-    ' A failed query shows its error and runs again; the loop ends only once Fill succeeds, so
-    ' loading waits until a query goes through.
+    ' A failed query shows its error and runs again on Retry; the loop ends once Fill succeeds,
+    ' or on Cancel with an empty WORDER table so the amounts stay blank.
     While blnLoaded
       Dim adapter As New VistaDB.Provider.VistaDBDataAdapter
       Try
@@ -60,7 +60,10 @@ Public Class WOTot
         blnLoaded = False
         adapter.Dispose()
       Catch myException As System.Exception
-        MsgBox(myException.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+        If MsgBox(myException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+          blnLoaded = False
+          myDataSet.Tables.Add("WORDER")
+        End If
       End Try
     End While
 
