@@ -6,6 +6,7 @@ Imports VistaDB.Provider
 ''' never changed.
 ''' </summary>
 Public Class ResetInventory
+    Private lResetCancelled As Boolean
     Private Sub ResetInventory_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         GC.Collect()
     End Sub
@@ -49,6 +50,7 @@ Public Class ResetInventory
             Dim PQty As Long
             Dim SQty As Long
             Dim MQty As Long
+            lResetCancelled = False
             ' Walks PARTS in PARTS_PARTNO order. The table is closed and disposed only after the
             ' loop ends.
             Dim TPartTable As IVistaDBTable = DBFOpen.OpenOneFile("PARTS")
@@ -82,6 +84,7 @@ Public Class ResetInventory
                 ' *********************************************************************
                 '   Get the Init Qty from PARTS File, then Add Purchases Less Sales
                 ' ********************************************************************
+                If lResetCancelled Then Exit While
                 MQty = DBFOpen.GetInt64Data(TPartTable, "InitQty")
                 MQty = MQty + PQty
                 MQty = MQty - SQty
@@ -102,7 +105,7 @@ Public Class ResetInventory
             TPartTable.Close()
             TPartTable.Dispose()
             ' The cursor and buttons are restored only after this message is dismissed.
-            MsgBox("Reset Complete", MsgBoxStyle.Information, "Reset Parts Inventory")
+            If Not lResetCancelled Then MsgBox("Reset Complete", MsgBoxStyle.Information, "Reset Parts Inventory")
             Cursor.Current = Cursors.Default
             Me.BtnReset.Enabled = True
             Me.BtnExit.Enabled = True
@@ -120,8 +123,8 @@ Public Class ResetInventory
         Dim StockAdjustTable As New DataSet
 
         Dim SelectString As String = "SELECT PARTNO, QTY FROM INADJ WHERE PARTNO = @PartNo"
-' A failing Fill shows the error and runs the query again. The loop leaves only once Fill succeeds
-' and CkFile is cleared.
+' A failing Fill shows the error and runs the query again on Retry. The loop leaves once Fill
+' succeeds and CkFile is cleared, or on Cancel, which stops the reset before this part is posted.
 Nextl0:
         If CkFile Then
             Try
@@ -132,7 +135,10 @@ Nextl0:
                 CkFile = False
                 StockAdjustClientData.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Purchases Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Purchases Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResetCancelled = True
+                    Return 0
+                End If
             End Try
             GoTo Nextl0
         End If
@@ -165,7 +171,10 @@ Nextl0:
                 CkFile = False
                 ReturnClientData.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Returns Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Returns Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResetCancelled = True
+                    Return 0
+                End If
             End Try
             GoTo Nextl0
         End If
@@ -197,7 +206,10 @@ Nextl0:
                 CkFile = False
                 SoldClientData.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Sales Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Sales Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResetCancelled = True
+                    Return 0
+                End If
             End Try
             GoTo Nextl0
         End If
@@ -229,7 +241,10 @@ Nextl0:
                 CkFile = False
                 SoldClientData.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Work Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResetCancelled = True
+                    Return 0
+                End If
             End Try
             GoTo Nextl0
         End If
