@@ -68,8 +68,8 @@ Public Class WOSup
             Dim oSql As String = "SELECT ORDERNUM, PRICE, PST, GST, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, LEVY"
             oSql = oSql.ToString & " FROM WOPART WHERE ORDERNUM = " & nWoNum
 
-            ' This repeats until Fill succeeds, showing the error message after each failed
-            ' attempt.
+            ' This repeats until Fill succeeds or the user cancels, showing the error message
+            ' after each failed attempt.
             While bLOOP
                 Try
                     Dim adapter As New VistaDB.Provider.VistaDBDataAdapter()
@@ -78,7 +78,10 @@ Public Class WOSup
                     bLOOP = False
                     adapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, vbCritical + vbOKOnly, "Work Order Detail - Parts Database Connection - SQL Error")
+                    If MsgBox(ex.Message, vbCritical + vbRetryCancel, "Work Order Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OrdDS.Dispose()
+                        Return False
+                    End If
                 End Try
             End While
 
@@ -114,7 +117,10 @@ Public Class WOSup
                     bLOOP = False
                     adapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, vbCritical + vbOKOnly, "Work Order Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(ex.Message, vbCritical + vbRetryCancel, "Work Order Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OrdDS.Dispose()
+                        Return False
+                    End If
                 End Try
             End While
 
