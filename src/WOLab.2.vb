@@ -51,8 +51,8 @@ Partial Public Class WOLab
         Dim SysVALUEDS As New DataSet
         Dim cSQLStr As String = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         cSQLStr = cSQLStr & "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, SHOWDOLLARSWO, OPENHOURS FROM SYSVALUE"
-        ' The loop ends only once Fill succeeds. Each failure shows the message and runs the same
-        ' query again.
+        ' The loop ends once Fill succeeds or the user cancels. Each failure shows the message and,
+        ' on Retry, runs the same query again.
         Do While lFound = True
 
             Try
@@ -63,7 +63,10 @@ Partial Public Class WOLab
                 lFound = False
                 dcmd.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    SysVALUEDS.Tables.Add("SYSVALUE")
+                End If
             End Try
 
         Loop
@@ -170,7 +173,10 @@ Partial Public Class WOLab
                         lFound = False
                         dcmd.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lFound = False
+                            CustomerDS.Tables.Add("CUSTOMER")
+                        End If
                     End Try
 
                 Loop
@@ -204,7 +210,10 @@ Partial Public Class WOLab
                         lFound = False
                         dcmd.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lFound = False
+                            LabourDS.Tables.Add("LABOUR")
+                        End If
                     End Try
 
                 Loop
@@ -237,7 +246,10 @@ Partial Public Class WOLab
                         lFound = False
                         dcmd.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lFound = False
+                            SysValueDS.Tables.Add("SYSVALUE")
+                        End If
                     End Try
 
                 Loop
