@@ -270,7 +270,7 @@ Partial Public Class WOLab
             & "FROM WORDER " _
             & "WHERE ORDERNUM = " & CStr(nWONum)
 
-        ' Retries after showing the error, and only leaves when Fill succeeds.
+        ' Retries after showing the error, and leaves when Fill succeeds or the user cancels.
         Do While lDataError
             Try
                 Dim da As VistaDBDataAdapter = New VistaDBDataAdapter() With {.SelectCommand = New VistaDBCommand(sSelect.ToString, TConn)}
@@ -278,7 +278,10 @@ Partial Public Class WOLab
                 lDataError = False
                 da.Dispose()
             Catch excep As Exception
-                MsgBox(excep.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+                If MsgBox(excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDataError = False
+                    tmpCustomers.Tables.Add("WORDER")
+                End If
             End Try
         Loop
 
@@ -313,7 +316,10 @@ Partial Public Class WOLab
                     lDataError = False
                     da.Dispose()
                 Catch excep As Exception
-                    MsgBox(excep.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lDataError = False
+                        tmpWOLabCust.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             Loop
 
@@ -363,7 +369,8 @@ Partial Public Class WOLab
 
         rsWOLab = New DataSet ' ADO 20080616
         Wo_Fields = "DETID, ORDERNUM, DESCRIPT, LABNO, EACH, LINETOTAL, HOURS" ' ADO 20080616
-        ' Repeats until the query and the record load both succeed, showing the error each time.
+        ' Repeats until the query and the record load both succeed or the user cancels, showing
+        ' the error each time.
         Do While lDataError
             Try
                 Dim da As VistaDBDataAdapter = New VistaDBDataAdapter With _
@@ -386,7 +393,9 @@ Partial Public Class WOLab
                 lDataError = False
                 da.Dispose()
             Catch excep As Exception
-                MsgBox(excep.Message & " " & excep.StackTrace, MsgBoxStyle.Critical, "Work Order Detail - Labour Database Connection - SQL Error")
+                If MsgBox(excep.Message & " " & excep.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lDataError = False
+                End If
             End Try
         Loop
 
