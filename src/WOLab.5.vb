@@ -399,7 +399,11 @@ Partial Public Class WOLab
                     DtAdpt.Dispose()
 
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        DtSet.Dispose()
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                 End Try
             End While
 
