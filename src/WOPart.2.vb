@@ -61,14 +61,17 @@ Partial Public Class WOPart
         SqlQry = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         SqlQry = SqlQry + "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, SHOWDOLLARSWO, GSTONLEVY, PSTONLEVY FROM SYSVALUE"
 
-        ' The query is retried until Fill succeeds, with each error shown before the next try.
+        ' The query is retried until Fill succeeds or the user cancels, with each error shown before
+        ' the next try.
         Do While lChkFile = True
             Try
                 Dim DRALEVO1DA As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter
                 DRALEVO1DA.SelectCommand = New VistaDB.Provider.VistaDBCommand(SqlQry.ToString, SysVar.TConn)
                 DRALEVO1DA.Fill(DRALEVO1DB, "SYSVALUE") : lChkFile = False : DRALEVO1DA.Dispose()
             Catch ex As Exception
-                VB.MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If VB.MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lChkFile = False : DRALEVO1DB.Tables.Add("SYSVALUE")
+                End If
             Finally
             End Try
         Loop
