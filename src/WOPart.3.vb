@@ -222,8 +222,8 @@ Partial Public Class WOPart
         Dim SQLSel = "SELECT ORDERNUM, ORDDATE, CHGPST, FLEETCUST, CUST_ID FROM WORDER " &
             "WHERE ORDERNUM = " & nOrdNum
 
-        ' After each error message the query runs again; the loop ends only once Fill succeeds,
-        ' and lCalc stays false until then.
+        ' After each error message the query runs again; the loop ends once Fill succeeds or the
+        ' user cancels, and lCalc stays false until then.
         Do While lLoopAgain = True
             Try
                 Dim da As New VistaDBDataAdapter
@@ -232,7 +232,10 @@ Partial Public Class WOPart
                 lLoopAgain = False
                 da.Dispose()
             Catch ex As System.Exception
-                MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+                If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoopAgain = False
+                    ds.Tables.Add("WORDER")
+                End If
             End Try
         Loop
         ' If more than one row comes back, the last one wins; with no rows cCust stays empty and
@@ -268,7 +271,10 @@ Partial Public Class WOPart
                     lLoopAgain = False
                     da2.Dispose()
                 Catch ex As System.Exception
-                    MsgBox(ex.Message, vbOKOnly + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lLoopAgain = False
+                        ds2.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             Loop
             For iCount = 0 To ds2.Tables("CUSTOMER").Rows.Count - 1
@@ -314,7 +320,9 @@ Partial Public Class WOPart
                 lLoopAgain = False
                 da.Dispose()
             Catch ex As System.Exception
-                MsgBox(ex.Message + " " + ex.StackTrace, vbOKOnly + MsgBoxStyle.Critical, "Work Order Detail - Part Database Connection - SQL Error")
+                If MsgBox(ex.Message + " " + ex.StackTrace, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lLoopAgain = False
+                End If
             End Try
         Loop
 
