@@ -153,8 +153,8 @@ Module Update
             ' The ordering puts rows with the same part and date next to each other, so they can
             ' be paired up.
             Dim ADJsql As String = "SELECT * FROM COREADJ ORDER BY PARTNO, ADJDATE, COREADJID, DETID"
-            ' Keeps repeating the fill until it succeeds. Each failure shows its message and then
-            ' tries again.
+            ' Keeps repeating the fill until it succeeds or the user cancels. Each failure shows its
+            ' message and then, on Retry, tries again; Cancel goes on with an empty COREADJ table.
             Do While ok = True
                 Try
                     Dim da As VistaDB.Provider.VistaDBDataAdapter
@@ -164,7 +164,10 @@ Module Update
                     ok = False
                     da.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Core Adjust Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Core Adjust Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        ok = False
+                        myDataSet.Tables.Add("COREADJ")
+                    End If
                 End Try
             Loop
             ' This is the last row index. An empty table gives -1, so the loop below does not run.
