@@ -105,10 +105,11 @@ Module SysFunc
         OKFlag = True
         oSql = "SELECT WOREQ_MODIFY FROM SYSVALUE"
 
-        ' The loop ends only when Fill succeeds. Each failure shows the error text and runs the
-        ' same query again, so the caller never sees an exception from the read. An empty table
-        ' afterwards only means no rows matched. The other reads in this module follow the same
-        ' pattern.
+        ' The loop ends when Fill succeeds or the user cancels. Each failure shows the error text
+        ' and, on Retry, runs the same query again, so the caller never sees an exception from the
+        ' read. An empty table afterwards means no rows matched or the read was cancelled. The
+        ' other reads in this module follow the same pattern, except the two whose result is
+        ' written back (GetCurrCustomerBalance and GetCurrentID), which still only end on success.
         Do While OKFlag
             Try
                 'Define VistaDBCommand object with the query to populate the DataSet
@@ -126,7 +127,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -193,7 +197,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -245,7 +252,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -292,7 +302,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -362,7 +375,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -437,7 +453,9 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "A/R Transactions Table Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Table Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         Loop
 
@@ -564,7 +582,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("INVOICE")
+                End If
             End Try
         Loop
 
@@ -610,7 +631,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -709,7 +733,10 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Vehicle Owners Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Owners Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OKFlag = False
+                        tempDataSet.Tables.Add("TROWN")
+                    End If
                 End Try
             Loop
 
@@ -884,7 +911,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Work Order Detail - Parts Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -926,7 +955,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Work Order Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1093,7 +1124,9 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1174,7 +1207,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Invoice Detail - Parts Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1241,7 +1276,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Invoice Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1304,7 +1341,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Invoice Service Calls Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Service Calls Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1513,7 +1552,9 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1580,7 +1621,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Work Order Detail - Parts Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1619,7 +1662,9 @@ Module SysFunc
                     tempAdapter.Dispose() 'Dispose of this DataAdapter
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Work Order Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        Return False
+                    End If
                 End Try
             Loop
 
@@ -1780,7 +1825,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("PARTS")
+                End If
             End Try
         Loop
 
@@ -1832,7 +1880,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Labour Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("LABOUR")
+                End If
             End Try
         Loop
 
@@ -1963,7 +2014,9 @@ Module SysFunc
                 tempAdapter.Dispose() 'Dispose of this DataAdapter
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Parts Return Header Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Return Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return nTotal
+                End If
             End Try
         Loop
         For i = 0 To tempDataSet.Tables("PARTRDET").Rows.Count - 1
@@ -2138,7 +2191,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Customer Transaction Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Transaction Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("CUSTOMER")
+                End If
             End Try
 
         Loop
@@ -2201,7 +2257,10 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Customer Transaction Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Transaction Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OKFlag = False
+                        tempDataSet.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             Loop
             For i = 0 To tempDataSet.Tables("CUSTOMER").Rows.Count - 1
@@ -2261,7 +2320,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2469,7 +2531,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2573,7 +2638,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2636,7 +2704,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2726,7 +2797,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2776,7 +2850,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2828,7 +2905,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -2882,7 +2962,10 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OKFlag = False
+                        tempDataSet.Tables.Add("SYSVALUE")
+                    End If
                 End Try
             Loop
 
@@ -2921,7 +3004,10 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Parts Category Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OKFlag = False
+                        tempDataSet.Tables.Add("PARTCAT")
+                    End If
                 End Try
             Loop
 
@@ -3027,7 +3113,10 @@ Module SysFunc
                 tempAdapter.Dispose()
 
             Catch SBSException As Exception
-                MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    OKFlag = False
+                    tempDataSet.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -3084,7 +3173,10 @@ Module SysFunc
                     tempAdapter.Dispose()
 
                 Catch SBSException As Exception
-                    MsgBox(SBSException.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                    If MsgBox(SBSException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        OKFlag = False
+                        tempDataSet.Tables.Add("PARTS")
+                    End If
                 End Try
             Loop
 
