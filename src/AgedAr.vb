@@ -880,7 +880,11 @@ Public Class AgedAr
                 iDaError = False
                 iTransDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    iDaError = False
+                    iTransDs = New DataSet
+                    iTransDs.Tables.Add("TRANS")
+                End If
             End Try
         Loop
         dsInv = New DataSet
@@ -1390,7 +1394,11 @@ Public Class AgedAr
                 iDaError = False
                 iTransDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "A/R Transactions Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    iDaError = False
+                    iTransDs = New DataSet
+                    iTransDs.Tables.Add("TRANS")
+                End If
             End Try
         Loop
         dsInv = New DataSet
