@@ -197,9 +197,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Type Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Exit Sub
+    End If
    End Try
   Loop
   Dim Y As Integer
@@ -390,9 +393,11 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Header Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     Exit Sub
+    End If
    End Try
   Loop
   UpdateLstInvoiceToDB()
@@ -449,9 +454,11 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     Exit Sub
+    End If
    End Try
   Loop
  End Sub
@@ -535,9 +542,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Return False
+    End If
    End Try
   Loop
   For X = 0 To TData.Tables("PO").Rows.Count - 1
