@@ -197,7 +197,8 @@ Public Class EstPart
         Dim cSelStmt As String = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         cSelStmt = cSelStmt & "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, GSTONLEVY, PSTONLEVY, SUPPLYLABOUR, SUPRATE, MAXSUP FROM SYSVALUE"
 
-        ' The query is repeated after each error message. The loop only ends once Fill succeeds.
+        ' The query is repeated after each error message. The loop ends once Fill succeeds or the
+        ' user cancels.
         Do While lTryAgain = True
             Try
                 Dim sqlSysValueCommand As New VistaDB.Provider.VistaDBCommand(cSelStmt.ToString, SysVar.TConn)
@@ -208,7 +209,10 @@ Public Class EstPart
                 lTryAgain = False
                 sqlSysValueDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    dsSysValue.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop
 
@@ -324,7 +328,9 @@ Public Class EstPart
                     LoadEstPartRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Estimate Detail - Part Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
 
@@ -730,7 +736,11 @@ Public Class EstPart
                     lTryAgain = False
                     sqlPartCommand.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Estimate Parts Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        ETable.Close()
+                        ETable.Dispose()
+                        Return False
+                    End If
                 End Try
             Loop
             ' Header totals are rebuilt from every stored line, not adjusted by the line just
@@ -762,7 +772,11 @@ Public Class EstPart
                     lTryAgain = False
                     sqlLabCommand.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Estimate Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        ETable.Close()
+                        ETable.Dispose()
+                        Return False
+                    End If
                 End Try
             Loop
             With dsEstPart
@@ -1051,7 +1065,11 @@ Public Class EstPart
                     lTryAgain = False
                     sqlPartCommand.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                    If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        dsPartFind.Dispose()
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                 End Try
             Loop
 
@@ -1195,7 +1213,10 @@ Public Class EstPart
                 lTryAgain = False
                 sqlEstCommand.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Estimate Database Connection - SQL Error")
+                If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                    dsEstimate.Tables.Add("ESTIMATE")
+                End If
             End Try
         Loop
 
@@ -1234,7 +1255,10 @@ Public Class EstPart
                     lTryAgain = False
                     sqlCustCommand.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message.ToString, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTryAgain = False
+                        dsCustomer.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             Loop
 
