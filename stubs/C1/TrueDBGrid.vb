@@ -441,7 +441,9 @@ Namespace C1.Win.C1TrueDBGrid
         End Sub
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
-            If e.Cancel OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not IsCurrentCellInEditMode OrElse Not IsCurrentCellDirty Then Return
+            If e.Cancel OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not IsCurrentCellInEditMode Then Return
+            ' Mono's text editing control never marks the cell dirty, so a changed text counts too.
+            If Not IsCurrentCellDirty AndAlso Convert.ToString(e.FormattedValue) = Convert.ToString(MyBase.Rows(e.RowIndex).Cells(e.ColumnIndex).FormattedValue) Then Return
             Dim gc = MyBase.Columns(e.ColumnIndex)
             Dim d = DataColumnOf(gc)
             d.PendingValue = ParseValue(e.FormattedValue, gc.ValueType)
