@@ -190,6 +190,44 @@ Public Class MoneyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PayableApplyRetypedGivesTheOldAmountBack()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
+            Dim d As String = Now.Date.AddDays(-5).ToString("yyyy-MM-dd")
+            For Each n In {1, 2}
+                Exec("INSERT INTO PAYABLE (PAYID, VENDOR, INVOICENUM, INVDATE, DUEDATE, STATUS, AMOUNT, SUBTOT, TOTAL, AMT_PAID, OUTSTAND, DETAILREC) VALUES (" & n & ", 'PARTSCO', 'V-" & n & "', '" & d & "', '" & d & "', 'DUE', 100, 100, 100, 0, 100, 0)")
+            Next
+            Dim said As New List(Of String)
+            Dim cShown As String = ""
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim ta = Answer(Of APPay)(Sub(f)
+                                          Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
+                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount").Value = 100D
+                                          Ctl(Of Button)(f, "BtnDistribute").PerformClick()
+                                          Dim g As DataGridView = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPay")
+                                          Dim nCol As Integer = g.Columns("APPLY").Index
+                                          For Each cTyped In {"60", "40"}
+                                              g.CurrentCell = g(nCol, 0)
+                                              g.BeginEdit(True)
+                                              g.EditingControl.Text = cTyped
+                                              g.CurrentCell = g(nCol, 1)
+                                          Next
+                                          cShown = Ctl(Of Label)(f, "LblApplied").Text & " / " & Ctl(Of Label)(f, "LblApply").Text
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            m.MnuPayablesPayments.PerformClick()
+            tb.Stop()
+            Assert.Empty(said)
+            Assert.Equal("$40.00 / $60.00", cShown)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>A vendor and a payable of 200.00, 150.00 of it paid by cheque, as the payables screens leave them.</summary>
     Private Shared Sub PaidPayable()
         Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
