@@ -450,8 +450,8 @@ Public Class FrmRetPart
                     ' leaves 2, then sets the second to QtyIn 2.
                     While lTrue = True
                         If tbCoreAdj.Find("VENDOR:" & SysFunc.PrepareStr(cVendor.ToString) & ";" & "COMPLETE:False" & ";" & "PARTNO:" & SysFunc.PrepareStr(cPartNo.ToString), "COREADJ_VENDOR", False, False) Then
-                            ' If the lock fails, lTrue stays True and the same record is found
-                            ' again, so the loop keeps retrying until it can lock it.
+                            ' If the lock fails, the loop stops, as the same record would be found
+                            ' again.
                             If DBFOpen.LockRecord(tbCoreAdj, "Parts / Core Returns Request record") Then
                                 nPartOnHand = DBFOpen.GetInt64Data(tbCoreAdj, "QtyIn")
                                 nCoreQtyOut = DBFOpen.GetInt64Data(tbCoreAdj, "QTYOUT")
@@ -468,6 +468,8 @@ Public Class FrmRetPart
                                 End If
                                 tbCoreAdj.Post()
                                 tbCoreAdj.Unlock(tbCoreAdj.CurrentRow.RowId)
+                            Else
+                                lTrue = False
                             End If
                         Else
                             ' When no open record matches, any quantity still left is not written

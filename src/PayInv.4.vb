@@ -339,6 +339,8 @@ Partial Public Class PayInv
 
                         End If
 
+                    Else
+                        Exit Do
                     End If
 
                 End While

@@ -380,7 +380,7 @@ Public Class PayableHold
         ' The lines are marked only after all detail rows exist. The key includes
         ' PAYABLEPOSTED:False, so each line drops out of the key once flagged. Because of that the
         ' search restarts from the key every pass instead of moving to the next row, and stops
-        ' when Find has nothing left.
+        ' when Find has nothing left or a line cannot be locked.
         Dim bPayableHold As Boolean = True
 
         tAdj.ActiveIndex = "INADJ_VENPAYABLEINVOICE"
@@ -395,6 +395,8 @@ Public Class PayableHold
                         tAdj.PutBoolean("PayablePosted", True)
                         tAdj.Post()
                         tAdj.Unlock(tAdj.CurrentRow.RowId)
+                    Else
+                        Exit Do
                     End If
 
                 End If
