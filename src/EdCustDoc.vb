@@ -83,9 +83,16 @@ Public Class EdCustDoc
                     End If
                     TDOCTable.GetToFile("DocImage", SysFunc.ReturnUserDataPath.ToString & "DOC1.BMP")
                     Dim fileStream1 As New FileStream(SysFunc.ReturnUserDataPath.ToString & "DOC1.Bmp", FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fileStream1)
-                    fileStream1.Close()
-                    fileStream1.Dispose()
+                    Try
+                        Using img As Image = Image.FromStream(fileStream1)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK)
+                    Finally
+                        fileStream1.Close()
+                        fileStream1.Dispose()
+                    End Try
                     ' The temporary copy's path goes into the file name box, so Save passes its
                     ' file check and stores the same image again when no new file is picked. An
                     ' existing record without a stored image cannot be saved until a file is
@@ -187,6 +194,7 @@ Public Class EdCustDoc
         End If
         'Update Document Information
         'Document Name
+        Try
         TDOCTable.PutString("DocName", TxtDocName.Text.ToString.Trim)
         'Document Description
         TDOCTable.PutString("DocDesc", TxtDocDesc.Text.ToString)
@@ -207,6 +215,10 @@ Public Class EdCustDoc
         ' The row is posted before it is unlocked, so other users cannot take it until the new
         ' values are written.
         TDOCTable.Post()  ' post buffer write
+        Catch
+            If Not lNewDoc Then TDOCTable.Unlock(TDOCTable.CurrentRow.RowId)
+            Throw
+        End Try
         TDOCTable.Unlock(TDOCTable.CurrentRow.RowId) ' unlock the current row
         SysVar.iRetNum = nDocId
         DialogResult = Windows.Forms.DialogResult.OK
@@ -236,8 +248,13 @@ Public Class EdCustDoc
                     ' only this browse or a record load fills it.
                     TxtFileName.Text = sFilename.ToString
                     Dim fileStream1 As New FileStream(sFilename.ToString, FileMode.Open, FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(fileStream1)
-                    fileStream1.Close()
+                    Try
+                        Using img As Image = Image.FromStream(fileStream1)
+                            PBLogo.Image = New Bitmap(img)
+                        End Using
+                    Finally
+                        fileStream1.Close()
+                    End Try
                     PBLogo.Show()
                     sFilename = Nothing
                     fileStream1.Dispose()

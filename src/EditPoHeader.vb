@@ -150,7 +150,7 @@ Public Class EditPoHeader
   Dim lAgain As Boolean = True
   Dim TData As New DataSet
   Dim cSql As String = "SELECT * FROM POINVWO WHERE PONUM = " & nPoNum
-  ' The query is repeated until it succeeds; each failure shows its message first.
+  ' The query is repeated until it succeeds or the user cancels; each failure shows its message first.
   Do While lAgain
    Try
     Dim Adp As New VistaDB.Provider.VistaDBDataAdapter With {
@@ -160,9 +160,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "P/O Linked Records Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "P/O Linked Records Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Exit Sub
+    End If
    End Try
   Loop
   Dim Y As Integer
@@ -194,9 +197,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Type Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Exit Sub
+    End If
    End Try
   Loop
   Dim Y As Integer
@@ -245,7 +251,6 @@ Public Class EditPoHeader
                      "Press Delete Key to Delete (Remove) Invoice Number from List")
   ToolTip.SetToolTip(BtnSave, "Save Part PO Record")
   ToolTip.SetToolTip(BtnCancel, "Cancel Changes or Additions")
-  LoadPOTypeList()
   TxtVendor.CharacterCasing = CharacterCasing.Upper
   TxtUserPoNum.CharacterCasing = CharacterCasing.Upper
   LoadPORec()
@@ -388,9 +393,11 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Header Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Header Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     Exit Sub
+    End If
    End Try
   Loop
   UpdateLstInvoiceToDB()
@@ -447,9 +454,11 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order - Invoice/Work Order Number Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     Exit Sub
+    End If
    End Try
   Loop
  End Sub
@@ -533,9 +542,12 @@ Public Class EditPoHeader
     lAgain = False
     Adp.Dispose()
    Catch ex As Exception
-    MsgBox(ex.Message,
-           vbCritical,
-           "Purchase Order Database Connection - SQL Error")
+    If MsgBox(ex.Message,
+           vbCritical + vbRetryCancel,
+           "Purchase Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+     TData.Dispose()
+     Return False
+    End If
    End Try
   Loop
   For X = 0 To TData.Tables("PO").Rows.Count - 1

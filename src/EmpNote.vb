@@ -22,10 +22,10 @@ Public Class EmpNote
     Private Sub OpenDatabases() ' Load Staff (Employee) Notes
         Dim lTryAgain As Boolean = True
         ' Repeats until Fill and SetDataBinding both succeed. Each failure shows its message and
-        ' then tries again.
+        ' offers to try again.
         Do While lTryAgain = True
             Try
-                Dim daNotes As New VistaDB.Provider.VistaDBDataAdapter With {
+                Using daNotes As New VistaDB.Provider.VistaDBDataAdapter With {
                     .SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM EMPNOTE WHERE " _
                                                                        & "STAFFID = @STAFFID ORDER BY STAFFID", SysVar.TConn)
                 }
@@ -34,9 +34,11 @@ Public Class EmpNote
                 daNotes.Fill(dsNotes, "EMPNOTE")
                 DbGNotes.SetDataBinding(dsNotes, "EMPNOTE", True)
                 lTryAgain = False
-                daNotes.Dispose()
+                End Using
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Notes Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Notes Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
@@ -81,7 +83,7 @@ Public Class EmpNote
     End Sub
 
     Private Sub EmpNote_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) AndAlso Not DbGNotes.ContainsFocus Then
             ' With KeyPreview on, Enter moves to the next control instead of being typed,
             ' including in the multiline notes box.
             SendKeys.Send("{Tab}")

@@ -162,10 +162,10 @@ Public Class FrmReminder
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter in any control is turned into Tab and the key is suppressed.
+    ''' KeyPreview is on, so Enter in any control but the grid is turned into Tab and the key is suppressed.
     ''' </summary>
     Private Sub FrmReminder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGRem.ContainsFocus Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
@@ -356,6 +356,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -428,6 +429,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -495,6 +497,7 @@ Public Class FrmReminder
                 Oadp.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                Exit Sub
             End Try
 
             Dim lFoundOne As Boolean = False
@@ -673,7 +676,8 @@ Public Class FrmReminder
         Dim cSqlStr As String
         cSqlStr = "SELECT EMAILSERVER, SMTPUSER, SMTPPASS, SMTPPORT, SMTPSSL, CC_REQEMAIL FROM SYSVALUE"
 
-        ' Repeats the settings query until the fill succeeds, showing each error as it happens.
+        ' Repeats the settings query until the fill succeeds or the user cancels, showing each
+        ' error as it happens.
         While lError
             Try
                 Dim Oadp As New VistaDBDataAdapter
@@ -682,7 +686,9 @@ Public Class FrmReminder
                 lError = False
                 Oadp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         End While
 
@@ -767,6 +773,7 @@ Public Class FrmReminder
             End With
 
         Catch ex As Exception
+            lError = True
         End Try
 
         msg.Dispose()
@@ -775,7 +782,7 @@ Public Class FrmReminder
         GC.Collect()
         Application.DoEvents()
 
-        Return True
+        Return Not lError
     End Function
 
     Private Sub BtnEmailOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEmailOne.Click
@@ -817,6 +824,7 @@ Public Class FrmReminder
                     Oadp.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
                 End Try
 
                 Dim nCurRow As Integer
@@ -936,6 +944,7 @@ Public Class FrmReminder
                         Oadp.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
                     End Try
 
                     Dim nLCurRow As Integer

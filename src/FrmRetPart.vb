@@ -106,11 +106,11 @@ Public Class FrmRetPart
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter anywhere on the form moves to the next control instead of
+    ''' KeyPreview is on, so Enter anywhere on the form but the grid moves to the next control instead of
     ''' reaching it.
     ''' </summary>
     Private Sub FrmRetPart_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPartRet.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
@@ -259,6 +259,7 @@ Public Class FrmRetPart
         Dim nTot As Integer
 
         nTot = DbGPartRet.Splits(0).Rows.Count
+        If nTot = 0 Then Exit Sub
         nStart = DbGPartRet.Row
         nNext = (nStart + 1) Mod nTot
 
@@ -363,8 +364,8 @@ Public Class FrmRetPart
 
         Dim ds As New DataSet
         Dim cStringSql As String = "SELECT * FROM PARTRDET WHERE RETNUM = " & nRetNum
-        ' Repeats the detail read until Fill succeeds; each failure shows the error and tries
-        ' again.
+        ' Repeats the detail read until Fill succeeds or the user cancels; each failure shows the
+        ' error and, on Retry, tries again.
         While lopen = True
             Try
                 With New VistaDB.Provider.VistaDBDataAdapter
@@ -374,7 +375,13 @@ Public Class FrmRetPart
                     .Dispose()
                 End With
             Catch Excep As Exception
-                MsgBox(Excep.Message, MsgBoxStyle.Critical, "Parts Returns Detail Database Connection - SQL Error")
+                If MsgBox(Excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Returns Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    tbInAdj.Close()
+                    tbInAdj.Dispose()
+                    tbCoreAdj.Close()
+                    tbCoreAdj.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
 
@@ -443,8 +450,8 @@ Public Class FrmRetPart
                     ' leaves 2, then sets the second to QtyIn 2.
                     While lTrue = True
                         If tbCoreAdj.Find("VENDOR:" & SysFunc.PrepareStr(cVendor.ToString) & ";" & "COMPLETE:False" & ";" & "PARTNO:" & SysFunc.PrepareStr(cPartNo.ToString), "COREADJ_VENDOR", False, False) Then
-                            ' If the lock fails, lTrue stays True and the same record is found
-                            ' again, so the loop keeps retrying until it can lock it.
+                            ' If the lock fails, the loop stops, as the same record would be found
+                            ' again.
                             If DBFOpen.LockRecord(tbCoreAdj, "Parts / Core Returns Request record") Then
                                 nPartOnHand = DBFOpen.GetInt64Data(tbCoreAdj, "QtyIn")
                                 nCoreQtyOut = DBFOpen.GetInt64Data(tbCoreAdj, "QTYOUT")
@@ -461,6 +468,8 @@ Public Class FrmRetPart
                                 End If
                                 tbCoreAdj.Post()
                                 tbCoreAdj.Unlock(tbCoreAdj.CurrentRow.RowId)
+                            Else
+                                lTrue = False
                             End If
                         Else
                             ' When no open record matches, any quantity still left is not written
@@ -580,6 +589,7 @@ Public Class FrmRetPart
                 End With
             Catch Excep As Exception
                 MsgBox(Excep.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If Not ds.Tables.Contains("VENDOR") Then ds.Tables.Add("VENDOR")
             End Try
 
             With ds.Tables("VENDOR")

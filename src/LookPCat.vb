@@ -40,7 +40,9 @@ Public Class LookPCat
                 myCmd.Fill(dSet, "PARTCAT") : Me.DbGPartCat.SetDataBinding(dSet, "PARTCAT", True)
                 lRetry = False : myCmd.Dispose()
             Catch exSQL As Exception
-                MsgBox(exSQL.Message, MsgBoxStyle.Critical, "Parts Inventory Category Database Connection - SQL Error")
+                If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
             End Try
         Loop
     End Sub
@@ -57,7 +59,7 @@ Public Class LookPCat
         GC.Collect()
     End Sub
     Private Sub LookPCat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPartCat.ContainsFocus Then SendKeys.Send("{Tab}") : e.SuppressKeyPress = True : e.Handled = True
     End Sub
     Private Sub LookPCat_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ToolTip.SetToolTip(Me.BtnSelect, "Select Parts Category Code Record Highlighted and Exit")

@@ -37,8 +37,8 @@ Public Class LookTruck
         Dim cSort   As String
 
         [cStr] = "CUST_ID, UNITNO, MAKE, MODEL, PLATENO, VEH_ID, REGNO, SIXID, MVDATE, INVDATE, TRUCKID, DECAL"
-        ' The loop ends only when Fill and binding both succeed. After an error the message is
-        ' shown and the same query runs again.
+        ' The loop ends when Fill and binding both succeed or on Cancel. After an error the
+        ' message is shown and on Retry the same query runs again.
         Do While lTryAgain
             Try
                 ' View All button path: lists every vehicle of this customer, ignoring the search
@@ -132,7 +132,9 @@ Public Class LookTruck
                 lTryAgain = False
                 DataAdapter.Dispose()
             Catch Exc As Exception
-                MsgBox(Exc.Message, MsgBoxStyle.Critical, "Customer Vehicle Database Connection - SQL Error")
+                If MsgBox(Exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Vehicle Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         Loop
     End Sub
@@ -168,8 +170,8 @@ Public Class LookTruck
     End Sub
 
     Private Sub LookTruck_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' KeyPreview is on, so Enter pressed in any control moves focus on as Tab would.
-        If e.KeyCode = Keys.Enter Then
+        ' KeyPreview is on, so Enter pressed in any control but the grid moves focus on as Tab would.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGTruck.ContainsFocus Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
@@ -225,6 +227,9 @@ Public Class LookTruck
         Dim cCust As String
         Dim TruckId As EditTruck
 
+        If DbGTruck.Bookmark < 0 Then
+            Exit Sub
+        End If
         If ScrAccess(4, "W") Then
             ' Grid columns 10 (TRUCKID) and 0 (CUST_ID) are read by index as the record id and the
             ' customer value. HighlightRec and BtnSelect_Click use the same indexes, so all of them

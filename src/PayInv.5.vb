@@ -27,6 +27,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -138,6 +139,9 @@ Partial Public Class PayInv
                                 nToApply -= nToPayThis
                                 nApplied += nToPayThis
                             End If
+                        ElseIf nToPayThis < 0 Then
+                            MsgBox("Negative Amount allowed only on Credit balances!", MsgBoxStyle.Critical, "Amount Entered Validation")
+                            e.Cancel = True
                         ElseIf nToPayThis > nAmtToPay Then
                             MsgBox("Amount Entered greater then Amount Outstanding!", MsgBoxStyle.Critical, "Amount Entered Validation")
                             e.Cancel = True
@@ -229,6 +233,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -312,6 +317,7 @@ Partial Public Class PayInv
             oDast.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
         End Try
         lFound = False
 
@@ -377,6 +383,7 @@ Partial Public Class PayInv
                 oDast.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not oDaset.Tables.Contains("CUSTOMER") Then oDaset.Tables.Add("CUSTOMER")
             End Try
             lFound = False
 
@@ -469,7 +476,8 @@ Partial Public Class PayInv
             cTmpPayType = FillInSpace(cTmpPayType.ToString, 20)
 
             lTrans = True
-            ' The query is retried after each error message until Fill succeeds.
+            ' The query is retried after each error message until Fill succeeds or the user
+            ' cancels.
             While lTrans = True
                 cFieldStr = ""
                 cFieldStr = "*"
@@ -481,7 +489,10 @@ Partial Public Class PayInv
                     lTrans = False
                     oDast.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lTrans = False
+                        If Not oDaset.Tables.Contains("PAYTYPE") Then oDaset.Tables.Add("PAYTYPE")
+                    End If
                 End Try
             End While
             ' The fee and tax fields are cleared first, so a pay type with no matching row leaves

@@ -427,6 +427,89 @@ Public Class DecalsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DecalNoticeThatFailsToSendLeavesVehicleUnnotified()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+            Dim cDay As String = Now.Date.AddDays(5).ToString("yyyy-MM-dd HH:mm:ss")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (1, 'CUST1', 'U12', 'PL12', 'VIN12')")
+            Exec("INSERT INTO DECINV (DECAL, CUST_ID, TRUCKID, UNITNO, MVDATE) VALUES ('AB001501', 'CUST1', 1, 'U12', '" & cDay & "')")
+            Dim nPort As Integer
+            Using sk As New SmtpSink
+                nPort = sk.Port
+            End Using
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                SetMailServer(m, nPort)
+                Act(Of FrmDecal)(Sub(f)
+                                     f.BtnEmailOne.PerformClick()
+                                     f.BtnExit.PerformClick()
+                                 End Sub)
+                m.MnuDecaltoExpire.PerformClick()
+                Assert.Contains(bx.Seen, Function(x) x.StartsWith("Error in Sending E-Mail"))
+                Assert.True(IsDBNull(Scalar("SELECT NOTIFYDATE FROM TRUCK WHERE TRUCKID = 1")))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DecalOrderInsideAnotherOrdersRangeIsRefused()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                For Each a In {New With {.Ord = "PO100", .From = "AB001500", .To = "AB001510"}, New With {.Ord = "PO200", .From = "AB001502", .To = "AB001505"}}
+                    Act(Of EditOrder)(Sub(f)
+                                          f.TxtOrderNum.Text = a.Ord
+                                          f.C1DPurchDate.Value = Now.Date
+                                          f.TxtFromDecal.Text = a.From
+                                          f.TxtToDecal.Text = a.To
+                                          f.BtnSave.PerformClick()
+                                      End Sub)
+                    Act(Of FrmDecPurch)(Sub(f)
+                                            f.BtnSave.PerformClick()
+                                            f.BtnExit.PerformClick()
+                                        End Sub)
+                    m.MnuDecalPurchase.PerformClick()
+                Next
+                Assert.Contains(bx.Seen, Function(x) x.StartsWith("Error in Decal Number Range!"))
+                Assert.Equal("PO100", Scalar("SELECT ORDERNUM FROM DECINV WHERE DECAL = 'AB001503'").ToString.Trim)
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DecalTypedWithSpacesIsRefusedWhenOnFile()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO DECINV (DECAL, CUST_ID, TRUCKID) VALUES ('AB001501', ' ', 0)")
+            Dim m As New FrmMain
+            Using bx As New Boxes
+                m.MnuDecalAssignDecal.PerformClick()
+                Dim inv = Application.OpenForms.OfType(Of FrmDecInvent).First()
+                Act(Of EditDecal)(Sub(f)
+                                      f.TxtDecal.Text = "AB 001501"
+                                      f.ValidateChildren()
+                                      f.BtnSave.PerformClick()
+                                  End Sub)
+                inv.BtnAdd.PerformClick()
+                inv.Dispose()
+                Assert.Contains("Duplicate Decal Number Entered. Please Enter a Unique Decal Number", bx.Seen)
+                Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM DECINV")))
+            End Using
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The text of a message's base64 attachment.</summary>
     Private Shared Function Attached(ByVal cMail As String) As String
         Dim cPart = cMail.Substring(cMail.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))

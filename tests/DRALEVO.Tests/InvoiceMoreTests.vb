@@ -449,6 +449,63 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub CreditCardAddedWithTheFirstCardType()
+        OpenCompany()
+        Try
+            Sql("UPDATE SYSVALUE SET COMPANY = 'CLIENT 10A GARAGE'")
+            SysFunc.LoadDefaults()
+            Sql("INSERT INTO PAYTYPE (PAYTYPE, DESCRIPTION, REQNUMBER) VALUES ('MC', 'MasterCard', 1), ('VISA', 'Visa', 1)")
+            Dim inv = OpenInvoice()
+            Dim lnk = Ctl(Of LinkLabel)(inv, "LnkCreditCard")
+            Answer(Of FrmCC)(Sub(f)
+                                 Answer(Of FrmCCard)(Sub(c)
+                                                         Dim t = Ctl(Of TextBox)(c, "TxtCCNumber")
+                                                         t.Text = "4111111111111111"
+                                                         Leave(t)
+                                                         Ctl(Of Button)(c, "BtnSave").PerformClick()
+                                                     End Sub)
+                                 Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                 Ctl(Of Button)(f, "BtnExit").PerformClick()
+                             End Sub)
+            Dim wnd = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim xy = New IntPtr((lnk.Height \ 2) << 16 Or (lnk.Width \ 2))
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H201, New IntPtr(1), xy)})
+            wnd.Invoke(lnk, {Message.Create(lnk.Handle, &H202, IntPtr.Zero, xy)})
+            Assert.Equal("MC", Scalar("SELECT PAYTYPE FROM CCNUM WHERE CCNUMBER = '4111111111111111'").ToString.Trim)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub FirstLienHolderAddedFromTheInvoice()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO) VALUES (7, 'ACME', 'U12')")
+            Dim inv = OpenInvoice()
+            Sql("UPDATE INVOICE SET TRUCKID = 7")
+            Dim nRows = -1
+            Answer(Of FrmLienInv)(Sub(l)
+                                      Answer(Of FrmTrOwn)(Sub(o)
+                                                              Ctl(Of Button)(o, "BtnAdd").PerformClick()
+                                                              Ctl(Of TextBox)(o, "TxtCompany").Text = "First Bank"
+                                                              Ctl(Of Button)(o, "BtnSave").PerformClick()
+                                                              Ctl(Of Button)(o, "BtnExit").PerformClick()
+                                                          End Sub)
+                                      Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                      nRows = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(l, "DbGTrOwn").RowCount
+                                      Ctl(Of Button)(l, "BtnExit").PerformClick()
+                                  End Sub)
+            inv.MnuInvVehicleLienHolders.PerformClick()
+            Assert.Equal(1, nRows)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
     ''' <summary>Presses Preview on a print screen, closes the preview and the screen; returns the previewed text.</summary>
     Private Shared Function PreviewOf(Of T As Form)(ByVal cButton As String, ByVal cExit As String, ByVal act As Action) As String
         Answer(Of T)(Sub(p)

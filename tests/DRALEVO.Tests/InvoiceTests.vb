@@ -267,4 +267,173 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EstimateLabourTaxedOnHoursTimesRateToTheCent()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO LABOUR (LABNO, DESCRIPT, HOURS, PRICE, CHGGST, CHGPST) VALUES ('DIAG', 'Diagnose', 1, 90.3, 1, 1)")
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Answer(Of EstHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            est.MnuNewEstimate.PerformClick()
+            Answer(Of EstLab)(Sub(l)
+                                  ' Hours first, then the code, as the screen's tab order has them.
+                                  Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 1.2
+                                  Leave(Ctl(Of Control)(l, "C1NHours"))
+                                  Ctl(Of TextBox)(l, "TxtLabNo").Text = "DIAG"
+                                  Leave(Ctl(Of TextBox)(l, "TxtLabNo"))
+                                  Ctl(Of Button)(l, "BtnSave").PerformClick()
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            est.MnuEditEstLabour.PerformClick()
+            ' 1.2 h x 90.30 = 108.36 taxable, PST at 10% = 10.84.
+            Assert.Equal(10.84, CDbl(Scalar("SELECT PST FROM ESTLAB")))
+            est.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EstimateRefusesAnUnknownCustomerCodeTypedTwice()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Dim cCust As String = Nothing
+            AnswerMsg("OK", "OK")
+            Answer(Of EstHead)(Sub(h)
+                                   For k = 1 To 2
+                                       Ctl(Of TextBox)(h, "TxtCust_Id").Text = "NOSUCH"
+                                       Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Next
+                                   cCust = Ctl(Of TextBox)(h, "TxtCust_Id").Text
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            est.MnuNewEstimate.PerformClick()
+            Assert.Equal("", cCust)
+            est.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartsLinkedToALabourCodeTotalTheirPst()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE PARTS SET CHGPST = 1 WHERE PARTNO = 'FLT100'")
+            Sql("INSERT INTO LABPART (LABNO, PARTNO, QTY, PRICEINCLUDED) VALUES ('OILCHG', 'FLT100', 1, 0)")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            AnswerMsg("OK")
+            Answer(Of InvLab)(Sub(l)
+                                  AddLine(l, "TxtLabNo", "OILCHG", "C1NHours", 1)
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            inv.MnuInvLabour.PerformClick()
+            ' 12.50 + GST 0.62 + PST 1.25.
+            Assert.Equal(1.25, CDbl(Scalar("SELECT PST FROM INVPART")))
+            Assert.Equal(14.37, CDbl(Scalar("SELECT TOTAL FROM INVPART")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAnInvoiceStampsItsPostingWithTheTime()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'OPEN', 'DUE', 50, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            AnswerMsg("Yes")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            Assert.True(CDate(Scalar("SELECT CHGDATE FROM TRANS")) > Now.AddMinutes(-5))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceHeaderRefusesAnUnknownCustomerCodeTypedTwice()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'OPEN', 'DUE', 0, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Dim cCust As String = Nothing
+            AnswerMsg("OK", "OK")
+            Answer(Of InvHead)(Sub(h)
+                                   For k = 1 To 2
+                                       Ctl(Of TextBox)(h, "TxtCust_Id").Text = "NOSUCH"
+                                       Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Next
+                                   cCust = Ctl(Of TextBox)(h, "TxtCust_Id").Text
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            inv.MnuInvEditInvoiceHeader.PerformClick()
+            Assert.Equal("", cCust)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FleetPriceTierPricesANewInvoicePartLine()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE CUSTOMER SET SETPRICE = 'FLEET', FLEETCUST = 0 WHERE CUST_ID = 'ACME'")
+            Sql("UPDATE PARTS SET FLEETPRICE = 10 WHERE PARTNO = 'FLT100'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Answer(Of InvPart)(Sub(p)
+                                   AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.Equal(10.0, CDbl(Scalar("SELECT EACH FROM INVPART")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class

@@ -190,6 +190,44 @@ Public Class MoneyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PayableApplyRetypedGivesTheOldAmountBack()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
+            Dim d As String = Now.Date.AddDays(-5).ToString("yyyy-MM-dd")
+            For Each n In {1, 2}
+                Exec("INSERT INTO PAYABLE (PAYID, VENDOR, INVOICENUM, INVDATE, DUEDATE, STATUS, AMOUNT, SUBTOT, TOTAL, AMT_PAID, OUTSTAND, DETAILREC) VALUES (" & n & ", 'PARTSCO', 'V-" & n & "', '" & d & "', '" & d & "', 'DUE', 100, 100, 100, 0, 100, 0)")
+            Next
+            Dim said As New List(Of String)
+            Dim cShown As String = ""
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim ta = Answer(Of APPay)(Sub(f)
+                                          Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
+                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount").Value = 100D
+                                          Ctl(Of Button)(f, "BtnDistribute").PerformClick()
+                                          Dim g As DataGridView = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPay")
+                                          Dim nCol As Integer = g.Columns("APPLY").Index
+                                          For Each cTyped In {"60", "40"}
+                                              g.CurrentCell = g(nCol, 0)
+                                              g.BeginEdit(True)
+                                              g.EditingControl.Text = cTyped
+                                              g.CurrentCell = g(nCol, 1)
+                                          Next
+                                          cShown = Ctl(Of Label)(f, "LblApplied").Text & " / " & Ctl(Of Label)(f, "LblApply").Text
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            m.MnuPayablesPayments.PerformClick()
+            tb.Stop()
+            Assert.Empty(said)
+            Assert.Equal("$40.00 / $60.00", cShown)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>A vendor and a payable of 200.00, 150.00 of it paid by cheque, as the payables screens leave them.</summary>
     Private Shared Sub PaidPayable()
         Exec("INSERT INTO VENDOR (VENDOR, NAME, ADDR1, CITY, PROVINCE, POSTALCODE, CHGGST, CHGPST) VALUES ('PARTSCO', 'Parts Co', '1 Main St', 'Regina', 'SK', 'S4P 1A1', 0, 0)")
@@ -199,6 +237,37 @@ Public Class MoneyTests
         Exec("INSERT INTO PAYABLE (PAYID, VENDOR, INVOICENUM, INVDATE, DUEDATE, APCODE, STATUS, AMOUNT, SUBTOT, TOTAL, AMT_PAID, OUTSTAND, DETAILREC) VALUES (1, 'PARTSCO', 'V-77', '" & d & "', '" & d & "', 'PARTS', 'DUE', 200, 200, 200, 150, 50, 0)")
         Exec("INSERT INTO PAYCASH (PAYTRANS, VENDOR, PAYDATE, CHEQDATE, PAYTYPE, CHEQNO, AMOUNT) VALUES (1, 'PARTSCO', '" & d & "', '" & d & "', 'CHEQUE', '501', 150)")
         Exec("INSERT INTO PAYDET (PAYTRANS, PAYID, INVOICENUM, PAYDATE, AMOUNT) VALUES (1, 1, 'V-77', '" & d & "', 150)")
+    End Sub
+
+    <Fact>
+    Public Sub PayableReversalStopsAtADetailAnotherUserHolds()
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tDet = other.OpenTable("PAYDET", False, False)
+            tDet.First()
+            tDet.Lock(tDet.CurrentRow.RowId)
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim ta = Answer(Of ApRev)(Sub(f)
+                                          Ctl(Of TextBox)(f, "TxtSchVendor").Text = "PARTSCO"
+                                          Leave(Ctl(Of TextBox)(f, "TxtSchVendor"))
+                                          Ctl(Of Button)(f, "BtnReverse").PerformClick()
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            m.MnuPayablesReverse.PerformClick()
+            tb.Stop()
+            Assert.Equal("Payable Payment Detail locked by Another User. CANNOT finish Reverse until lock released from the other users!", said.Last)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYCASH")))
+            Assert.Equal(150.0, CDbl(Scalar("SELECT AMT_PAID FROM PAYABLE WHERE PAYID = 1")))
+            tDet.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
     End Sub
 
     <Theory>
@@ -300,6 +369,71 @@ Public Class MoneyTests
             Assert.Equal({"Save Adjustment Entered?"}, said.ToArray)
             Assert.Equal(80.0, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
             Assert.Equal(-20.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'Y'")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteSavedAfterANoKeepsItsSign()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "No", "Yes")
+            Dim tn = Answer(Of DCInvDet)(Sub(f)
+                                             Dim n = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotAdj")
+                                             n.Value = 20D
+                                             Leave(n)
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                         End Sub)
+            Dim ta = Answer(Of DbCrInv)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtSchId").Text = "ACME"
+                                            Leave(Ctl(Of TextBox)(f, "TxtSchId"))
+                                            Ctl(Of Button)(f, "BtnCredit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuReceiptsDBCR.PerformClick()
+            tb.Stop()
+            Assert.Equal(80.0, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
+            Assert.Equal(-20.0, CDbl(Scalar("SELECT TOTAL FROM TRANS WHERE TRANSTYPE = 'Y'")))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteTotalSharesTheServiceCall()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Exec("UPDATE INVOICE SET PARTS = 50, LABOUR = 25, SERVICECALL = 20, GST = 5 WHERE INVOICE = 1001")
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim nCall, nLab As Double
+            Dim tn = Answer(Of DCInvDet)(Sub(f)
+                                             Dim n = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotAdj")
+                                             n.Value = 20D
+                                             Leave(n)
+                                             nCall = CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NServiceCallAdj").Value)
+                                             nLab = CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NLabourAdj").Value)
+                                             Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                         End Sub)
+            Dim ta = Answer(Of DbCrInv)(Sub(f)
+                                            Ctl(Of TextBox)(f, "TxtSchId").Text = "ACME"
+                                            Leave(Ctl(Of TextBox)(f, "TxtSchId"))
+                                            Ctl(Of Button)(f, "BtnCredit").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuReceiptsDBCR.PerformClick()
+            tb.Stop()
+            Assert.Equal(4.0, nCall)
+            Assert.Equal(5.0, nLab)
             m.Dispose()
         Finally
             CloseCompany()

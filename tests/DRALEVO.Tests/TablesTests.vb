@@ -287,6 +287,35 @@ Public Class TablesTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeHoursDatedBeforeTheListSave()
+        OpenCompany()
+        Dim tb = Boxes()
+        Dim fault As Exception = Nothing
+        Try
+            Exec("INSERT INTO STAFF (ID, LASTNAME, HOURRATE) VALUES ('JS', 'Smith', 30)")
+            Run(Of FrmEmployee)(Function(m) m.MnuTablesEmployee,
+                                Sub(f)
+                                    Answer(Of EmpNH)(Sub(d)
+                                                         fault = Record.Exception(Sub()
+                                                                                      Ctl(Of Button)(d, "BtnAdd").PerformClick()
+                                                                                      Type(Ctl(Of Control)(d, "C1NHours"), "2")
+                                                                                      Type(Ctl(Of Control)(d, "C1DHourDate"), Now.Date.AddDays(-200).ToString("d"))
+                                                                                      Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                                                                  End Sub)
+                                                         d.Dispose()
+                                                     End Sub)
+                                    f.MnuEmpTime.PerformClick()
+                                End Sub)
+            Assert.Null(fault)
+            Assert.Equal(60.0, CDbl(Scalar("SELECT TOTAL FROM EMPHOURS WHERE EMPID = 'JS'")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VendorJob()
         OpenCompany()
         Dim tb = Boxes()
@@ -297,6 +326,16 @@ Public Class TablesTests
             Run(Of FrmVendor)(Function(m) m.MnuTablesVendor,
                               Sub(f)
                                   Assert.Equal("ACME", Ctl(Of C1TrueDBGrid)(f, "DbGVendor")(0, 0).ToString.Trim)
+                                  ' Enter on the list (WM_KEYDOWN, as the window system hands it to the grid) opens the record too.
+                                  Dim g = Ctl(Of C1TrueDBGrid)(f, "DbGVendor"), cName As String = Nothing
+                                  Answer(Of Vendor)(Sub(d)
+                                                        cName = d.Controls.Find("TxtName", True)(0).Text
+                                                        d.DialogResult = DialogResult.Cancel
+                                                    End Sub)
+                                  g.Focus()
+                                  GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {Message.Create(g.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)})
+                                  Application.DoEvents()
+                                  Assert.Equal("Acme Parts", cName)
                                   Assert.Equal({"ACME", "Acme Parts"}, Shown(Of Vendor)(f, "TxtVendor", "TxtName"))
                               End Sub)
             Assert.Empty(Said)
