@@ -498,17 +498,24 @@ Public Class FrmRetPart
         End If
         Cursor.Current = Cursors.Hand
 
-        Try
-            With New VistaDB.Provider.VistaDBDataAdapter
-                ' The status is set only after all stock and payable changes, so the CLOSED check
-                ' in BtnClose_Click stops a second close only once this update has run.
-                .UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTRET SET RETSTATUS = 'CLOSED' WHERE RETNUM = " & nRetNum, SysVar.TConn)
-                .UpdateCommand.ExecuteNonQuery()
-                .Dispose()
-            End With
-        Catch Excep As Exception
-            MsgBox(Excep.Message, MsgBoxStyle.Critical, "Part Returns Detail Database Connection - SQL Error")
-        End Try
+        lopen = True
+        While lopen = True
+            Try
+                With New VistaDB.Provider.VistaDBDataAdapter
+                    ' The status is set only after all stock and payable changes, so the CLOSED check
+                    ' in BtnClose_Click stops a second close only once this update has run.
+                    .UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE PARTRET SET RETSTATUS = 'CLOSED' WHERE RETNUM = " & nRetNum, SysVar.TConn)
+                    .UpdateCommand.ExecuteNonQuery()
+                    lopen = False
+                    .Dispose()
+                End With
+            Catch Excep As Exception
+                If MsgBox(Excep.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Part Returns Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
+                End If
+            End Try
+        End While
 
         Cursor.Current = Cursors.Default
         OpenDatabases(" ", "RETNUM")
