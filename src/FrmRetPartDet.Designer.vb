@@ -103,7 +103,7 @@ Partial Class FrmRetPartDet
         Me.C1DReturnDate.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
         Me.C1DReturnDate.EmptyAsNull = True
         Me.C1DReturnDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.C1DReturnDate.FormatType = C1.Win.C1Input.FormatTypeEnum.LongTime
+        Me.C1DReturnDate.FormatType = C1.Win.C1Input.FormatTypeEnum.ShortDate
         Me.C1DReturnDate.ImagePadding = New System.Windows.Forms.Padding(0)
         Me.C1DReturnDate.Location = New System.Drawing.Point(189, 42)
         Me.C1DReturnDate.Name = "C1DReturnDate"
