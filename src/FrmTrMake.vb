@@ -43,11 +43,11 @@ Public Class FrmTrMake
         Dim lOpened As Boolean
 
         lOpened = True
-        ' Retries until the fill succeeds. An error that persists shows its message on every pass,
-        ' and the form never finishes loading.
+        ' Retries until the fill succeeds or the user cancels. An error shows its message with
+        ' Retry and Cancel; Cancel leaves the grid without new data.
         While lOpened
+            Dim TrMakeAdapter As New VistaDBDataAdapter
             Try
-                Dim TrMakeAdapter As New VistaDBDataAdapter
                 TrMakeAdapter.SelectCommand = New VistaDBCommand("SELECT * FROM TRMAKE ORDER BY MAKE", SysVar.TConn)
                 dsMake = New DataSet
                 TrMakeAdapter.Fill(dsMake, "TRMAKE")
@@ -67,7 +67,8 @@ Public Class FrmTrMake
 
             Catch myerror As Exception
                 'Trap error if file is in use by another user...
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Make Database Connection - SQL Error") = MsgBoxResult.Cancel Then lOpened = False
+                TrMakeAdapter.Dispose()
 
             End Try
         End While
@@ -176,7 +177,7 @@ Public Class FrmTrMake
         If cLookUp.ToString.Trim.Length > 0 Then
             FormBorderStyle = Windows.Forms.FormBorderStyle.FixedDialog
             MaximizeBox = False
-            MaximizeBox = False
+            MinimizeBox = False
         End If
         Cursor.Current = Cursors.Default
     End Sub
