@@ -35,7 +35,7 @@ Public Class FrmTxtMsg
                 dadTxtMsg.Fill(dsTxtMsg, "TXTMSG")
                 DbGTxtMsg.SetDataBinding(dsTxtMsg, "TXTMSG", True)
                 ' lRetry is cleared only after the fill and the binding succeed; an exception
-                ' leaves it set and the query runs again.
+                ' leaves it set and the query runs again unless the user chooses Cancel.
                 lRetry = False
                 dadTxtMsg.Dispose()
                 dadTxtMsg = Nothing
@@ -50,7 +50,9 @@ Public Class FrmTxtMsg
                     LoadTxtMsgRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "SMS (text) Messages Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "SMS (text) Messages Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
             End Try
         End While
     End Sub
