@@ -50,9 +50,9 @@ Partial Public Class FrmWO
             'got to find Cash or Cust otherwise display Cash phonenumber in contact
             cData = DBFOpen.GetStrData(SysVar.twOrderTable, "Cust_Id").ToString.Trim.ToUpper
             ' Customer ids are brought to the 20-character key width before the CUSTOMER_CUSTID
-            ' lookup. An id of 20 or more characters skips the customer table and takes the
+            ' lookup. An id of more than 20 characters skips the customer table and takes the
             ' cash-customer path below.
-            If cData.ToString.Length < 20 Then
+            If cData.ToString.Length <= 20 Then
                 cData = SysFunc.FillInSpace(cData.ToString, 20)
                 ' This Find moves the customer table cursor, not the work order cursor, so the
                 ' order fields can still be read after it.
