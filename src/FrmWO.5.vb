@@ -30,8 +30,8 @@ Partial Public Class FrmWO
 			Dim iInvNum As Int64
 			Dim sDecal, sCust_Id As String
 			Dim iTruckId As Int64
-			Dim tDeposit As VistaDBDataAdapter
-			Dim tPs As VistaDBDataAdapter
+			Dim tDeposit As VistaDBDataAdapter = Nothing
+			Dim tPs As VistaDBDataAdapter = Nothing
 			Dim tInv As IVistaDBTable
 			Dim tInvP As IVistaDBTable
 			Dim tInvL As IVistaDBTable
@@ -64,6 +64,9 @@ Partial Public Class FrmWO
 						MsgBox("Work Order already Invoiced. Cannot Multi-Invoice a single Work Order", vbCritical, "Invoice Work Order")
 						Exit Sub
 					End If
+				Else
+					MsgBox("Work Order not found.", vbCritical, "Invoice Work Order")
+					Exit Sub
 				End If
 
 				'   __________________________
@@ -71,22 +74,27 @@ Partial Public Class FrmWO
 				'   __________________________
 				If MsgBox("Invoice Work Order Displayed?", vbYesNo, "Invoice Work Order") = vbNo Then Exit Sub
 
-				'   ___________________________
-				'   Get Invoice Number
-				'   ____________________________
-				iInvNum = SysFunc.ReturnNextInt64Id("INVOICE", "INVOICE")
 				'   __________________________
 				'   Update Work Order With Invoice
 				'   __________________________
-				SysVar.TWOrderTable.Find("ORDERNUM:" & nOrderNum, "WORDER_ORDERNUM", False, False)
+				If Not SysVar.TWOrderTable.Find("ORDERNUM:" & nOrderNum, "WORDER_ORDERNUM", False, False) Then
+					MsgBox("Work Order not found.", vbCritical, "Invoice Work Order")
+					Exit Sub
+				End If
 				' Decal and customer id are captured here, trimmed and upper-cased, for the DECINV
 				' link further down.
 				sDecal = DBFOpen.GetStrData(SysVar.TWOrderTable, "Decal").ToString.Trim.ToUpper
 				sCust_Id = DBFOpen.GetStrData(SysVar.TWOrderTable, "Cust_Id").ToString.Trim.ToUpper
 				If DBFOpen.LockRecord(SysVar.TWOrderTable, "Work Order Header Record") Then
+					'   ___________________________
+					'   Get Invoice Number
+					'   ____________________________
+					iInvNum = SysFunc.ReturnNextInt64Id("INVOICE", "INVOICE")
 					SysVar.TWOrderTable.PutInt64("Invoice", iInvNum)
 					SysVar.TWOrderTable.Post()
 					SysVar.TWOrderTable.Unlock(SysVar.TWOrderTable.CurrentRow.RowId)
+				Else
+					Exit Sub
 				End If
 
 				'   __________________________
@@ -326,7 +334,7 @@ Partial Public Class FrmWO
 
 				' The cursor is reset after the Try block, so it returns to default even when one
 				' of the updates throws.
-				Cursor.Current = Cursors.Hand
+				Cursor.Current = Cursors.WaitCursor
 
 				'   ______________________________
 				'   Update Purchase Orders
@@ -338,6 +346,7 @@ Partial Public Class FrmWO
 					tPs.UpdateCommand = New VistaDBCommand("UPDATE PODET SET INVOICE = " & iInvNum & " WHERE ORDERNUM = " & nOrderNum, SysVar.TConn)
 					tPs.UpdateCommand.ExecuteNonQuery()
 
+					DisposeAdapter(tPs)
 					tPs = New VistaDBDataAdapter()
 					' Employee hours logged against this order are tagged with the same invoice
 					' number.
@@ -348,6 +357,7 @@ Partial Public Class FrmWO
 					'   Fill In Truck Record
 					'   _____________________________
 					If iTruckId > 0 Then
+						DisposeAdapter(tPs)
 						tPs = New VistaDBDataAdapter()
 						' INVDATE is written as text with the month name spelled out, a two-digit
 						' day and a four-digit year, not as a date value.
@@ -362,6 +372,7 @@ Partial Public Class FrmWO
 						sCust_Id = FillInSpace(sCust_Id.ToString, 20)
 						sDecal = FillInSpace(sDecal.ToString, 15)
 
+						DisposeAdapter(tPs)
 						tDeposit = New VistaDBDataAdapter()
 						tDeposit.UpdateCommand = New VistaDBCommand("UPDATE DECINV SET INVOICE = " & iInvNum & " WHERE DECAL = @Decal AND CUST_ID = @Cust_Id", SysVar.TConn)
 						tDeposit.UpdateCommand.Parameters.AddWithValue("@Decal", sDecal.ToString)
@@ -371,9 +382,11 @@ Partial Public Class FrmWO
 						tPs = tDeposit
 						tPs.UpdateCommand.ExecuteNonQuery()
 					End If
-					tPs.Dispose()
 				Catch exOuter As Exception
 					MsgBox(exOuter.Message, vbCritical, "P/O Database Connection - SQL Error")
+				Finally
+					DisposeAdapter(tPs)
+					DisposeAdapter(tDeposit)
 				End Try
 
 				Cursor.Current = Cursors.Default
@@ -395,6 +408,12 @@ Partial Public Class FrmWO
 				'   _______________________________
 			End If
 		End If
+	End Sub
+
+	Private Shared Sub DisposeAdapter(ByVal tAdp As VistaDBDataAdapter)
+		If tAdp Is Nothing Then Exit Sub
+		If tAdp.UpdateCommand IsNot Nothing Then tAdp.UpdateCommand.Dispose()
+		tAdp.Dispose()
 	End Sub
 
 	''' <summary>
