@@ -133,7 +133,7 @@ Public Class InAdj
             End If
             Dim cPoc As String
             cPoc = DBFOpen.GetStrData(TADJUSTTable, "PartNo").ToString.Trim
-            cPartNo = SysFunc.FillInSpace(cPartNo.ToString, 20)
+            cPoc = SysFunc.FillInSpace(cPoc.ToString, 20)
             LblPart.Text = DBFOpen.ReturnNameOrDecription("PARTS", "PARTNO", cPoc.ToString, "DESCRIPT", "").ToString.Trim
 
             cPoc = DBFOpen.GetStrData(TADJUSTTable, "Vendor").ToString.Trim
@@ -319,7 +319,6 @@ Public Class InAdj
                         Else
                             TCADJUSTTable.PutBoolean("Complete", True)
                         End If
-                        TCADJUSTTable.PutBoolean("Complete", False)
                         If C1DDateRec.ValueIsDbNull = False Then
                             TCADJUSTTable.PutDateTime("AdjDate", C1DDateRec.Value)
                         Else
@@ -482,7 +481,7 @@ Public Class InAdj
                 ' A PO number is guessed from vendor and part only when none is entered yet.
                 If CLng(C1NPoNum.Value) = 0 Then
                     cPcd = TxtPartNo.Text.ToString.Trim
-                    If cPartNo.ToString.Trim.Length > 0 Then
+                    If cPcd.ToString.Trim.Length > 0 Then
                         C1NPoNum.Value = DBFOpen.ReturnPONUMByVendorPart(cPoc.ToString, cPcd.ToString)
                     End If
                 End If
