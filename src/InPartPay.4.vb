@@ -198,8 +198,6 @@ Partial Public Class InPartPay
                         tCore.PutBoolean("Complete", True)
                     End If
 
-                    tCore.PutBoolean("Complete", False)
-
                     If Not C1DDateRec.ValueIsDbNull Then
                         tCore.PutDateTime("AdjDate", C1DDateRec.Value)
                     Else
