@@ -321,7 +321,6 @@ Partial Public Class InvHead
         SysVar.TInvoiceTable.PutString("Inspection_No", TxtInspection_No.Text.ToString.Trim)
 
         SysVar.TInvoiceTable.PutBoolean("Acct", ChkAcct.Checked)
-        SysVar.TInvoiceTable.PutBoolean("Acct", True)
         If TxtCust_Id.Text.ToString.Trim.Length = 0 Then
             SysVar.TInvoiceTable.PutBoolean("Acct", False)
         End If
