@@ -1036,7 +1036,7 @@ Public Class InvLab
             BtnExit.Left = nTmpPerLine - 43
         End If
         OpenDatabases()
-        If DbGInvLab.RowCount < 0 Then
+        If DbGInvLab.RowCount <= 0 Then
             nDetId = 0
             LoadInvLabRec()
         Else
