@@ -76,6 +76,8 @@ Public Class InvNote
                     ' cancel.
                     If Not DBFOpen.LockRecord(Info, "Invoice Notes Record") Then
                         MsgBox("Invoice Notes Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical, "Save Changes to Invoice Notes Record")
+                        .Close()
+                        .Dispose()
                         Exit Sub
                     End If
                 End If
