@@ -99,7 +99,7 @@ Partial Public Class InvPart
 
         ' An empty grid loads with detail id 0. Otherwise the row at the current bookmark is
         ' loaded, using its detail id from column 4.
-        If DbGInvPart.RowCount < 0 Then
+        If DbGInvPart.RowCount <= 0 Then
             nDetId = 0
             LoadInvPartRec()
         Else
