@@ -21,19 +21,26 @@ Partial Public Class InvPart
             Dim oDataSet As New DataSet
             cSql = "SELECT * FROM PARTS WHERE PARTNO = @PARTNO"
             lFound = False : lNotAvail = True
-            ' This loop only ends when the fill succeeds. After each error it shows the message
-            ' and runs the same query again, so the code below always has a PARTS table to read.
+            ' This loop ends when the fill succeeds or the user cancels. After each error it shows
+            ' the message and, on Retry, runs the same query again, so the code below always has a
+            ' PARTS table to read.
             Do While lNotAvail
                 Try
                     'Open the PARTS database and get the records
-                    Dim oCommand As New VistaDBCommand(cSql.ToString, TConn)
-                    oCommand.Parameters.AddWithValue("@PARTNO", cPartNo.ToString)
-                    oDataAdapter = New VistaDBDataAdapter With {.SelectCommand = oCommand}
-                    oDataAdapter.Fill(oDataSet, "PARTS")
-                    lNotAvail = False
-                    oDataAdapter.Dispose()
+                    Using oCommand As New VistaDBCommand(cSql.ToString, TConn)
+                        oCommand.Parameters.AddWithValue("@PARTNO", cPartNo.ToString)
+                        oDataAdapter = New VistaDBDataAdapter With {.SelectCommand = oCommand}
+                        Try
+                            oDataAdapter.Fill(oDataSet, "PARTS")
+                            lNotAvail = False
+                        Finally
+                            oDataAdapter.Dispose()
+                        End Try
+                    End Using
                 Catch ExcepErr As Exception
-                    MsgBox(ExcepErr.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                    If MsgBox(ExcepErr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        e.Cancel = True : Exit Sub
+                    End If
                 End Try
             Loop
             For K As Integer = 0 To oDataSet.Tables("PARTS").Rows.Count - 1
