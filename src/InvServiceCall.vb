@@ -456,7 +456,7 @@ Public Class InvServiceCall
 
         OpenDatabases()
 
-        If DbGSCall.RowCount < 0 Then
+        If DbGSCall.RowCount <= 0 Then
             nInvCallId = Nothing
             LoadInvCallRec()
         Else
@@ -770,7 +770,7 @@ Public Class InvServiceCall
     ''' </summary>
     Private Sub ChkChgGst_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkChgGst.CheckedChanged
         If ChkChgGst.Checked = False Then
-            If Not SysFunc.RetIsItUS() Then
+            If Not SysFunc.RetIsItUS() AndAlso ChkChgGst.Focused Then
                 MsgBox(SysVar.iGstText.ToString.Trim & " removed. Are you sure " & SysVar.iGstText.ToString.Trim & " does not apply", MsgBoxStyle.Information, SysVar.iGstText.ToString.Trim & " validation")
             End If
         End If
