@@ -39,12 +39,12 @@ Public Class InvTot
         ' this loop after a Fill succeeds, or on Cancel with no rows.
         Do While xLock
             Try
-                Dim xAdapt As New VistaDB.Provider.VistaDBDataAdapter
-                xAdapt.SelectCommand = New VistaDB.Provider.VistaDBCommand(CmdStr.ToString, TConn)
-                xAdapt.SelectCommand.Parameters.AddWithValue("@INVOICE", nInvoice)
-                xAdapt.Fill(xSet, "INVOICE")
-                xLock = False
-                xAdapt.Dispose()
+                Using xAdapt As New VistaDB.Provider.VistaDBDataAdapter
+                    xAdapt.SelectCommand = New VistaDB.Provider.VistaDBCommand(CmdStr.ToString, TConn)
+                    xAdapt.SelectCommand.Parameters.AddWithValue("@INVOICE", nInvoice)
+                    xAdapt.Fill(xSet, "INVOICE")
+                    xLock = False
+                End Using
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     xLock = False
