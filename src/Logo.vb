@@ -34,9 +34,11 @@ Public Class Logo
         SysVar.TSysValueTable.GetToFile("CompLogo", SysFunc.ReturnUserDataPath.ToString & "Logo.Bmp")
         ' Reading through a stream that is released at once leaves Logo.Bmp unlocked, so the
         ' delete in BtnSave_Click can go ahead while this image is still on screen.
-        Dim Fs As New System.IO.FileStream(UserFilePath.ToString & "Logo.Bmp", IO.FileMode.Open, IO.FileAccess.Read)
-        PBLogo.Image = Image.FromStream(Fs)
-        Fs.Dispose()
+        Using Fs As New System.IO.FileStream(UserFilePath.ToString & "Logo.Bmp", IO.FileMode.Open, IO.FileAccess.Read)
+            Using Img As Image = Image.FromStream(Fs)
+                PBLogo.Image = New Bitmap(Img)
+            End Using
+        End Using
 
         '***************************************************************
         '           Set Form Values
@@ -72,11 +74,12 @@ Public Class Logo
                     ' throws below.
                     TxtFileName.Text = UploadFileName.ToString
 
-                    Dim Fs As New System.IO.FileStream(UploadFileName.ToString, IO.FileMode.Open, IO.FileAccess.Read)
-                    PBLogo.Image = Image.FromStream(Fs)
-                    Fs.Close()
+                    Using Fs As New System.IO.FileStream(UploadFileName.ToString, IO.FileMode.Open, IO.FileAccess.Read)
+                        Using Img As Image = Image.FromStream(Fs)
+                            PBLogo.Image = New Bitmap(Img)
+                        End Using
+                    End Using
                     PBLogo.Show()
-                    Fs.Dispose()
                 End If
 
             End With
@@ -118,14 +121,16 @@ Public Class Logo
         If MsgBox("Save Logo File for Use in printing Invoices?", MsgBoxStyle.YesNo, "Logo") = MsgBoxResult.Yes Then
 
             SysVar.TSysValueTable.First()
-            ' When the lock is refused nothing is written to the table, but the local file is
-            ' still rebuilt and the form still closes.
+            ' When the lock is refused (LockRecord has said so) nothing is written to the table and
+            ' the form stays open.
             If DBFOpen.LockRecord(SysVar.TSysValueTable, "Logo Record") = True Then
                 SysVar.TSysValueTable.PutFromFile("CompLogo", InitialFile.ToString)
                 SysVar.TSysValueTable.Post()
                 ' Post comes before Unlock so the change is written while the record is still
                 ' held.
                 SysVar.TSysValueTable.Unlock(SysVar.TSysValueTable.CurrentRow.RowId)
+            Else
+                Exit Sub
             End If
 
             '***************************************************************
