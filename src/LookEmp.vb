@@ -52,13 +52,16 @@ Err_Trap:
                 lOpened = False
                 tAdapt.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message(), MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If tAdapt IsNot Nothing Then tAdapt.Dispose()
+                If MsgBox(exc.Message(), MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpened = False
+                End If
             End Try
         End If
 
 Exit_Sub:
-        ' lOpened is cleared only after the grid has been bound. A failed fill shows the message
-        ' and leaves it set, so control jumps back to Err_Trap and runs the same query again.
+        ' lOpened is cleared once the grid has been bound. A failed fill shows the message and
+        ' clears it on Cancel; on Retry control jumps back to Err_Trap and runs the same query.
         If lOpened Then GoTo Err_Trap
 
     End Sub
