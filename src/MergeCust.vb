@@ -174,63 +174,72 @@ Public Class MergeCust
             TxtToCustCode.Enabled = False   'Disable to avoid Accidental Change during Merge
             Dim tDa As New VistaDBDataAdapter()
             Dim iSql As String = Nothing
+            Dim bMerged As Boolean = False
             Try
                 ' Each table is repointed from the FROM code to the TO code before the FROM
                 ' customer is deleted, so no rows are left referring to a code that no longer
                 ' exists.
                 iSql = "UPDATE CASH SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE INVOICE SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE TRANS SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
 
                 iSql = "UPDATE ESTIMATE SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE DEPOSIT SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE WORDER SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE CCNUM SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE TRUCK SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE CUSTAPP SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE DECINV SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE COLLET SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE POSTINGS SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE SCHED SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
                 iSql = "UPDATE OFFSET SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
 
                 iSql = "UPDATE CUSTDOC SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
 
                 iSql = "UPDATE TROWN SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
 
                 iSql = "UPDATE FEES SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery()
+                tDa.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa.UpdateCommand.ExecuteNonQuery() : tDa.UpdateCommand.Dispose()
 
                 Using tDa1 As New VistaDBDataAdapter()
                     iSql = "UPDATE CUSTMSG SET CUST_ID = " & SysFunc.PrepareStr(sToCustCode.ToString) & " WHERE CUST_ID = " & SysFunc.PrepareStr(sFromCust.ToString)
-                    tDa1.UpdateCommand = New VistaDBCommand(iSql, TConn) : tDa1.UpdateCommand.ExecuteNonQuery()
+                    Using tCmd1 As New VistaDBCommand(iSql, TConn)
+                        tDa1.UpdateCommand = tCmd1 : tDa1.UpdateCommand.ExecuteNonQuery()
+                    End Using
                 End Using
+                bMerged = True
             Catch ex As Exception
                 Dim Response As Integer = (VB.MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error"))
+            Finally
+                If tDa.UpdateCommand IsNot Nothing Then tDa.UpdateCommand.Dispose()
+                tDa.Dispose()
             End Try
-            ' The FROM customer is deleted only after its related rows have been moved to the TO
-            ' code.
-            Dim ITotNum As Integer = (DeleteStringRecordFromTable("CUSTOMER", "CUST_ID", "", "", sFromCust.ToString, "", ""))
-            ' Runs once every table points at the TO code, so the credit limit is refreshed for
-            ' the merged customer.
-            Call SysFunc.UpdateCreditLimit(sToCustCode.ToString)
-            Dim Response1 As Integer = (VB.MsgBox("Customer Code Merge Complete.", MsgBoxStyle.OkOnly, "Merge Customer Code"))
+            If bMerged Then
+                ' The FROM customer is deleted only after its related rows have been moved to the TO
+                ' code.
+                Dim ITotNum As Integer = (DeleteStringRecordFromTable("CUSTOMER", "CUST_ID", "", "", sFromCust.ToString, "", ""))
+                ' Runs once every table points at the TO code, so the credit limit is refreshed for
+                ' the merged customer.
+                Call SysFunc.UpdateCreditLimit(sToCustCode.ToString)
+                Dim Response1 As Integer = (VB.MsgBox("Customer Code Merge Complete.", MsgBoxStyle.OkOnly, "Merge Customer Code"))
+            End If
             ' Controls are re-enabled only after the completion message is dismissed.
             BtnMerge.Enabled = True         'Enable Merge Button
             BtnExit.Enabled = True          'Enable Close Button
