@@ -273,6 +273,13 @@ Public Class MergePart
 
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Inventory Database Connection - SQL Error")
+                Me.BtnMerge.Enabled = True
+                Me.BtnExit.Enabled = True
+                Me.TxtFromPartNo.Enabled = True
+                Me.TxtToPartNo.Enabled = True
+                LblMsg.Visible = False
+                Cursor.Current = Cursors.Default
+                Exit Sub
             End Try
 
             Dim iTable As IVistaDBTable = DBFOpen.OpenOneFile("PARTS")
@@ -280,6 +287,7 @@ Public Class MergePart
             Dim iInitQty As Int64 = 0
             Dim iQtyIn As Int64 = 0
             Dim iQtyOut As Int64 = 0
+            Dim iMerged As Boolean = False
             'Add up Parts Inventory Quantity between two merged parts
             If iTable.Find("PARTNO:" & SysFunc.PrepareStr(iStr1.ToString), "PARTS_PARTNO", False, False) = True Then
                 iQty = DBFOpen.GetInt64Data(iTable, "Qty")
@@ -304,11 +312,12 @@ Public Class MergePart
                         iTable.PutInt64("QtyOut", iQtyOut)
                         iTable.Post()
                         iTable.Unlock(iTable.CurrentRow.RowId)
+                        iMerged = True
                     End If
                 End If
 
                 ' The FROM row has to be found again because the cursor was left on the TO record.
-                If iTable.Find("PARTNO:" & SysFunc.PrepareStr(iStr1.ToString), "PARTS_PARTNO", False, False) = True Then
+                If iMerged AndAlso iTable.Find("PARTNO:" & SysFunc.PrepareStr(iStr1.ToString), "PARTS_PARTNO", False, False) = True Then
                     If DBFOpen.LockRecord(iTable, "Inventory Parts Record") = True Then
                         iTable.Delete()
                         iTable.Post()
