@@ -41,6 +41,7 @@ Public Class NewSet
                 Me.TxtPath.Text = cNewPath.ToString()
             End If
         Catch ex As Exception
+            FileClose(1)
             MsgBox("Cannot Find System Data File Path:" & ex.ToString(), MsgBoxStyle.Critical, "Set Data File Path")
         End Try
         Return cNewPath.ToString()
@@ -174,7 +175,12 @@ Public Class NewSet
         ' folder.
         If IO.File.Exists(cFileName.ToString()) = False Then   '* File Exists already?
             '***** Have Unique File name. Create The Data File : Copy Repair from Startup to this folder
-            IO.File.Copy(Application.StartupPath() & "\Repair.VDB6", cStartUpFilePath.ToString() & cNewFileName.ToString())
+            Try
+                IO.File.Copy(Application.StartupPath() & "\Repair.VDB6", cStartUpFilePath.ToString() & cNewFileName.ToString())
+            Catch ex As Exception
+                MsgBox("Cannot Create Data File: " & ex.Message, MsgBoxStyle.Critical, "Set System Data File Path")
+                Return
+            End Try
             ' The globals are set before the settings files are written, so the rest of the
             ' program uses the new file even if those writes fail.
             SysVar.iDataFilePath = cStartUpFilePath.ToString()   '** Set Global Data File Path with name file
@@ -234,9 +240,11 @@ Public Class NewSet
         '* ---------------------------------------------------------------------------------------
         '* Check Path. If Input is not manually given if file exists then  no problem
         '* ---------------------------------------------------------------------------------------
+        Dim lBlank As Boolean = TxtFileName.Text.Trim().Length = 0 Or TxtPath.Text.Trim().Length = 0
         If Not CheckVdbName() Then
-            ' Clearing the box and cancelling keeps focus in the file name box until a usable name
-            ' is entered.
+            If lBlank Then Return
+            ' When the name is taken, clearing the box and cancelling keeps focus in the file name
+            ' box until a usable name is entered.
             TxtFileName.Text = ""
             e.Cancel = True
             Return
