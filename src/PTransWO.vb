@@ -257,7 +257,7 @@ Public Class PTransWO
     Private Function SeeIfAnySelected() As Boolean
         Dim X As Integer
         Dim lSelected As Boolean = False
-        For X = 0 To DbGInAdj.Splits(0).Rows.Count
+        For X = 0 To DbGInAdj.Splits(0).Rows.Count - 1
             If DbGInAdj.Item(X, 10).ToString.Trim.ToUpper = "TRUE" Then
                 lSelected = True : Exit For
             End If
@@ -288,7 +288,7 @@ Public Class PTransWO
         End If
     End Sub
     Private Sub DbGInAdj_FetchCellStyle(sender As Object, e As FetchCellStyleEventArgs) Handles DbGInAdj.FetchCellStyle
-        If e.Column.Name.ToString.Trim.ToUpper <> "SELECT" Then
+        If e.Column.Name.ToString.Trim.ToUpper <> "SELECTED" Then
             e.CellStyle.Locked = True
         End If
     End Sub
@@ -299,9 +299,11 @@ Public Class PTransWO
         Dim CorePart As IVistaDBTable = OpenOneFile("COREADJ")
         Dim TParts As IVistaDBTable = OpenOneFile("PARTS")
         Dim TINADJ As IVistaDBTable = OpenOneFile("INADJ")
+        Dim nWoNum As Long
+        Try
         ' The work order is read from the current TWOrderTable row. This relies on BtnSave_Click
         ' having just found it with Find.
-        Dim nWoNum As Long = GetInt64Data(TWOrderTable, "OrderNum")
+        nWoNum = GetInt64Data(TWOrderTable, "OrderNum")
         Dim CustId As String = GetStrData(TWOrderTable, "Cust_Id").ToString.Trim
         If Not TWOrderTable.Get("OrdDate").IsNull Then dOrdDate = CType(TWOrderTable.Get("OrdDate").Value, Date)
 
@@ -330,9 +332,6 @@ Public Class PTransWO
                 da.Dispose()
             Catch Ex As Exception
                 If MsgBox(Ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
-                    CorePart.Close() : CorePart.Dispose()
-                    TParts.Close() : TParts.Dispose()
-                    TINADJ.Close() : TINADJ.Dispose()
                     Exit Sub
                 End If
             End Try
@@ -349,7 +348,7 @@ Public Class PTransWO
         Next
         XSDat.Dispose()
 
-        For X = 0 To DbGInAdj.Splits(0).Rows.Count
+        For X = 0 To DbGInAdj.Splits(0).Rows.Count - 1
             If DbGInAdj.Item(X, 10).ToString.Trim.ToUpper = "TRUE" Then
                 ' Grid column indices 8, 9 and 10 are used throughout this form. Changing the
                 ' column list or the grid layout shifts them. Column 10 is the selection check box
@@ -358,6 +357,8 @@ Public Class PTransWO
                 If TINADJ.Find("ADJID:" & nAdjId, "INADJ_ADJID", False, False) Then
                     '=== NOW ADD A PART RECORD TO WOPARTS.DBF
                     If GetInt64Data(TINADJ, "Qty") > 0 Then  ' you cannot transfer a part with no quantity in it. 
+                        ' A receipt whose part is no longer on file is left untransferred.
+                        If Not TParts.Find("PARTNO:" & PrepareStr(FillInSpace(GetStrData(TINADJ, "PartNo").ToString.Trim, 20)), "PARTS_PARTNO", False, False) Then Continue For
                         nDetId = ReturnNextInt64Id3("WOPART", "DETPARTID", "DETID")
                         TWOPartTable.Insert()
                         TWOPartTable.PutInt64("DetId", nDetId)
@@ -445,9 +446,11 @@ Public Class PTransWO
                 End If
             End If
         Next
-        CorePart.Close() : CorePart.Dispose()
-        TParts.Close() : TParts.Dispose()
-        TINADJ.Close() : TINADJ.Dispose()
+        Finally
+            CorePart.Close() : CorePart.Dispose()
+            TParts.Close() : TParts.Dispose()
+            TINADJ.Close() : TINADJ.Dispose()
+        End Try
         ' Work order totals are recomputed once, after all selected parts are posted.
         TotalWorkOrderDetailRecords(nWoNum)
     End Sub
