@@ -171,7 +171,7 @@ Partial Class PartAdj
         Me.C1DDateRec.Calendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
         Me.C1DDateRec.EmptyAsNull = True
         Me.C1DDateRec.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.C1DDateRec.FormatType = C1.Win.C1Input.FormatTypeEnum.LongTime
+        Me.C1DDateRec.FormatType = C1.Win.C1Input.FormatTypeEnum.ShortDate
         Me.C1DDateRec.ImagePadding = New System.Windows.Forms.Padding(0)
         Me.C1DDateRec.Location = New System.Drawing.Point(127, 39)
         Me.C1DDateRec.Name = "C1DDateRec"
