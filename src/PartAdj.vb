@@ -201,7 +201,6 @@ Public Class PartAdj
                         Else
                             .PutBoolean("Complete", True)
                         End If
-                        .PutBoolean("Complete", False)
                         If C1DDateRec.ValueIsDbNull = False Then
                             .PutDateTime("AdjDate", C1DDateRec.Value)
                         Else
