@@ -51,6 +51,7 @@ Public Class PartEdit
         LblCatCode.ResetText()
         LblVendor.ResetText()
         cPicPath = ""
+        Me.PBLogo.Image = Nothing
         ' A new part resets every field. cPartNo is not used in this branch.
         If lNewPartNo Then
             Me.TxtPartNo.Clear()
@@ -248,7 +249,9 @@ Public Class PartEdit
                         'now load image from local picfile
                         Dim FL As System.IO.FileStream
                         FL = New System.IO.FileStream(ReturnUserDataPath.ToString & "PART.Bmp", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                        Me.PBLogo.Image = Image.FromStream(FL)
+                        Using Img As Image = Image.FromStream(FL)
+                            Me.PBLogo.Image = New Bitmap(Img)
+                        End Using
                         FL.Close()
                         FL.Dispose()
                         ' Setting cPicPath to the extracted file matters: on Save, LoadPartPicFile
@@ -536,12 +539,11 @@ Public Class PartEdit
                 nTemp = Me.C1NPrice.Value - Me.C1NCost.Value
                 nMarkUp = GetMarkupRate("PRICE1", cNewNo.ToString)
                 If nMarkUp > 0 Then
-                    nTemp = nTemp / Me.C1NPrice.Value
-                    ' nTemp is now the margin on the selling price, while a new price adds the
-                    ' rate to cost. With cost 10 and rate 0.4, a price of 12 gives 0.167 and
-                    ' becomes 14.00. A price of 15 gives 0.333 and also becomes 14.00. A price of
-                    ' 14 gives 0.286 and is recomputed to 14.00 again. A price below cost gives a
-                    ' negative margin and is always reset.
+                    nTemp = nTemp / Me.C1NCost.Value
+                    ' nTemp is now the markup on cost, the same basis a new price uses.
+                    ' With cost 10 and rate 0.4, a price of 12 gives 0.2 and becomes 14.00.
+                    ' A price of 15 gives 0.5 and is kept. A price of 14 gives 0.4 and is kept.
+                    ' A price below cost gives a negative markup and is always reset.
                     If nTemp < nMarkUp Then
                         nMarkUp = Me.C1NCost.Value * nMarkUp
                         Me.C1NPrice.Value = Math.Round(Me.C1NCost.Value + nMarkUp, 2)
@@ -562,7 +564,7 @@ Public Class PartEdit
                 nTemp = Me.C1NPrice2.Value - Me.C1NCost.Value
                 nMarkUp = GetMarkupRate("PRICE2", cNewNo.ToString)
                 If nMarkUp > 0 Then
-                    nTemp = nTemp / Me.C1NPrice2.Value
+                    nTemp = nTemp / Me.C1NCost.Value
                     If nTemp < nMarkUp Then
                         nMarkUp = Me.C1NCost.Value * nMarkUp
                         Me.C1NPrice2.Value = Math.Round(Me.C1NCost.Value + nMarkUp, 2)
@@ -583,7 +585,7 @@ Public Class PartEdit
                 nTemp = Me.C1NPrice3.Value - Me.C1NCost.Value
                 nMarkUp = GetMarkupRate("PRICE3", cNewNo.ToString)
                 If nMarkUp > 0 Then
-                    nTemp = nTemp / Me.C1NPrice3.Value
+                    nTemp = nTemp / Me.C1NCost.Value
                     If nTemp < nMarkUp Then
                         nMarkUp = Me.C1NCost.Value * nMarkUp
                         Me.C1NPrice3.Value = Math.Round(Me.C1NCost.Value + nMarkUp, 2)
@@ -604,7 +606,7 @@ Public Class PartEdit
                 nTemp = Me.C1NFleetPrice.Value - Me.C1NCost.Value
                 nMarkUp = GetMarkupRate("FLEET", cNewNo.ToString)
                 If nMarkUp > 0 Then
-                    nTemp = nTemp / Me.C1NFleetPrice.Value
+                    nTemp = nTemp / Me.C1NCost.Value
                     If nTemp < nMarkUp Then
                         nMarkUp = Me.C1NCost.Value * nMarkUp
                         Me.C1NFleetPrice.Value = Math.Round(Me.C1NCost.Value + nMarkUp, 2)
@@ -675,11 +677,16 @@ Public Class PartEdit
                     Flname = .FileName
                     ' The chosen file is only stored in the database on Save, through
                     ' LoadPartPicFile. Cancel leaves the record unchanged.
-                    cPicPath = Flname.ToString
                     Dim FL As System.IO.FileStream
                     FL = New System.IO.FileStream(Flname.ToString, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                    Me.PBLogo.Image = Image.FromStream(FL)
-                    FL.Close()
+                    Try
+                        Using Img As Image = Image.FromStream(FL)
+                            Me.PBLogo.Image = New Bitmap(Img)
+                        End Using
+                    Finally
+                        FL.Close()
+                    End Try
+                    cPicPath = Flname.ToString
                     Me.PBLogo.Show()
                     Flname = Nothing
                     FL = Nothing
