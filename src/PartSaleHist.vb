@@ -48,6 +48,7 @@ Public Class PartSaleHist
                 Adapt.Dispose()
             Catch myException As Exception
                 MsgBox(myException.Message, MsgBoxStyle.Critical, "Part Sales Database Connection - SQL Error")
+                lOpenAll = False
             End Try
         End While
         LblQty.Text = "Total Quantity Sold in List: " & nQty
