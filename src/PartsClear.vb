@@ -53,8 +53,9 @@ Public Class PartsClear
             LblMsg.Text = "Processing: " & DBFOpen.GetStrData(oPartTable, "PartNo").ToString.Trim & "   Please wait....."
             LblMsg.Refresh()
             Dim qty As Long = DBFOpen.GetInt64Data(oPartTable, "Qty")
-            ' Parts already at zero get no adjustment entry.
-            If qty <> 0 Then
+            ' Parts already at zero get no adjustment entry. A part whose record cannot be locked is
+            ' left as it is, with no adjustment entry.
+            If qty <> 0 AndAlso DBFOpen.LockRecord(oPartTable, "Parts Inventory Record") Then
                 Dim adjid As Long = SysFunc.ReturnNextInt64Id("INADJ", "ADJID")
                 oInadjTable.Insert()
                 oInadjTable.PutInt64("AdjId", adjid)
@@ -80,14 +81,11 @@ Public Class PartsClear
                 oInadjTable.PutDateTime("ChgDate", Now)
                 oInadjTable.Post()
                 oInadjTable.Unlock(oInadjTable.CurrentRow.RowId)
-                ' The adjustment is already posted here. If the lock fails, the part keeps its Qty
-                ' and QtyIn.
-                If DBFOpen.LockRecord(oPartTable, "Parts Inventory Record") Then
-                    oPartTable.PutInt64("Qty", 0)
-                    oPartTable.PutInt64("QtyIn", 0)
-                    oPartTable.Post()
-                    oPartTable.Unlock(oPartTable.CurrentRow.RowId)
-                End If
+                ' The part record was locked before the adjustment was written.
+                oPartTable.PutInt64("Qty", 0)
+                oPartTable.PutInt64("QtyIn", 0)
+                oPartTable.Post()
+                oPartTable.Unlock(oPartTable.CurrentRow.RowId)
             End If
             oPartTable.Next()
         End While
