@@ -14,8 +14,8 @@ Partial Public Class PayInv
 #Region "OnValidating"
     Private Sub C1NAmount_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1NAmount.Validating
 
-        LblTot.Text = "Total Payment including Deposit and Processing Fee: " & Format(C1NAmount.Value + C1NDep.Value + C1NFeeTotal.Value, "$###,###,##0.00")
         TotalProcessingFee()
+        LblTot.Text = "Total Payment including Deposit and Processing Fee: " & Format(C1NAmount.Value + C1NDep.Value + C1NFeeTotal.Value, "$###,###,##0.00")
 
     End Sub
 
