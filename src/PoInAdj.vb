@@ -371,13 +371,14 @@ Public Class PoInAdj
                 ' On Yes, the invoice joins the list and PayablePO opens with vendor, invoice and
                 ' order number. The box is cleared whichever answer is given.
                 If MsgBox("Payable Invoice NOT In Payables. Add Payable Invoice?", MsgBoxStyle.YesNo, "Add Payable Invoice") = MsgBoxResult.Yes Then
+                    Dim lbInList As Boolean = False
                     For i As Int32 = 0 To Me.LstInvoice.Items.Count - 1
                         If lcInvoiceNum.ToString.Trim.ToUpper = Me.LstInvoice.Items(i).ToString.Trim.ToUpper Then
-                            lcInvoiceNum = ""
+                            lbInList = True
                             Exit For
                         End If
                     Next
-                    If lcInvoiceNum.ToString.Trim.Length > 0 Then
+                    If lbInList = False Then
                         Me.LstInvoice.Items.Add(lcInvoiceNum.ToString.Trim)
                         Me.TxtPayableInvoice.Text = ""
                     End If
