@@ -589,6 +589,8 @@ Public Class PrApRec
 
         If cPhone.ToString.ToString.Trim.Length > 0 Then
             cAddress2 = "Telephone: " & cPhone.ToString.Trim & vbCrLf
+        Else
+            cAddress2 = ""
         End If
 
         ' blank row 
