@@ -242,15 +242,15 @@ Public Class PrBlankInspections
 
         RptTbl2.RowGroups(0, 1).PageHeader = True
 
-        ' These widths total 9.0, wider than the first table's 7.7.
+        ' These widths total 7.7, the same as the first table's 7.7.
         RptTbl2.Cols(0).Width = 0.4
-        RptTbl2.Cols(1).Width = 1.2
-        RptTbl2.Cols(2).Width = 1.2
-        RptTbl2.Cols(3).Width = 1.2
-        RptTbl2.Cols(4).Width = 1.2
-        RptTbl2.Cols(5).Width = 1.2
-        RptTbl2.Cols(6).Width = 1.3
-        RptTbl2.Cols(7).Width = 1.3
+        RptTbl2.Cols(1).Width = 1.0
+        RptTbl2.Cols(2).Width = 1.0
+        RptTbl2.Cols(3).Width = 1.0
+        RptTbl2.Cols(4).Width = 1.0
+        RptTbl2.Cols(5).Width = 1.0
+        RptTbl2.Cols(6).Width = 1.15
+        RptTbl2.Cols(7).Width = 1.15
 
         '' Header Sizing for Report of Values
         RptTbl2.Rows(0).Style.Font = New System.Drawing.Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
