@@ -444,7 +444,9 @@ Public Class PrCCAF
         Dim logo As RenderImage = New RenderImage()
         ' Image.FromFile throws when Logo.Bmp is missing from the user data path, so Preview,
         ' Print and E-Mail all fail without it.
-        logo.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+        Using bmpLogo As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+            logo.Image = New Bitmap(bmpLogo)
+        End Using
         logo.Height = "3.0cm"
         logo.Width = "3.50cm"
 
