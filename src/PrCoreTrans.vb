@@ -310,7 +310,7 @@ Public Class PrCoreTrans
         Do While (Not InvPartTable.EndOfTable())
             If (DBFOpen.GetBooleanData(InvPartTable, "COREPART") = True) Then
                 For LoopCnt = 1 To 2
-                    GtQty(LoopCnt) = 0.0
+                    PtQty(LoopCnt) = 0.0
                 Next
                 Dim PartFnd As Boolean = False
                 PartNo = DBFOpen.GetStrData(InvPartTable, "PartNo").ToString
@@ -355,7 +355,7 @@ Public Class PrCoreTrans
                         ' 12.50 gives 37.50.
                         TotCost = DBFOpen.GetInt64Data(SysVar.TInvPartTable, "CoreQty") * DBFOpen.GetDoubleData(InvPartTable, "CorePrice")
                         i = DBFOpen.GetInt64Data(SysVar.TInvPartTable, "CoreQty")
-                        PtQty(1) = PtQty(1) - i
+                        PtQty(1) = PtQty(1) + i
                         PtQty(2) = PtQty(2) + TotCost
                         TblDetail.Cells(G, 5).Text = Format(TotCost, "$###,###,##0.00")
                         TblDetail.Cells(G, 6).Text = DBFOpen.GetInt64Data(SysVar.TInvPartTable, "Invoice")
@@ -452,7 +452,7 @@ Public Class PrCoreTrans
                         i = DBFOpen.GetInt64Data(InvReturnTable, "Qty") * -1
                         PtQty(1) = PtQty(1) + i
                         PtQty(2) = PtQty(2) + TotCost
-                        TblDetail.Cells(G, 5).Text = Format(TotCost, "($###,###,##0.00)")
+                        TblDetail.Cells(G, 5).Text = Format(TotCost, "$###,###,##0.00;($###,###,##0.00)")
                         For LoopCnt = 1 To 2
                             PtQty(LoopCnt) = Math.Round(PtQty(LoopCnt), 2)
                         Next
@@ -470,7 +470,6 @@ Public Class PrCoreTrans
                 TblDetail.Cells(G, 0).SpanCols = 6
                 TblDetail.Cells(G, 0).Text = " "
                 G = G + 1
-                PartFnd = False
                 If (PartFnd = True) Then
                     TblDetail.Cells(G, 0).SpanCols = 2
                     TblDetail.Cells(G, 0).Text = "Core Part Code TOTALS:"
@@ -488,11 +487,12 @@ Public Class PrCoreTrans
                     TblDetail.Cells(G, 0).Text = " "
                     G = G + 1
                 End If
-                ' When a single part was requested, the scan stops after that part's core block. A
-                ' part that is not a core part does not stop it.
-                If (TmpPartNo.ToString.Trim.Length > 0) Then
-                    Exit Do
-                End If
+                PartFnd = False
+            End If
+            ' When a single part was requested, the scan stops after that part, whether or not
+            ' it is a core part.
+            If (TmpPartNo.ToString.Trim.Length > 0) Then
+                Exit Do
             End If
             InvPartTable.Next()
         Loop
