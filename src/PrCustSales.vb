@@ -277,7 +277,7 @@ Public Class PrCustSales
 
         '/transfer info to Printing 
         I = 0
-        PrintLastTotals = True
+        PrintLastTotals = False
         FTInvTmpCust = True
 
         For J = 1 To 10
