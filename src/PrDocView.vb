@@ -101,9 +101,13 @@ Public Class PrDocView
         Dim cTmpPath As String = SysFunc.ReturnUserDataPath().ToString
         Dim RndImg As New RenderImage
         If cWhich.ToString.Trim.ToUpper = "TRUCK" Then
-            RndImg.Image = Image.FromFile(cTmpPath.ToString + "DOC.Bmp")
+            Using img As Image = Image.FromFile(cTmpPath.ToString + "DOC.Bmp")
+                RndImg.Image = New Bitmap(img)
+            End Using
         Else
-            RndImg.Image = Image.FromFile(cTmpPath.ToString + "DOC2.Bmp")
+            Using img As Image = Image.FromFile(cTmpPath.ToString + "DOC2.Bmp")
+                RndImg.Image = New Bitmap(img)
+            End Using
         End If
         RndImg.Height = "25cm"
         RndImg.Width = "19cm"
