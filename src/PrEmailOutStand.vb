@@ -59,8 +59,8 @@ Public Class PrEmailOutStand
     End Sub
     Private Sub LoadOutData()
         Dim dToDate As Date = Date.Now
-        ' A blank to-date means today for the list. PrintStatements reads the date control
-        ' directly, without this fallback.
+        ' A blank to-date means today for the list. PrintStatements applies the same
+        ' fallback.
         If Not Me.C1DToDate.ValueIsDbNull Then dToDate = CDate(Me.C1DToDate.Value)
         Dim lTrySQL As Boolean = True
         Dim cSqlString As String
@@ -117,7 +117,7 @@ Public Class PrEmailOutStand
     Private Function SeeIfAnySelected() As Boolean
         Dim lReturn As Boolean = False
         Dim nRow As Integer
-        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 0)
+        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 1)
             If Me.DbGCust.Item(nRow, 6).ToString.Trim.ToUpper = "TRUE" Then
                 lReturn = True
                 Exit For
@@ -131,7 +131,7 @@ Public Class PrEmailOutStand
     Private Function CountSelectedLines() As Integer
         Dim lReturn As Integer = 0
         Dim nRow As Integer
-        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 0)
+        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 1)
             If Me.DbGCust.Item(nRow, 6).ToString.Trim.ToUpper = "TRUE" Then
                 lReturn = lReturn + 1
             End If
@@ -493,6 +493,8 @@ Public Class PrEmailOutStand
         Catch ex As Exception
             MsgBox("There was an error sending the message: " & ex.ToString)
         End Try
+        mail.Dispose()
+        Attach.Dispose()
         mail = Nothing
         Attach = Nothing
         client = Nothing
@@ -667,7 +669,7 @@ Public Class PrEmailOutStand
     '****************************************************
     Private Function PrintStatements(ByVal cCust As String, ByVal lFirst As Boolean) As Boolean
         Cursor.Current = Cursors.WaitCursor
-        Dim dToDate As Date = CDate(Me.C1DToDate.Value)
+        Dim dToDate As Date = If(Me.C1DToDate.ValueIsDbNull, Date.Now, CDate(Me.C1DToDate.Value))
         If cCust.ToString.Length > 0 AndAlso cCust.ToString.Length < 20 Then
             cCust = FillInSpace(cCust.ToString, 20)
         End If
@@ -877,7 +879,7 @@ Public Class PrEmailOutStand
 
         ' The GST part is always shown, even at $0.00. The other taxes appear only when their
         ' total is above zero, so a zero or negative total is left out.
-        cTaxes = GetTaxText("GST", CDate(C1DToDate.Text).Date).ToString.Trim & " Included: " & Format(nTotUseTax, "$###,###,##0.00")
+        cTaxes = GetTaxText("GST", If(Me.C1DToDate.ValueIsDbNull, Date.Now, CDate(C1DToDate.Text)).Date).ToString.Trim & " Included: " & Format(nTotUseTax, "$###,###,##0.00")
         If nTotPtaTax > 0.0 Then
             cTaxes = cTaxes.ToString & "     " & iPstText.ToString.Trim & " Included: " & Format(nTotPtaTax, "$###,###,##0.00")
         End If
