@@ -273,6 +273,7 @@ Public Class PrEst
                     adapter.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If dsTemp.Tables("CUSTOMER") Is Nothing Then dsTemp.Tables.Add("CUSTOMER")
                 End Try
                 Dim i As Integer
                 ' If several customer rows match, the last one supplies the addresses.
@@ -635,6 +636,7 @@ Public Class PrEst
                 adapter.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If dsTemp.Tables("CUSTOMER") Is Nothing Then dsTemp.Tables.Add("CUSTOMER")
             End Try
             For i = 0 To dsTemp.Tables("CUSTOMER").Rows.Count - 1
                 Dim j As Integer = 1
@@ -827,7 +829,7 @@ Public Class PrEst
 
     ''' <summary>
     ''' Each call replaces the page header. Logo.Bmp must exist in the user data path, because
-    ''' Image.FromFile throws when the file is missing.
+    ''' reading it throws when the file is missing.
     ''' </summary>
     Private Sub MakeHeader()
         'Make the page header.
@@ -843,7 +845,7 @@ Public Class PrEst
         rHeadTable.Style.MeasureTrailingSpaces = True
         Dim cPath As String = ReturnUserDataPath().ToString
         Dim img As RenderImage = New RenderImage() With {
-                .Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                .Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(cPath.ToString & "Logo.Bmp")))
                 }
         img.Height = "2.25cm"
         Dim rImage As RenderImage = img
