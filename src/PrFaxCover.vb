@@ -4,9 +4,11 @@ Imports C1.Win.C1List
 Imports C1.Win
 Imports System.Drawing.Printing
 Public Class PrFaxCover
+    Private LogoImg As System.Drawing.Image
 
     Private Sub PrFaxCover_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Pdoc.Dispose()
+        If LogoImg IsNot Nothing Then LogoImg.Dispose()
         GC.Collect()
     End Sub
 
@@ -189,8 +191,10 @@ Public Class PrFaxCover
         ' The path from ReturnUserDataPath must end with a separator for this name to resolve.
         ' FromFile throws if the file is missing and keeps the file locked while the image is
         ' alive.
+        If LogoImg IsNot Nothing Then LogoImg.Dispose()
+        LogoImg = System.Drawing.Image.FromFile(LogoFileL.ToString & "Logo.Bmp")
         Dim Rimg As New C1.C1Preview.RenderImage With {
-            .Image = System.Drawing.Image.FromFile(LogoFileL.ToString & "Logo.Bmp")
+            .Image = LogoImg
         }
         ' Without a fixed height the image scales to the page size.
         Rimg.Height = CType("2cm", Unit) 'Need to set the height otherwise it adjusts to the page size
