@@ -375,9 +375,9 @@ Partial Public Class PrInvoice
 
         ' Padding is skipped only when SysVar.iLicCode, trimmed, equals this exact value.
         If SysVar.iLicCode.ToString.Trim <> "H432DG65DG761266" Then
-            If nLabLines < 4 Then
-                ' With 1 to 3 lines this adds 5 - nLabLines blank rows, so the table always shows
-                ' 5 rows. For example, 2 lines plus 3 padding rows makes 5. With exactly 4 lines
+            If nLabLines < 5 Then
+                ' With 1 to 4 lines this adds 5 - nLabLines blank rows, so the table always shows
+                ' 5 rows. For example, 2 lines plus 3 padding rows makes 5. With 5 or more lines
                 ' nothing is added. nPartLines is only a loop counter here, because its count was
                 ' already folded into nLabLines.
                 For nPartLines = nLabLines To 4
@@ -405,7 +405,7 @@ Partial Public Class PrInvoice
 
         rDetail.Rows(0).Style.TextColor = Color.Black
         rDetail.Rows(0).Style.BackColor = Color.LightGray
-        rDetail.Cells(0, 0).SpanCols = 5
+        rDetail.Cells(0, 0).SpanCols = 6
         rDetail.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
 
         rDetail.Rows(0).Style.GridLines.Bottom = LineDef.Default
