@@ -35,7 +35,6 @@ Public Class FrmPass
         If DataSet1.Tables("PASSWD").Rows.Count - 1 = 0 Then
             If DataSet1.Tables("PASSWD").Rows(0).Item("LOGINID").ToString.Trim.ToUpper = "ADMINSYS" Then
                 TxtUserId.Text = "ADMINSYS"
-                TxtPassword.Text = DataSet1.Tables("PASSWD").Rows(0).Item("PASSWORD").ToString.Trim()
             End If
         End If
         DataSet1.Dispose()
@@ -160,39 +159,16 @@ Public Class FrmPass
             If strLoginId.ToString.Length < 10 Then
                 strLoginId = FillInSpace(strLoginId.ToString, 10)
             End If
-            Dim strPassword As String = TxtPassword.Text.ToString.Trim.ToUpper
-            If strLoginId.ToString.Trim = "ADMINSYS" And strPassword = "DRALEVO" Then
-                iUserId = strLoginId.ToString
-                iUserName = "Administrator"
-                iUserRight = "WWWWWWWWWWWWWWWWWWWWWWW"
-                iUserEmail = "  "
-                iPassword = strPassword.ToString
-                iDispCustBalance = True
-                iLoginSuccess = True
-                Me.DialogResult = Windows.Forms.DialogResult.OK
-                Exit Sub
-            ElseIf strLoginId.ToString.Trim = "SUPPORT01" And strPassword = "CHANGEME" Then
-                iUserId = strLoginId.ToString
-                iUserName = "Administrator"
-                iUserRight = "WWWWWWWWWWWWWWWWWWWWWWW"
-                iUserEmail = "  "
-                iDispCustBalance = True
-                iPassword = strPassword.ToString
-                iLoginSuccess = True
-                Me.DialogResult = Windows.Forms.DialogResult.OK
-                Exit Sub
-            Else
-                If CheckUserValidation() Then
-                    If CheckPostDate() Then
-                        dPostDate = CDate(C1DPostDate.Value)
-                        iLoginSuccess = True
-                        Me.DialogResult = Windows.Forms.DialogResult.OK
-                    Else
-                        C1DPostDate.Value = AllInCurrentPeriod(Now.Date)
-                    End If
+            If CheckUserValidation() Then
+                If CheckPostDate() Then
+                    dPostDate = CDate(C1DPostDate.Value)
+                    iLoginSuccess = True
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
                 Else
-                    n3Times = n3Times + 1
+                    C1DPostDate.Value = AllInCurrentPeriod(Now.Date)
                 End If
+            Else
+                n3Times = n3Times + 1
             End If
         End If
         If n3Times > 3 Then
