@@ -109,6 +109,8 @@ Public Class SystemTests
             Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
             Ans(Of FrmPass)(Sub(f)
                                    Assert.Equal("ADMINSYS", Ctl(Of TextBox)(f, "TxtUserId").Text)
+                                   Assert.Equal("", Ctl(Of TextBox)(f, "TxtPassword").Text)
+                                   Ctl(Of TextBox)(f, "TxtPassword").Text = "ADMINSYS"
                                    Ctl(Of Button)(f, "BtnLogin").PerformClick()
                                End Sub)
             Dim fp As New FrmPass
@@ -132,8 +134,7 @@ Public Class SystemTests
         Write(1, SysVar.iDataFilePath)
         Write(1, SysVar.iDataFileName)
         FileClose(1)
-        Ans(Of FrmPass)(Sub(f) Ctl(Of Button)(f, "BtnLogin").PerformClick())
-        Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Login("ADMINSYS", "ADMINSYS", False)
         Dim lSetup As Boolean = False, lReminder As Boolean = False
         Ans(Of FrmSetup)(Sub(f)
                                 lSetup = True
