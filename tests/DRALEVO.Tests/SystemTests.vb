@@ -439,6 +439,27 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub LoginTakesNoPasswordWrittenIntoTheProgram()
+        OpenCompany()
+        Try
+            For Each cPair In {"ADMINSYS/DRALEVO", "SUPPORT01/CHANGEME"}
+                Ans(Of FrmPass)(Sub(f)
+                                       Ctl(Of TextBox)(f, "TxtUserId").Text = cPair.Split("/"c)(0)
+                                       Ctl(Of TextBox)(f, "TxtPassword").Text = cPair.Split("/"c)(1)
+                                       Ctl(Of Button)(f, "BtnLogin").PerformClick()
+                                       If f.DialogResult = DialogResult.None Then Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                   End Sub)
+                Dim fp As New FrmPass
+                Assert.Equal(DialogResult.No, fp.ShowDialog())
+                fp.Dispose()
+            Next
+            Assert.Contains("Error in User / Login Password", Said)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ViewOnlySystemUserIsRefusedUserMaintenance()
         OpenCompany()
         Try
