@@ -325,13 +325,14 @@ Partial Public Class InvHead
         ' The loop ends once Fill succeeds or the user cancels; each failure shows the SQL error
         ' and, on Retry, tries again.
         While lOpenTable
+            Dim VistaDBCode As New VistaDBDataAdapter
             Try
-                Dim VistaDBCode As New VistaDBDataAdapter
                 VistaDBCode.SelectCommand = New VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
                 VistaDBCode.Fill(GLCodeTable, "GCODE")
                 lOpenTable = False
                 VistaDBCode.Dispose()
             Catch ex As Exception
+                VistaDBCode.Dispose()
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "GL Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lOpenTable = False
                     If Not GLCodeTable.Tables.Contains("GCODE") Then GLCodeTable.Tables.Add("GCODE")
@@ -361,13 +362,14 @@ Partial Public Class InvHead
         Dim lOpenTable As Boolean = True
         ' Retries until Fill succeeds or the user cancels, showing the error each time.
         While lOpenTable
+            Dim VistaDBCode As New VistaDBDataAdapter
             Try
-                Dim VistaDBCode As New VistaDBDataAdapter
                 VistaDBCode.SelectCommand = New VistaDBCommand("SELECT * FROM TRMAKE ORDER BY MAKE", SysVar.TConn)
                 VistaDBCode.Fill(GLCodeTable, "TRMAKE")
                 lOpenTable = False
                 VistaDBCode.Dispose()
             Catch ex As Exception
+                VistaDBCode.Dispose()
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Make Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lOpenTable = False
                     If Not GLCodeTable.Tables.Contains("TRMAKE") Then GLCodeTable.Tables.Add("TRMAKE")
@@ -414,6 +416,8 @@ Partial Public Class InvHead
                 If lIxsator Then
                     If Me.ActiveControl.Name.ToString.Trim.ToUpper = "TXTUNITNO" Then
                         TxtRemarks.Focus()
+                        e.SuppressKeyPress = True
+                        Exit Sub
                     End If
                 End If
                 ' The phone and customer-code fields have their own jumps below. Every other field
