@@ -19,8 +19,8 @@ Public Class InvPL
         ' The query is retried after each error message unless the user cancels. lError is cleared
         ' once the grid has been bound or on Cancel, which leaves that grid empty.
         Do While lError = True
+            Dim vdS As New VistaDBDataAdapter
             Try
-                Dim vdS As New VistaDBDataAdapter
                 Dim vdT As New DataSet
                 vdS.SelectCommand = New VistaDBCommand("SELECT " & sInvPartFile.ToString & " FROM INVPART WHERE INVOICE = " & nInv & " ORDER BY PARTGROUP, DETID", SysVar.TConn)
                 With vdS
@@ -32,6 +32,7 @@ Public Class InvPL
                 lError = False
                 vdS.Dispose()
             Catch ex As System.Exception
+                vdS.Dispose()
                 If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lError = False
                 End If
@@ -44,8 +45,8 @@ Public Class InvPL
         Dim lError As Boolean = True
         Dim sInvLabFile As String = "DETID, INVOICE, DESCRIPT, LABNO, LINETOTAL, HOURS"
         Do While lError = True
+            Dim vdS As New VistaDBDataAdapter
             Try
-                Dim vdS As New VistaDBDataAdapter
                 Dim vdT As New DataSet
                 vdS.SelectCommand = New VistaDBCommand("SELECT " & sInvLabFile.ToString & " FROM INVLAB WHERE INVOICE = " & nInv & " ORDER BY DETID", SysVar.TConn)
                 With vdS
@@ -55,6 +56,7 @@ Public Class InvPL
                 lError = False
                 vdS.Dispose()
             Catch ex As System.Exception
+                vdS.Dispose()
                 If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lError = False
                 End If
