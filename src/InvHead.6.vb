@@ -60,11 +60,15 @@ Partial Public Class InvHead
                 If DBFOpen.LockRecord(TTruckTable, "Customer Vehicle record") = False Then
                     MsgBox("Customer Vehicle Record Locked by another.  Cannot Save record.", _
                            MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Changes to Customer Vehicle Record")
+                    TTruckTable.Close()
+                    TTruckTable.Dispose()
                     Exit Sub
                 End If
             Else
                 MsgBox("Customer Vehicle Record Locked by another.  Cannot Save record.", _
                        MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Changes to Customer Vehicle Record")
+                TTruckTable.Close()
+                TTruckTable.Dispose()
                 Exit Sub
             End If
         End If
@@ -135,12 +139,16 @@ Partial Public Class InvHead
         If TInvoiceTable.Find("INVOICE:" & nInvNo, "INVOICE_INVOICE", False, False) = False Then
             MsgBox("Invoice Header Record Locked by another.  Cannot Save record.", _
                    MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Invoice Header Record")
+            TTruckTable.Close()
+            TTruckTable.Dispose()
             Exit Sub
         End If
 
         If DBFOpen.LockRecord(TInvoiceTable, "Invoice Header Record") = False Then
             MsgBox("Invoice Header Record Locked by another.  Cannot Save record.", _
                    MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Invoice Header Record")
+            TTruckTable.Close()
+            TTruckTable.Dispose()
             Exit Sub
         End If
 
@@ -199,8 +207,8 @@ Partial Public Class InvHead
                 Exit Sub
             End If
 
-            ' cOldPhone is stored before the lookup, so a number that was not found is also
-            ' skipped on its next validation.
+            ' cOldPhone is stored before the lookup and cleared below when no account customer
+            ' matches, so such a number is looked up again on its next validation.
             cOldPhone = cPhoneNo.ToString
 
             ' Phone numbers shorter than 14 characters go through FillInSpace with width 14 before
@@ -222,7 +230,7 @@ Partial Public Class InvHead
                      "WHERE PHONE = @PHONE"
 
             ' The query is repeated until Fill succeeds, and each failure shows its message before
-            ' the next try. The loop has no retry limit.
+            ' the next try. Choosing Cancel on that message ends the validation.
             Do While lOk
                 Try
                     Dim TCEFetch As New VistaDB.Provider.VistaDBDataAdapter
@@ -233,7 +241,11 @@ Partial Public Class InvHead
                     lOk = False
                     TCEFetch.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        cOldPhone = ""
+                        RDSet.Dispose()
+                        Exit Sub
+                    End If
                 End Try
             Loop
 
@@ -270,6 +282,7 @@ Partial Public Class InvHead
                     UpdateCustData("CUSTOMER", cCust_Id.ToString, False)
                 End If
             Else
+                cOldPhone = ""
                 ' When no account customer matches, the phone is tried against CASHCUST. A cash
                 ' customer leaves ChkAcct cleared in ADD mode.
                 If DBFOpen.CheckIfRecordExists("CASHCUST", "PHONE", "", "", cPhoneNo.ToString, "", "") Then
@@ -350,7 +363,11 @@ Partial Public Class InvHead
                         lOk = False
                         TCEFetch.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            cOldCustCode = ""
+                            RDSet.Dispose()
+                            Exit Sub
+                        End If
                     End Try
                 Loop
 
