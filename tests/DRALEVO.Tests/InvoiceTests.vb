@@ -409,6 +409,29 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceHeaderKeepsOnAccountUnticked()
+        OpenCompany()
+        Try
+            Masters()
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of CheckBox)(h, "ChkAcct").Checked = False
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Assert.False(CBool(Scalar("SELECT ACCT FROM INVOICE")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FleetPriceTierPricesANewInvoicePartLine()
         OpenCompany()
         Try
