@@ -396,8 +396,8 @@ Public Class LabEdit
         TLABTable.PutDouble("Hours", C1NHours.Value)
 
         TLABTable.PutBoolean("ChgPst", ChkChgPst.Checked)
-        ' ChgGst is written as True on every save, whatever ChkChgGST shows.
-        TLABTable.PutBoolean("ChgGst", True)
+        ' ChgGst is written from ChkChgGST, as ChgPst is from its box.
+        TLABTable.PutBoolean("ChgGst", ChkChgGST.Checked)
         TLABTable.PutBoolean("ChgOtherTax1", ChkChgOtherTax1.Checked)
         TLABTable.PutBoolean("ChgOtherTax2", ChkChgOtherTax2.Checked)
         TLABTable.PutBoolean("ChgOtherTax3", ChkChgOtherTax3.Checked)
