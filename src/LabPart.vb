@@ -393,6 +393,7 @@ Public Class LabPart
         Dim nLastRow, nStartRow, nCurrentRow As Integer
 
         nLastRow = DbGLabPart.Splits(0).Rows.Count
+        If nLastRow <= 0 Then Exit Sub
         nStartRow = DbGLabPart.Row
         ' Circular search that starts one row past the current row and wraps with Mod. With 5 rows
         ' and the current row at 3, it checks 4, 0, 1, 2. If nothing matches, it stops back on the
