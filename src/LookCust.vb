@@ -71,8 +71,8 @@ Public Class LookCust
             cSelect = "SELECT " & cField.ToString() & " FROM CUSTOMER ORDER BY COMPANY"
         End If
 
-        ' The loop repeats until a fill succeeds. Each error shows its message and runs the same
-        ' query again, so this method does not return until the database answers.
+        ' The loop repeats until a fill succeeds or the user cancels. Each error shows its message
+        ' and on Retry runs the same query again.
         While lExit
             Try
                 Dim adptr As New VistaDB.Provider.VistaDBDataAdapter()
@@ -82,7 +82,9 @@ Public Class LookCust
                 lExit = False
                 adptr.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lExit = False
+                End If
             End Try
         End While
 
