@@ -91,6 +91,7 @@ Public Class LookPCat
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If ScrAccess(3, "W") = True Then
             Dim cCode As String
+            If Me.DbGPartCat.Bookmark < 0 Then Exit Sub
             cCode = DbGPartCat(Me.DbGPartCat.Bookmark, 0).ToString.Trim.ToUpper
             If cCode.ToString.Length < 20 Then cCode = FillInSpace(cCode.ToString, 20)
             Dim _EditPartCat As New EditPartCat(cCode.ToString, False)
