@@ -367,6 +367,33 @@ Public Class TablesTests
     End Sub
 
     <Fact>
+    Public Sub LabourRateKeepsGstUnticked()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Run(Of FrmLabour)(Function(m) m.MnuTablesLabourRates,
+                              Sub(f)
+                                  Answer(Of LabEdit)(Sub(d)
+                                                         Type(d.Controls.Find("TxtLabNo", True)(0), "DIAG")
+                                                         Type(d.Controls.Find("TxtDescription", True)(0), "Diagnose")
+                                                         Type(d.Controls.Find("C1NPrice", True)(0), "80.00")
+                                                         CType(d.Controls.Find("ChkChgGST", True)(0), CheckBox).Checked = False
+                                                         Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                                         Application.DoEvents()
+                                                         If d.Visible Then d.Dispose()
+                                                     End Sub)
+                                  Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                  Application.DoEvents()
+                              End Sub)
+            Assert.False(CBool(Scalar("SELECT CHGGST FROM LABOUR WHERE LABNO = 'DIAG'")))
+            Assert.Empty(Said)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PartsCategoryJob()
         OpenCompany()
         Dim tb = Boxes()
