@@ -13,6 +13,7 @@ Public Class PrCreditApp
     Dim cCustId As String
     Dim lBlank As Boolean
     Dim TAPPTable As IVistaDBTable
+    Dim hdrLogo As Image
 
     ''' <summary>
     ''' cCust must not be Nothing, because ToString and later Trim are called on it. lB set to True
@@ -37,6 +38,7 @@ Public Class PrCreditApp
         cCustId = Nothing
         lBlank = False
         Pdoc.Dispose()
+        If hdrLogo IsNot Nothing Then hdrLogo.Dispose()
         TAPPTable.Close()
         TAPPTable.Dispose()
         GC.Collect()
@@ -791,9 +793,9 @@ Public Class PrCreditApp
             Pdoc.RenderDirectLine(5.43, Y + 0.4, 7.73, Y + 0.4, LineDef.Default)
 
             Y += 0.35
-            ' In blank mode the printed legal text is the RTF prepared in Load. Whether it prints
-            ' at all still depends on the LegalText column of the current CUSTAPP row.
-            If TAPPTable.Get("LegalText").IsNull = False Then
+            ' In blank mode the printed legal text is the RTF prepared in Load. It prints
+            ' whenever that template holds text.
+            If RichLegalText.TextLength > 0 Then
                 Pdoc.RenderDirectRichText(0.3, Y, RichLegalText.Rtf, 7.8)
             End If
         End If
@@ -826,7 +828,9 @@ Public Class PrCreditApp
         cFilePath = SysFunc.ReturnUserDataPath().ToString()
         ' The user data path is joined to "Logo.Bmp" with no separator added, so
         ' ReturnUserDataPath must end with one. Image.FromFile throws if the file is missing.
-        Dim logo As New RenderImage With {.Image = Image.FromFile(cFilePath.ToString() & "Logo.Bmp")}
+        If hdrLogo IsNot Nothing Then hdrLogo.Dispose()
+        hdrLogo = Image.FromFile(cFilePath.ToString() & "Logo.Bmp")
+        Dim logo As New RenderImage With {.Image = hdrLogo}
         logo.Height = "2.25cm"
 
         ' Rows 0 and 1 are marked as page header rows, so they repeat if the header table breaks
@@ -896,7 +900,7 @@ Public Class PrCreditApp
         mDataSet.Dispose()
 
         rt.Cells(1, 1).Style.FontSize = 8
-        rt.Cells(1, 1).Text = cT2.ToString().Trim() & ControlChars.NewLine & cT3.ToString().Trim() & cT1.ToString().Trim() & ControlChars.NewLine & cT4.ToString().Trim()
+        rt.Cells(1, 1).Text = cT2.ToString().Trim() & ControlChars.NewLine & cT3.ToString().Trim() & ControlChars.NewLine & cT1.ToString().Trim() & ControlChars.NewLine & cT4.ToString().Trim()
         rt.Cells(1, 1).SpanRows = 4
         rt.Cells(1, 1).Style.TextAlignHorz = AlignHorzEnum.Center
         rt.Cells(1, 1).Style.FontItalic = True
