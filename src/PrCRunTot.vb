@@ -57,6 +57,16 @@ Partial Public Class PrCRunTot
             Exit Sub
         End If
 
+        If C1DToDate.ValueIsDbNull Then
+            MsgBox("Error in To Invoice Date!", MsgBoxStyle.OkOnly, "TO Invoice Date Validation")
+            Exit Sub
+        End If
+
+        If C1DFromDate.ValueIsDbNull Then
+            MsgBox("Error in From Invoice Date!", MsgBoxStyle.OkOnly, "From Invoice Date Validation")
+            Exit Sub
+        End If
+
         BtnPreview.Enabled = False
         BtnExit.Enabled = False
         BtnPrint.Enabled = False
@@ -65,8 +75,8 @@ Partial Public Class PrCRunTot
         Cursor.Current = Cursors.WaitCursor
         Dim iStatus As New FrmStatus
         iStatus.Show("Creating PDF File.... Please wait.....")
-        ' The PDF is built from the current date pickers; this path does not run the date checks
-        ' used by Preview and Print.
+        ' The PDF is built from the current date pickers; only the empty-date checks used by
+        ' Preview and Print are run on this path.
         PrintCustInvList()
         Pdoc.Generate()
         Cursor.Current = Cursors.WaitCursor
