@@ -276,6 +276,7 @@ Public Class PrFeesList
         ' stays unused. Three pay types give indices 0 to 3, with 1 to 3 filled.
         Dim PayType(nPayTypeCount) As String  'Max Pay Type Variables
         Dim PayTypeTotal(nPayTypeCount) As Double 'Dimension Pay Total Variables
+        PayType(1) = ""
         lRow = 1
         For i = 0 To tPaydbs.Tables("PAYTYPE").Rows.Count - 1
             PayType(lRow) = tPaydbs.Tables("PAYTYPE").Rows(i)("PAYTYPE").ToString
@@ -358,7 +359,7 @@ Public Class PrFeesList
             RepBody.Cols(3).Width = 1.6
             RepBody.Cols(4).Width = 1.0
 
-            RepBody.Cols(6).Style.TextAlignHorz = AlignHorzEnum.Right
+            RepBody.Cols(4).Style.TextAlignHorz = AlignHorzEnum.Right
 
             'End of Column Definitions
 
