@@ -298,4 +298,17 @@ Public Class ReportsTests
             CloseCompany()
         End Try
     End Sub
+
+    ''' <summary>A new data file has no payment types: the fees list still shows its zero total.</summary>
+    <Fact>
+    Public Sub FeesListRunsWithoutPaymentTypes()
+        OpenCompany()
+        Try
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsReceiptsCreditCardsList"), " +", " ")
+            Assert.DoesNotContain("ERROR:", s)
+            Assert.Contains("CREDIT CARD PROCESSING FEE INCLUDED IN TOTAL RECEIPT: $0.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
