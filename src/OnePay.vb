@@ -287,7 +287,7 @@ Public Class OnePay
             'NEED TO MAKE SURE CAN NOT PAY ON ACCOUNT MORE THEN BAL OF INV OWING
 
             Dim nReceiptCheck As Double = SysFunc.MyRounding(nrcptcheck)
-            Dim nBalOwing As Double = SysFunc.MyRounding(C1NAmount.Value + C1NDep.Value)
+            Dim nBalOwing As Double = SysFunc.MyRounding(nOutStand)
 
             If nReceiptCheck > nBalOwing Then
                 MsgBox("Can NOT Post - Amount Entered more than Outstanding on Invoice", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Title:="Payment and Amount Received Validation")
@@ -321,6 +321,7 @@ Public Class OnePay
             tbDepositT = DBFOpen.OpenOneFile("DEPOSIT")
             tbFeesT = DBFOpen.OpenOneFile("FEES")
 
+            Try
             nTransNo = SysFunc.ReturnNextInt64Id("TRANS", "TRANSNO")
 
 
@@ -477,6 +478,7 @@ Public Class OnePay
                 End If
                 Exit While
             End While
+            Finally
             tbTransT.Close()
             tbCashT.Close()
             tbDepositT.Close()
@@ -487,6 +489,7 @@ Public Class OnePay
             tbDepositT.Dispose()
             tbFeesT.Dispose()
             Cursor.Current = Cursors.Default
+            End Try
         End If
         lPostTot = True
         PostTots = lPostTot
@@ -675,8 +678,9 @@ Public Class OnePay
     End Sub 'Btncancel_Click
     Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSave.Click
 
-        PostTots()
-        Me.DialogResult = DialogResult.OK
+        If PostTots() Then
+            Me.DialogResult = DialogResult.OK
+        End If
 
     End Sub
 
@@ -808,7 +812,7 @@ Public Class OnePay
 
     End Sub
     Private Sub C1CCardList_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1CCardList.Validating
-        If C1CCardList.ListCount >= 0 Then
+        If C1CCardList.ListCount > 0 AndAlso C1CCardList.SelectedIndex >= 0 Then
             TxtCCNumber.Text = C1CCardList.Columns(0).CellText(C1CCardList.SelectedIndex).ToString
             Dim cExpiry As String = C1CCardList.Columns(1).CellText(C1CCardList.SelectedIndex).ToString
             Dim cMonth As String
