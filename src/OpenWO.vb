@@ -49,9 +49,13 @@ Public Class OpenWO
             ' loaded at startup survives each reload. If Fill throws, the grid keeps the rows it
             ' already had.
             DbGWo.SetDataBinding(datWOSet, "WORDER", True)
-            datWO.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+        Finally
+            If datWO IsNot Nothing Then
+                If datWO.SelectCommand IsNot Nothing Then datWO.SelectCommand.Dispose()
+                datWO.Dispose()
+            End If
         End Try
 
         Cursor.Current = Cursors.Default
@@ -241,7 +245,7 @@ Public Class OpenWO
     End Sub
     Private Sub C1DOrdDate_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1DOrdDate.Validating
         ' The list reloads only when the date differs from the last one that caused a load.
-        If Not Me.C1DOrdDate.Value = dSetDate Then
+        If Not C1DOrdDate.ValueIsDbNull AndAlso Not Me.C1DOrdDate.Value = dSetDate Then
             dSetDate = CDate(C1DOrdDate.Value)
             OpenWODatabases()
         End If
