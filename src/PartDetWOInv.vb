@@ -51,11 +51,12 @@ Public Class PartDetWOInv
                 Next i
                 i = 0
                 nRetry = False
-                VMDataAdapter.Dispose()
             Catch myerror As Exception
                 If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Receive Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     nRetry = False
                 End If
+            Finally
+                VMDataAdapter.SelectCommand.Dispose() : VMDataAdapter.Dispose()
             End Try
         Loop
         VMDataSet.Dispose()
