@@ -360,7 +360,7 @@ Public Class PartsHist
     End Sub
 
     Private Sub DbGPart_FetchCellStyle(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles DbGPart.FetchCellStyle
-        If e.Column.Name.ToString.Trim.ToUpper <> "SELECT" Then
+        If e.Column.Name.ToString.Trim.ToUpper <> "SELECTED" Then
             e.CellStyle.Locked = True
         End If
     End Sub
