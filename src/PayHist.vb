@@ -28,11 +28,11 @@ Public Class PayHist
         ' Repeats the query after each error message; nTry is cleared once Fill and
         ' SetDataBinding both succeed, or on Cancel.
         Do While nTry
+            Dim da As New VistaDB.Provider.VistaDBDataAdapter
             Try
                 Dim cSelect As String
 
                 cSelect = "SELECT * FROM CASH WHERE CUST_ID = @CustId ORDER BY TRANSNO DESC"
-                Dim da As New VistaDB.Provider.VistaDBDataAdapter
                 da.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect, SysVar.TConn)
                 da.SelectCommand.Parameters.AddWithValue("@CustId", cCustCode.ToString)
                 da.Fill(ds, "CASH")
@@ -40,12 +40,12 @@ Public Class PayHist
 
                 nTry = False
 
-                da.Dispose()
-
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     nTry = False
                 End If
+            Finally
+                da.SelectCommand.Dispose() : da.Dispose()
             End Try
         Loop
 
