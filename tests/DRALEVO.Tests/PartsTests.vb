@@ -69,6 +69,34 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub PartCostEnteredKeepsAPriceAboveTheMarkup()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("UPDATE SYSVALUE SET PMARKUP1 = 0.4")
+            Dim m As New FrmMain
+            ' A cost of 10 with a 40 % markup asks for at least 14: a price of 15 stays.
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of PartEdit)(Sub(p)
+                                                            Type(p, "TxtPartNo", "BRK200")
+                                                            Type(p, "TxtDesc", "Brake drum")
+                                                            Type(p, "C1NPrice", "15")
+                                                            Type(p, "C1NCost", "10")
+                                                            Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            Assert.Equal(15.0, Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'BRK200'"))
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PurchaseOrderReceivedThenReturned()
         OpenCompany()
         Dim tb = AnswerBoxes()
