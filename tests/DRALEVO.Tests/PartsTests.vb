@@ -257,6 +257,37 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub CoresReducedByAnAdjustmentAreComplete()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE, COREPART, COREPRICE, COREQTY) VALUES ('ALT1', 'Alternator', 3, 3, 50, 90, 1, 1, 12, 2)")
+            Dim m As New FrmMain
+            ' Two cores taken off stock owe nothing to a vendor: their core adjustment is complete.
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of FrmInAdj)(Sub(i)
+                                                            Answer(Of PartAdj)(Sub(a)
+                                                                                   Type(a, "C1NQty", "-1")
+                                                                                   Type(a, "C1NCoreQty", "-2")
+                                                                                   Ctl(Of Button)(a, "BtnSave").PerformClick()
+                                                                               End Sub)
+                                                            Ctl(Of Button)(i, "BtnAdjust").PerformClick()
+                                                            Ctl(Of Button)(i, "BtnExit").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnAdj").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            Assert.Equal(0L, Scalar("SELECT COREQTY FROM PARTS WHERE PARTNO = 'ALT1'"))
+            Assert.Equal(True, Scalar("SELECT COMPLETE FROM COREADJ WHERE PARTNO = 'ALT1'"))
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PartsCategoryAddedAndADuplicateRefused()
         OpenCompany()
         Dim tb = AnswerBoxes()
