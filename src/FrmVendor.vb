@@ -55,8 +55,8 @@ Public Class FrmVendor
                 " ORDER BY VENDOR"
         End If
 
-        ' Repeats until the fill succeeds. Each failure shows its message before the next try with
-        ' the same query.
+        ' Repeats until the fill succeeds or the user cancels. Each failure shows its message and
+        ' offers another try with the same query.
         While bContinue
             Try
                 cStr1 = cSelect.ToString
@@ -72,9 +72,11 @@ Public Class FrmVendor
                 ' A new DataSet is bound on every call, so the grid shows only this query's rows.
                 DbGVendor.SetDataBinding(DataSet, "VENDOR", True)
                 bContinue = False
-                DAdapter.Dispose()
             Catch oExcept As Exception
-                VB.MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Vendor (Supplier) Database Connection - SQL Error")
+                If VB.MsgBox(oExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor (Supplier) Database Connection - SQL Error") = MsgBoxResult.Cancel Then bContinue = False
+            Finally
+                If DCommand IsNot Nothing Then DCommand.Dispose()
+                If DAdapter IsNot Nothing Then DAdapter.Dispose()
             End Try
         End While
     End Sub
