@@ -29,8 +29,8 @@ Public Class FrmWOTable
         ' row.
         xWarehouse = cSearch.ToString.Trim.ToUpper
 
-        ' On any exception the message is shown and the query runs again. The loop only ends once
-        ' Fill and SetDataBinding have both succeeded.
+        ' On any exception the message is shown and the query runs again on Retry; Cancel leaves
+        ' the grid as it was. Otherwise the loop ends once Fill and SetDataBinding have both succeeded.
         While lHaveAccess = True
             Try
                 daWOReq = New VistaDBDataAdapter
@@ -50,7 +50,6 @@ Public Class FrmWOTable
                 daWOReq.Fill(dsWOReq, "WREQUEST")
                 Me.DbGWoReq.SetDataBinding(dsWOReq, "WREQUEST", True)
                 lHaveAccess = False
-                daWOReq.Dispose()
                 ' A negative Bookmark means the result has no current row, so the detail fields
                 ' are cleared.
                 If Me.DbGWoReq.Bookmark < 0 Then
@@ -63,7 +62,10 @@ Public Class FrmWOTable
                     LoadWReqRec()
                 End If
             Catch myerror As Exception
-                MsgBox(myerror.Message, MsgBoxStyle.Critical, "Work Order Request List Database Connection - SQL Error")
+                If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Request List Database Connection - SQL Error") = MsgBoxResult.Cancel Then Exit Sub
+            Finally
+                If daWOReq.SelectCommand IsNot Nothing Then daWOReq.SelectCommand.Dispose()
+                daWOReq.Dispose()
             End Try
         End While
         Me.DbGWoReq.Splits(0).DisplayColumns(1).Style.Wrap = C1.Win.C1TrueDBGrid.TextWrapping.Wrap
