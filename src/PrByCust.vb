@@ -148,7 +148,10 @@ Public Class PrByCust
         Dim cSPath As String = ReturnUserDataPath().ToString()
         ' Image.FromFile throws if Logo.Bmp is not in the user data path, so no page header can be
         ' built without it.
-        Dim img As RenderImage = New RenderImage() With {.Image = Image.FromFile(cSPath.ToString() + "Logo.Bmp")}
+        Dim img As RenderImage
+        Using fImg As Image = Image.FromFile(cSPath.ToString() + "Logo.Bmp")
+            img = New RenderImage() With {.Image = New Bitmap(fImg)}
+        End Using
         img.Height = "2.25cm"
 
         ' Rows 0 and 1 repeat at the top of every page.
@@ -170,8 +173,8 @@ Public Class PrByCust
         Dim SYSVALUE As New DataSet
 
         Dim cSysStr As String = "SELECT ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE FROM SYSVALUE"
-        ' The loop only ends after a successful Fill. Every failure shows the error and tries the
-        ' same query again.
+        ' The loop ends after a successful Fill or when the user cancels. Every failure shows the
+        ' error and offers to try the same query again.
         While lFound = True
             Try
                 Dim dASysT As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSysStr.ToString(), TConn)}
@@ -179,7 +182,10 @@ Public Class PrByCust
                 lFound = False
                 dASysT.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    If Not SYSVALUE.Tables.Contains("SYSVALUE") Then SYSVALUE.Tables.Add("SYSVALUE")
+                    lFound = False
+                End If
             End Try
         End While
 
@@ -302,6 +308,7 @@ Public Class PrByCust
             dA.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not INVOICE.Tables.Contains("INVOICE") Then INVOICE.Tables.Add("INVOICE")
         End Try
 
         Table1.Rows(Row).Style.BackColor = Color.FromArgb(225, 225, 225)
@@ -436,8 +443,8 @@ Public Class PrByCust
 
             Dim bFound As Boolean = True
             Dim CUST As New DataSet
-            ' The loop only ends after a successful Fill. Every failure shows the error and tries
-            ' the same query again.
+            ' The loop ends after a successful Fill or when the user cancels. Every failure shows
+            ' the error and offers to try the same query again.
             While bFound = True
                 Try
                     Dim dA As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString(), TConn)}
@@ -445,7 +452,10 @@ Public Class PrByCust
                     bFound = False
                     dA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        If Not CUST.Tables.Contains("CUSTOMER") Then CUST.Tables.Add("CUSTOMER")
+                        bFound = False
+                    End If
                 End Try
             End While
 
