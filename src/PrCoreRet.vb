@@ -84,7 +84,7 @@ Public Class PrCoreRet
         End If
 
     End Sub
-    Private Sub PrCoreRet_InputLanguageChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.InputLanguageChangingEventArgs) Handles MyBase.InputLanguageChanging
+    Private Sub PrCoreRet_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         TPRETTable.Close()
         TPRETTable.Dispose()
         Pdoc.Dispose()
@@ -244,9 +244,11 @@ Public Class PrCoreRet
             'Add corporate logo:
             Dim filepath As String = DRALEVO.SysFunc.ReturnUserDataPath().ToString()
             Dim g As New RenderImage()
-            ' Logo.Bmp has to exist in the user data path when the header is built. Image.FromFile
-            ' keeps the file locked while the image is alive.
-            g.Image = System.Drawing.Image.FromFile(filepath.ToString() & "Logo.Bmp")
+            ' Logo.Bmp has to exist in the user data path when the header is built. The image is
+            ' copied and the loaded file released, so the file is not kept locked.
+            Using imgLogo As System.Drawing.Image = System.Drawing.Image.FromFile(filepath.ToString() & "Logo.Bmp")
+                g.Image = New System.Drawing.Bitmap(imgLogo)
+            End Using
             g.Height = "2.25cm"
             ' The first two header rows repeat at the top of every page.
             .RowGroups(0, 2).Header = TableHeaderEnum.Page
@@ -267,8 +269,8 @@ Public Class PrCoreRet
             Dim bGetInfo As Boolean = True
             Dim ds1 As DataSet = New DataSet
             Dim String1 As String = "SELECT ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE  FROM SYSVALUE"
-            ' Repeats the SYSVALUE read until Fill succeeds, showing the error message after each
-            ' failed try.
+            ' Repeats the SYSVALUE read until Fill succeeds or the user cancels, showing the error
+            ' message after each failed try.
             While bGetInfo
                 Try
                     Dim da1 As New VistaDB.Provider.VistaDBDataAdapter
@@ -277,7 +279,10 @@ Public Class PrCoreRet
                     bGetInfo = False
                     da1.Dispose()
                 Catch exc As Exception
-                    MsgBox(exc.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                    If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        bGetInfo = False
+                        If Not ds1.Tables.Contains("SYSVALUE") Then ds1.Tables.Add("SYSVALUE")
+                    End If
                 End Try
             End While
             ' Only the last SYSVALUE row's values reach the header, because each row overwrites
@@ -520,6 +525,7 @@ Public Class PrCoreRet
             da2.Dispose()
         Catch exc As Exception
             MsgBox(exc.Message, MsgBoxStyle.Critical, "Parts Returns Database Connection - SQL Error")
+            If Not ds2.Tables.Contains("PARTRDET") Then ds2.Tables.Add("PARTRDET")
         End Try
         Dim strPartNo As String
         For X As Int32 = 0 To ds2.Tables("PARTRDET").Rows.Count - 1
@@ -595,6 +601,8 @@ Public Class PrCoreRet
             Next
         End If
         ds2.Dispose()
+        partcatTable.Close()
+        partcatTable.Dispose()
         ' FillTotals prints nTotalAmt, so MakeBody must call FillPartsDetail before FillTotals or
         ' the total shows the previous copy's amount.
         nTotalAmt = nGrandTotal
@@ -648,6 +656,7 @@ Public Class PrCoreRet
                 da.Dispose()
             Catch exc As Exception
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If Not ds1.Tables.Contains("VENDOR") Then ds1.Tables.Add("VENDOR")
             End Try
             ' X restarts at 1 for each row, so if several vendor rows match, the last one wins.
             ' ADDR2 takes a slot only when it is not blank, which moves the city line up.
