@@ -284,6 +284,25 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The core transaction list totals each core part on its own: received cores
+    ''' count in, and the second part's totals leave out the first's.</summary>
+    <Fact>
+    Public Sub CoreTransTotalsEachPart()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True, "COREPART", True, "COREPRICE", 15.0)
+            Ins("PARTS", "PARTNO", "P2", "DESCRIPT", "STARTER", "ACTIVE", True, "COREPART", True, "COREPRICE", 10.0)
+            Ins("INVPART", "DETID", 1, "INVOICE", 1001, "INVDATE", New Date(2024, 3, 5), "PARTNO", "P1", "QTY", 3, "COREQTY", 3)
+            Ins("COREADJ", "COREADJID", 1, "PARTNO", "P1", "ADJDATE", New Date(2024, 2, 1), "QTY", 2, "COST", 15.0, "VENDOR", "V1")
+            Ins("COREADJ", "COREADJID", 2, "PARTNO", "P2", "ADJDATE", New Date(2024, 2, 1), "QTY", 1, "COST", 10.0, "VENDOR", "V1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsCoreTrans"), " +", " ")
+            Assert.Contains("Core Part Code TOTALS: 5 $75.00", s)
+            Assert.Contains("Core Part Code TOTALS: 1 $10.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>On an empty data file a report shows its headings and zero totals; the statement
     ''' asks for its customer.</summary>
     <Fact>
