@@ -440,7 +440,7 @@ Public Class PrInv
             End If
         Else
             sList = ""
-            For i = 0 To Me.DbGInv.Splits(0).Rows.Count
+            For i = 0 To Me.DbGInv.Splits(0).Rows.Count - 1
                 If DbGInv(i, 17).ToString.Trim.ToUpper = "TRUE" Then
                     nCode = CLng(Val(DbGInv(i, 0).ToString.Trim))
                     If sList.ToString.Trim.Length = 0 Then
@@ -977,7 +977,7 @@ Public Class PrInv
         Dim lFound As Boolean
 
         lFound = False
-        For nCnt = 0 To Me.DbGInv.Splits(0).Rows.Count
+        For nCnt = 0 To Me.DbGInv.Splits(0).Rows.Count - 1
             If Me.DbGInv(nCnt, 17).ToString.Trim.ToUpper = "TRUE" Then
                 lFound = True
                 Exit For
@@ -1015,7 +1015,7 @@ Public Class PrInv
         Dim nTot As Double
 
         nTot = 0
-        For nCnt = 0 To Me.DbGInv.Splits(0).Rows.Count
+        For nCnt = 0 To Me.DbGInv.Splits(0).Rows.Count - 1
             If Me.DbGInv(nCnt, 17).ToString.Trim.ToUpper = "TRUE" Then
                 nTot = nTot + Val(Me.DbGInv(nCnt, 4).ToString())
             End If
