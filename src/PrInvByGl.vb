@@ -257,8 +257,7 @@ Public Class PrInvByGl
             End If
         End If
 
-        ' The unit number appears only in the group heading text. The invoice query does not
-        ' filter on it.
+        ' The unit number filters the invoice query and appears in the group heading text.
         UnitNo = TxtUnitNo.Text.ToString().Trim()        '/// Selected Unit Number
         If UnitNo.ToString().Length > 0 Then
             If UnitNo.ToString().Length < 15 Then
@@ -388,6 +387,9 @@ Public Class PrInvByGl
         If GLCode.ToString().Trim().Length > 0 Then
             Sql = Sql.ToString() + " AND GLCODE = " + SysFunc.PrepareStr(GLCode.ToString())
         End If
+        If UnitNo.ToString().Length > 0 Then
+            Sql = Sql.ToString() + " AND UNITNO = @UNITNO"
+        End If
 
         ' Voided invoices are always excluded. Bad-debt invoices are excluded unless the box is
         ' checked.
@@ -403,6 +405,7 @@ Public Class PrInvByGl
             MyInvDA = New VistaDB.Provider.VistaDBDataAdapter With {
                 .SelectCommand = New VistaDB.Provider.VistaDBCommand(Sql.ToString(), SysVar.TConn)
                 }
+            If UnitNo.ToString().Length > 0 Then MyInvDA.SelectCommand.Parameters.AddWithValue("@UNITNO", UnitNo.ToString())
             MyInvDA.Fill(MyInvDS, "INVOICE")
             MyInvDA.Dispose()
         Catch myerror As Exception
