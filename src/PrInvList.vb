@@ -169,6 +169,7 @@ Public Class PrInvList
             End If
         Else
             TxtUnitNo.Enabled = False
+            TxtUnitNo.Clear()
         End If
     End Sub
 
@@ -416,7 +417,7 @@ Public Class PrInvList
         ' lUpd becomes True only once at least one invoice row has been written. With an empty
         ' result no customer block is printed, and the grand totals below show zero.
         If lUpd Then         'Print Last Total For Last Customer...
-            T.Cells(iCnt, 0).SpanCols = 11
+            T.Cells(iCnt, 0).SpanCols = 12
             iCnt = iCnt + 1
             T.Cells(iCnt, 0).SpanCols = 2
             T.Rows(iCnt).Style.Font = New System.Drawing.Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
