@@ -100,11 +100,11 @@ Partial Public Class PrInvoice
 
         For k = 0 To Sqldv_i.Tables("INVLAB").Rows.Count - 1
             ' The "#" placeholders print nothing for zero, so 0 hours shows blank and 1234.5 shows
-            ' "1,234.5". PRICE uses "0.00" and always shows cents: 0 gives "$0.00", 1234.5 gives
-            ' "$1,234.50".
+            ' "1,234.5". EACH and PRICE use "0.00" and always show cents: 0 gives "$0.00", 1234.5
+            ' gives "$1,234.50".
             rDetail.Cells(nRowCount, 0).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("HOURS"), "###,###.##")
             rDetail.Cells(nRowCount, 1).Text = Sqldv_i.Tables("INVLAB").Rows(k)("DESCRIPT").ToString.Trim
-            rDetail.Cells(nRowCount, 2).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("EACH"), "$###,###.##")
+            rDetail.Cells(nRowCount, 2).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("EACH"), "$###,###,##0.00")
             rDetail.Cells(nRowCount, 3).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("PRICE"), "$###,###,##0.00")
 
             rDetail.Rows(nRowCount).Style.FontBold = False
