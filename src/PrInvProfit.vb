@@ -742,7 +742,7 @@ Public Class PrInvProfit
     ''' returns 0 instead of dividing.
     ''' </summary>
     Private Function RetPerProfit(ByVal nP As Double, ByVal nD As Double) As Double
-        If nP = nD Then
+        If nD = 0.0 Then
             Return 0.0
         Else
             If nP = 0.0 And nD = 0.0 Then
