@@ -193,6 +193,7 @@ Public Class ReportsTests
     <InlineData("MnuReportsEmployeeHoursCost", "EMPLOYEE TOTALS: 1.50 $60.00 0.00 $0.00 -$60.00")>
     <InlineData("MnuReportsEmployeeHoursList", "1001 Mar 05, 2024 2.00 $30.00 $60.00 BRAKES")>
     <InlineData("MnuReportsSubLetJobs", "1001 Mar 05, 2024 1.00 $80.00 $80.00 $4.00 $6.40 $90.40 VI1 ALIGNMENT")>
+    <InlineData("MnuReportsInvoiceCostProfit", "Mar 10, 2024 1002 $50.00 $0.00 $50.00 100.00%")>
     <InlineData("MnuReportsInvoiceCostProfit", "Mar 05, 2024 1001 $100.00 $40.00 $60.00 60.00% $200.00 $60.00 $80.00 $60.00 30.00% $300.00 $180.00 $120.00 40.00%")>
     <InlineData("MnuReportsInvoiceSalesDetailTaxes", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $0.00 $0.00 $0.00 $339.00")>
     <InlineData("MnuReportsSalesSummaryTaxes", "Total $$: $452.60 ($113.00) $339.60")>
@@ -261,6 +262,21 @@ Public Class ReportsTests
                                                                               End Sub)
             Assert.DoesNotContain("1001", run(60))
             Assert.Contains("1001", run(61))
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>The G/L code list for a unit number lists that unit's invoices only.</summary>
+    <Fact>
+    Public Sub GlCodeListKeepsToTheUnit()
+        OpenCompany()
+        Try
+            Seed()
+            Ins("INVOICE", "INVOICE", 1004, "CUST_ID", "C1", "INVDATE", New Date(2024, 3, 6), "INVSTAT", "CLOSED", "TOTAL", 10.0, "UNITNO", "U8", "GLCODE", "G1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsInvoiceListByGLCode", Sub(f) Ctl(Of TextBox)(f, "TxtUnitNo").Text = "U7"), " +", " ")
+            Assert.Contains(" 1001 ", s)
+            Assert.DoesNotContain(" 1004 ", s)
         Finally
             CloseCompany()
         End Try
