@@ -221,7 +221,9 @@ Public Class PrApRec
 
         ' Bitmap.FromFile throws when Logo.Bmp is missing from the user data path, so the document
         ' is not built.
-        image.Image = System.Drawing.Bitmap.FromFile(cUserDataPath.ToString & "Logo.Bmp")
+        Using fImg As System.Drawing.Image = System.Drawing.Bitmap.FromFile(cUserDataPath.ToString & "Logo.Bmp")
+            image.Image = New System.Drawing.Bitmap(fImg)
+        End Using
         image.Height = New Unit("2.25cm")
 
         t.RowGroups(0, 2).Header = TableHeaderEnum.Page

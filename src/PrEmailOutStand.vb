@@ -956,9 +956,10 @@ Public Class PrEmailOutStand
 
         ' Logo.Bmp must exist in ReturnUserDataPath, because Image.FromFile throws when the file
         ' is missing.
-        Dim imgLogo As New RenderImage With {
-            .Image = Image.FromFile(cDataFileLoc.ToString & "Logo.Bmp")
-        }
+        Dim imgLogo As RenderImage
+        Using fImg As Image = Image.FromFile(cDataFileLoc.ToString & "Logo.Bmp")
+            imgLogo = New RenderImage With {.Image = New Bitmap(fImg)}
+        End Using
         imgLogo.Height = "2.25cm"
 
         ' Rows 0 and 1 repeat at the top of every page as the table header.

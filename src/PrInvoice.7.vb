@@ -116,9 +116,9 @@ Partial Public Class PrInvoice
         ' When lPrintName is True, row 0 holds the logo, company name and invoice number, and row
         ' 1 takes COMP2 when it is not empty. The address block then lands in row 1 or row 2.
         If lPrintName Then
-            oImage = New RenderImage With {
-                .Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
-            }
+            Using fImg As System.Drawing.Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
+                oImage = New RenderImage With {.Image = New System.Drawing.Bitmap(fImg)}
+            End Using
             oImage.Height = "2.4cm"
             If lColor = False Then
                 oImage.Width = "5.5cm"
@@ -187,9 +187,9 @@ Partial Public Class PrInvoice
             ' invoice number.
             nRow = 0
 
-            oImage = New RenderImage With {
-                .Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
-            }
+            Using fImg As System.Drawing.Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
+                oImage = New RenderImage With {.Image = New System.Drawing.Bitmap(fImg)}
+            End Using
             oImage.Height = "2.4cm"
             If lColor = False Then
                 oImage.Width = "5.5cm"
@@ -392,9 +392,9 @@ Partial Public Class PrInvoice
         lStrFile = SysFunc.ReturnUserDataPath().ToString
 
         If lPrintName Then
-            oImage = New RenderImage With {
-                .Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
-            }
+            Using fImg As System.Drawing.Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
+                oImage = New RenderImage With {.Image = New System.Drawing.Bitmap(fImg)}
+            End Using
             oImage.Height = "2.4cm"
             oImage.Width = "5.5cm"
             If lColor = False Then
@@ -460,9 +460,9 @@ Partial Public Class PrInvoice
             ' and always spans 5 rows.
             nRow = 0
 
-            oImage = New RenderImage With {
-                .Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
-            }
+            Using fImg As System.Drawing.Image = System.Drawing.Image.FromFile((lStrFile).ToString & "Logo.Bmp")
+                oImage = New RenderImage With {.Image = New System.Drawing.Bitmap(fImg)}
+            End Using
             oImage.Height = "2.8cm"
             oImage.Width = "5.6cm"
             If lColor = False Then

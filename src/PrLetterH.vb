@@ -77,9 +77,11 @@ Public Class PrLetterH
 
         Dim yLogo As New RenderImage                                            'instantiate render image
         ' DPath must end with a path separator because the file name is appended directly;
-        ' Image.FromFile throws if Logo.Bmp is missing and holds the file open while the image
-        ' lives.
-        yLogo.Image = Image.FromFile(DPath.ToString & "Logo.Bmp")               'load logo from data path
+        ' Image.FromFile throws if Logo.Bmp is missing; the header keeps a copy, so the file is
+        ' released at once.
+        Using fImg As Image = Image.FromFile(DPath.ToString & "Logo.Bmp")      'load logo from data path
+            yLogo.Image = New Bitmap(fImg)
+        End Using
         yLogo.Height = "2cm"                                                    'specify height
         rt.Cells(0, 0).RenderObject = yLogo                                     'place in column 1
         ' The logo covers rows 0 to 3, beside the company name in row 0 and the address cell that

@@ -156,7 +156,9 @@ Public Class PrPayRec
         Dim img As New C1.C1Preview.RenderImage
         ' The logo must exist as Logo.Bmp in the user data path, because Image.FromFile throws
         ' when the file is missing.
-        img.Image = Drawing.Image.FromFile(sCompLogoFile.ToString & "Logo.Bmp")
+        Using fImg As Drawing.Image = Drawing.Image.FromFile(sCompLogoFile.ToString & "Logo.Bmp")
+            img.Image = New Drawing.Bitmap(fImg)
+        End Using
 
         img.Height = "2.25cm"
         Dim ct As RenderTable = tbl

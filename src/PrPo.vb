@@ -890,9 +890,10 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
 
         ' The logo must exist as Logo.Bmp in the user data folder, because Image.FromFile throws
         ' when the file is missing.
-        Dim rImage As New C1.C1Preview.RenderImage With {
-            .Image = System.Drawing.Image.FromFile(cUserAppPath.ToString & "Logo.Bmp")
-        }
+        Dim rImage As C1.C1Preview.RenderImage
+        Using fImg As System.Drawing.Image = System.Drawing.Image.FromFile(cUserAppPath.ToString & "Logo.Bmp")
+            rImage = New C1.C1Preview.RenderImage With {.Image = New System.Drawing.Bitmap(fImg)}
+        End Using
 
         rImage.Height = "2.25cm"
 

@@ -652,7 +652,9 @@ Public Class PrState
         Dim rImg As New C1.C1Preview.RenderImage
         ' Logo.Bmp must exist in the user data path, because Bitmap.FromFile throws when the file
         ' is missing.
-        rImg.Image = Bitmap.FromFile(PrtDir.ToString + "Logo.Bmp")
+        Using fImg As Image = Bitmap.FromFile(PrtDir.ToString + "Logo.Bmp")
+            rImg.Image = New Bitmap(fImg)
+        End Using
         rImg.Height = "2.25cm"
         ' Rows 0 and 1 repeat on every page. The logo spans rows 0 to 3.
         rTop.RowGroups(0, 2).Header = TableHeaderEnum.Page

@@ -654,10 +654,12 @@ Public Class PrSublet
 
             oHead.Style.MeasureTrailingSpaces = True
             cPath = SysFunc.ReturnUserDataPath.ToString
-            ' Image.FromFile throws if Logo.Bmp is not in the user data path, and it keeps the
-            ' file open while the image lives. Load calls SysFunc.LoadSysLogoFile before any copy
-            ' is built.
-            renderImage = New RenderImage With {.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")}
+            ' Image.FromFile throws if Logo.Bmp is not in the user data path; the header keeps a
+            ' copy, so the file is released at once. Load calls SysFunc.LoadSysLogoFile before any
+            ' copy is built.
+            Using fImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                renderImage = New RenderImage With {.Image = New Bitmap(fImg)}
+            End Using
             renderImage.Height = "2.25cm"
             ' Logo and company name sit in the header rows, and the logo spans four rows beside
             ' the address block.

@@ -879,7 +879,9 @@ Public Class PrWO
         ' print stops there.
         Dim sImgPath As String = SysFunc.ReturnUserDataPath.ToString
         Dim rImg As New RenderImage
-        rImg.Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+        Using fImg As Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+            rImg.Image = New Bitmap(fImg)
+        End Using
         rImg.Height = "2.25cm"
 
         head.RowGroups(0, 2).Header = TableHeaderEnum.Page
@@ -1024,7 +1026,9 @@ Public Class PrWO
         head.Cols(3).CellStyle.Padding.Left = "2mm"
         Dim sImgPath As String = SysFunc.ReturnUserDataPath.ToString
         Dim rImg As New RenderImage
-        rImg.Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+        Using fImg As Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+            rImg.Image = New Bitmap(fImg)
+        End Using
         rImg.Height = "2.5cm"
         rImg.Width = "5.5cm"
         head.RowGroups(0, 2).Header = TableHeaderEnum.Page

@@ -1377,7 +1377,9 @@ Public Class PrWorkOrder
             'header table
             Dim imx As New RenderImage
             ' Logo.Bmp must exist in the user data path. Image.FromFile throws when it is missing.
-            imx.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+            Using fImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                imx.Image = New Bitmap(fImg)
+            End Using
             imx.Height = "2.4cm"
             If lColor = False Then
                 imx.Width = "5.5cm"
@@ -1436,7 +1438,9 @@ Public Class PrWorkOrder
             ' Without the printed name, the address block starts at row 1, still beside the logo.
             RowCount = 1
             Dim imx As New RenderImage
-            imx.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+            Using fImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                imx.Image = New Bitmap(fImg)
+            End Using
             imx.Height = "2.4cm"
             If lColor = False Then
                 imx.Width = "5.5cm"
@@ -1591,7 +1595,9 @@ Public Class PrWorkOrder
 
             'header table
             Dim imx As New RenderImage
-            imx.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+            Using fImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                imx.Image = New Bitmap(fImg)
+            End Using
             imx.Height = "2.4cm"
             imx.Width = "5.5cm"
             If lColor = False Then
@@ -1636,7 +1642,9 @@ Public Class PrWorkOrder
         Else
 
             Dim imx As New RenderImage
-            imx.Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+            Using fImg As Image = Image.FromFile(cPath.ToString & "Logo.Bmp")
+                imx.Image = New Bitmap(fImg)
+            End Using
             imx.Height = "2.4cm"
             imx.Width = "5.5cm"
             If lColor = False Then
