@@ -627,6 +627,8 @@ Public Class PrPayRec
         End If
         If sTelephone.ToString.ToString.Trim.Length > 0 Then
             sCity = "Telephone: " & sTelephone.ToString.Trim & vbCrLf
+        Else
+            sCity = ""
         End If
         rCust.Cells(x, 0).Text = " "
         x += 1

@@ -736,6 +736,8 @@ Public Class PrWO
 
         If sPhone.ToString.ToString.Trim.Length > 0 Then
             sCityProv = "Telephone: " & sPhone.ToString.Trim & vbCrLf
+        Else
+            sCityProv = ""
         End If
         sCityProv = sCityProv.ToString & "Attn: " & sContact.ToString.Trim & vbCrLf
         rCust.Cells(2, 0).Text = sCityProv.ToString
