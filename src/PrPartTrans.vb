@@ -557,7 +557,7 @@ Public Class PrPartTrans
                     nRecords = dsInner2.Tables("PARTRDET").Rows(X).Item("QTY") * -1
                     PTotal(1) += nRecords
                     PTotal(2) += rAmt
-                    myTable2.Cells(iLine, 5).Text = Format(rAmt, "($###,###,##0.00)")
+                    myTable2.Cells(iLine, 5).Text = Format(rAmt, "$###,###,##0.00;($###,###,##0.00)")
 
                     For j As Integer = 1 To 3
                         PTotal(j) = Math.Round(PTotal(j), 2)
