@@ -319,6 +319,20 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The parts transaction list shows a returned part's cost once in parentheses.</summary>
+    <Fact>
+    Public Sub PartsTransactionReturnCostInParentheses()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True)
+            Ins("PARTRDET", "RETDETID", 1, "PARTNO", "P1", "RETDATE", New Date(2024, 2, 1), "VENDOR", "V1", "QTY", 2, "PRICE", 40.0)
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsTransaction"), " +", " ")
+            Assert.Contains("V1 Feb 01, 2024 RETURNS (2) $40.00 ($40.00)", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>On an empty data file a report shows its headings and zero totals; the statement
     ''' asks for its customer.</summary>
     <Fact>
