@@ -286,8 +286,7 @@ Public Class CustTruck
     ''' <summary>
     ''' Scans the rows in a circle, starting after the current row and wrapping with Mod. For
     ''' example, with 5 rows and the current row at 3, it checks rows 4, 0, 1 and 2, then stops at
-    ''' 3. If no row matches, the grid stays on the starting row. With zero rows, Mod 0 raises
-    ''' DivideByZeroException.
+    ''' 3. If no row matches, the grid stays on the starting row.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
 
@@ -295,6 +294,7 @@ Public Class CustTruck
         Dim j As Integer
         Dim nStartRec As Integer
         i = DbGTruck.Splits(0).Rows.Count
+        If i <= 0 Then Exit Sub
         nStartRec = DbGTruck.Row
 
         j = nStartRec + 1

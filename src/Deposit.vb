@@ -434,8 +434,8 @@ Public Class Deposit
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Int64)
         Dim nTtlRecs As Integer = DbGDep.Splits(0).Rows.Count()
+        If nTtlRecs <= 0 Then Exit Sub
         Dim nStartRow As Integer = DbGDep.Row
-        ' The scan assumes at least one row, which a save always leaves for this customer.
         Dim nCntr As Integer = (nStartRow + 1) Mod nTtlRecs
         While nCntr <> nStartRow
             If CLng(Val(DbGDep(nCntr, 6))) = nCode Then

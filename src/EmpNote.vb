@@ -238,6 +238,7 @@ Public Class EmpNote
 
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nTotalRows As Integer = DbGNotes.Splits(0).Rows.Count
+        If nTotalRows <= 0 Then Exit Sub
         Dim nRowLook As Integer = DbGNotes.Row
         ' The search starts on the row after the current one and wraps with Mod. With 5 rows and
         ' current row 3, it checks 4, 0, 1, 2 and then stops back on 3, which stays selected if

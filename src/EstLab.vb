@@ -1122,6 +1122,7 @@ Public Class EstLab
     Private Sub HighlightRec(ByVal nCode As Long)
         'This sub is used to scroll to the record most recently saved or wanted.
         Dim nRows As Integer = DbGEstLab.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         Dim nCurRow As Integer = DbGEstLab.Row
 
         Dim nCount As Integer = (nCurRow + 1) Mod nRows

@@ -1316,6 +1316,7 @@ Public Class EstPart
         Dim nCnt As Integer
         'Get row count
         nRowCnt = DbGEstPart.Splits(0).Rows.Count
+        If nRowCnt <= 0 Then Exit Sub
         'Get the active Bookmark
         nCnt = DbGEstPart.Row
 

@@ -223,11 +223,12 @@ Public Class FrmApType
         Dim iTotRec As Integer, iCurrRec As Integer, i As Integer
 
         iTotRec = DbGPType.Splits(0).Rows.Count
+        If iTotRec <= 0 Then Exit Sub
         iCurrRec = DbGPType.Row
 
         ' Searches in a circle, starting at the row after the current one and wrapping with Mod.
         ' With 5 rows and current row 3 it checks 4, 0, 1, 2 and stops back at 3, so a code with
-        ' no match leaves the current row selected. With no rows at all, Mod by zero throws.
+        ' no match leaves the current row selected.
         i = (iCurrRec + 1) Mod iTotRec
         While i <> iCurrRec
             If DbGPType(i, 0).ToString.ToString.Trim = cCode.ToString.Trim Then

@@ -167,10 +167,11 @@ Public Class FrmCC
     End Sub
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim ncount As Integer = DbGCCNum.Splits(0).Rows.Count
+        If ncount <= 0 Then Exit Sub
         Dim nstart As Integer = DbGCCNum.Row
-        ' Needs at least one row, because integer Mod by a zero count throws. The search starts
-        ' one past the current row and wraps, so the current row is checked last. With 5 rows and
-        ' current row 3, it checks 4, 0, 1 and 2, then stops on 3 whether or not it matches.
+        ' The search starts one past the current row and wraps, so the current row is checked
+        ' last. With 5 rows and current row 3, it checks 4, 0, 1 and 2, then stops on 3 whether or
+        ' not it matches.
         Dim nindex As Integer = (nstart + 1) Mod ncount
         While nindex <> nstart
             If CLng(DbGCCNum(nindex, 4)) = nCode Then

@@ -369,6 +369,7 @@ Public Class FrmCellProv
         Dim m As Integer
 
         n = DBGCellProv.Splits(0).Rows.Count
+        If n <= 0 Then Exit Sub
         m = DBGCellProv.Row
         ' The search starts one row past the current row and wraps around, so each other row is
         ' checked once. For example, with n = 5 and m = 3 it checks rows 4, 0, 1 and 2. If none

@@ -398,6 +398,7 @@ Public Class FrmCollet
 		Dim iCount As Integer, i1 As Integer, iRow As Integer
 
 		iCount = DbGColl.Splits(0).Rows.Count
+		If iCount <= 0 Then Exit Sub
 		i1 = DbGColl.Row
 		' The search starts one row after the current row and wraps around. With 5 rows and Row =
 		' 3 it checks rows 4, 0, 1 and 2, then stops back on 3, so the selection stays put if

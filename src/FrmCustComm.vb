@@ -212,6 +212,7 @@ Public Class FrmCustComm
         ' Scans circularly from the row after the current one. With 5 rows and row 3 current it
         ' checks 4, 0, 1, 2 and stops back at 3, so the selection stays put when no key matches.
         nTotal = DbGCustMsg.Splits(0).Rows.Count
+        If nTotal <= 0 Then Exit Sub
         nRow = DbGCustMsg.Row : nWork = nRow + 1
         nWork = nWork Mod nTotal
 

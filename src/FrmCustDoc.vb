@@ -198,10 +198,11 @@ Public Class FrmCustDoc
         Dim I, nOld, nTotal As Integer
 
         nTotal = DbGDoc.Splits(0).Rows.Count
+        If nTotal <= 0 Then Exit Sub
         nOld = DbGDoc.Row
         ' Scans forward from the row after the current one and wraps around. With 5 rows and row 3
         ' current it checks 4, 0, 1, 2 and then stops back on 3, so when no row matches, the
-        ' selection stays put. It expects at least one row.
+        ' selection stays put.
         I = (nOld + 1) Mod nTotal
 
         While I <> nOld

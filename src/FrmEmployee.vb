@@ -292,11 +292,11 @@ Partial Public Class FrmEmployee
     ''' <summary>
     ''' Scans the rows circularly, starting just after the current row, for the row whose first
     ''' column equals cCode. With 5 rows and the current row 3, it checks 4, 0, 1, 2 and stops at 3.
-    ''' If no row matches, the current row stays selected. Needs at least one row, because the row
-    ''' count is the Mod divisor.
+    ''' If no row matches, the current row stays selected.
     ''' </summary>
     Private Sub HighlightRec(ByVal cCode As String)
         Dim nRecCount As Integer = Me.DbGEmp.Splits(0).Rows.Count
+        If nRecCount <= 0 Then Exit Sub
         Dim nCurRec As Integer = Me.DbGEmp.Row
         Dim nNextRec As Integer = (nCurRec + 1) Mod nRecCount
 

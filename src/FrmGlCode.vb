@@ -401,6 +401,7 @@ Public Class FrmGlCode
         Dim iRowLook As Integer
 
         iCount = DbGLCode.Splits(0).Rows.Count
+        If iCount <= 0 Then Exit Sub
         iRowNow = DbGLCode.Row				' left row.
         iRowLook = (iRowNow + 1) Mod iCount	' look at next row.
 

@@ -169,6 +169,7 @@ Public Class FrmInAdj
    Private Sub HighlightRec(ByVal nCode As Long)
       ' Find the record and set the current row to that
       Dim nCount As Integer = DbGInAdj.Splits(0).Rows.Count
+      If nCount <= 0 Then Exit Sub
       Dim X As Integer, Y As Integer
 
       X = DbGInAdj.Row

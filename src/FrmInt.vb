@@ -476,10 +476,11 @@ Public Class FrmInt
     ''' <summary>
     ''' Searches the grid circularly from the row after the current one, and if the id is not found
     ''' the current row stays selected. For example, with 5 rows and current row 3 it checks 4, 0,
-    ''' 1, 2. Needs at least one row, since Mod 0 throws.
+    ''' 1, 2.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Int64)
         Dim nCount As Integer = DbGInvInt.Splits(0).Rows.Count
+        If nCount <= 0 Then Exit Sub
         Dim nRow As Integer = DbGInvInt.Row
         Dim nCurRow As Integer = (nRow + 1) Mod nCount
         While nCurRow <> nRow

@@ -219,6 +219,7 @@ Public Class FrmLabCat
         Dim iStart As Integer
 
         iRowCnt = DbGLabCat.Splits(0).Rows.Count
+        If iRowCnt <= 0 Then Exit Sub
         iCurrRow = DbGLabCat.Row
         ' Searches circularly from the row after the current one; with no match the selection
         ' stays put.

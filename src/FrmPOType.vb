@@ -444,6 +444,7 @@ Public Class FrmPOType
         ' current row at 3, it checks 4, 0, 1 and 2, then stops back at 3. The start row itself is
         ' never compared, but it stays selected when no other row matches.
         nRows = DbGPOType.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         nStartRow = DbGPOType.Row
         nCurRow = (nStartRow + 1) Mod nRows
         Do While nCurRow <> nStartRow

@@ -245,10 +245,11 @@ Public Class FrmPartCat
         Dim iStart As Integer
 
         iRowCnt = DbGPartCat.Splits(0).Rows.Count
+        If iRowCnt <= 0 Then Exit Sub
         iCurrRow = DbGPartCat.Row
         ' Searches circularly from the row after the current one, e.g. with 5 rows and current row
         ' 3 it checks rows 4, 0, 1, 2. When nothing matches, the loop ends back on the current
-        ' row, so the selection stays put. An empty grid makes iRowCnt zero, and Mod then throws.
+        ' row, so the selection stays put.
         iStart = (iCurrRow + 1) Mod iRowCnt
         Do Until iStart = iCurrRow
             If DbGPartCat(iStart, 0).ToString.ToString.Trim = cCode.ToString.Trim Then Exit Do

@@ -447,6 +447,7 @@ Public Class FrmPayType
         Dim nTotal As Integer
 
         nTotal = DbGPType.Splits.Item(0).Rows.Count()
+        If nTotal <= 0 Then Exit Sub
         nStart = DbGPType.Row
         nEnd = (nStart + 1) Mod nTotal
         While nEnd <> nStart

@@ -543,6 +543,7 @@ Public Class FrmReminder
         Dim nCurRow As Integer
 
         nRows = DbGRem.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         nCurR = DbGRem.Row
         nCurRow = 0
 

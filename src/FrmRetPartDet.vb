@@ -515,6 +515,7 @@ Public Class FrmRetPartDet
         Dim counter As Integer
 
         rowCount = DbGPRet.Splits.Item(0).Rows.Count ' Total rows in the rowset
+        If rowCount <= 0 Then Exit Sub
         startRow = DbGPRet.Row
 
         ' Wrap-around search that starts just after the current row. Example with 5 rows and

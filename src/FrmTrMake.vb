@@ -343,6 +343,7 @@ Public Class FrmTrMake
         Dim nEntries As Integer
         Dim nTempRow As Integer
         nEntries = DbGTrMake.Splits(0).Rows.Count
+        If nEntries <= 0 Then Exit Sub
         nStart = DbGTrMake.Row
         ' Searches forward from the row after the current one and wraps around with Mod. For
         ' example, with 5 rows and the current row 3, it checks 4, 0, 1, 2. With no match the loop

@@ -480,8 +480,8 @@ Public Class FrmTrOwn
     Private Sub HighlightRec(ByVal nCode As Long)
 
         Dim nTotalRows, nRowPos, nPointer As Integer
-        ' The grid must have at least one row here, because Integer Mod by 0 throws.
         nTotalRows = DbGTrOwn.Splits(0).Rows.Count()
+        If nTotalRows <= 0 Then Exit Sub
         nRowPos = DbGTrOwn.Row
         nPointer = (nRowPos + 1) Mod nTotalRows
         While nPointer <> nRowPos

@@ -323,6 +323,7 @@ Public Class FrmTxtMsg
         Dim i As Integer, nRows As Integer, nStartRow As Integer
 
         nRows = DbGTxtMsg.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         nStartRow = DbGTxtMsg.Row
         ' The search wraps around from the row after the current one. With 5 rows and start row 3
         ' it checks 4, 0, 1 and 2, then stops at 3. If no row matches, the selection stays where

@@ -174,6 +174,7 @@ Public Class FrmUser
         ' The search starts after the current row and wraps, so with 5 rows and row 3 current it
         ' checks 4, 0, 1, 2. If no row matches, the current row stays.
         iCt = DbGUser.Splits(0).Rows.Count
+        If iCt <= 0 Then Exit Sub
         saveRow = DbGUser.Row
         rtnRow = (saveRow + 1) Mod iCt
         Do While rtnRow <> saveRow

@@ -314,6 +314,7 @@ Public Class FrmVendor
         Dim nDataLen, nRec, nRecSave As Integer
 
         nDataLen = Me.DbGVendor.Splits(0).Rows.Count
+        If nDataLen <= 0 Then Exit Sub
         nRecSave = Me.DbGVendor.Row
         nRec = (nRecSave + 1) Mod nDataLen
 

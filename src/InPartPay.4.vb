@@ -354,12 +354,12 @@ Partial Public Class InPartPay
     End Sub
 
     ''' <summary>
-    ''' Expects at least one grid row, because the search wraps with Mod rowCount. The search starts
-    ''' after the current row and checks the current row last. If the id isn't found, the row is
-    ''' left where it was.
+    ''' The search wraps with Mod rowCount. It starts after the current row and checks the current
+    ''' row last. If the id isn't found, the row is left where it was.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Int64)
         Dim rowCount As Integer = DbGInAdj.Splits(0).Rows.Count
+        If rowCount <= 0 Then Exit Sub
         Dim start, iRow As Integer
         start = DbGInAdj.Row
         iRow = (start + 1) Mod rowCount

@@ -1262,13 +1262,13 @@ Public Class InvLab
     ''' <summary>
     ''' Selects the grid row whose column 4 equals nCode. The search starts at the row after the
     ''' current one and wraps round. Example: with 5 rows and current row 3, it checks 4, 0, 1, 2
-    ''' and stops at 3, so an id that is not found leaves the current row selected. It needs at
-    ''' least one row, since Mod divides by the row count.
+    ''' and stops at 3, so an id that is not found leaves the current row selected.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nTot, nBase As Integer
         nBase = DbGInvLab.Row
         nTot = DbGInvLab.Splits(0).Rows.Count()
+        If nTot <= 0 Then Exit Sub
         Dim i As Integer = ((nBase + 1) Mod nTot)
         While (i <> nBase)
             If (CLng(Val(DbGInvLab(i, 4))) = nCode) Then Exit While

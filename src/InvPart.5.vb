@@ -193,10 +193,11 @@ Partial Public Class InvPart
 
     Private Sub HighlightRec(nCode As Long) 'Hightlight Current Record
         Dim nMax As Integer = DbGInvPart.Splits(0).Rows.Count, nCurRec As Integer = DbGInvPart.Row, I As Integer
+        If nMax <= 0 Then Exit Sub
 
         ' This is a circular search that starts after the current row and wraps around. For
         ' example, with nMax 5 and current row 3 it checks rows 4, 0, 1 and 2. If none match, the
-        ' row stays unchanged. The grid needs at least one row.
+        ' row stays unchanged.
         I = (nCurRec + 1) Mod nMax
         Do Until I = nCurRec
             ' Column 4 holds the detail id, the same value read into nDetId elsewhere.

@@ -665,12 +665,12 @@ Public Class InvServiceCall
     ''' <summary>
     ''' Circular search that starts after the current row and wraps around. With 5 rows and current
     ''' row 3, it checks 4, 0, 1, 2 and then stops on 3. If the id is not found, the grid stays on
-    ''' the starting row. upto must be above zero for Mod, which holds after a save because the
-    ''' saved row is present.
+    ''' the starting row.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nLoop As Integer, upto As Integer, counter As Integer
         upto = CType(DbGSCall.Splits(0).Rows, System.Collections.CollectionBase).Count
+        If upto <= 0 Then Exit Sub
         counter = DbGSCall.Row
         nLoop = (counter + 1) Mod upto
         Do While nLoop <> counter

@@ -320,10 +320,10 @@ Public Class LookCust
         Dim nRowCount As Integer
 
         nRowCount = DbgCust.Splits(0).Rows.Count
+        If nRowCount <= 0 Then Exit Sub
         nStartRow = DbgCust.Row
         ' Starts one row past the current row and wraps with Mod, so the search ends back at the
-        ' start row. If no first column matches, the grid stays on that row. An empty grid makes
-        ' the Mod divide by zero.
+        ' start row. If no first column matches, the grid stays on that row.
         nCurrentRow = (nStartRow + 1) Mod nRowCount
         While nCurrentRow <> nStartRow
             If DbgCust(nCurrentRow, 0).ToString().ToString().Trim() = cCode.ToString().Trim() Then

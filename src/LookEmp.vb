@@ -252,6 +252,7 @@ Exit_Sub:
         Dim iCurRow As Integer
 
         iMax1 = DbGEmp.Splits(0).Rows.Count
+        If iMax1 <= 0 Then Exit Sub
         iCurRow = DbGEmp.Row
         iCtr = (iCurRow + 1) Mod iMax1
 

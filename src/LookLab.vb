@@ -410,9 +410,9 @@ Public Class LookLab
         '' Highlight the record " cCode "
         ''
         iCount = DbGSchLab.Splits(0).Rows.Count
+        If iCount <= 0 Then Exit Sub
         iPrev = DbGSchLab.Row
-        ' Needs at least one row, as Mod by a zero count raises DivideByZeroException. With 5 rows
-        ' and current row 3, rows 4, 0, 1, 2 are checked.
+        ' With 5 rows and current row 3, rows 4, 0, 1, 2 are checked.
         iForwd = (iPrev + 1) Mod iCount
 
         While iForwd <> iPrev

@@ -131,11 +131,11 @@ Public Class LookPCat
     End Sub
     ''' <summary>
     ''' Searches the grid in a circle, starting at the row after the current one. If the code is not
-    ''' found, the loop ends back on the current row, so the highlight does not move. On an empty
-    ''' grid, nRows is 0 and Mod throws.
+    ''' found, the loop ends back on the current row, so the highlight does not move.
     ''' </summary>
     Private Sub HighlightRec(ByVal cCode As String)
         Dim nRows As Integer = Me.DbGPartCat.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         Dim nCurRow As Integer = Me.DbGPartCat.Row
         Dim nLoop As Integer = (nCurRow + 1) Mod nRows
         While nLoop <> nCurRow

@@ -227,6 +227,7 @@ Public Class LookVend
         Dim nRecCnt As Integer, cGrid As Integer, iFirst As Integer, iNext As Integer, iIndx As Integer = 0
 
         nRecCnt = DbgVend.Splits(0).Rows.Count
+        If nRecCnt <= 0 Then Exit Sub
         cGrid = DbgVend.Row
         ' Scanning starts one row past the current row and wraps with Mod, so it ends back on the
         ' current row if no match is found. For example, with 5 rows and the current row at 3, it

@@ -203,11 +203,12 @@ Public Class SubLet
     ''' <summary>
     ''' Searches forward from the row after the current one and wraps around; the current row itself
     ''' is never compared, and if no match is found the grid stays on it. With 5 rows and Row = 3,
-    ''' rows 4, 0, 1 and 2 are checked. Needs at least one row, since Mod by zero throws.
+    ''' rows 4, 0, 1 and 2 are checked.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim I, nPos, nRows As Integer
         nRows = DbGSubLet.Splits(0).Rows.Count()
+        If nRows <= 0 Then Exit Sub
         nPos = DbGSubLet.Row
         I = (nPos + 1) Mod nRows
         Do While I <> nPos

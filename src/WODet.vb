@@ -322,6 +322,7 @@ Partial Public Class WODet
     Private Sub HighlightRec(ByVal nCode As Int64)
         Dim nMax, nCurRow As Integer
         nMax = DbGWODet.Splits(0).Rows.Count : nCurRow = DbGWODet.Row
+        If nMax <= 0 Then Exit Sub
         ' The search wraps around, starting after the current row. With 5 rows and current row 3,
         ' it checks rows 4, 0, 1 and 2, then stops on 3 if the id is not found.
         Dim nRecNo As Integer = (nCurRow + 1) Mod nMax

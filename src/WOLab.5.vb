@@ -248,6 +248,7 @@ Partial Public Class WOLab
         Dim nStartRow As Integer
 
         nTotalRecs = DbGWOLab.Splits(0).Rows.Count()
+        If nTotalRecs <= 0 Then Exit Sub
         nStartRow = DbGWOLab.Row
 
         i = (nStartRow + 1) Mod nTotalRecs

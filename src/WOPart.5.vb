@@ -335,14 +335,14 @@ Partial Public Class WOPart
         Dim nRecCount, nCurRec, nTmp As Integer
 
         nRecCount = DbGWOPart.Splits(0).Rows.Count
+        If nRecCount <= 0 Then Exit Sub
         nCurRec = DbGWOPart.Row
 
         ' Searches round the grid starting after the current row, so the current row is checked
         ' last. Example: with 5 rows and row 3 current, rows 4, 0, 1, 2 are checked, then the loop
         ' ends at 3.
         nTmp = (nCurRec + 1) Mod nRecCount
-        ' With no rows, Mod by zero raises DivideByZeroException. If no row matches, the loop ends
-        ' on the current row and the selection does not move.
+        ' If no row matches, the loop ends on the current row and the selection does not move.
         While nTmp <> nCurRec
             If CLng(Val(DbGWOPart(nTmp, 4))) = nCode Then
                 Exit While
