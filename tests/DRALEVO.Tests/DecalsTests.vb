@@ -364,6 +364,39 @@ Public Class DecalsTests
     End Sub
 
     <Fact>
+    Public Sub ReminderMovedOutOfTheListedDatesLeavesAnEmptyList()
+        OpenCompany()
+        Try
+            AddCustomer("CUST1", "Harbour Haulage", "fleet@harbour.test")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO, PLATENO, VEH_ID) VALUES (1, 'CUST1', 'U12', 'PL12', 'VIN12')")
+            Exec("INSERT INTO MAINTSCH (MAINTID, TRUCKID, SCHDATE, MAINTDESC) VALUES (1, 1, '" & Now.Date.ToString("yyyy-MM-dd HH:mm:ss") & "', 'Oil change due')")
+            Dim m As New FrmMain
+            Dim cErr As String = "", nRows As Integer = -1
+            Using bx As New Boxes
+                Act(Of FrmReminder)(Sub(f)
+                                        Answer(Of EditMaint)(Sub(d)
+                                                                 d.C1DSchDate.Value = Now.Date.AddMonths(1)
+                                                                 d.BtnSave.PerformClick()
+                                                             End Sub)
+                                        Try
+                                            f.BtnEdit.PerformClick()
+                                        Catch ex As Exception
+                                            cErr = ex.GetType.Name
+                                        End Try
+                                        nRows = f.DbGRem.Splits(0).Rows.Count
+                                        f.BtnExit.PerformClick()
+                                    End Sub)
+                m.MnuReminder.PerformClick()
+            End Using
+            Assert.Equal("", cErr)
+            Assert.Equal(0, nRows)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StatementsReachEachCustomerByEmail()
         OpenCompany()
         Try
