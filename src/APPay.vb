@@ -11,6 +11,8 @@ Public Class APPay
     Private nApplied As Double
     Private nToApply As Double
     Private dsPay As DataSet
+    ' Set when Cancel ends a PAYDET sum, whose 0 is then no paid total to show or write.
+    Private lPaidCancelled As Boolean
     '-----------------------------------------------------------------------------------------------------------------------
     Private Sub LookVendor()
         ' iStrData is reset before the dialog opens, and its value is copied into the box only
@@ -35,7 +37,10 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bl = False
+                    If Not dsPayType.Tables.Contains("PAYTYPE") Then dsPayType.Tables.Add("PAYTYPE")
+                End If
             End Try
         Loop
 
@@ -144,8 +149,8 @@ Public Class APPay
         cCmd = "SELECT VENDOR, STATUS, DUEDATE, PAYID, TOTAL FROM PAYABLE WHERE VENDOR = " & SysFunc.PrepareStr(cVendCode.ToString) &
         " AND STATUS = " & SysFunc.PrepareStr(ctemp.ToString)
         cCmd = cCmd.ToString & " AND DUEDATE <= '" & SysFunc.RetDBDateFormatTime(dDueDate.Date) & "' ORDER BY INVOICENUM"
-        ' The query is retried until it succeeds. Each failure shows the error and runs the same
-        ' command again.
+        ' The query is retried until it succeeds or the user cancels. Each failure shows the error
+        ' and on Retry runs the same command again.
         Do While bl
             Try
                 Dim xCmd As New VistaDB.Provider.VistaDBCommand(cCmd.ToString, SysVar.TConn)
@@ -154,13 +159,22 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    LblOwe.Text = "Total Outstanding: "
+                    dsPayables.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
         For j As Integer = 0 To dsPayables.Tables("PAYABLE").Rows.Count - 1
             nPayId = dsPayables.Tables("PAYABLE").Rows(j).Item("PAYID")
             nPayAmt = dsPayables.Tables("PAYABLE").Rows(j).Item("TOTAL")
             nPayAmt -= ReturnTotPayablePaid(nPayId)
+            If lPaidCancelled Then
+                LblOwe.Text = "Total Outstanding: "
+                dsPayables.Dispose()
+                Exit Sub
+            End If
             nPayAmt = Math.Round(nPayAmt, 2)
             nTotOwe += nPayAmt
             nTotOwe = Math.Round(nTotOwe, 2)
@@ -213,7 +227,10 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    dsPayables.Dispose()
+                    Exit Function
+                End If
             End Try
         Loop
         For j As Integer = 0 To dsPayables.Tables("PAYABLE").Rows.Count - 1
@@ -228,6 +245,11 @@ Public Class APPay
             nTemp2 = nAmount
             If Not IsDBNull(dsPayables.Tables("PAYABLE").Rows(j).Item("INVDATE")) Then dInvDate = dsPayables.Tables("PAYABLE").Rows(j).Item("INVDATE")
             nTemp2 -= RetrunPayDetAmount(nPayId)
+            If lPaidCancelled Then
+                dsPay.Clear()
+                dsPayables.Dispose()
+                Exit Function
+            End If
             nTemp2 = Math.Round(nTemp2, 2)
             nTot += nTemp2
             nTot = Math.Round(nTot, 2)
@@ -282,6 +304,7 @@ Public Class APPay
     ''' </summary>
     Private Function RetrunPayDetAmount(ByVal nPayId As Long) As Double
         RetrunPayDetAmount = 0
+        lPaidCancelled = False
         Dim nAmount As Double = 0
         Dim bl As Boolean = True
         Dim dsPayments As New DataSet
@@ -295,7 +318,11 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payables Payment Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payment Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bl = False
+                    lPaidCancelled = True
+                    If Not dsPayments.Tables.Contains("PAYDET") Then dsPayments.Tables.Add("PAYDET")
+                End If
             End Try
         Loop
         For j As Integer = 0 To dsPayments.Tables("PAYDET").Rows.Count - 1
@@ -585,12 +612,16 @@ Public Class APPay
                                 tPayDet.PutString("Notes", TxtNotes.Text.ToString.Trim)
                                 tPayDet.Post()
                                 tPayDet.Unlock(tPayDet.CurrentRow.RowId)
-                                ' If the PAYID is not found or the record cannot be locked, the
-                                ' PAYDET row posted just above stays and the payable itself is
-                                ' left unchanged.
+                                ' If the PAYID is not found, the record cannot be locked or its
+                                ' paid total is cancelled, the PAYDET row posted just above stays
+                                ' and the payable itself is left unchanged.
                                 If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
                                     If (DBFOpen.LockRecord(tPayable, "Payable Invoice Record")) Then
                                         dueal = ReturnTotPayablePaid(Val(DbGPay.Item(j, 5)))
+                                        If lPaidCancelled Then
+                                            tPayable.Unlock(tPayable.CurrentRow.RowId)
+                                            Continue For
+                                        End If
                                         dueal = Math.Round(dueal, 2)
                                         tPayable.PutDouble("Amt_Paid", dueal)
                                         ' Once the paid total reaches or passes Total, Amt_Paid is
@@ -657,6 +688,7 @@ Public Class APPay
     ''' </summary>
     Private Function ReturnTotPayablePaid(ByVal nId As Long) As Double
         ReturnTotPayablePaid = 0
+        lPaidCancelled = False
         Dim nAmount As Double = 0
         Dim bl As Boolean = True
         Dim dsPayment As New DataSet
@@ -668,7 +700,11 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payable Payment Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Payment Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bl = False
+                    lPaidCancelled = True
+                    If Not dsPayment.Tables.Contains("PAYDET") Then dsPayment.Tables.Add("PAYDET")
+                End If
             End Try
         Loop
         For j As Integer = 0 To dsPayment.Tables("PAYDET").Rows.Count - 1
@@ -1086,7 +1122,10 @@ Public Class APPay
                 bl = False
                 adp.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bl = False
+                    If Not dsVendor.Tables.Contains("VENDOR") Then dsVendor.Tables.Add("VENDOR")
+                End If
             End Try
         Loop
 

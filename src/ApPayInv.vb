@@ -12,6 +12,8 @@ Public Class ApPayInv
     Dim nApplied As Double
     Dim nToApply As Double
     Dim dsPay As DataSet
+    ' Set when Cancel ends a PAYDET sum, whose 0 is then no paid total to show or write.
+    Dim lPaidCancelled As Boolean
 
     Private Sub LookVendor()
         sysvar.iStrData = " "
@@ -28,9 +30,8 @@ Public Class ApPayInv
         Dim PayTypeda As VistaDBDataAdapter
         Dim icnt As Integer
 
-        ' A failing query shows its message and is retried. The loop ends only after Fill
-        ' succeeds, so a lasting error keeps repeating the message. Every query in this form
-        ' follows this pattern.
+        ' A failing query shows its message and is retried. The loop ends after Fill succeeds
+        ' or when the user cancels. Every query in this form follows this pattern.
         Do While doitonemore = True
             Try
                 PayTypeda = New VistaDBDataAdapter
@@ -39,7 +40,10 @@ Public Class ApPayInv
                 doitonemore = False
                 PayTypeda.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    doitonemore = False
+                    If Not PayTypeds.Tables.Contains("PAYTYPE") Then PayTypeds.Tables.Add("PAYTYPE")
+                End If
             End Try
         Loop
 
@@ -167,7 +171,11 @@ Public Class ApPayInv
                 doitonemore = False
                 PayAda.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Payables Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    LblOwe.Text = "Total Outstanding: "
+                    PayAds.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
 
@@ -176,6 +184,11 @@ Public Class ApPayInv
                 nPayId = CLng(PayAds.Tables("PAYABLE").Rows(icnt).Item("PAYID"))
                 nInvAmt = CDbl(PayAds.Tables("PAYABLE").Rows(icnt).Item("TOTAL"))
                 nInvAmt -= RetrunPayDetAmount(nPayId)
+                If lPaidCancelled Then
+                    LblOwe.Text = "Total Outstanding: "
+                    PayAds.Dispose()
+                    Exit Sub
+                End If
                 nTotOut += nInvAmt
                 nTotOut = Round(nTotOut, 2)
             Next
@@ -202,6 +215,7 @@ Public Class ApPayInv
         Dim icnt As Integer
 
         nextsqlstring = "SELECT PAYID, AMOUNT FROM PAYDET WHERE PAYID = " & nPayId
+        lPaidCancelled = False
         Do While doitonemore = True
             Try
                 paydetda = New VistaDBDataAdapter
@@ -210,7 +224,11 @@ Public Class ApPayInv
                 doitonemore = False
                 paydetda.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Payables Payment Detail Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payment Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    doitonemore = False
+                    lPaidCancelled = True
+                    If Not paydetds.Tables.Contains("PAYDET") Then paydetds.Tables.Add("PAYDET")
+                End If
             End Try
         Loop
 
@@ -281,7 +299,10 @@ Public Class ApPayInv
                 doitonemore = False
                 PayAda.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Payables Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    PayAds.Dispose()
+                    Exit Function
+                End If
             End Try
         Loop
 
@@ -301,6 +322,11 @@ Public Class ApPayInv
                     nInvDate = CDate(PayAds.Tables("PAYABLE").Rows(icnt).Item("INVDATE"))
                 End If
                 nOutstand -= RetrunPayDetAmount(nPayId)
+                If lPaidCancelled Then
+                    dsPay.Clear()
+                    PayAds.Dispose()
+                    Exit Function
+                End If
                 nTotOut += nOutstand
                 nTotOut = Round(nTotOut, 2)
                 'Do not show if the difference is less than 5 cents
@@ -698,8 +724,9 @@ Public Class ApPayInv
                                 PayDettab.PutString("Notes", Me.TxtNotes.Text.ToString().Trim())
                                 PayDettab.Post()
                                 PayDettab.Unlock(PayDettab.CurrentRow.RowId)
-                                ' If PAYID is not found through the PAYABLE_PAYID index, or
-                                ' LockRecord returns False, the PAYDET row above stays posted.
+                                ' If PAYID is not found through the PAYABLE_PAYID index,
+                                ' LockRecord returns False or the paid total is cancelled, the
+                                ' PAYDET row above stays posted.
                                 ' This invoice's Amt_Paid, OutStand and Status are then left
                                 ' unchanged.
                                 If paytab.Find("PAYID:" & Val(Me.DbGPay(x, 5)), "PAYABLE_PAYID", False, False) = True Then
@@ -712,6 +739,10 @@ Public Class ApPayInv
                                         ' instead, OutStand becomes 50.00 and Status is left as it
                                         ' was.
                                         ntots = ReturnTotPayablePaid(CLng(Val(Me.DbGPay(x, 5))))
+                                        If lPaidCancelled Then
+                                            paytab.Unlock(paytab.CurrentRow.RowId)
+                                            Continue For
+                                        End If
                                         ntots = Round(ntots, 2)
                                         paytab.PutDouble("Amt_Paid", ntots)
                                         ' An overpayment is capped here: Amt_Paid is set to Total
@@ -785,6 +816,7 @@ Public Class ApPayInv
         Dim paydetda As VistaDBDataAdapter
 
         nextsqlstring = "SELECT PAYID, AMOUNT FROM PAYDET WHERE PAYID = " & nId
+        lPaidCancelled = False
         Do While doitonemore = True
             Try
                 paydetda = New VistaDBDataAdapter
@@ -793,7 +825,11 @@ Public Class ApPayInv
                 doitonemore = False
                 paydetda.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Payable Payment Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Payment Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    doitonemore = False
+                    lPaidCancelled = True
+                    If Not paydetds.Tables.Contains("PAYDET") Then paydetds.Tables.Add("PAYDET")
+                End If
             End Try
         Loop
         With paydetds.Tables("PAYDET")
@@ -1229,7 +1265,10 @@ Public Class ApPayInv
                 doitonemore = False
                 dpa.Dispose()
             Catch Sqlerr As Exception
-                MsgBox(Sqlerr.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
+                If MsgBox(Sqlerr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Employee Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    doitonemore = False
+                    If Not dp.Tables.Contains("VENDOR") Then dp.Tables.Add("VENDOR")
+                End If
             End Try
         Loop
 
