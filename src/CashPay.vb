@@ -236,7 +236,10 @@ Public Class CashPay
                 SqlDa.Dispose()
                 SqlDa = Nothing
             Catch ExcepSQL As Exception
-                MsgBox(ExcepSQL.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Payment Type Database Connection - SQL Error")
+                If MsgBox(ExcepSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    iReadFlag = False
+                    If Not dsPayType.Tables.Contains("PAYTYPE") Then dsPayType.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
 

@@ -66,8 +66,8 @@ Public Class DataInteg
         Dim dsInvoice As New DataSet
         Dim lOpen As Boolean = True
         Dim strInv As String = "SELECT INVOICE, CUST_ID, INVDATE FROM INVOICE ORDER BY INVOICE"
-        ' Repeats the fill after each error message and only moves on once the invoice rows have
-        ' loaded.
+        ' Repeats the fill after each error message until the invoice rows have loaded; Cancel
+        ' leaves without checking anything.
         While lOpen = True
             Try
                 Using talAdapter As New VistaDB.Provider.VistaDBDataAdapter
@@ -78,7 +78,10 @@ Public Class DataInteg
                     End Using
                 End Using
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Transactions Table Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Transactions Table Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    dsInvoice.Dispose()
+                    Exit Sub
+                End If
             End Try
         End While
         For i = 0 To dsInvoice.Tables("INVOICE").Rows.Count - 1

@@ -88,7 +88,10 @@ Public Class Deposit
                 lOpen = False
                 da.Dispose()
             Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(oExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpen = False
+                    If Not dsPay.Tables.Contains("PAYTYPE") Then dsPay.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
         For ix As Integer = 0 To dsPay.Tables("PAYTYPE").Rows.Count - 1

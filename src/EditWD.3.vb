@@ -457,7 +457,8 @@ Partial Public Class EditWD
 
         NTime = True
 
-        ' The query is retried after each error message, as in LoadAssignedUser.
+        ' The query is retried after each error message until Fill succeeds or the user cancels,
+        ' as in LoadAssignedUser.
         While NTime = True
 
             Try
@@ -467,7 +468,10 @@ Partial Public Class EditWD
                 NTime = False
                 tAdapter.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "GL Code Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "GL Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    oDataSet.Dispose()
+                    Exit Sub
+                End If
             End Try
 
         End While
@@ -497,7 +501,7 @@ Partial Public Class EditWD
 
         NTime = True
 
-        ' The query is retried after each error message until it succeeds.
+        ' The query is retried after each error message until it succeeds or the user cancels.
         While NTime = True
 
             Try
@@ -507,7 +511,10 @@ Partial Public Class EditWD
                 NTime = False
                 tAdapter.Dispose()
             Catch exc As Exception
-                MsgBox(exc.Message, MsgBoxStyle.Critical, "Vehicle Make Database Connection - SQL Error")
+                If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vehicle Make Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    oDataSet.Dispose()
+                    Exit Sub
+                End If
             End Try
 
         End While
