@@ -88,8 +88,8 @@ Public Class EstLab
         Dim cSQL As String = "SELECT OTHERTAX1AMT, OTHERTAX2AMT, OTHERTAX3AMT, OTHERTAX4AMT, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, "
         cSQL += "PSTONTAX1, PSTONTAX2, PSTONTAX3, PSTONTAX4, GSTONTAX1, GSTONTAX2, GSTONTAX3, GSTONTAX4, CHKSUPPLY, SUPPLYLABOUR, SUPRATE, MAXSUP FROM SYSVALUE"
 
-        ' Repeats until the fill succeeds and shows each error in a message box; there is no retry
-        ' limit. Every query in this form uses the same loop.
+        ' Repeats until the fill succeeds or the user cancels, showing each error in a message box.
+        ' Every query in this form uses the same loop.
         While lResync
             Try
                 Dim SysValueDA As New VistaDBDataAdapter
@@ -98,7 +98,10 @@ Public Class EstLab
                 lResync = False
                 SysValueDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResync = False
+                    If Not dsSysValue.Tables.Contains("SYSVALUE") Then dsSysValue.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         For i = 0 To dsSysValue.Tables("SYSVALUE").Rows.Count - 1
@@ -160,7 +163,7 @@ Public Class EstLab
     ''' <summary>
     ''' Rebuilds the estimate header totals from every ESTPART and ESTLAB row of this estimate, so
     ''' it runs after each save and delete. Returns True whether or not the header was found and
-    ''' locked.
+    ''' locked, and False, with the header untouched, when a detail query is cancelled.
     ''' </summary>
     Private Function PostTots() As Boolean
         Dim EstTable As IVistaDBTable = DBFOpen.OpenOneFile("ESTIMATE")
@@ -190,7 +193,12 @@ Public Class EstLab
                     lResync = False
                     EstParDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Estimate Parts Detail Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        dsEstPart.Dispose()
+                        EstTable.Close()
+                        EstTable.Dispose()
+                        Return False
+                    End If
                 End Try
             End While
             ' Parts add price, taxes and levy; levy comes only from parts rows.
@@ -218,7 +226,12 @@ Public Class EstLab
                     lResync = False
                     EstParDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Estimate Detail - Labour Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        dsEstPart.Dispose()
+                        EstTable.Close()
+                        EstTable.Dispose()
+                        Return False
+                    End If
                 End Try
             End While
             ' nPstOnAmt collects the price of labour lines marked SUPYN. It is the labour base for
@@ -440,7 +453,10 @@ Public Class EstLab
                 lResync = False
                 EstDA.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Estimate Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResync = False
+                    If Not dsEstimate.Tables.Contains("ESTIMATE") Then dsEstimate.Tables.Add("ESTIMATE")
+                End If
             End Try
         End While
         For i = 0 To dsEstimate.Tables("ESTIMATE").Rows.Count - 1
@@ -472,7 +488,10 @@ Public Class EstLab
                     lResync = False
                     CustDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lResync = False
+                        If Not dsCustomer.Tables.Contains("CUSTOMER") Then dsCustomer.Tables.Add("CUSTOMER")
+                    End If
                 End Try
             End While
             For i = 0 To dsCustomer.Tables("CUSTOMER").Rows.Count - 1
@@ -526,7 +545,9 @@ Public Class EstLab
                     LoadEstLabRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical, "Estimates Detail - " & cLabSpell.ToString & " Database Connection - SQL Error")
+                If MsgBox(ex.Message & " " & ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimates Detail - " & cLabSpell.ToString & " Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lResync = False
+                End If
             End Try
         End While
     End Sub
@@ -567,7 +588,10 @@ Public Class EstLab
                         lResync = False
                         CustDA.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lResync = False
+                            If Not dsCustomer.Tables.Contains("CUSTOMER") Then dsCustomer.Tables.Add("CUSTOMER")
+                        End If
                     End Try
                 End While
                 For i = 0 To dsCustomer.Tables("CUSTOMER").Rows.Count - 1
@@ -594,7 +618,10 @@ Public Class EstLab
                         lResync = False
                         LabDA.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lResync = False
+                            If Not dsLabour.Tables.Contains("LABOUR") Then dsLabour.Tables.Add("LABOUR")
+                        End If
                     End Try
                 End While
                 For i = 0 To dsLabour.Tables("LABOUR").Rows.Count - 1
@@ -620,7 +647,10 @@ Public Class EstLab
                         lResync = False
                         SysValueDA.Dispose()
                     Catch ex As Exception
-                        MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                        If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                            lResync = False
+                            If Not dsSysValue.Tables.Contains("SYSVALUE") Then dsSysValue.Tables.Add("SYSVALUE")
+                        End If
                     End Try
                 End While
                 For i = 0 To dsSysValue.Tables("SYSVALUE").Rows.Count - 1
@@ -1165,7 +1195,10 @@ Public Class EstLab
                     lResync = False
                     LabDA.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Labor Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        lResync = False
+                        If Not dsLabour.Tables.Contains("LABOUR") Then dsLabour.Tables.Add("LABOUR")
+                    End If
                 End Try
             End While
             For i = 0 To dsLabour.Tables("LABOUR").Rows.Count - 1
