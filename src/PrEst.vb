@@ -98,8 +98,8 @@ Public Class PrEst
         lPrintNameOnEstimate = True
         Dim cSqlStr1 As String = "SELECT ESTHORIZONTAL, OFFCOPY, FEDGSTTEXT, PRINTNAMEONESTIMATE, GSTNO, LEGALEST FROM SYSVALUE"
 
-        ' The loop ends only after Fill succeeds, so the SYSVALUE table read below always exists.
-        ' Each failure shows the error and tries again.
+        ' The loop ends after Fill succeeds, or on Cancel with an empty SYSVALUE table, so the
+        ' table read below always exists. Each failure shows the error and offers another try.
         While lFound
             Try
                 Dim adapter As New VistaDB.Provider.VistaDBDataAdapter() With {
@@ -109,7 +109,10 @@ Public Class PrEst
                 adapter.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not dsTemp.Tables.Contains("SYSVALUE") Then dsTemp.Tables.Add("SYSVALUE")
+                End If
 
             End Try
 
@@ -536,7 +539,10 @@ Public Class PrEst
                 lFound = False
                 adapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Estimate Detail - Parts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not dsTemp.Tables.Contains("ESTPART") Then dsTemp.Tables.Add("ESTPART")
+                End If
             End Try
         End While
         For l = 0 To dsTemp.Tables("ESTPART").Rows.Count - 1
@@ -553,7 +559,8 @@ Public Class PrEst
         'Load Labour file 
         lFound = True
         dsTemp = New DataSet()
-        ' Uses the same retry loop as the parts query. The loop ends only after Fill succeeds.
+        ' Uses the same retry loop as the parts query. The loop ends after Fill succeeds or on
+        ' Cancel.
         cSqlStr = "SELECT ESTNUM, HOURS, DESCRIPT, PRICE FROM ESTLAB WHERE ESTNUM = " & nEstimate
         While lFound
             Try
@@ -563,7 +570,10 @@ Public Class PrEst
                 lFound = False
                 adapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Estimate Detail - Labour Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Estimate Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not dsTemp.Tables.Contains("ESTLAB") Then dsTemp.Tables.Add("ESTLAB")
+                End If
             End Try
         End While
         For l = 0 To dsTemp.Tables("ESTLAB").Rows.Count - 1
@@ -877,7 +887,10 @@ Public Class PrEst
                 lFound = False
                 adapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFound = False
+                    If Not dsTemp.Tables.Contains("SYSVALUE") Then dsTemp.Tables.Add("SYSVALUE")
+                End If
             End Try
         End While
         Dim i As Integer

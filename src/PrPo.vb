@@ -635,8 +635,8 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
         cQry = "SELECT VENDOR, NAME, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE"
         cQry = cQry.ToString & " FROM VENDOR WHERE VENDOR = " & SysFunc.PrepareStr(cVend.ToString)
 
-        ' The query is retried after each error message, and the loop ends only when the fill
-        ' succeeds.
+        ' The query is retried after each error message, and the loop ends when the fill
+        ' succeeds or the user cancels.
         Do While bDoLoop
 
             Try
@@ -647,7 +647,10 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
                 DataAdap.Dispose()
 
             Catch DRALEVOException As Exception
-                MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                If MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bDoLoop = False
+                    If Not dSet.Tables.Contains("VENDOR") Then dSet.Tables.Add("VENDOR")
+                End If
             End Try
 
         Loop
@@ -768,7 +771,10 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
                     DataAdap.Dispose()
 
                 Catch DRALEVOException As Exception
-                    MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical, "P/O Detail Database Connection - SQL Error")
+                    If MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "P/O Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        bDoLoop = False
+                        If Not dSet.Tables.Contains("POINVWO") Then dSet.Tables.Add("POINVWO")
+                    End If
                 End Try
 
             Loop
@@ -932,7 +938,10 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
                 DataAdap.Dispose()
 
             Catch DRALEVOException As Exception
-                MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bDoLoop = False
+                    If Not dSet.Tables.Contains("SYSVALUE") Then dSet.Tables.Add("SYSVALUE")
+                End If
             End Try
 
         Loop

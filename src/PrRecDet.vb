@@ -262,7 +262,10 @@ Public Class PrRecDet
                 LContinue = False
                 Da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Ds.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
 
