@@ -35,8 +35,8 @@ Public Class Reverse
         ' Validating pads the code the same way.
         iCustCode = SysFunc.FillInSpace(iCustCode.ToString, 20)
 
-        ' After each error message the query is run again. The loop ends only after a successful
-        ' fill.
+        ' After each error message the query is run again. The loop ends after a successful fill
+        ' or on Cancel.
         Do While VProcess
             Try
                 Dim VistaDBDataAdapter As New VistaDBDataAdapter
@@ -52,7 +52,9 @@ Public Class Reverse
                 VProcess = False
                 VistaDBDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    VProcess = False
+                End If
             End Try
         Loop
 
@@ -171,7 +173,17 @@ Public Class Reverse
                         End If
                     Loop
 
-                    Call DeleteFeesRec(nTrans)
+                    ' Cancel on the fees delete stops as a locked line does: the payment stays,
+                    ' and reversing it again finishes the job.
+                    If Not DeleteFeesRec(nTrans) Then
+                        VistaDBTable.Unlock(VistaDBTable.CurrentRow.RowId)
+                        Cursor.Current = Cursors.Default
+                        Me.BtnReverse.Enabled = True
+                        Me.BtnView.Enabled = True
+                        Me.DbGCash.Enabled = True
+                        Me.TxtSchCustCode.Enabled = True
+                        GoTo SkipAll
+                    End If
 
                     ' The payment record itself is removed last, after its detail lines and fees,
                     ' under the lock taken above.
@@ -204,7 +216,7 @@ SkipAll:
         End If
     End Sub
 
-    Private Sub DeleteFeesRec(ByVal nTrans As Long)
+    Private Function DeleteFeesRec(ByVal nTrans As Long) As Boolean
         Dim VProcess As Boolean = True
         ' nTrans is a Long, so only digits are put into the statement text.
         Dim sqlStmt As String = "DELETE FROM FEES WHERE TRANSTYPE = 'AR' AND TRANSNO = " & CStr(nTrans)
@@ -217,11 +229,14 @@ SkipAll:
                 VProcess = False
                 VistaDBDataAdapter.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - " & _
-                       "SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - " & _
+                       "SQL Error") = MsgBoxResult.Cancel Then
+                    Return False
+                End If
             End Try
         Loop
-    End Sub
+        Return True
+    End Function
 
     Private Sub TxtSchCustCode_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) _
                                 Handles TxtSchCustCode.DoubleClick

@@ -24,8 +24,8 @@ Public Class ViewReceipt
         Dim VistaDBDataAdapter1 As VistaDBDataAdapter
         Dim boolDBetry As Boolean = True
 
-        ' The loop repeats the query after each error message and ends only when a fill succeeds,
-        ' so the screen cannot continue without the transaction list.
+        ' The loop repeats the query after each error message and ends when a fill succeeds or
+        ' the user cancels, which leaves the transaction list empty.
         While boolDBetry = True
             Try
                 VistaDBDataAdapter1 = New VistaDBDataAdapter()
@@ -46,7 +46,9 @@ Public Class ViewReceipt
                 boolDBetry = False
                 VistaDBDataAdapter1.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    boolDBetry = False
+                End If
             End Try
         End While
     End Sub
@@ -69,7 +71,9 @@ Public Class ViewReceipt
                 boolDBetry = False
                 VistaDBDataAdapter1.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Credit Card Processing Fees Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    boolDBetry = False
+                End If
             End Try
         End While
     End Sub
