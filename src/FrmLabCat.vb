@@ -10,7 +10,8 @@ Public Class FrmLabCat
         ' adding to it.
         Dim DCustom As DataSet = New DataSet()
 
-        ' Repeats until the query and the binding succeed, as the Parts Category screen does.
+        ' Repeats until the query and the binding succeed or the user cancels, as the Parts
+        ' Category screen does.
         While (lFOpened)
 
             Try
@@ -26,7 +27,9 @@ Public Class FrmLabCat
                 SDA.Dispose()
 
             Catch excpt As Exception
-                MsgBox(excpt.Message, MsgBoxStyle.Critical, "Labour Category Database Connection - SQL Error")
+                If MsgBox(excpt.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labour Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lFOpened = False
+                End If
             End Try
 
         End While

@@ -53,7 +53,9 @@ Public Class FrmPayType
                 End If
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lRetry = False
+                End If
             End Try
 
         End While

@@ -24,8 +24,8 @@ Public Class FrmViewPO
         sCmd = "SELECT * FROM POINVWO " _
              & "WHERE INVOICE = " & nInvoice
 
-        ' Retries until the fill succeeds; each failure shows the error and runs the query again,
-        ' so this loop only ends after a successful load.
+        ' Retries until the fill succeeds or the user cancels; each failure shows the error and
+        ' on Retry runs the query again.
         While SuccessOk = True
             Try
 
@@ -40,7 +40,9 @@ Public Class FrmViewPO
                 SuccessOk = False
             Catch ex As Exception
 
-                MsgBox(ex.Message(), MsgBoxStyle.Critical, "Purchase Order Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message(), MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Purchase Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    SuccessOk = False
+                End If
 
             End Try
         End While

@@ -29,8 +29,8 @@ Public Class PartAndWO
         sSql = sSql.ToString & "WORDERNUM = " & nWorderNum & _
                 " AND TYPE = 'IN ' ORDER BY VENDOR, DATEREC"
 
-        ' The loop ends only after a fill succeeds; each failure shows the message and runs the
-        ' same query again.
+        ' The loop ends after a fill succeeds or on Cancel; each failure shows the message and on
+        ' Retry runs the same query again.
         While lShowError
             Try
                 cmd = New VistaDBCommand(sSql.ToString, SysVar.TConn)
@@ -41,7 +41,9 @@ Public Class PartAndWO
                 lShowError = False
                 daInvAdj.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Purchase Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Purchase Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lShowError = False
+                End If
             End Try
         End While
 

@@ -35,8 +35,8 @@ Public Class PartPurchHist
 
         SqlCmd1 = SqlCmd1.ToString & "PARTNO = " & SysFunc.PrepareStr(cPartNo.ToString) & " AND DATEREC >= '" & SysFunc.RetDBFromDateFormatTime(dDate.Date) & "' AND TYPE = 'IN ' ORDER BY VENDOR, DATEREC"
 
-        ' A failed fill shows the error and tries again; the loop ends only after a fill succeeds,
-        ' so the total below always comes from a completed read.
+        ' A failed fill shows the error and offers another try. The total below is shown only
+        ' after a fill succeeds, so it always comes from a completed read; Cancel leaves the 0.
         While lTryAgain
             Try
                 aDapter = New VistaDBDataAdapter With {
@@ -53,7 +53,9 @@ Public Class PartPurchHist
                 aDapter.Dispose()
 
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Parts Purchase Inventory Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Purchase Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Exit Sub
+                End If
             End Try
         End While
         LblQty.Text = "Total Quantity Purchased in List: " & CStr(lTotQty)

@@ -11,8 +11,8 @@ Public Class SubLet
     Private Sub OpenDatabases()
         Dim lTryAgain As Boolean = True
         Dim DSet As New DataSet
-        ' Repeats the query until a fill succeeds; every failure shows its message and tries
-        ' again, so the screen cannot carry on without a bound grid.
+        ' Repeats the query until a fill succeeds; every failure shows its message and offers
+        ' another try. Cancel leaves the grid empty.
         While lTryAgain
             Try
                 Dim daSub As New VistaDB.Provider.VistaDBDataAdapter
@@ -27,7 +27,9 @@ Public Class SubLet
                 lTryAgain = False
                 daSub.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Invoice Sublet Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         End While
     End Sub

@@ -61,7 +61,9 @@ Partial Public Class WODet
                     LoadWODetRec()
                 End If
             Catch Ex As Exception
-                MsgBox(Ex.Message & " " & Ex.StackTrace, MsgBoxStyle.Critical, "Work Order Detail - Database Connection - SQL Error")
+                If MsgBox(Ex.Message & " " & Ex.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Detail - Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lIgnore = False
+                End If
             End Try
         End While
     End Sub

@@ -19,8 +19,8 @@ Partial Public Class WOPart
             Dim lTrans As Boolean = True
 
             Dim cMyStr As String = "SELECT * FROM PARTS WHERE PARTNO = @PARTNO"
-            ' Each failed query shows the error and runs again. There is no limit on attempts, so
-            ' the loop ends only after a successful Fill.
+            ' Each failed query shows the error and on Retry runs again, so the loop ends after a
+            ' successful Fill; Cancel keeps focus in the box, as in InvPart.
             While lTrans
                 Try
                     Dim myAdapter As New VistaDBDataAdapter
@@ -31,7 +31,9 @@ Partial Public Class WOPart
                     lTrans = False
                     myAdapter.Dispose()
                 Catch ex As Exception
-                    MsgBox(ex.Message, 16, "Parts Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        e.Cancel = True : Exit Sub
+                    End If
                 End Try
             End While
             ' Every matching row is applied in turn, so with duplicate PARTNO rows the last one

@@ -61,8 +61,8 @@ Public Class FrmDispDecal
 
         Dim bOpen As Boolean = True
         Dim iData As New DataSet
-        ' The query is run again after each error message, and the loop only ends once Fill and
-        ' the grid binding have both succeeded.
+        ' The query is run again after each error message, and the loop ends once Fill and the
+        ' grid binding have both succeeded, or on Cancel.
         While bOpen = True
             Try
                 Dim SqlCmd As VistaDBCommand = New VistaDBCommand(iSql.ToString, SysVar.TConn)
@@ -79,7 +79,9 @@ Public Class FrmDispDecal
                 bOpen = False
                 SqlDa.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "MVI Decal Expiry Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "MVI Decal Expiry Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bOpen = False
+                End If
             End Try
         End While
 
