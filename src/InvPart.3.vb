@@ -37,15 +37,14 @@ Partial Public Class InvPart
         ' Runs the query again until Fill returns or the user cancels. Each failure shows its
         ' message, and on Retry the same SQL is tried again.
         Do While lDB_OK
+            Dim xAdapt As New VistaDBDataAdapter
             Try
-                Dim xAdapt As New VistaDBDataAdapter
                 xAdapt.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 With xAdapt
                     .Fill(xDataSet, "INVOICE")
                     ' The flag is cleared here after Fill returns, so a Fill that throws leaves it
                     ' True and the loop repeats unless the user cancels.
                     lDB_OK = False
-                    .Dispose()
                 End With
 
             Catch SqlExcept As Exception
@@ -53,6 +52,8 @@ Partial Public Class InvPart
                     lDB_OK = False
                     If Not xDataSet.Tables.Contains("INVOICE") Then xDataSet.Tables.Add("INVOICE")
                 End If
+            Finally
+                xAdapt.SelectCommand.Dispose() : xAdapt.Dispose()
             End Try
         Loop
 
@@ -92,20 +93,21 @@ Partial Public Class InvPart
                       "WHERE CUST_ID = " & PrepareStr(cCustomer.ToString)
 
             Do While lDB_OK
+                Dim xAdapt As New VistaDBDataAdapter
                 Try
-                    Dim xAdapt As New VistaDBDataAdapter
                     xAdapt.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
 
                     With xAdapt
                         .Fill(xDataSet, "CUSTOMER")
                         lDB_OK = False
-                        .Dispose()
                     End With
                 Catch SqlExcept As Exception
                     If MsgBox(SqlExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lDB_OK = False
                         If Not xDataSet.Tables.Contains("CUSTOMER") Then xDataSet.Tables.Add("CUSTOMER")
                     End If
+                Finally
+                    xAdapt.SelectCommand.Dispose() : xAdapt.Dispose()
                 End Try
             Loop
 
@@ -145,8 +147,8 @@ Partial Public Class InvPart
         cColNames = "DETID, INVOICE, DESCRIPT, PARTNO, EACH, TOTAL, QTY"
 
         Do While lDB_OK
+            Dim xAdapt As New VistaDBDataAdapter
             Try
-                Dim xAdapt As New VistaDBDataAdapter
 
                 xAdapt.SelectCommand = New VistaDBCommand("SELECT " & cColNames.ToString & " FROM INVPART " & _
                                                           "WHERE INVOICE = " & nInvoice & " ORDER BY DETID", SysVar.TConn)
@@ -157,13 +159,14 @@ Partial Public Class InvPart
                     ' lines in entry order.
                     DbGInvPart.SetDataBinding(xDataSet, "INVPART", True)
                     lDB_OK = False
-                    .Dispose()
                 End With
 
             Catch SqlExcept As Exception
                 If MsgBox(SqlExcept.Message + " " + SqlExcept.StackTrace, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lDB_OK = False
                 End If
+            Finally
+                xAdapt.SelectCommand.Dispose() : xAdapt.Dispose()
             End Try
         Loop
 

@@ -74,17 +74,18 @@ Public Class LookCust
         ' The loop repeats until a fill succeeds or the user cancels. Each error shows its message
         ' and on Retry runs the same query again.
         While lExit
+            Dim adptr As New VistaDB.Provider.VistaDBDataAdapter()
             Try
-                Dim adptr As New VistaDB.Provider.VistaDBDataAdapter()
                 adptr.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect.ToString(), SysVar.TConn)
                 adptr.Fill(dbCust, "CUSTOMER")
                 DbgCust.SetDataBinding(dbCust, "CUSTOMER", True)
                 lExit = False
-                adptr.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lExit = False
                 End If
+            Finally
+                adptr.SelectCommand.Dispose() : adptr.Dispose()
             End Try
         End While
 

@@ -68,8 +68,8 @@ Public Class LookLab
         cSQLCmd = cSQLCmd.ToString & " ORDER BY LABNO"
 
         Do While lTrapError
+            sdaDBReader = New VistaDBDataAdapter
             Try
-                sdaDBReader = New VistaDBDataAdapter
 
                 sdaDBReader.SelectCommand = New VistaDBCommand(cSQLCmd.ToString, SysVar.TConn)
                 ' Each parameter is added only when its clause is in the SQL text.
@@ -79,12 +79,13 @@ Public Class LookLab
                 DbGSchLab.SetDataBinding(sdsDBDataSet, "LABOUR", True)
 
                 lTrapError = False
-                sdaDBReader.Dispose()
 
             Catch exc As Exception
                 If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, cLabSpell.ToString & " Rates Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTrapError = False
                 End If
+            Finally
+                sdaDBReader.SelectCommand.Dispose() : sdaDBReader.Dispose()
             End Try
         Loop
 
@@ -116,19 +117,20 @@ Public Class LookLab
         cSQLCmd = "SELECT * FROM LABCAT ORDER BY CATCODE"
 
         Do While lTrapError
+            sdaCat = New VistaDBDataAdapter
             Try
-                sdaCat = New VistaDBDataAdapter
                 sdaCat.SelectCommand = New VistaDBCommand(cSQLCmd.ToString, SysVar.TConn)
                 sdaCat.Fill(sdsCat, "LABCAT")
 
                 lTrapError = False
-                sdaCat.Dispose()
 
             Catch exc As Exception
                 If MsgBox(exc.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Labor Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTrapError = False
                     If Not sdsCat.Tables.Contains("LABCAT") Then sdsCat.Tables.Add("LABCAT")
                 End If
+            Finally
+                sdaCat.SelectCommand.Dispose() : sdaCat.Dispose()
             End Try
         Loop
 

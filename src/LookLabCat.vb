@@ -37,21 +37,22 @@ Public Class LookLabCat
         ' A successful fill and bind, or Cancel, ends this loop. Each failure shows the error and
         ' on Retry runs the same query again.
         Do While lLoad
+            Dim AdapCat As New VistaDB.Provider.VistaDBDataAdapter
             Try
                 ''''''
-                Dim AdapCat As New VistaDB.Provider.VistaDBDataAdapter
                 With AdapCat
                     .SelectCommand = New VistaDB.Provider.VistaDBCommand(cRateSQL.ToString, TConn)
                     ' The table name given here must match the one passed to SetDataBinding.
                     .Fill(tDs, "PARTCAT")
                     DbGLabCat.SetDataBinding(tDs, "PARTCAT", True)
                     lLoad = False
-                    .Dispose()
                 End With
             Catch exSQL As Exception
                 If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lLoad = False
                 End If
+            Finally
+                AdapCat.SelectCommand.Dispose() : AdapCat.Dispose()
             End Try
 
         Loop

@@ -34,15 +34,17 @@ Public Class LookPCat
             sSQL = "SELECT * FROM PARTCAT ORDER BY CATCODE"
         End If
         Do While lRetry
+            Dim myCmd As New VistaDBDataAdapter
             Try
-                Dim myCmd As New VistaDBDataAdapter
                 myCmd.SelectCommand = New VistaDBCommand(sSQL.ToString, SysVar.TConn)
                 myCmd.Fill(dSet, "PARTCAT") : Me.DbGPartCat.SetDataBinding(dSet, "PARTCAT", True)
-                lRetry = False : myCmd.Dispose()
+                lRetry = False
             Catch exSQL As Exception
                 If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lRetry = False
                 End If
+            Finally
+                myCmd.SelectCommand.Dispose() : myCmd.Dispose()
             End Try
         Loop
     End Sub

@@ -131,10 +131,10 @@ Public Class LookParts
         ' On failure the message is shown and the same query runs again on Retry; the loop ends
         ' after a Fill succeeds or on Cancel.
         While lTryAgain
+            Dim mDataAdapter As New VistaDBDataAdapter With {
+                .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
+            }
             Try
-                Dim mDataAdapter As New VistaDBDataAdapter With {
-                    .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
-                }
                 ' A new DataSet is created for each search and rebound, so earlier results are not
                 ' merged into it.
                 dsPart = New DataSet
@@ -149,11 +149,12 @@ Public Class LookParts
                     OpenCrossPList(" ")
                 End If
                 lTryAgain = False
-                mDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Inventory Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryAgain = False
                 End If
+            Finally
+                mDataAdapter.SelectCommand.Dispose() : mDataAdapter.Dispose()
             End Try
         End While
         Cursor.Current = Cursors.Default
@@ -246,18 +247,19 @@ Public Class LookParts
             cSelStr = "SELECT PARTNO, VENDOR, DESCRIPT, PRICE, COST, QTY FROM PARTS " &
                 "WHERE PARTNO = " & PrepareStr(cMainPartNo.ToString)
             While lTryAgain
+                Dim mDataAdapter As New VistaDBDataAdapter With {
+                    .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
+                }
                 Try
-                    Dim mDataAdapter As New VistaDBDataAdapter With {
-                        .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
-                    }
                     mDataAdapter.Fill(dsMain, "PARTS")
                     lTryAgain = False
-                    mDataAdapter.Dispose()
                 Catch ex As Exception
                     If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lTryAgain = False
                         If Not dsMain.Tables.Contains("PARTS") Then dsMain.Tables.Add("PARTS")
                     End If
+                Finally
+                    mDataAdapter.SelectCommand.Dispose() : mDataAdapter.Dispose()
                 End Try
             End While
             For y = 0 To dsMain.Tables("PARTS").Rows.Count - 1
@@ -295,18 +297,19 @@ Public Class LookParts
             "WHERE CROSSPART.PARTNO = " & PrepareStr(cPartNo.ToString)
         cSelStr = cSelStr.ToString & " ORDER BY CPARTNO"
         While lTryAgain
+            Dim mDataAdapter As New VistaDBDataAdapter With {
+                .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
+            }
             Try
-                Dim mDataAdapter As New VistaDBDataAdapter With {
-                    .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
-                }
                 mDataAdapter.Fill(dsSub, "CROSSPART")
                 lTryAgain = False
-                mDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Cross Reference Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryAgain = False
                     If Not dsSub.Tables.Contains("CROSSPART") Then dsSub.Tables.Add("CROSSPART")
                 End If
+            Finally
+                mDataAdapter.SelectCommand.Dispose() : mDataAdapter.Dispose()
             End Try
         End While
         For x = 0 To dsSub.Tables("CROSSPART").Rows.Count - 1
@@ -388,18 +391,19 @@ Public Class LookParts
         C1CPartCat.AddItem(Space(20) & ";" & Space(40))
         cSelStr = "SELECT * FROM PARTCAT ORDER BY CATCODE"
         While lTryAgain
+            Dim mDataAdapter As New VistaDBDataAdapter With {
+                .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
+            }
             Try
-                Dim mDataAdapter As New VistaDBDataAdapter With {
-                    .SelectCommand = New VistaDBCommand(cSelStr.ToString, TConn)
-                }
                 mDataAdapter.Fill(dsCat, "PARTCAT")
                 lTryAgain = False
-                mDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, vbCritical Or MsgBoxStyle.RetryCancel, "Parts Category Table Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryAgain = False
                     If Not dsCat.Tables.Contains("PARTCAT") Then dsCat.Tables.Add("PARTCAT")
                 End If
+            Finally
+                mDataAdapter.SelectCommand.Dispose() : mDataAdapter.Dispose()
             End Try
         End While
         For x = 0 To dsCat.Tables("PARTCAT").Rows.Count - 1

@@ -96,18 +96,19 @@ Public Class LookURSP
         ' Reruns the same query after each error message and leaves once the grid is bound, or on
         ' Cancel with the grid left unbound.
         Do While lErr
+            Dim daInvoice As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString(), SysVar.TConn)}
             Try
-                Dim daInvoice As New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString(), SysVar.TConn)}
                 daInvoice.Fill(dsInvoice, "INVOICE")
                 ' True keeps the designer column layout, which the fixed column indexes used for
                 ' selection and numbering depend on.
                 DbgInvSch.SetDataBinding(dsInvoice, "INVOICE", True)
                 lErr = False
-                daInvoice.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lErr = False
                 End If
+            Finally
+                daInvoice.SelectCommand.Dispose() : daInvoice.Dispose()
             End Try
         Loop
         System.Windows.Forms.Cursor.Current = Cursors.Default

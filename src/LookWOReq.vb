@@ -28,18 +28,19 @@ Public Class LookWOReq
         ' After each error message the same query is run again, until a fill succeeds or the user
         ' cancels.
         Do While lPMode = True
+            Dim thisDataAdapter As New VistaDBDataAdapter
             Try
-                Dim thisDataAdapter As New VistaDBDataAdapter
                 thisDataAdapter.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSql.ToString, _
                 SysVar.TConn)
                 thisDataAdapter.Fill(ds1, "WREQUEST")
                 DbGWoReq.SetDataBinding(ds1, "WREQUEST", True)
                 lPMode = False
-                thisDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Request List Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lPMode = False
                 End If
+            Finally
+                thisDataAdapter.SelectCommand.Dispose() : thisDataAdapter.Dispose()
             End Try
         Loop
 

@@ -203,14 +203,13 @@ Public Class PrCustOut
         ' and, on Retry, runs the same query again.
         While BULState = True
 
+            Dim INVApt As New VistaDBDataAdapter
             Try
-                Dim INVApt As New VistaDBDataAdapter
                 INVApt.SelectCommand = New VistaDBCommand(cSQL.ToString, SysVar.TConn)
 
                 INVApt.Fill(InvDs, "CUSTOMER")
 
                 BULState = False
-                INVApt.Dispose()
 
             Catch ex As Exception
 
@@ -219,6 +218,8 @@ Public Class PrCustOut
                     If Not InvDs.Tables.Contains("CUSTOMER") Then InvDs.Tables.Add("CUSTOMER")
                 End If
 
+            Finally
+                INVApt.SelectCommand.Dispose() : INVApt.Dispose()
             End Try
 
         End While
@@ -252,13 +253,12 @@ Public Class PrCustOut
 
                 While BULState = True
 
+                    Dim CashApt As New VistaDBDataAdapter
                     Try
-                        Dim CashApt As New VistaDBDataAdapter
                         CashApt.SelectCommand = New VistaDBCommand("SELECT CUST_ID, TRANSDATE, AMOUNT FROM CASH WHERE CUST_ID = @CUSTID ORDER BY TRANSDATE", SysVar.TConn)
                         CashApt.SelectCommand.Parameters.AddWithValue("@CUSTID", cCUSTID.ToString)
                         CashApt.Fill(POpk, "CASH")
                         BULState = False
-                        CashApt.Dispose()
 
                     Catch ex As Exception
 
@@ -267,6 +267,8 @@ Public Class PrCustOut
                             If Not POpk.Tables.Contains("CASH") Then POpk.Tables.Add("CASH")
                         End If
 
+                    Finally
+                        CashApt.SelectCommand.Dispose() : CashApt.Dispose()
                     End Try
 
                 End While
@@ -360,13 +362,12 @@ Public Class PrCustOut
 
         While lFound = True
 
+            Dim INVApt As New VistaDBDataAdapter
             Try
-                Dim INVApt As New VistaDBDataAdapter
                 INVApt.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 INVApt.SelectCommand.Parameters.AddWithValue("@CUSTID", cCust.ToString)
                 INVApt.Fill(INVOk, "INVOICE")
                 lFound = False
-                INVApt.Dispose()
 
             Catch ex As Exception
 
@@ -375,6 +376,8 @@ Public Class PrCustOut
                     If Not INVOk.Tables.Contains("INVOICE") Then INVOk.Tables.Add("INVOICE")
                 End If
 
+            Finally
+                INVApt.SelectCommand.Dispose() : INVApt.Dispose()
             End Try
 
         End While
