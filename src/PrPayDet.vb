@@ -263,6 +263,7 @@ Public Class PrPayDet
         ' give ReDim(3), so indexes 0 to 3 exist and 1 to 3 hold types.
         ReDim PayTypeArray(xiPayType)
         ReDim PayTypeTotal(xiPayType)
+        PayTypeArray(1) = ""
         xSPayCount = 1
         'GET PAY COUPOUNT AND FILL ARRAY
         For I = 0 To PayTypeRec.Tables("PAYTYPE").Rows.Count - 1

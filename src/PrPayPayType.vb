@@ -163,6 +163,7 @@ Public Class PrPayPayType
         ' from 1 to 3.
         Dim tPType(TotalPayTypes) As String
         Dim tTotalPByType(TotalPayTypes) As Double
+        tPType(1) = ""
         ctR = 1
         For I = 0 To (tDsTable.Tables("PAYTYPE").Rows.Count - 1)
             tPType(ctR) = tDsTable.Tables("PAYTYPE").Rows(I).Item("PAYTYPE").ToString

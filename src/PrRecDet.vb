@@ -281,6 +281,7 @@ Public Class PrRecDet
         ' with data in slots 1 to 4.
         Dim lPayType(lTotalOfType) As String
         Dim lPayTotal(lTotalOfType) As Double
+        lPayType(1) = ""
 
         Dim lIndex As Long = 1
         For I As Integer = 0 To Ds.Tables("PAYTYPE").Rows.Count - 1

@@ -206,6 +206,7 @@ Public Class PrRecSum
         ' iPTAmount(n) is the running total for iPTypes(n).
         ReDim iPTypes(0 To iPType)
         ReDim iPTAmount(0 To iPType)
+        iPTypes(1) = ""
         iR = 1
         For i = 0 To ds1.Tables("PAYTYPE").Rows.Count - 1
             iPTypes(iR) = ds1.Tables("PAYTYPE").Rows(i).Item("PAYTYPE").ToString
