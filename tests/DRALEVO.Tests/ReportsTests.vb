@@ -360,4 +360,19 @@ Public Class ReportsTests
             CloseCompany()
         End Try
     End Sub
+
+    ''' <summary>So do the receipts detail and summary lists, each with its zero breakdown total.</summary>
+    <Fact>
+    Public Sub ReceiptListsRunWithoutPaymentTypes()
+        OpenCompany()
+        Try
+            For Each menu In {"MnuReportsRecieptsDetailList", "MnuReportsReceiptsSummaryList"}
+                Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport(menu), " +", " ")
+                Assert.DoesNotContain("ERROR:", s)
+                Assert.Contains("TOTAL RECEIPT: $0.00", s)
+            Next
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
