@@ -645,7 +645,7 @@ Public Class PrEmailOutStand
     Private Sub DbGCust_FetchCellStyle(ByVal sender As Object, ByVal e As  _
            C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles  _
            DbGCust.FetchCellStyle
-        If e.Column.Name.ToString.Trim.ToUpper <> "SELECT" Then e.CellStyle.Locked = True
+        If e.Column.Name.ToString.Trim.ToUpper <> "SELECTED" Then e.CellStyle.Locked = True
     End Sub
     Private Sub DbGCust_FormatText(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles DbGCust.FormatText
         ' Column 5 displays the 1-based row number in place of its bound value, so the first row
