@@ -39,7 +39,9 @@ Public Class ViewPartPic
                         Dim arr = CType(ds.Tables("PARTPIC").Rows(0).Item("PHOTO"), Byte())
                         Dim ms As New MemoryStream(arr)
                         Me.PBPart.Image = Nothing
-                        Me.PBPart.Image = Image.FromStream(ms)
+                        Using Img As Image = Image.FromStream(ms)
+                            Me.PBPart.Image = New Bitmap(Img)
+                        End Using
                         ms.Dispose()
                         arr = Nothing
                     End If
