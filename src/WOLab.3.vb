@@ -382,7 +382,7 @@ Partial Public Class WOLab
 
                 DbGWOLab.SetDataBinding(rsWOLab, "WOLAB", True)
 
-                If DbGWOLab.RowCount < 0 Then
+                If DbGWOLab.RowCount <= 0 Then
                     nDetId = 0
                     LoadWOLabRec()
                 Else
