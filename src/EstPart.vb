@@ -1370,7 +1370,7 @@ Public Class EstPart
     Private Sub ChkChgGst_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkChgGst.CheckedChanged
         If ChkChgGst.Checked = False Then
             ' This is only a reminder. The box stays unchecked and the taxes are recalculated.
-            If SysFunc.RetIsItUS() = False Then
+            If SysFunc.RetIsItUS() = False AndAlso ChkChgGst.Focused Then
                 MsgBox(SysVar.iGstText.ToString.Trim & " removed. Are you sure " & SysVar.iGstText.ToString.Trim & " does not apply", MsgBoxStyle.Information, SysVar.iGstText.ToString.Trim & " validation")
             End If
         End If

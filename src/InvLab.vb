@@ -1567,11 +1567,10 @@ Public Class InvLab
     End Sub
 
     ''' <summary>
-    ''' Only a reminder, not a block. It also appears when loading a line or a code lookup clears
-    ''' the box, since it does not check lCalc.
+    ''' Only a reminder, not a block, shown when the user unticks the box, not when a line loads.
     ''' </summary>
     Private Sub ChkChgGst_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkChgGst.CheckedChanged
-        If ChkChgGst.Checked = False And SysFunc.RetIsItUS() = False Then
+        If ChkChgGst.Checked = False And SysFunc.RetIsItUS() = False AndAlso ChkChgGst.Focused Then
             MsgBox(iGstText.ToString.Trim + " removed. Are you sure " + iGstText.ToString.Trim + " does not apply", MsgBoxStyle.Information, iGstText.ToString.Trim + " validation")
         End If
         CalcTaxes()

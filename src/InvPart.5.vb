@@ -305,7 +305,7 @@ Partial Public Class InvPart
     Private Sub ChkChgGST_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkChgGST.CheckedChanged
         ' This warning only appears when GST is unchecked outside the US. It is informational and
         ' leaves the box unchecked.
-        If ChkChgGST.Checked = False And RetIsItUS() = False Then
+        If ChkChgGST.Checked = False And RetIsItUS() = False AndAlso ChkChgGST.Focused Then
             MsgBox(iGstText.ToString.Trim & " removed. Are you sure " & iGstText.ToString.Trim & " does not apply",
                    MsgBoxStyle.Information, iGstText.ToString.Trim & " validation")
         End If

@@ -274,7 +274,7 @@ Partial Public Class WOLab
 
         ' Unchecking GST shows an information prompt unless RetIsItUS is True. The box stays
         ' unchecked either way, and taxes are recalculated.
-        If ChkChgGst.Checked = False AndAlso RetIsItUS() = False Then
+        If ChkChgGst.Checked = False AndAlso RetIsItUS() = False AndAlso ChkChgGst.Focused Then
             MsgBox(iGstText.ToString.Trim & " removed. Are you sure " & iGstText.ToString.Trim & " does not apply", MsgBoxStyle.Information, iGstText.ToString.Trim & " validation")
         End If
         CalcTaxes()

@@ -236,7 +236,7 @@ Partial Public Class WOPart
         ' Outside the US, unchecking GST only shows an information message. The box stays
         ' unchecked.
         If ChkChgGST.Checked = False Then
-            If SysFunc.RetIsItUS() = False Then
+            If SysFunc.RetIsItUS() = False AndAlso ChkChgGST.Focused Then
                 MsgBox(SysVar.iGstText.ToString.Trim + " removed. Are you sure " + SysVar.iGstText.ToString.Trim + " does not apply", 64,
                        SysVar.iGstText.ToString.Trim + " validation")
             End If
