@@ -125,11 +125,11 @@ Public Class DisInvoice
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is on, so Enter is turned into Tab for the whole form before the focused control
-    ''' sees it.
+    ''' KeyPreview is on, so Enter in any control but the grid is turned into Tab before the focused
+    ''' control sees it.
     ''' </summary>
     Private Sub DisInvoice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True

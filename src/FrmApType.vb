@@ -54,9 +54,9 @@ Public Class FrmApType
     End Sub
 
     Private Sub FrmApType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            ' KeyPreview is on, so Enter moves focus like Tab anywhere on the form and is kept
-            ' from the focused control.
+        If e.KeyCode = Keys.Enter AndAlso Not DbGPType.ContainsFocus Then
+            ' KeyPreview is on, so Enter moves focus like Tab anywhere on the form but the grid and
+            ' is kept from the focused control.
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
