@@ -558,14 +558,14 @@ Public Class FrmUpdatePartsPrice
                 C1NPrice.Value = Math.Round(C1NCost.Value + nMarkup, 2)
             End If
         Else
-            ' An existing price is only raised when its margin over the price is below the rate.
-            ' With cost 10.00, price 12.00 and rate 0.25, the margin is 2/12 = 0.167, so the price
-            ' becomes 12.50. This branch runs only when the price is nonzero, so the division
+            ' An existing price is only raised when its markup on cost is below the rate, the same
+            ' basis a new price uses. With cost 10.00, price 12.00 and rate 0.25, the markup is
+            ' 2/10 = 0.2, so the price becomes 12.50. The cost is nonzero here, so the division
             ' cannot be by zero.
             nDif = C1NPrice.Value - C1NCost.Value
             nMarkup = SysFunc.GetMarkupRate("PRICE1", cCatCode.ToString)
             If nMarkup > 0 Then
-                nDif = nDif / C1NPrice.Value
+                nDif = nDif / C1NCost.Value
                 If nDif < nMarkup Then
                     nMarkup = C1NCost.Value * nMarkup
                     C1NPrice.Value = Math.Round(C1NCost.Value + nMarkup, 2)
@@ -584,7 +584,7 @@ Public Class FrmUpdatePartsPrice
             nDif = C1NPrice2.Value - C1NCost.Value
             nMarkup = SysFunc.GetMarkupRate("PRICE2", cCatCode.ToString)
             If nMarkup > 0 Then
-                nDif = nDif / C1NPrice2.Value
+                nDif = nDif / C1NCost.Value
                 If nDif < nMarkup Then
                     nMarkup = C1NCost.Value * nMarkup
                     C1NPrice2.Value = Math.Round(C1NCost.Value + nMarkup, 2)
@@ -603,7 +603,7 @@ Public Class FrmUpdatePartsPrice
             nDif = C1NPrice3.Value - C1NCost.Value
             nMarkup = SysFunc.GetMarkupRate("PRICE3", cCatCode.ToString)
             If nMarkup > 0 Then
-                nDif = nDif / C1NPrice3.Value
+                nDif = nDif / C1NCost.Value
                 If nDif < nMarkup Then
                     nMarkup = C1NCost.Value * nMarkup
                     C1NPrice3.Value = Math.Round(C1NCost.Value + nMarkup, 2)
@@ -622,7 +622,7 @@ Public Class FrmUpdatePartsPrice
             nDif = C1NFleetPrice.Value - C1NCost.Value
             nMarkup = SysFunc.GetMarkupRate("FLEET", cCatCode.ToString)
             If nMarkup > 0 Then
-                nDif = nDif / C1NFleetPrice.Value
+                nDif = nDif / C1NCost.Value
                 If nDif < nMarkup Then
                     nMarkup = C1NCost.Value * nMarkup
                     C1NFleetPrice.Value = Math.Round(C1NCost.Value + nMarkup, 2)
