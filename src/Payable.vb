@@ -427,6 +427,9 @@ Public Class Payable
         C1CApCode.Enabled = lSet
         C1DInvDate.Enabled = lSet
         C1DDueDate.Enabled = lSet
+        ChkCalcTax.Enabled = True
+        ChkChgGst.Enabled = True
+        ChkChgPst.Enabled = True
     End Sub
     ''' <summary>
     ''' Fills the AP type combo from APTYPE as "code;description" rows, in two columns, ordered by
@@ -616,6 +619,7 @@ Public Class Payable
                 ApUpdt.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "P/O Database Connection - SQL Error")
+                Exit Sub
             End Try
             ' The invoice row and its PAYABLEDET detail rows are both deleted by the same id.
             DeleteInt64RecordFromTable("PAYABLE", "PAYID", nDelId)
