@@ -431,9 +431,9 @@ Public Class PayableDet
             C1NPst.Value = DBFOpen.GetDoubleData(TAPDETTable, "Pst")
             ' These boxes are set after the stored amounts, so any CheckedChanged recalculation
             ' sees this line's figures.
+            ChkCalcTax.Checked = (DBFOpen.GetBooleanData(TAPDETTable, "CalcTax"))
             ChkChgGst.Checked = (DBFOpen.GetBooleanData(TAPDETTable, "ChgGst"))
             ChkChgPst.Checked = (DBFOpen.GetBooleanData(TAPDETTable, "ChgPst"))
-            ChkCalcTax.Checked = (DBFOpen.GetBooleanData(TAPDETTable, "CalcTax"))
             ' Same taxable figure that CalcTaxes shows: Amount + Levy - Discount.
             Dim nTaxable As Double = DBFOpen.GetDoubleData(TAPDETTable, "Amount") + _
                 DBFOpen.GetDoubleData(TAPDETTable, "Levy")
@@ -644,7 +644,7 @@ Public Class PayableDet
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         'Edit Start
-        If DbGPayDet.Bookmark < 0 Then Exit Sub
+        If DbGPayDet.Bookmark < 0 OrElse cMode = "VIEW" Then Exit Sub
         nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
         If Not SysFunc.ScrAccess(9, "W") Then Exit Sub
         lNewRec = False
