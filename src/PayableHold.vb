@@ -330,7 +330,11 @@ Public Class PayableHold
                 ' Cores count toward quantity, e.g. Amount 50.00 with Qty 3 and CoreQty 1 gives
                 ' Each 12.50.
                 nQty = DBFOpen.GetInt64Data(tAdj, "Qty") + DBFOpen.GetInt64Data(tAdj, "CoreQty")
-                nEach = DBFOpen.GetDoubleData(tAdj, "Amount") / nQty
+                If nQty <> 0 Then
+                    nEach = DBFOpen.GetDoubleData(tAdj, "Amount") / nQty
+                Else
+                    nEach = 0
+                End If
                 If nEach < 0 Then
                     nEach = nEach * 1
                 End If
