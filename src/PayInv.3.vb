@@ -552,9 +552,8 @@ Partial Public Class PayInv
             End Try
         End While
         For nCount = 0 To dsInvoice.Tables("DEPOSIT").Rows.Count - 1
-            ' Each row replaces the total rather than adding to it. With several open deposits,
-            ' only the BALANCE of the last row returned is kept.
-            nTotOwe = CDbl(dsInvoice.Tables("DEPOSIT").Rows(nCount)("BALANCE"))
+            ' Each row's BALANCE is added to the total, so several open deposits are summed.
+            nTotOwe = nTotOwe + CDbl(dsInvoice.Tables("DEPOSIT").Rows(nCount)("BALANCE"))
         Next
         dsInvoice.Dispose()
         ' Rounded to cents. It is 0 when the customer has no open deposit.
