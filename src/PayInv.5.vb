@@ -125,8 +125,11 @@ Partial Public Class PayInv
                     nToPayThis = Val(e.Column.DataColumn.Value)
                     nAmtToPay = System.Math.Round(nAmtToPay, 2)
                     nToPayThis = System.Math.Round(nToPayThis, 2)
-                    ' A zero entry clears the row. BeforeColEdit has already moved the old amount
-                    ' back, so the totals need no further change here.
+                    ' The row's old amount goes back to the pool while the new one is checked, and
+                    ' is taken again if the new one is refused.
+                    nToApply += nAmtPay
+                    nApplied -= nAmtPay
+                    ' A zero entry clears the row: the totals need no further change here.
                     If nToPayThis <> 0 Then
                         If nToPayThis < 0 And nAmtToPay < 0 Then
                             If nToPayThis < nAmtToPay Then
@@ -153,7 +156,10 @@ Partial Public Class PayInv
                             nApplied += nToPayThis
                         End If
                     End If
-
+                    If e.Cancel Then
+                        nToApply -= nAmtPay
+                        nApplied += nAmtPay
+                    End If
                 End If
                 nApplied = System.Math.Round(nApplied, 2)
                 nToApply = System.Math.Round(nToApply, 2)
@@ -419,21 +425,6 @@ Partial Public Class PayInv
         e.Handled = True
     End Sub
 
-    ''' <summary>
-    ''' Starting an edit returns the row's current applied amount to the pool, so BeforeColUpdate
-    ''' checks the new value against the whole remaining balance. For example, with 40 applied and
-    ''' 10 left, editing the row first makes it 50 left and 0 applied from that row.
-    ''' </summary>
-    Private Sub DbGPay_BeforeColEdit(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.BeforeColEditEventArgs) Handles DbGPay.BeforeColEdit
-        Dim nOldval As Double
-
-        nOldval = Val(DbGPay(DbGPay.Bookmark, 4).ToString)
-        nToApply += nOldval
-        nApplied -= nOldval
-        nApplied = System.Math.Round(nApplied, 2)
-        nToApply = System.Math.Round(nToApply, 2)
-    End Sub
-
     Private Sub BtnCard_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCard.Click
         Dim oNewCardNum As FrmCCard
         Dim cTmpCard As String
@@ -547,7 +538,7 @@ Partial Public Class PayInv
         Dim cCardExpM As String
         Dim cCVV As String
 
-        If C1CCardList.ListCount >= 0 Then
+        If C1CCardList.ListCount > 0 AndAlso C1CCardList.SelectedIndex >= 0 Then
             TxtCCNumber.Text = C1CCardList.Columns.Item(0).CellText(C1CCardList.SelectedIndex).ToString
             cCardExpY = C1CCardList.Columns.Item(1).CellText(C1CCardList.SelectedIndex).ToString
             cCVV = C1CCardList.Columns.Item(2).CellText(C1CCardList.SelectedIndex).ToString
