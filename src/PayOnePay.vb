@@ -139,8 +139,21 @@ Public Class PayOnePay
         Cursor.Current = WaitCursor
 
         ' Positions the payable row so the Vendor and InvoiceNum reads below come from this
-        ' invoice.
-        vPayable.Find("PAYID:" & nPayId, "PAYABLE_PAYID", False, False)
+        ' invoice, and locks it before anything is posted.
+        Dim bLocked As Boolean = False
+        If vPayable.Find("PAYID:" & nPayId, "PAYABLE_PAYID", False, False) Then
+            bLocked = DBFOpen.LockRecord(vPayable, "Payable Record")
+            If Not bLocked Then
+                vPayable.Close()
+                vPayable.Dispose()
+                vPayDet.Close()
+                vPayDet.Dispose()
+                vPayCash.Close()
+                vPayCash.Dispose()
+                Cursor.Current = Cursors.Default
+                Exit Sub
+            End If
+        End If
 
         Dim nTotAmtPaid As Double
         Dim nPayTransId As Long
@@ -191,7 +204,7 @@ Public Class PayOnePay
 
         If vPayable.Find("PAYID:" & nPayId, "PAYABLE_PAYID", False, False) Then
             ' The payable fields change only when the row lock is obtained.
-            If (DBFOpen.LockRecord(vPayable, "Payable Record")) Then
+            If bLocked Then
                 nTotAmtPaid = nTotAmtPaid + DBFOpen.GetDoubleData(vPayable, "Amt_Paid")
                 vPayable.PutDouble("Amt_Paid", nTotAmtPaid)
 
