@@ -270,6 +270,67 @@ Public Class MoneyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PayablePaymentPostsNothingWhileAnotherUserHoldsThePayable()
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tPay = other.OpenTable("PAYABLE", False, False)
+            tPay.First()
+            tPay.Lock(tPay.CurrentRow.RowId)
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim tp = Answer(Of PayOnePay)(Sub(f)
+                                              Ctl(Of Button)(f, "BtnPost").PerformClick()
+                                              Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                          End Sub)
+            Dim ta = Answer(Of Payable)(Sub(f)
+                                            Ctl(Of Button)(f, "BtnPay").PerformClick()
+                                            Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                        End Sub)
+            m.MnuPayablesInvoices.PerformClick()
+            tb.Stop()
+            Assert.Equal("Post Payable Payment Entered?", said.First)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYCASH")))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYDET")))
+            Assert.Equal(150.0, CDbl(Scalar("SELECT AMT_PAID FROM PAYABLE WHERE PAYID = 1")))
+            tPay.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PaymentTakesEveryOpenDeposit()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Exec("INSERT INTO DEPOSIT (DEPID, CUST_ID, DEPDATE, AMOUNT, APPLIED, BALANCE, ZEROBAL, PAYTYPE) VALUES (1, 'ACME', '2025-01-05', 50, 0, 50, 0, 'CHEQUE')")
+            Exec("INSERT INTO DEPOSIT (DEPID, CUST_ID, DEPDATE, AMOUNT, APPLIED, BALANCE, ZEROBAL, PAYTYPE) VALUES (2, 'ACME', '2025-01-06', 30, 0, 30, 0, 'CHEQUE')")
+            Dim said As New List(Of String)
+            Dim nDep As Double = -1
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim ta = Answer(Of PayInv)(Sub(f)
+                                           Dim t = Ctl(Of TextBox)(f, "TxtSchCustCode")
+                                           t.Text = "ACME"
+                                           Leave(t)
+                                           nDep = CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NDep").Value)
+                                           Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                       End Sub)
+            m.MnuReceiptsApplyPayments.PerformClick()
+            tb.Stop()
+            Assert.Equal(80.0, nDep)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("MnuPayablesReportListbyInvDate", "PrPayList", "V-77")>
     <InlineData("MnuPayablesReportsDetail", "PrPayDetail", "V-77")>
