@@ -25,19 +25,19 @@ Public Class PrInvByGl
         ' This loop repeats until the fill succeeds or the user cancels. After each failure the
         ' error is shown and, on Retry, the query runs again.
         Do While LaGCode = True
+            MyGCodeDA = New VistaDB.Provider.VistaDBDataAdapter
             Try
                 '/// Open and Fill DataSet with G/L codes
-                MyGCodeDA = New VistaDB.Provider.VistaDBDataAdapter With {
-                    .SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
-                }
+                MyGCodeDA.SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
                 MyGCodeDA.Fill(MyGCodeDS, "GCODE")
                 LaGCode = False
-                MyGCodeDA.Dispose()
             Catch myerror As Exception
                 If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "G/L Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     LaGCode = False
                     If Not MyGCodeDS.Tables.Contains("GCODE") Then MyGCodeDS.Tables.Add("GCODE")
                 End If
+            Finally
+                MyGCodeDA.SelectCommand.Dispose() : MyGCodeDA.Dispose()
             End Try
         Loop
 

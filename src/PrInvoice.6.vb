@@ -201,17 +201,18 @@ Partial Public Class PrInvoice
         ' Only a successful Fill or the user's Cancel ends this loop. Each failure shows a message
         ' and, on Retry, runs the query again.
         While fOpen = True
+            daTrans = New VistaDBDataAdapter
             Try
-                daTrans = New VistaDBDataAdapter
                 daTrans.SelectCommand = New VistaDBCommand(strSql.ToString, objConn)
                 daTrans.Fill(objDs, "TRANS")
                 fOpen = False
-                daTrans.Dispose()
             Catch exc As System.Exception
                 If MsgBox(exc.Message, vbCritical Or vbRetryCancel, "A/R Transactions Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     fOpen = False
                     If Not objDs.Tables.Contains("TRANS") Then objDs.Tables.Add("TRANS")
                 End If
+            Finally
+                daTrans.SelectCommand.Dispose() : daTrans.Dispose()
             End Try
         End While
         For I = 1 To 3
