@@ -272,6 +272,10 @@ Partial Public Class InPartPay
                     ' if the line changes.
                     nOldQty = DBFOpen.GetInt64Data(TADJUSTTable, "Qty")
                     nOldCoreQty = DBFOpen.GetInt64Data(TADJUSTTable, "CoreQty")
+                    ' Set before the stored amounts, which replace what the boxes' recalculation wrote.
+                    ChkCalcTax.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "CalcTax")
+                    ChkChgGst.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "ChgGst")
+                    ChkChgPst.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "ChgPst")
                     C1NLevy.Value = DBFOpen.GetDoubleData(TADJUSTTable, "Levy")
                     C1NAmount.Value = DBFOpen.GetDoubleData(TADJUSTTable, "Amount")
                     C1NFreight.Value = DBFOpen.GetDoubleData(TADJUSTTable, "Freight")
@@ -283,9 +287,6 @@ Partial Public Class InPartPay
                     C1NTotal.Value = DBFOpen.GetDoubleData(TADJUSTTable, "Total")
                     C1NTotalCore.Value = DBFOpen.GetDoubleData(TADJUSTTable, "TotalCore")
                     C1NTotalPart.Value = DBFOpen.GetDoubleData(TADJUSTTable, "TotalPart")
-                    ChkChgGst.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "ChgGst")
-                    ChkChgPst.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "ChgPst")
-                    ChkCalcTax.Checked = DBFOpen.GetBooleanData(TADJUSTTable, "CalcTax")
                     ' Taxable = Amount + Levy - Discount, e.g. 100 + 5 - 10 = 95 shown as
                     ' "$95.00".
                     Dim nTotal As Double = DBFOpen.GetDoubleData(TADJUSTTable, "Amount") +
