@@ -561,13 +561,26 @@ Public Class APPay
                 If Not nRes = MsgBoxResult.No Then
                     Cursor.Current = Cursors.WaitCursor
                     bAddId = True
-                    nTransId = SysFunc.ReturnNextInt64Id("PAYCASH", "PAYTRANS")
                     Dim tPay As IVistaDBTable = DBFOpen.OpenOneFile("PAYCASH")
                     Dim tPayDet As IVistaDBTable = DBFOpen.OpenOneFile("PAYDET")
                     Dim tPayable As IVistaDBTable = DBFOpen.OpenOneFile("PAYABLE")
+                    ' Each payable paid here is locked before anything is posted. While another
+                    ' user holds one, those already locked are released and nothing is posted.
+                    Dim aLocked As New List(Of Long)
+                    For j = 0 To nTotRow
+                        If Not Val(DbGPay.Item(j, 4).ToString) = 0 AndAlso tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
+                            bAddId = DBFOpen.LockRecord(tPayable, "Payable Invoice Record")
+                            If Not bAddId Then
+                                aLocked.ForEach(AddressOf tPayable.Unlock)
+                                Exit For
+                            End If
+                            aLocked.Add(tPayable.CurrentRow.RowId)
+                        End If
+                    Next
                     ' This loop body runs once and ends at Exit Do. The PAYCASH header is written
                     ' first, then one PAYDET row per grid row with a non-zero applied amount.
                     Do While bAddId
+                        nTransId = SysFunc.ReturnNextInt64Id("PAYCASH", "PAYTRANS")
                         tPay.Insert()
                         tPay.PutString("Vendor", cVendCode.ToString.Trim.ToUpper)
                         If Not C1DPayDate.ValueIsDbNull Then
@@ -612,9 +625,9 @@ Public Class APPay
                                 tPayDet.PutString("Notes", TxtNotes.Text.ToString.Trim)
                                 tPayDet.Post()
                                 tPayDet.Unlock(tPayDet.CurrentRow.RowId)
-                                ' If the PAYID is not found, the record cannot be locked or its
-                                ' paid total is cancelled, the PAYDET row posted just above stays
-                                ' and the payable itself is left unchanged.
+                                ' If the PAYID is not found or its paid total is cancelled, the
+                                ' PAYDET row posted just above stays and the payable itself is
+                                ' left unchanged.
                                 If tPayable.Find("PAYID:" & Val(DbGPay.Item(j, 5)), "PAYABLE_PAYID", False, False) Then
                                     If (DBFOpen.LockRecord(tPayable, "Payable Invoice Record")) Then
                                         dueal = ReturnTotPayablePaid(Val(DbGPay.Item(j, 5)))
@@ -658,6 +671,10 @@ Public Class APPay
                     tPayDet.Dispose()
                     tPayable.Close()
                     tPayable.Dispose()
+                    If Not bAddId Then
+                        Cursor.Current = Cursors.Default
+                        Exit Sub
+                    End If
                     nRes = MsgBox("Print Payment List?", MsgBoxStyle.YesNo, "Print Payment List")
                     If nRes = MsgBoxResult.Yes Then
                         Dim PrReceipt As New PrApRec(nTransId)
