@@ -305,6 +305,40 @@ Public Class MoneyTests
     End Sub
 
     <Fact>
+    Public Sub VendorPaymentPostsNothingWhileAnotherUserHoldsThePayable()
+        OpenCompany()
+        Try
+            PaidPayable()
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tPay = other.OpenTable("PAYABLE", False, False)
+            tPay.First()
+            tPay.Lock(tPay.CurrentRow.RowId)
+            Dim said As New List(Of String)
+            Dim m As New FrmMain
+            Dim tb = Boxes(said, "Yes")
+            Dim ta = Answer(Of APPay)(Sub(f)
+                                          Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
+                                          Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DDueDate").Value = Now.Date.AddDays(31)
+                                          Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount").Value = 50D
+                                          Ctl(Of Button)(f, "BtnDistribute").PerformClick()
+                                          Ctl(Of Button)(f, "BtnPayAll").PerformClick()
+                                          Ctl(Of Button)(f, "BtnPost").PerformClick()
+                                          Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                      End Sub)
+            m.MnuPayablesPayments.PerformClick()
+            tb.Stop()
+            Assert.Equal("Post Payable Payment Entered?", said.First)
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYCASH")))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM PAYDET")))
+            tPay.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PaymentTakesEveryOpenDeposit()
         OpenCompany()
         Try
