@@ -225,6 +225,7 @@ Public Class PrInvOutUnit
             ' With no customer entered, the report covers all customers and the unit filter is not
             ' offered.
             TxtUnitNo.Enabled = False
+            TxtUnitNo.Clear()
         End If
 
     End Sub
