@@ -155,7 +155,7 @@ Public Class FrmMaintSch
         Dim nSNo As Integer = DbGTruckMaint.Row
         ' Circular scan that starts at the row after the current one. With 5 rows and current row
         ' 3 it checks 4, 0, 1, 2 and stops at 3, so the current row stays selected when no row
-        ' matches. It needs at least one row, since Mod by zero throws.
+        ' matches.
         Dim nInc As Integer = (nSNo + 1) Mod nTot
         While nInc <> nSNo
             ' Column 4 holds MAINTID. Delete, Edit and this lookup all read it by that index, so
