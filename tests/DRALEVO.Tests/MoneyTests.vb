@@ -365,6 +365,49 @@ Public Class MoneyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ReceiptApplyRefusedKeepsTheTotals()
+        OpenCompany()
+        Try
+            TwoInvoices()
+            Dim said As New List(Of String)
+            Dim cShown As String = ""
+            Dim m As New FrmMain
+            Dim tb = Boxes(said)
+            Dim ta = Answer(Of PayInv)(Sub(f)
+                                           ' Focus moves as the user's clicks move it: code box, amount, Distribute, grid.
+                                           Dim t = Ctl(Of TextBox)(f, "TxtSchCustCode")
+                                           t.Focus()
+                                           t.Text = "ACME"
+                                           Dim a = Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NAmount")
+                                           a.Focus()
+                                           a.Value = 120D
+                                           Dim b = Ctl(Of Button)(f, "BtnDistribute")
+                                           b.Focus()
+                                           b.PerformClick()
+                                           Dim g As DataGridView = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPay")
+                                           Dim nCol As Integer = g.Columns("APPLY").Index
+                                           ' 80 on the 100.00 invoice, then 110, more than it owes, refused and abandoned (Esc).
+                                           For Each cTyped In {"80", "110"}
+                                               g.CurrentCell = g(nCol, 0)
+                                               g.BeginEdit(True)
+                                               g.EditingControl.Text = cTyped
+                                               If Not g.EndEdit() Then g.CancelEdit()
+                                               g.CurrentCell = g(nCol, 1)
+                                           Next
+                                           cShown = Ctl(Of Label)(f, "LblApplied").Text & " / " & Ctl(Of Label)(f, "LblApply").Text
+                                           Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                       End Sub)
+            m.MnuReceiptsApplyPayments.PerformClick()
+            tb.Stop()
+            Assert.Equal({"Amount Entered greater then Amount Outstanding!"}, said.ToArray)
+            Assert.Equal("$80.00 / $40.00", cShown)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("MnuPayablesReportListbyInvDate", "PrPayList", "V-77")>
     <InlineData("MnuPayablesReportsDetail", "PrPayDetail", "V-77")>
