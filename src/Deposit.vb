@@ -88,7 +88,10 @@ Public Class Deposit
                 lOpen = False
                 da.Dispose()
             Catch oExcept As Exception
-                MsgBox(oExcept.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(oExcept.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lOpen = False
+                    If Not dsPay.Tables.Contains("PAYTYPE") Then dsPay.Tables.Add("PAYTYPE")
+                End If
             End Try
         End While
         For ix As Integer = 0 To dsPay.Tables("PAYTYPE").Rows.Count - 1
@@ -434,8 +437,8 @@ Public Class Deposit
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Int64)
         Dim nTtlRecs As Integer = DbGDep.Splits(0).Rows.Count()
+        If nTtlRecs <= 0 Then Exit Sub
         Dim nStartRow As Integer = DbGDep.Row
-        ' The scan assumes at least one row, which a save always leaves for this customer.
         Dim nCntr As Integer = (nStartRow + 1) Mod nTtlRecs
         While nCntr <> nStartRow
             If CLng(Val(DbGDep(nCntr, 6))) = nCode Then

@@ -1036,7 +1036,7 @@ Public Class InvLab
             BtnExit.Left = nTmpPerLine - 43
         End If
         OpenDatabases()
-        If DbGInvLab.RowCount < 0 Then
+        If DbGInvLab.RowCount <= 0 Then
             nDetId = 0
             LoadInvLabRec()
         Else
@@ -1262,13 +1262,13 @@ Public Class InvLab
     ''' <summary>
     ''' Selects the grid row whose column 4 equals nCode. The search starts at the row after the
     ''' current one and wraps round. Example: with 5 rows and current row 3, it checks 4, 0, 1, 2
-    ''' and stops at 3, so an id that is not found leaves the current row selected. It needs at
-    ''' least one row, since Mod divides by the row count.
+    ''' and stops at 3, so an id that is not found leaves the current row selected.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nTot, nBase As Integer
         nBase = DbGInvLab.Row
         nTot = DbGInvLab.Splits(0).Rows.Count()
+        If nTot <= 0 Then Exit Sub
         Dim i As Integer = ((nBase + 1) Mod nTot)
         While (i <> nBase)
             If (CLng(Val(DbGInvLab(i, 4))) = nCode) Then Exit While
@@ -1567,11 +1567,10 @@ Public Class InvLab
     End Sub
 
     ''' <summary>
-    ''' Only a reminder, not a block. It also appears when loading a line or a code lookup clears
-    ''' the box, since it does not check lCalc.
+    ''' Only a reminder, not a block, shown when the user unticks the box, not when a line loads.
     ''' </summary>
     Private Sub ChkChgGst_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkChgGst.CheckedChanged
-        If ChkChgGst.Checked = False And SysFunc.RetIsItUS() = False Then
+        If ChkChgGst.Checked = False And SysFunc.RetIsItUS() = False AndAlso ChkChgGst.Focused Then
             MsgBox(iGstText.ToString.Trim + " removed. Are you sure " + iGstText.ToString.Trim + " does not apply", MsgBoxStyle.Information, iGstText.ToString.Trim + " validation")
         End If
         CalcTaxes()

@@ -21,19 +21,26 @@ Partial Public Class InvPart
             Dim oDataSet As New DataSet
             cSql = "SELECT * FROM PARTS WHERE PARTNO = @PARTNO"
             lFound = False : lNotAvail = True
-            ' This loop only ends when the fill succeeds. After each error it shows the message
-            ' and runs the same query again, so the code below always has a PARTS table to read.
+            ' This loop ends when the fill succeeds or the user cancels. After each error it shows
+            ' the message and, on Retry, runs the same query again, so the code below always has a
+            ' PARTS table to read.
             Do While lNotAvail
                 Try
                     'Open the PARTS database and get the records
-                    Dim oCommand As New VistaDBCommand(cSql.ToString, TConn)
-                    oCommand.Parameters.AddWithValue("@PARTNO", cPartNo.ToString)
-                    oDataAdapter = New VistaDBDataAdapter With {.SelectCommand = oCommand}
-                    oDataAdapter.Fill(oDataSet, "PARTS")
-                    lNotAvail = False
-                    oDataAdapter.Dispose()
+                    Using oCommand As New VistaDBCommand(cSql.ToString, TConn)
+                        oCommand.Parameters.AddWithValue("@PARTNO", cPartNo.ToString)
+                        oDataAdapter = New VistaDBDataAdapter With {.SelectCommand = oCommand}
+                        Try
+                            oDataAdapter.Fill(oDataSet, "PARTS")
+                            lNotAvail = False
+                        Finally
+                            oDataAdapter.Dispose()
+                        End Try
+                    End Using
                 Catch ExcepErr As Exception
-                    MsgBox(ExcepErr.Message, MsgBoxStyle.Critical, "Parts Database Connection - SQL Error")
+                    If MsgBox(ExcepErr.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        e.Cancel = True : Exit Sub
+                    End If
                 End Try
             Loop
             For K As Integer = 0 To oDataSet.Tables("PARTS").Rows.Count - 1
@@ -186,10 +193,11 @@ Partial Public Class InvPart
 
     Private Sub HighlightRec(nCode As Long) 'Hightlight Current Record
         Dim nMax As Integer = DbGInvPart.Splits(0).Rows.Count, nCurRec As Integer = DbGInvPart.Row, I As Integer
+        If nMax <= 0 Then Exit Sub
 
         ' This is a circular search that starts after the current row and wraps around. For
         ' example, with nMax 5 and current row 3 it checks rows 4, 0, 1 and 2. If none match, the
-        ' row stays unchanged. The grid needs at least one row.
+        ' row stays unchanged.
         I = (nCurRec + 1) Mod nMax
         Do Until I = nCurRec
             ' Column 4 holds the detail id, the same value read into nDetId elsewhere.
@@ -297,7 +305,7 @@ Partial Public Class InvPart
     Private Sub ChkChgGST_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkChgGST.CheckedChanged
         ' This warning only appears when GST is unchecked outside the US. It is informational and
         ' leaves the box unchecked.
-        If ChkChgGST.Checked = False And RetIsItUS() = False Then
+        If ChkChgGST.Checked = False And RetIsItUS() = False AndAlso ChkChgGST.Focused Then
             MsgBox(iGstText.ToString.Trim & " removed. Are you sure " & iGstText.ToString.Trim & " does not apply",
                    MsgBoxStyle.Information, iGstText.ToString.Trim & " validation")
         End If

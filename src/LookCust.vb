@@ -71,18 +71,21 @@ Public Class LookCust
             cSelect = "SELECT " & cField.ToString() & " FROM CUSTOMER ORDER BY COMPANY"
         End If
 
-        ' The loop repeats until a fill succeeds. Each error shows its message and runs the same
-        ' query again, so this method does not return until the database answers.
+        ' The loop repeats until a fill succeeds or the user cancels. Each error shows its message
+        ' and on Retry runs the same query again.
         While lExit
+            Dim adptr As New VistaDB.Provider.VistaDBDataAdapter()
             Try
-                Dim adptr As New VistaDB.Provider.VistaDBDataAdapter()
                 adptr.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect.ToString(), SysVar.TConn)
                 adptr.Fill(dbCust, "CUSTOMER")
                 DbgCust.SetDataBinding(dbCust, "CUSTOMER", True)
                 lExit = False
-                adptr.Dispose()
             Catch exp As Exception
-                MsgBox(exp.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lExit = False
+                End If
+            Finally
+                adptr.SelectCommand.Dispose() : adptr.Dispose()
             End Try
         End While
 
@@ -318,10 +321,10 @@ Public Class LookCust
         Dim nRowCount As Integer
 
         nRowCount = DbgCust.Splits(0).Rows.Count
+        If nRowCount <= 0 Then Exit Sub
         nStartRow = DbgCust.Row
         ' Starts one row past the current row and wraps with Mod, so the search ends back at the
-        ' start row. If no first column matches, the grid stays on that row. An empty grid makes
-        ' the Mod divide by zero.
+        ' start row. If no first column matches, the grid stays on that row.
         nCurrentRow = (nStartRow + 1) Mod nRowCount
         While nCurrentRow <> nStartRow
             If DbgCust(nCurrentRow, 0).ToString().ToString().Trim() = cCode.ToString().Trim() Then

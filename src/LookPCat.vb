@@ -34,15 +34,17 @@ Public Class LookPCat
             sSQL = "SELECT * FROM PARTCAT ORDER BY CATCODE"
         End If
         Do While lRetry
+            Dim myCmd As New VistaDBDataAdapter
             Try
-                Dim myCmd As New VistaDBDataAdapter
                 myCmd.SelectCommand = New VistaDBCommand(sSQL.ToString, SysVar.TConn)
                 myCmd.Fill(dSet, "PARTCAT") : Me.DbGPartCat.SetDataBinding(dSet, "PARTCAT", True)
-                lRetry = False : myCmd.Dispose()
+                lRetry = False
             Catch exSQL As Exception
                 If MsgBox(exSQL.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Inventory Category Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lRetry = False
                 End If
+            Finally
+                myCmd.SelectCommand.Dispose() : myCmd.Dispose()
             End Try
         Loop
     End Sub
@@ -91,6 +93,7 @@ Public Class LookPCat
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If ScrAccess(3, "W") = True Then
             Dim cCode As String
+            If Me.DbGPartCat.Bookmark < 0 Then Exit Sub
             cCode = DbGPartCat(Me.DbGPartCat.Bookmark, 0).ToString.Trim.ToUpper
             If cCode.ToString.Length < 20 Then cCode = FillInSpace(cCode.ToString, 20)
             Dim _EditPartCat As New EditPartCat(cCode.ToString, False)
@@ -130,11 +133,11 @@ Public Class LookPCat
     End Sub
     ''' <summary>
     ''' Searches the grid in a circle, starting at the row after the current one. If the code is not
-    ''' found, the loop ends back on the current row, so the highlight does not move. On an empty
-    ''' grid, nRows is 0 and Mod throws.
+    ''' found, the loop ends back on the current row, so the highlight does not move.
     ''' </summary>
     Private Sub HighlightRec(ByVal cCode As String)
         Dim nRows As Integer = Me.DbGPartCat.Splits(0).Rows.Count
+        If nRows <= 0 Then Exit Sub
         Dim nCurRow As Integer = Me.DbGPartCat.Row
         Dim nLoop As Integer = (nCurRow + 1) Mod nRows
         While nLoop <> nCurRow

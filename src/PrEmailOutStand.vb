@@ -59,8 +59,8 @@ Public Class PrEmailOutStand
     End Sub
     Private Sub LoadOutData()
         Dim dToDate As Date = Date.Now
-        ' A blank to-date means today for the list. PrintStatements reads the date control
-        ' directly, without this fallback.
+        ' A blank to-date means today for the list. PrintStatements applies the same
+        ' fallback.
         If Not Me.C1DToDate.ValueIsDbNull Then dToDate = CDate(Me.C1DToDate.Value)
         Dim lTrySQL As Boolean = True
         Dim cSqlString As String
@@ -117,7 +117,7 @@ Public Class PrEmailOutStand
     Private Function SeeIfAnySelected() As Boolean
         Dim lReturn As Boolean = False
         Dim nRow As Integer
-        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 0)
+        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 1)
             If Me.DbGCust.Item(nRow, 6).ToString.Trim.ToUpper = "TRUE" Then
                 lReturn = True
                 Exit For
@@ -131,7 +131,7 @@ Public Class PrEmailOutStand
     Private Function CountSelectedLines() As Integer
         Dim lReturn As Integer = 0
         Dim nRow As Integer
-        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 0)
+        For nRow = 0 To ((Me.DbGCust.Splits(0).Rows.Count) - 1)
             If Me.DbGCust.Item(nRow, 6).ToString.Trim.ToUpper = "TRUE" Then
                 lReturn = lReturn + 1
             End If
@@ -493,6 +493,8 @@ Public Class PrEmailOutStand
         Catch ex As Exception
             MsgBox("There was an error sending the message: " & ex.ToString)
         End Try
+        mail.Dispose()
+        Attach.Dispose()
         mail = Nothing
         Attach = Nothing
         client = Nothing
@@ -643,7 +645,7 @@ Public Class PrEmailOutStand
     Private Sub DbGCust_FetchCellStyle(ByVal sender As Object, ByVal e As  _
            C1.Win.C1TrueDBGrid.FetchCellStyleEventArgs) Handles  _
            DbGCust.FetchCellStyle
-        If e.Column.Name.ToString.Trim.ToUpper <> "SELECT" Then e.CellStyle.Locked = True
+        If e.Column.Name.ToString.Trim.ToUpper <> "SELECTED" Then e.CellStyle.Locked = True
     End Sub
     Private Sub DbGCust_FormatText(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles DbGCust.FormatText
         ' Column 5 displays the 1-based row number in place of its bound value, so the first row
@@ -667,7 +669,7 @@ Public Class PrEmailOutStand
     '****************************************************
     Private Function PrintStatements(ByVal cCust As String, ByVal lFirst As Boolean) As Boolean
         Cursor.Current = Cursors.WaitCursor
-        Dim dToDate As Date = CDate(Me.C1DToDate.Value)
+        Dim dToDate As Date = If(Me.C1DToDate.ValueIsDbNull, Date.Now, CDate(Me.C1DToDate.Value))
         If cCust.ToString.Length > 0 AndAlso cCust.ToString.Length < 20 Then
             cCust = FillInSpace(cCust.ToString, 20)
         End If
@@ -877,7 +879,7 @@ Public Class PrEmailOutStand
 
         ' The GST part is always shown, even at $0.00. The other taxes appear only when their
         ' total is above zero, so a zero or negative total is left out.
-        cTaxes = GetTaxText("GST", CDate(C1DToDate.Text).Date).ToString.Trim & " Included: " & Format(nTotUseTax, "$###,###,##0.00")
+        cTaxes = GetTaxText("GST", If(Me.C1DToDate.ValueIsDbNull, Date.Now, CDate(C1DToDate.Text)).Date).ToString.Trim & " Included: " & Format(nTotUseTax, "$###,###,##0.00")
         If nTotPtaTax > 0.0 Then
             cTaxes = cTaxes.ToString & "     " & iPstText.ToString.Trim & " Included: " & Format(nTotPtaTax, "$###,###,##0.00")
         End If
@@ -954,9 +956,10 @@ Public Class PrEmailOutStand
 
         ' Logo.Bmp must exist in ReturnUserDataPath, because Image.FromFile throws when the file
         ' is missing.
-        Dim imgLogo As New RenderImage With {
-            .Image = Image.FromFile(cDataFileLoc.ToString & "Logo.Bmp")
-        }
+        Dim imgLogo As RenderImage
+        Using fImg As Image = Image.FromFile(cDataFileLoc.ToString & "Logo.Bmp")
+            imgLogo = New RenderImage With {.Image = New Bitmap(fImg)}
+        End Using
         imgLogo.Height = "2.25cm"
 
         ' Rows 0 and 1 repeat at the top of every page as the table header.

@@ -25,19 +25,19 @@ Public Class PrInvByGl
         ' This loop repeats until the fill succeeds or the user cancels. After each failure the
         ' error is shown and, on Retry, the query runs again.
         Do While LaGCode = True
+            MyGCodeDA = New VistaDB.Provider.VistaDBDataAdapter
             Try
                 '/// Open and Fill DataSet with G/L codes
-                MyGCodeDA = New VistaDB.Provider.VistaDBDataAdapter With {
-                    .SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
-                }
+                MyGCodeDA.SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM GCODE ORDER BY GLCODE", SysVar.TConn)
                 MyGCodeDA.Fill(MyGCodeDS, "GCODE")
                 LaGCode = False
-                MyGCodeDA.Dispose()
             Catch myerror As Exception
                 If MsgBox(myerror.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "G/L Code Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     LaGCode = False
                     If Not MyGCodeDS.Tables.Contains("GCODE") Then MyGCodeDS.Tables.Add("GCODE")
                 End If
+            Finally
+                MyGCodeDA.SelectCommand.Dispose() : MyGCodeDA.Dispose()
             End Try
         Loop
 
@@ -257,8 +257,7 @@ Public Class PrInvByGl
             End If
         End If
 
-        ' The unit number appears only in the group heading text. The invoice query does not
-        ' filter on it.
+        ' The unit number filters the invoice query and appears in the group heading text.
         UnitNo = TxtUnitNo.Text.ToString().Trim()        '/// Selected Unit Number
         If UnitNo.ToString().Length > 0 Then
             If UnitNo.ToString().Length < 15 Then
@@ -388,6 +387,9 @@ Public Class PrInvByGl
         If GLCode.ToString().Trim().Length > 0 Then
             Sql = Sql.ToString() + " AND GLCODE = " + SysFunc.PrepareStr(GLCode.ToString())
         End If
+        If UnitNo.ToString().Length > 0 Then
+            Sql = Sql.ToString() + " AND UNITNO = @UNITNO"
+        End If
 
         ' Voided invoices are always excluded. Bad-debt invoices are excluded unless the box is
         ' checked.
@@ -403,6 +405,7 @@ Public Class PrInvByGl
             MyInvDA = New VistaDB.Provider.VistaDBDataAdapter With {
                 .SelectCommand = New VistaDB.Provider.VistaDBCommand(Sql.ToString(), SysVar.TConn)
                 }
+            If UnitNo.ToString().Length > 0 Then MyInvDA.SelectCommand.Parameters.AddWithValue("@UNITNO", UnitNo.ToString())
             MyInvDA.Fill(MyInvDS, "INVOICE")
             MyInvDA.Dispose()
         Catch myerror As Exception

@@ -262,7 +262,10 @@ Public Class PrRecDet
                 LContinue = False
                 Da.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payment Type Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    Ds.Dispose()
+                    Exit Sub
+                End If
             End Try
         Loop
 
@@ -278,6 +281,7 @@ Public Class PrRecDet
         ' with data in slots 1 to 4.
         Dim lPayType(lTotalOfType) As String
         Dim lPayTotal(lTotalOfType) As Double
+        lPayType(1) = ""
 
         Dim lIndex As Long = 1
         For I As Integer = 0 To Ds.Tables("PAYTYPE").Rows.Count - 1

@@ -736,6 +736,8 @@ Public Class PrWO
 
         If sPhone.ToString.ToString.Trim.Length > 0 Then
             sCityProv = "Telephone: " & sPhone.ToString.Trim & vbCrLf
+        Else
+            sCityProv = ""
         End If
         sCityProv = sCityProv.ToString & "Attn: " & sContact.ToString.Trim & vbCrLf
         rCust.Cells(2, 0).Text = sCityProv.ToString
@@ -879,7 +881,9 @@ Public Class PrWO
         ' print stops there.
         Dim sImgPath As String = SysFunc.ReturnUserDataPath.ToString
         Dim rImg As New RenderImage
-        rImg.Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+        Using fImg As Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+            rImg.Image = New Bitmap(fImg)
+        End Using
         rImg.Height = "2.25cm"
 
         head.RowGroups(0, 2).Header = TableHeaderEnum.Page
@@ -1024,7 +1028,9 @@ Public Class PrWO
         head.Cols(3).CellStyle.Padding.Left = "2mm"
         Dim sImgPath As String = SysFunc.ReturnUserDataPath.ToString
         Dim rImg As New RenderImage
-        rImg.Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+        Using fImg As Image = Image.FromFile(sImgPath.ToString & "Logo.Bmp")
+            rImg.Image = New Bitmap(fImg)
+        End Using
         rImg.Height = "2.5cm"
         rImg.Width = "5.5cm"
         head.RowGroups(0, 2).Header = TableHeaderEnum.Page

@@ -11,8 +11,8 @@ Public Class SubLet
     Private Sub OpenDatabases()
         Dim lTryAgain As Boolean = True
         Dim DSet As New DataSet
-        ' Repeats the query until a fill succeeds; every failure shows its message and tries
-        ' again, so the screen cannot carry on without a bound grid.
+        ' Repeats the query until a fill succeeds; every failure shows its message and offers
+        ' another try. Cancel leaves the grid empty.
         While lTryAgain
             Try
                 Dim daSub As New VistaDB.Provider.VistaDBDataAdapter
@@ -27,7 +27,9 @@ Public Class SubLet
                 lTryAgain = False
                 daSub.Dispose()
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Invoice Sublet Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    lTryAgain = False
+                End If
             End Try
         End While
     End Sub
@@ -203,11 +205,12 @@ Public Class SubLet
     ''' <summary>
     ''' Searches forward from the row after the current one and wraps around; the current row itself
     ''' is never compared, and if no match is found the grid stays on it. With 5 rows and Row = 3,
-    ''' rows 4, 0, 1 and 2 are checked. Needs at least one row, since Mod by zero throws.
+    ''' rows 4, 0, 1 and 2 are checked.
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim I, nPos, nRows As Integer
         nRows = DbGSubLet.Splits(0).Rows.Count()
+        If nRows <= 0 Then Exit Sub
         nPos = DbGSubLet.Row
         I = (nPos + 1) Mod nRows
         Do While I <> nPos

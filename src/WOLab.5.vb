@@ -248,6 +248,7 @@ Partial Public Class WOLab
         Dim nStartRow As Integer
 
         nTotalRecs = DbGWOLab.Splits(0).Rows.Count()
+        If nTotalRecs <= 0 Then Exit Sub
         nStartRow = DbGWOLab.Row
 
         i = (nStartRow + 1) Mod nTotalRecs
@@ -273,7 +274,7 @@ Partial Public Class WOLab
 
         ' Unchecking GST shows an information prompt unless RetIsItUS is True. The box stays
         ' unchecked either way, and taxes are recalculated.
-        If ChkChgGst.Checked = False AndAlso RetIsItUS() = False Then
+        If ChkChgGst.Checked = False AndAlso RetIsItUS() = False AndAlso ChkChgGst.Focused Then
             MsgBox(iGstText.ToString.Trim & " removed. Are you sure " & iGstText.ToString.Trim & " does not apply", MsgBoxStyle.Information, iGstText.ToString.Trim & " validation")
         End If
         CalcTaxes()

@@ -69,6 +69,34 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub PartCostEnteredKeepsAPriceAboveTheMarkup()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("UPDATE SYSVALUE SET PMARKUP1 = 0.4")
+            Dim m As New FrmMain
+            ' A cost of 10 with a 40 % markup asks for at least 14: a price of 15 stays.
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of PartEdit)(Sub(p)
+                                                            Type(p, "TxtPartNo", "BRK200")
+                                                            Type(p, "TxtDesc", "Brake drum")
+                                                            Type(p, "C1NPrice", "15")
+                                                            Type(p, "C1NCost", "10")
+                                                            Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnAdd").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            Assert.Equal(15.0, Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'BRK200'"))
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PurchaseOrderReceivedThenReturned()
         OpenCompany()
         Dim tb = AnswerBoxes()
@@ -222,6 +250,37 @@ Public Class PartsTests
             Assert.Equal(6.0, Scalar("SELECT COST FROM PARTS WHERE PARTNO = 'P1'"))
             Assert.Equal(10.0, Scalar("SELECT PRICE FROM PARTS WHERE PARTNO = 'P1'"))
             Assert.Equal(5L, Scalar("SELECT QTY FROM INADJ WHERE TYPE = 'IN' AND PARTNO = 'P1'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CoresReducedByAnAdjustmentAreComplete()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE, COREPART, COREPRICE, COREQTY) VALUES ('ALT1', 'Alternator', 3, 3, 50, 90, 1, 1, 12, 2)")
+            Dim m As New FrmMain
+            ' Two cores taken off stock owe nothing to a vendor: their core adjustment is complete.
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of FrmInAdj)(Sub(i)
+                                                            Answer(Of PartAdj)(Sub(a)
+                                                                                   Type(a, "C1NQty", "-1")
+                                                                                   Type(a, "C1NCoreQty", "-2")
+                                                                                   Ctl(Of Button)(a, "BtnSave").PerformClick()
+                                                                               End Sub)
+                                                            Ctl(Of Button)(i, "BtnAdjust").PerformClick()
+                                                            Ctl(Of Button)(i, "BtnExit").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnAdj").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            Assert.Equal(0L, Scalar("SELECT COREQTY FROM PARTS WHERE PARTNO = 'ALT1'"))
+            Assert.Equal(True, Scalar("SELECT COMPLETE FROM COREADJ WHERE PARTNO = 'ALT1'"))
+            m.Dispose()
         Finally
             tb.Stop()
             CloseCompany()

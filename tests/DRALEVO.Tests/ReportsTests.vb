@@ -193,6 +193,7 @@ Public Class ReportsTests
     <InlineData("MnuReportsEmployeeHoursCost", "EMPLOYEE TOTALS: 1.50 $60.00 0.00 $0.00 -$60.00")>
     <InlineData("MnuReportsEmployeeHoursList", "1001 Mar 05, 2024 2.00 $30.00 $60.00 BRAKES")>
     <InlineData("MnuReportsSubLetJobs", "1001 Mar 05, 2024 1.00 $80.00 $80.00 $4.00 $6.40 $90.40 VI1 ALIGNMENT")>
+    <InlineData("MnuReportsInvoiceCostProfit", "Mar 10, 2024 1002 $50.00 $0.00 $50.00 100.00%")>
     <InlineData("MnuReportsInvoiceCostProfit", "Mar 05, 2024 1001 $100.00 $40.00 $60.00 60.00% $200.00 $60.00 $80.00 $60.00 30.00% $300.00 $180.00 $120.00 40.00%")>
     <InlineData("MnuReportsInvoiceSalesDetailTaxes", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $0.00 $0.00 $0.00 $339.00")>
     <InlineData("MnuReportsSalesSummaryTaxes", "Total $$: $452.60 ($113.00) $339.60")>
@@ -266,6 +267,21 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The G/L code list for a unit number lists that unit's invoices only.</summary>
+    <Fact>
+    Public Sub GlCodeListKeepsToTheUnit()
+        OpenCompany()
+        Try
+            Seed()
+            Ins("INVOICE", "INVOICE", 1004, "CUST_ID", "C1", "INVDATE", New Date(2024, 3, 6), "INVSTAT", "CLOSED", "TOTAL", 10.0, "UNITNO", "U8", "GLCODE", "G1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsInvoiceListByGLCode", Sub(f) Ctl(Of TextBox)(f, "TxtUnitNo").Text = "U7"), " +", " ")
+            Assert.Contains(" 1001 ", s)
+            Assert.DoesNotContain(" 1004 ", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The lien box keeps the invoices linked to a lien when ticked, the others when not.</summary>
     <Fact>
     Public Sub LienBoxSplitsTheInvoices()
@@ -284,6 +300,39 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The core transaction list totals each core part on its own: received cores
+    ''' count in, and the second part's totals leave out the first's.</summary>
+    <Fact>
+    Public Sub CoreTransTotalsEachPart()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True, "COREPART", True, "COREPRICE", 15.0)
+            Ins("PARTS", "PARTNO", "P2", "DESCRIPT", "STARTER", "ACTIVE", True, "COREPART", True, "COREPRICE", 10.0)
+            Ins("INVPART", "DETID", 1, "INVOICE", 1001, "INVDATE", New Date(2024, 3, 5), "PARTNO", "P1", "QTY", 3, "COREQTY", 3)
+            Ins("COREADJ", "COREADJID", 1, "PARTNO", "P1", "ADJDATE", New Date(2024, 2, 1), "QTY", 2, "COST", 15.0, "VENDOR", "V1")
+            Ins("COREADJ", "COREADJID", 2, "PARTNO", "P2", "ADJDATE", New Date(2024, 2, 1), "QTY", 1, "COST", 10.0, "VENDOR", "V1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsCoreTrans"), " +", " ")
+            Assert.Contains("Core Part Code TOTALS: 5 $75.00", s)
+            Assert.Contains("Core Part Code TOTALS: 1 $10.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>The parts transaction list shows a returned part's cost once in parentheses.</summary>
+    <Fact>
+    Public Sub PartsTransactionReturnCostInParentheses()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True)
+            Ins("PARTRDET", "RETDETID", 1, "PARTNO", "P1", "RETDATE", New Date(2024, 2, 1), "VENDOR", "V1", "QTY", 2, "PRICE", 40.0)
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsTransaction"), " +", " ")
+            Assert.Contains("V1 Feb 01, 2024 RETURNS (2) $40.00 ($40.00)", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>On an empty data file a report shows its headings and zero totals; the statement
     ''' asks for its customer.</summary>
     <Fact>
@@ -294,6 +343,34 @@ Public Class ReportsTests
             Assert.Contains("TOTAL INVOICED: $0.00 TOTAL PAID: $0.00 BALANCE: $0.00", s)
             s = RunReport("MnuReportsStatements", Sub(f) Ctl(Of TextBox)(f, "TxtCust_Code").Text = "")
             Assert.Equal("MSG: Customer Code Required!", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>A new data file has no payment types: the fees list still shows its zero total.</summary>
+    <Fact>
+    Public Sub FeesListRunsWithoutPaymentTypes()
+        OpenCompany()
+        Try
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsReceiptsCreditCardsList"), " +", " ")
+            Assert.DoesNotContain("ERROR:", s)
+            Assert.Contains("CREDIT CARD PROCESSING FEE INCLUDED IN TOTAL RECEIPT: $0.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>So do the receipts detail and summary lists, each with its zero breakdown total.</summary>
+    <Fact>
+    Public Sub ReceiptListsRunWithoutPaymentTypes()
+        OpenCompany()
+        Try
+            For Each menu In {"MnuReportsRecieptsDetailList", "MnuReportsReceiptsSummaryList"}
+                Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport(menu), " +", " ")
+                Assert.DoesNotContain("ERROR:", s)
+                Assert.Contains("TOTAL RECEIPT: $0.00", s)
+            Next
         Finally
             CloseCompany()
         End Try

@@ -109,6 +109,8 @@ Public Class SystemTests
             Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
             Ans(Of FrmPass)(Sub(f)
                                    Assert.Equal("ADMINSYS", Ctl(Of TextBox)(f, "TxtUserId").Text)
+                                   Assert.Equal("", Ctl(Of TextBox)(f, "TxtPassword").Text)
+                                   Ctl(Of TextBox)(f, "TxtPassword").Text = "ADMINSYS"
                                    Ctl(Of Button)(f, "BtnLogin").PerformClick()
                                End Sub)
             Dim fp As New FrmPass
@@ -132,8 +134,7 @@ Public Class SystemTests
         Write(1, SysVar.iDataFilePath)
         Write(1, SysVar.iDataFileName)
         FileClose(1)
-        Ans(Of FrmPass)(Sub(f) Ctl(Of Button)(f, "BtnLogin").PerformClick())
-        Ans(Of FrmFiscalDates)(Sub(f) Ctl(Of Button)(f, "BtnSave").PerformClick())
+        Login("ADMINSYS", "ADMINSYS", False)
         Dim lSetup As Boolean = False, lReminder As Boolean = False
         Ans(Of FrmSetup)(Sub(f)
                                 lSetup = True
@@ -432,6 +433,27 @@ Public Class SystemTests
             Assert.Contains("Password changed", Said)
             Assert.Equal(DialogResult.OK, Login("CLERK", "NEWPW"))
             m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoginTakesNoPasswordWrittenIntoTheProgram()
+        OpenCompany()
+        Try
+            For Each cPair In {"ADMINSYS/DRALEVO", "SUPPORT01/CHANGEME"}
+                Ans(Of FrmPass)(Sub(f)
+                                       Ctl(Of TextBox)(f, "TxtUserId").Text = cPair.Split("/"c)(0)
+                                       Ctl(Of TextBox)(f, "TxtPassword").Text = cPair.Split("/"c)(1)
+                                       Ctl(Of Button)(f, "BtnLogin").PerformClick()
+                                       If f.DialogResult = DialogResult.None Then Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                   End Sub)
+                Dim fp As New FrmPass
+                Assert.Equal(DialogResult.No, fp.ShowDialog())
+                fp.Dispose()
+            Next
+            Assert.Contains("Error in User / Login Password", Said)
         Finally
             CloseCompany()
         End Try
