@@ -375,6 +375,7 @@ Public Class PrLabInv
             DAdapter.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
+            If Not DsRecords.Tables.Contains("INVLAB") Then DsRecords.Tables.Add("INVLAB")
         End Try
         ' *************************************************
         ' * END OF LOADING DATA TABLES
