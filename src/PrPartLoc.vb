@@ -52,7 +52,7 @@ Public Class PrPartLoc
     End Sub
 
     Private Sub PrintPartByLocation()
-        Dim DaView As VistaDBDataAdapter
+        Dim DaView As VistaDBDataAdapter = Nothing
         Dim DsView As New DataSet
         Dim sView, sSQL As String
         Dim I As Integer
@@ -73,9 +73,12 @@ Public Class PrPartLoc
         sSQL = sSQL.ToString() & " ORDER BY LOCATION, PARTNO"
         Try
             DaView = New VistaDBDataAdapter With {.SelectCommand = New VistaDBCommand(sSQL.ToString, TConn)}
-            DaView.Fill(DsView, "PARTS") : DaView.Dispose()
+            DaView.Fill(DsView, "PARTS")
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Parts Inventory - SQL Error")
+            DsView.Dispose() : LblMsg.Visible = False : Return
+        Finally
+            If DaView IsNot Nothing Then DaView.SelectCommand.Dispose() : DaView.Dispose()
         End Try
         '=============================================================================================================
         rt1 = New RenderTable(Pdoc) : rt2 = New RenderTable(Pdoc)
