@@ -150,6 +150,7 @@ Public Class PrPartSold
                 Pdoc.Export(SysFunc.ReturnUserDataPath.ToString & "PARTSALE.PDF", True)
                 Cursor.Current = Cursors.WaitCursor
                 Frm1.Dispose()
+                Pdoc.Clear()
 
                 'Fill in Customer E-Mail Address
                 Dim CustomerNo As String = TxtCust_Code.Text.ToString.Trim
@@ -457,6 +458,8 @@ Public Class PrPartSold
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
             ' On a query error no table is added, so a later Generate produces only the page
             ' header.
+            PartsFileObj.Close()
+            PartsFileObj.Dispose()
             Exit Sub
         End Try
 
