@@ -199,6 +199,8 @@ Public Class PrPartsCost
             dapNew.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "Parts Inventory Database Connection - SQL Error")
+            dsReport.Dispose()
+            Exit Sub
         End Try
 
         ' Row 0 holds the column titles and is repeated at the top of every printed page.
