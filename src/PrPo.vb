@@ -457,7 +457,7 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
 
             rDetail.Style.FontSize = 9
 
-            .RowGroups(0, 6).Header = C1.C1Preview.TableHeaderEnum.Repeat
+            .RowGroups(0, 1).Header = C1.C1Preview.TableHeaderEnum.Repeat
 
             .Rows(0).Style.TextColor = Color.Black
             .Rows(0).Style.BackColor = Color.LightGray
@@ -492,7 +492,7 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
         Dim dSet As New DataSet
 
         Dim cFields As String = "PONUM, QTY, PARTNO, PRICE, TOTAL, PARTSDESC, NOTES, INVOICE, ORDERNUM"
-        Dim cQry As String = "SELECT " & cFields.ToString & " FROM PODET WHERE PONUM = " & nPoNum & "ORDER BY PARTNO"
+        Dim cQry As String = "SELECT " & cFields.ToString & " FROM PODET WHERE PONUM = " & nPoNum & " ORDER BY PARTNO"
 
         Try
             Dim DataAdap As New VistaDB.Provider.VistaDBDataAdapter
@@ -502,6 +502,10 @@ Public Class PrPo ' Display P.O (Print Purchase Order)
 
         Catch DRALEVOException As Exception
             MsgBox(DRALEVOException.Message, MsgBoxStyle.Critical, "PO Detail Database Connection - SQL Error")
+            TopPartsTable.Close()
+            TopPartsTable.Dispose()
+            dSet.Dispose()
+            Return rDetail
         End Try
 
         Dim nCnt As Integer
