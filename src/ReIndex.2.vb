@@ -267,9 +267,11 @@ Partial Public Class ReIndex
             ' makes the Load handler dismiss the dialog.
             If ex.ErrorId = 117 Then
                 MsgBox("CANNOT Open Database in exclusive Mode. Log all the users out of the system before proceeding.", MsgBoxStyle.Critical, "System Data File Access")
-                lClosed = True
-                Exit Function
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Data File Access")
             End If
+            lClosed = True
+            Exit Function
         End Try
 
         ' Opened exclusively so the indexes on INDDATE can be dropped and recreated.
