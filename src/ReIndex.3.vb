@@ -15,12 +15,12 @@ Partial Public Class ReIndex
     Private Sub BtnIndex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnIndex.Click
 
         ' The wait cursor covers the whole run, including the pack. It returns to Default only
-        ' after the pack has finished.
+        ' after the pack has finished, or when the exclusive open fails.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         ' With both buttons disabled, the user cannot start a second run against the open
         ' exclusive connection or close the form partway through a rebuild. They are enabled again
-        ' only at the very end.
+        ' only at the very end, or when the exclusive open fails.
         BtnIndex.Enabled = False
         BtnExit.Enabled = False
         LblMsg.Text = "Packing Database - Please Wait...."
@@ -40,13 +40,18 @@ Partial Public Class ReIndex
             ' folder value has to end with one already.
             vDb = VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath.ToString & SysVar.iDataFileName.ToString, VistaDBDatabaseOpenMode.ExclusiveReadWrite, Nothing)             'open exclusive
         Catch ex As VistaDB.Diagnostic.VistaDBException
-            ' Only error 117 ends the run here. The message tells the user to log everyone out.
-            ' lClosed is set before leaving, the same as after a completed run.
+            ' Any error ends the run here. For error 117 the message tells the user to log everyone out,
+            ' and lClosed is set before leaving, the same as after a completed run.
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            BtnIndex.Enabled = True
+            BtnExit.Enabled = True
             If ex.ErrorId = 117 Then  'already opened in exclusive mode
                 MsgBox("CANNOT Open Database in Exclusive Mode. Data file open by another user.  Please log all the users out of the Truck Repair Shop Invoicing System before proceeding.", MsgBoxStyle.Critical, "System Data File Access")
                 lClosed = True
                 Exit Sub
             End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "System Data File Access")
+            Exit Sub
         End Try
 
         ' This box covers two tables, PASSWD and GRLAYOUT.
