@@ -56,6 +56,7 @@ Public Class SDetail
         ' Assigning DpStart fires DpStart_ValueChanged. That handler can move DpEnd and TpEnd and
         ' their MinDate before the values below are set.
         Me.DpStart.Value = Me.aAppoint.Start.Date
+        Me.DpEnd.MinDate = Me.aAppoint.Start.Date
         Me.DpEnd.Value = Me.aAppoint.End.Date
         Me.TpStart.MinDate = Me.aAppoint.Start.Date
         ' Each MinDate is set before its Value, because a DateTimePicker rejects a Value below
