@@ -114,7 +114,7 @@ Public Class SchInvWarranty
         End If
         Dim sBuildFields As String
         sBuildFields = "CUST_ID, INVOICE.INVOICE, INVOICE.INVDATE, UNITNO, PLATENO, REGNO, SIXID, COMPANY, PONUM, ENGINESERIAL"
-        sBuildFields = sBuildFields.ToString & " VEH_ID, INVPART.INVOICE, PARTNO, INVPART.DESCRIPT, INVPART.PRICE, WARRANTYTODATE, WARRANTYREPLACEMENT, DETID"
+        sBuildFields = sBuildFields.ToString & ", VEH_ID, INVPART.INVOICE, PARTNO, INVPART.DESCRIPT, INVPART.PRICE, WARRANTYTODATE, WARRANTYREPLACEMENT, DETID"
         ' Phone and customer name are not search filters; they only fill in the customer code
         ' through their Validating handlers.
         Dim sPartNum, sSearch, sCustId As String
