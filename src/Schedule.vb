@@ -119,16 +119,17 @@ Private cUnitNo As String
 
     Try
       Dim adapter As New VistaDBDataAdapter
+      Try
       If lDel Then
         adapter.UpdateCommand = New VistaDBCommand("DELETE SCHED WHERE APPOINTMENTID = " + SysFunc.PrepareStr(cKey.ToString), SysVar.TConn)
         adapter.UpdateCommand.ExecuteNonQuery()
       Else
         cSQL = "UPDATE SCHED SET DESCRIPTION = " + SysFunc.PrepareStr(aPpoint.Body.ToString)
         ' Dates are written with the full month name and a 12-hour clock with AM/PM, using the
-        ' current culture.
-        cSQL = cSQL.ToString + ", ENDDATE = '" + Format(aPpoint.End, "MMMM dd yyyy hh:mm tt") + "'"
+        ' invariant culture.
+        cSQL = cSQL.ToString + ", ENDDATE = '" + aPpoint.End.ToString("MMMM dd yyyy hh:mm tt", System.Globalization.CultureInfo.InvariantCulture) + "'"
         cSQL = cSQL.ToString + ", UNITNO = " + SysFunc.PrepareStr(aPpoint.Location.ToString)
-        cSQL = cSQL.ToString + ", STARTDATE = '" + Format(aPpoint.Start, "MMMM dd yyyy hh:mm tt") + "'"
+        cSQL = cSQL.ToString + ", STARTDATE = '" + aPpoint.Start.ToString("MMMM dd yyyy hh:mm tt", System.Globalization.CultureInfo.InvariantCulture) + "'"
         cSQL = cSQL.ToString + ", CUST_ID = " + SysFunc.PrepareStr(aPpoint.Subject.ToString)
         ' CUST_ID and SUBJECT both receive Subject, and UNITNO and LOCATION both receive Location,
         ' so each pair stays in step.
@@ -139,7 +140,10 @@ Private cUnitNo As String
         adapter.UpdateCommand.ExecuteNonQuery()
       End If
 
-      adapter.Dispose()
+      Finally
+        If adapter.UpdateCommand IsNot Nothing Then adapter.UpdateCommand.Dispose()
+        adapter.Dispose()
+      End Try
 
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, "Scheduler Database Connection - SQL Error")
