@@ -433,6 +433,7 @@ cExit:
     Dim cEstText As String
     Dim cWoText As String
     Dim nUpDate As Long
+    Dim bShowDolWo As Boolean
     Private Function CreateTransferXML() As Boolean
         Dim cDbfName As String = SysVar.iDataFileName.ToString()
         Dim nRet As Integer = InStr(cDbfName.ToString(), ".", CompareMethod.Text)
@@ -445,7 +446,8 @@ cExit:
         End If
         Dim bAct As Boolean
         Dim xDefUp As Boolean
-        Dim VDbTran As VistaDB.DDA.IVistaDBDatabase
+        Dim VDbTran As VistaDB.DDA.IVistaDBDatabase = Nothing
+        Dim frmStat As FrmStatus = Nothing
         Try
             VDbTran = VistaDBEngine.Connections.OpenDDA.OpenDatabase(SysVar.iDataFilePath.ToString & SysVar.iDataFileName.ToString, VistaDB.VistaDBDatabaseOpenMode.ExclusiveReadWrite, Nothing)
             Dim tTab As VistaDB.DDA.IVistaDBTable
@@ -478,6 +480,7 @@ cExit:
             ' The two-part legal texts must be captured before the export. After the import,
             ' UpdateSysValDefaults writes them into LegalInv, LegalEst and LegalWo when the level
             ' reads 115, which is the level set here.
+            bShowDolWo = (DBFOpen.GetInt64Data(tTab, "SYSUpdate") = 114)
             If DBFOpen.GetInt64Data(tTab, "SYSUpdate") <= 114 Then
                 If DBFOpen.LockRecord(tTab, "Systems File Record") Then
                     cInvText = DBFOpen.GetStrData(tTab, "InvText").ToString.Trim & " " & DBFOpen.GetStrData(tTab, "InvText2").ToString.Trim
@@ -492,13 +495,13 @@ cExit:
             tTab.Dispose()
             VDbTran.Close()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-            Dim frmStat As FrmStatus = New FrmStatus
+            frmStat = New FrmStatus
             frmStat.Show("Upgrading Data File.... Please wait.....")
             Try
-                ' The exclusive handle is closed first and the file is reopened read-only for the
-                ' export. Only error 117 ends the upgrade here, with a request to log other users
-                ' out.
-                VDbTran = VistaDBEngine.Connections.OpenDDA.OpenDatabase(SysVar.iDataFilePath.ToString & SysVar.iDataFileName.ToString, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadOnly, Nothing)
+                ' The exclusive handle is closed first and the file is reopened for the export.
+                ' Error 117 ends the upgrade here, with a request to log other users out. Any
+                ' other error is passed to the outer handler.
+                VDbTran = VistaDBEngine.Connections.OpenDDA.OpenDatabase(SysVar.iDataFilePath.ToString & SysVar.iDataFileName.ToString, VistaDB.VistaDBDatabaseOpenMode.ExclusiveReadWrite, Nothing)
             Catch ex As VistaDB.Diagnostic.VistaDBException
                 Dim nEr As Integer
                 nEr = ex.ErrorId
@@ -510,6 +513,7 @@ cExit:
                     bAct = False
                     Return bAct
                 End If
+                Throw
             End Try
             ' Every regular index on PARTS, CUSTOMER and PAYABLE is dropped before the export. The
             ' closing message asks the user to re-index all files.
@@ -533,6 +537,9 @@ cExit:
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Catch ex As VistaDB.Diagnostic.VistaDBException
             bAct = False
+            If VDbTran IsNot Nothing Then VDbTran.Dispose()
+            If frmStat IsNot Nothing Then frmStat.Dispose()
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MsgBox("CANNOT Open Database. Database locked by Another User. " & ex.Message, MsgBoxStyle.Critical, "System Data File Access")
         End Try
 cExit:
@@ -553,7 +560,7 @@ cExit:
     Private Sub ImportToNewStruXML()
         Dim cDbfName As String = SysVar.iDataFileName.ToString()
         Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-        Dim VDbTran As VistaDB.DDA.IVistaDBDatabase
+        Dim VDbTran As VistaDB.DDA.IVistaDBDatabase = Nothing
         Dim frmStat As FrmStatus = New FrmStatus
         frmStat.Show("Upgrading Data File.... Please wait.....")
         ' This must match the name derivation in CreateTransferXML, or the import reads a
@@ -579,6 +586,15 @@ cExit:
             VDbTran.Close()
         Catch ex As VistaDB.Diagnostic.VistaDBException
             MsgBox("CANNOT Open Database. Database locked by Another User." & ex.Message, MsgBoxStyle.Critical, "System Data File Access")
+            If VDbTran IsNot Nothing Then VDbTran.Dispose()
+            ' The data file is kept. The blank file is removed, because the next upgrade copies it
+            ' again and File.Copy does not overwrite.
+            If File.Exists(SysVar.iDataFilePath.ToString.Trim & "BLANK.VDB6") Then
+                File.Delete(SysVar.iDataFilePath.ToString.Trim & "BLANK.VDB6")
+            End If
+            frmStat.Dispose()
+            Cursor.Current = System.Windows.Forms.Cursors.Default
+            Exit Sub
         End Try
         ' The original file is replaced by the filled blank file under the same name.
         ' UpdateSysValDefaults must run after this step because it opens the file by that name.
@@ -649,7 +665,7 @@ cExit:
         End If
         vTab.First()
         nSysUpdate = DBFOpen.GetInt64Data(vTab, "SYSUpdate")
-        If DBFOpen.GetInt64Data(vTab, "SYSUpdate") = 114 Then
+        If bShowDolWo Then
             If DBFOpen.LockRecord(vTab, "Systems File Record") Then
                 vTab.PutBoolean("ShowDollarsWO", True)
                 vTab.Post()
@@ -709,7 +725,7 @@ cExit:
         ' The counter advances even when a lock fails, so numbers follow row position. SYSVALUE
         ' then receives the next free number: 250 parts give PartIds 1 to 250 and a stored PartId
         ' of 251.
-        If (nUpDate = 119) And (DBFOpen.GetInt64Data(vTab, "SYSUpdate") < 118) Then
+        If (nUpDate >= 119) And (DBFOpen.GetInt64Data(vTab, "SYSUpdate") < 118) Then
 
             Dim TransTab As VistaDB.DDA.IVistaDBTable
             TransTab = xDb.OpenTable("TRANS", False, False)
@@ -813,7 +829,7 @@ cExit:
         End If
         ' Each TROWN row takes Cust_Id from the TRUCK with the same TruckId. Rows with no matching
         ' truck, or whose truck has an empty Cust_Id, are left as they are.
-        If (nUpDate = 119) And (nSysUpdate <= 119) Then
+        If (nUpDate >= 119) And (nSysUpdate <= 119) Then
             Dim dRowId As Long
             Dim cTruckOid As String
             Dim TruckTab As VistaDB.DDA.IVistaDBTable
@@ -846,7 +862,7 @@ cExit:
             TruckTab.Close()
             TruckTab.Dispose()
         End If
-        If (nUpDate = 120) And (nSysUpdate <= 119) Then
+        If (nUpDate >= 120) And (nSysUpdate <= 119) Then
             Dim PartsTab As VistaDB.DDA.IVistaDBTable
             PartsTab = xDb.OpenTable("PARTS", False, False)
             Dim nParts As Long = 1
@@ -922,7 +938,7 @@ cExit:
                 vTab.Unlock(vTab.CurrentRow.RowId)
             End If
         End If
-        If (nUpDate = 122) And (nSysUpdate <= 121) Then
+        If (nUpDate >= 122) And (nSysUpdate <= 121) Then
             If DBFOpen.LockRecord(vTab, "Systems File Record") Then
                 vTab.PutInt64("SYSUPDATE", 122)
                 vTab.Post()
@@ -1014,7 +1030,7 @@ cExit:
                 vTab.Unlock(vTab.CurrentRow.RowId)
             End If
         End If
-        If (nUpDate = 130) Then
+        If (nUpDate >= 130) And (nSysUpdate <= 129) Then
             If DBFOpen.LockRecord(vTab, "Systems File Record") Then
                 vTab.PutInt64("SYSUPDATE", 130)
                 If DBFOpen.GetStrData(vTab, "WoFormat").ToString.Trim.Length = 0 Then
