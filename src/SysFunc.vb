@@ -1048,6 +1048,8 @@ Module SysFunc
                 SysVar.TWOrderTable.PutDouble("Pst", nPst + nPstAmt)
                 SysVar.TWOrderTable.PutDouble("OtherTax1", nOtherTax1)
                 SysVar.TWOrderTable.PutDouble("OtherTax2", nOtherTax2)
+                SysVar.TWOrderTable.PutDouble("OtherTax3", nOtherTax3)
+                SysVar.TWOrderTable.PutDouble("OtherTax4", nOtherTax4)
 
                 ' Total adds all four other taxes and the supplies PST and GST to the subtotal.
                 nSubTot = nSubTot + nGst + nPst + nPstAmt + nOtherTax1 + nOtherTax2 + nOtherTax3 + nOtherTax4 + nSupGst
@@ -2414,10 +2416,13 @@ Module SysFunc
     Public Function ReturnNextInt64Id(ByVal cTableName As String, ByVal cFieldName As String) As Long
         SysVar.TSysValueTable.First()
 
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
+
         Dim nReturn As Long = DBFOpen.GetInt64Data(SysVar.TSysValueTable, cFieldName.ToString.Trim.ToUpper)
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64(cFieldName.ToString.Trim.ToUpper, nReturn)
 
@@ -2437,8 +2442,8 @@ Module SysFunc
     Public Function ReturnNextInt64Id2(ByVal cTableName As String, ByVal cTableName2 As String, ByVal cSysFieldName As String, ByVal cDataFieldName As String) As Long
         Dim nReturn As Long = GetCurrentID(cSysFieldName.ToString.Trim.ToUpper)
 
-        ' Each pass steps past a number found in cTableName, then past one found in cTableName2.
-        ' The loop ends on the first pass where cTableName2 does not hold the current number.
+        ' Each pass steps past a number found in cTableName, or else past one found in cTableName2.
+        ' The loop ends on the first pass where neither table holds the current number.
         ' Found is never changed, so only Exit Do leaves the loop.
         nReturn = nReturn + 1
         ' Check if record exists before creating ID
@@ -2449,6 +2454,7 @@ Module SysFunc
             ' Check if record exists in TableName
             If DBFOpen.CheckIfRecordExistsInt64(cTableName.ToString.Trim.ToUpper, cDataFieldName.ToString.Trim.ToUpper, nReturn) = True Then
                 nReturn = nReturn + 1
+                Continue Do
             End If
             ' Check if record exists in TableName2
             If DBFOpen.CheckIfRecordExistsInt64(cTableName2.ToString.Trim.ToUpper, cDataFieldName.ToString.Trim.ToUpper, nReturn) = True Then
