@@ -197,6 +197,9 @@ Public Class UserEdit
                     MsgBox("User Record Locked by another.  Cannot Save record.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Changes to User Record")
                     Exit Sub
                 End If
+            Else
+                MsgBox("User Record not found.  Cannot Save record.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Save Changes to User Record")
+                Exit Sub
             End If
         End If
 
