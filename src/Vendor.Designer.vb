@@ -847,7 +847,7 @@
         Me.TdbFax3.Name = "TdbFax3"
         Me.TdbFax3.Size = New System.Drawing.Size(144, 19)
         Me.TdbFax3.TabIndex = 24
-        Me.TdbFax3.Tag = "FAX2"
+        Me.TdbFax3.Tag = "FAX3"
         '
         'Label25
         '
