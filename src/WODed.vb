@@ -138,6 +138,7 @@ Public Class WODed
         End If
 
         With SysVar.TWOrderTable
+            Try
             .PutString("InsPhone", TdbInsPhone.Value.ToString.Trim)
             .PutString("Insured", TxtInsured.Text.ToString.Trim)
             .PutString("InsAddr1", TxtInsAddr1.Text.ToString.Trim)
@@ -153,8 +154,10 @@ Public Class WODed
             ' The row is unlocked only after Post, so it stays locked while the changes are
             ' written.
             .Post()
-            .Unlock(.CurrentRow.RowId)
             Me.DialogResult = Windows.Forms.DialogResult.OK
+            Finally
+                .Unlock(.CurrentRow.RowId)
+            End Try
 
         End With
     End Sub
