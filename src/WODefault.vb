@@ -66,14 +66,14 @@ Public Class WODefault
   End Sub
 
   Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
-    Me.DialogResult = DialogResult.OK
+    Me.DialogResult = DialogResult.Cancel
   End Sub
 
   Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
     'Read lock system setup data and update record
     TSysValueTable.First()
-    ' Fields are written only if the lock is taken; otherwise nothing is saved, but the form still
-    ' closes with OK.
+    ' Fields are written only if the lock is taken; otherwise nothing is saved and the form stays
+    ' open.
     If LockRecord(TSysValueTable, "Work Order Defaults Record") = True Then
       TSysValueTable.PutInt64("OrderNum", C1NOrderNum.Value)
       TSysValueTable.PutString("LegalWo", C1TLegalWo.Value.ToString.Trim)
@@ -87,8 +87,8 @@ Public Class WODefault
       TSysValueTable.Post()
       ' The lock is released only after Post, so no other user can change the row mid-save.
       TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
+      Me.DialogResult = DialogResult.OK
     End If
-    Me.DialogResult = DialogResult.OK
   End Sub
 
   'Validate if Work Order number is greater than last number use. Reset work order number
