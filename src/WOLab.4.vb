@@ -153,6 +153,8 @@ Partial Public Class WOLab
                 C1NPst.Value = 0
                 C1NOtherTax1.Value = 0
                 C1NOtherTax2.Value = 0
+                C1NOtherTax3.Value = 0
+                C1NOtherTax4.Value = 0
                 C1NPstAmt.Value = 0
                 C1NGST.Value = 0
                 TxtDesc.Text = ""
