@@ -182,6 +182,7 @@ Partial Public Class WOPart
                         TCoreAdjustTable.PutInt64("Qty", C1NCoreQty.Value)
                         TCoreAdjustTable.PutInt64("QtyIn", C1NCoreQty.Value)
                         TCoreAdjustTable.PutDouble("Cost", C1NCost.Value)
+                        TCoreAdjustTable.PutDouble("TotalCost", Math.Round((CLng(C1NCoreQty.Value) * C1NCost.Value), 2))
                         If C1DRetDate.ValueIsDbNull = False Then TCoreAdjustTable.PutDateTime("AdjDate", C1DRetDate.Value)
                         TCoreAdjustTable.Post()
                         TCoreAdjustTable.Unlock(TCoreAdjustTable.CurrentRow.RowId)
@@ -199,7 +200,7 @@ Partial Public Class WOPart
                 TCoreAdjustTable.PutInt64("QtyOut", 0)
                 TCoreAdjustTable.PutBoolean("Complete", False)
                 TCoreAdjustTable.PutInt64("DetId", nDetId)
-                TCoreAdjustTable.PutInt64("QtyIn", C1NQty.Value)
+                TCoreAdjustTable.PutInt64("QtyIn", C1NCoreQty.Value)
                 TCoreAdjustTable.PutDouble("Cost", C1NCost.Value)
                 'set core adjust totalcost
                 Dim CoreQty As Long = C1NCoreQty.Value
