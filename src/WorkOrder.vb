@@ -143,14 +143,17 @@ Public Class WorkOrder
 
             Dim tmpDa As New VistaDBDataAdapter
 
-            tmpDa.SelectCommand = New VistaDBCommand(cSqlStr.ToString, SysVar.TConn)
-            tmpDa.Fill(oDs, "WORDER")
+            Try
+                tmpDa.SelectCommand = New VistaDBCommand(cSqlStr.ToString, SysVar.TConn)
+                tmpDa.Fill(oDs, "WORDER")
 
-            ' A new DataSet is filled and bound on each call, so the grid reflects only the latest
-            ' query.
-            DbGWo.SetDataBinding(oDs, "WORDER", True)
-
-            tmpDa.Dispose()
+                ' A new DataSet is filled and bound on each call, so the grid reflects only the latest
+                ' query.
+                DbGWo.SetDataBinding(oDs, "WORDER", True)
+            Finally
+                If tmpDa.SelectCommand IsNot Nothing Then tmpDa.SelectCommand.Dispose()
+                tmpDa.Dispose()
+            End Try
 
         Catch eError As Exception
             ' On error the grid keeps its previous binding. The cursor reset below still runs.
@@ -210,10 +213,10 @@ Public Class WorkOrder
         lColChg = False
         lDClick = False
 
-        C1DOrdDate.Value = DateAdd(DateInterval.Day, -30, Now)
         ' This matches the initial value, so leaving the date field unchanged does not search
         ' again.
         dSetDate = DateAdd(DateInterval.Day, -30, Now)
+        C1DOrdDate.Value = dSetDate
 
         TdbPhone.MaxLength = 14
         TdbPhone.EditMask = "(999) 999-9999"
@@ -397,7 +400,13 @@ Public Class WorkOrder
     End Sub
     Private Sub C1DOrdDate_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles C1DOrdDate.Validating
         ' dSetDate holds the last date searched, so only a changed date reloads the grid.
-        If Not C1DOrdDate.Value = dSetDate Then
+        If C1DOrdDate.ValueIsDbNull Then
+            If dSetDate <> Date.MinValue Then
+                dSetDate = Date.MinValue
+
+                OpenDatabases(" ", "CODE")
+            End If
+        ElseIf Not C1DOrdDate.Value = dSetDate Then
             dSetDate = CDate(C1DOrdDate.Value)
 
             OpenDatabases(" ", "CODE")
