@@ -266,7 +266,7 @@ Partial Class FrmSetup
         Me.BtnEMail.Name = "BtnEMail"
         Me.BtnEMail.Size = New System.Drawing.Size(320, 27)
         Me.BtnEMail.TabIndex = 5
-        Me.BtnEMail.Text = "Set E-&mail Defaults"
+        Me.BtnEMail.Text = "Set E-m&ail Defaults"
         Me.BtnEMail.UseVisualStyleBackColor = False
         '
         'btnVendor
