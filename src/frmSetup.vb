@@ -175,12 +175,14 @@ Public Class FrmSetup
                 Cursor.Current = Cursors.Hand
                 Try
                     ' Create Update Command.
-                    Dim Daps As VistaDBDataAdapter = New VistaDBDataAdapter
-                    ' The UPDATE has no WHERE clause, so OPENHELP is cleared on every row of
-                    ' SYSVALUE.
-                    Daps.UpdateCommand = New VistaDBCommand("UPDATE SYSVALUE SET OPENHELP = False", SysVar.TConn)
-                    Daps.UpdateCommand.ExecuteNonQuery()
-                    Daps.Dispose()
+                    Using Daps As VistaDBDataAdapter = New VistaDBDataAdapter
+                        ' The UPDATE has no WHERE clause, so OPENHELP is cleared on every row of
+                        ' SYSVALUE.
+                        Daps.UpdateCommand = New VistaDBCommand("UPDATE SYSVALUE SET OPENHELP = False", SysVar.TConn)
+                        Using Daps.UpdateCommand
+                            Daps.UpdateCommand.ExecuteNonQuery()
+                        End Using
+                    End Using
                 Catch Ex As Exception
                     ' A failed update only shows the message. The screen stays open, and the
                     ' cursor is still reset below.
