@@ -62,17 +62,18 @@ Partial Public Class PrInvoice
         ' Fill is retried until it succeeds or the user cancels. Each failure shows the SQL error in a
         ' message box and, on Retry, loops back; on Cancel the header is built from no rows.
         Do While myRetryFlag = True
+            Dim objAdapter1 As New VistaDBDataAdapter
             Try
-                Dim objAdapter1 As New VistaDBDataAdapter
                 objAdapter1.SelectCommand = New VistaDBCommand(sSql.ToString, SysVar.TConn)
                 objAdapter1.Fill(JobDs, "SYSVALUE")
                 myRetryFlag = False
-                objAdapter1.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     myRetryFlag = False
                     If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
                 End If
+            Finally
+                objAdapter1.Dispose()
             End Try
         Loop
 
@@ -347,17 +348,18 @@ Partial Public Class PrInvoice
         rt.Cols(3).CellStyle.Padding.Left = "2mm"
 
         Do While myRetryFlag = True
+            Dim objAdapter1 As New VistaDBDataAdapter
             Try
-                Dim objAdapter1 As New VistaDBDataAdapter
                 objAdapter1.SelectCommand = New VistaDBCommand(sSql.ToString, SysVar.TConn)
                 objAdapter1.Fill(JobDs, "SYSVALUE")
                 myRetryFlag = False
-                objAdapter1.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     myRetryFlag = False
                     If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
                 End If
+            Finally
+                objAdapter1.Dispose()
             End Try
         Loop
 
