@@ -117,7 +117,7 @@ Public Class PrLetterH
             End Try
         End While
 
-        ' Addr1 to Addr3 are rebuilt on each row, so when SYSVALUE has several rows the last row's
+        ' Addr1 to Addr4 are rebuilt on each row, so when SYSVALUE has several rows the last row's
         ' values reach the header; with no rows they stay empty.
         For Inty As Integer = 0 To SDs.Tables("SYSVALUE").Rows.Count - 1        'cycle through table rows
             Addr2 = SDs.Tables("SYSVALUE").Rows(Inty).Item("ADDR1").ToString.Trim
@@ -130,6 +130,7 @@ Public Class PrLetterH
             If SDs.Tables("SYSVALUE").Rows(Inty).Item("FAX").ToString.Trim.Length > 0 Then
                 Addr1 = Addr1 & "   FAX  " & SysFunc.ReturnPhoneFormat(SDs.Tables("SYSVALUE").Rows(Inty).Item("FAX").ToString).ToString.Trim
             End If
+            Addr4 = ""
             If SDs.Tables("SYSVALUE").Rows(Inty).Item("EMAIL").ToString.Trim.Length > 0 Then
                 Addr4 = Addr4 & SDs.Tables("SYSVALUE").Rows(Inty).Item("EMAIL").ToString.Trim
             End If
@@ -194,6 +195,7 @@ Public Class PrLetterH
             ' The PDF always goes to the same name in the user data path, replacing any earlier
             ' one, and the mail form is given only that name.
             Pdoc.Export(ReturnUserDataPath.ToString & "LETDOC.PDF", True)
+            Pdoc.Clear()                                                        'clear printing buffer
             WaitScreen.Dispose()
             Dim MailAddress As String = ""                                      'mail recipient
             Dim MailBody As String = "Document Attached in PDF format"          'mail body
