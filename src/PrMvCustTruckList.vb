@@ -297,7 +297,7 @@ Public Class PrMvCustTruckList
             nTotal = nTotal + 1
             rt.Cells(iRow, 0).Text = oTruckDS.Tables("TRUCK").Rows(I)("MAKE").ToString.Trim
             rt.Cells(iRow, 1).Text = oTruckDS.Tables("TRUCK").Rows(I)("MODEL").ToString.Trim
-            rt.Cells(iRow, 2).Text = CStr(oTruckDS.Tables("TRUCK").Rows(I)("MODELYEAR"))
+            rt.Cells(iRow, 2).Text = oTruckDS.Tables("TRUCK").Rows(I)("MODELYEAR").ToString.Trim
             rt.Cells(iRow, 3).Text = oTruckDS.Tables("TRUCK").Rows(I)("PLATENO").ToString.Trim
             rt.Cells(iRow, 4).Text = oTruckDS.Tables("TRUCK").Rows(I)("UNITNO").ToString.Trim
             rt.Cells(iRow, 5).Text = oTruckDS.Tables("TRUCK").Rows(I)("VEH_ID").ToString.Trim
