@@ -374,6 +374,7 @@ Public Class PrMvDecInv
             If Not TRKData.Tables.Contains("TRUCK") Then TRKData.Tables.Add("TRUCK")
         End Try
         Dim CustID As String
+        LblMsg.Visible = True
         For iRec As Integer = 0 To TRKData.Tables("TRUCK").Rows.Count - 1
             CustID = TRKData.Tables("TRUCK").Rows(iRec)("CUST_ID").ToString.Trim
             ' Display Processing in info field
