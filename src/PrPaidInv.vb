@@ -379,15 +379,15 @@ Public Class PrPaidInv
                 ' The payment is the negated TRANS TOTAL, since payment rows hold negative
                 ' amounts. When it equals the invoice total, the stored taxes are shown unchanged.
                 ' Otherwise every non-zero tax is scaled by the share the payment is of the
-                ' invoice SUBTOT. A zero payment or zero invoice total also leaves the taxes
+                ' invoice TOTAL. A zero payment or zero invoice total also leaves the taxes
                 ' unscaled.
                 If dAMT = dsINVOICE.Tables("INVOICE").Rows(cntRow2).Item("TOTAL") Then
                     sGST = dsINVOICE.Tables("INVOICE").Rows(cntRow2).Item("GST")
                 ElseIf dAMT <> 0 And Not dsINVOICE.Tables("INVOICE").Rows(cntRow2).Item("TOTAL") = 0 Then
                     ' dAMT and dAmt are one variable, so the payment amount is replaced here by a
-                    ' ratio. Example: SUBTOT 200.00, GST 10.00, payment 105.00 gives a ratio of
-                    ' 0.525 and a GST of 5.25.
-                    dAmt = dAMT / dsINVOICE.Tables("INVOICE").Rows(cntRow2).Item("SUBTOT")
+                    ' ratio. Example: TOTAL 210.00, GST 10.00, payment 105.00 gives a ratio of
+                    ' 0.5 and a GST of 5.00.
+                    dAmt = dAMT / dsINVOICE.Tables("INVOICE").Rows(cntRow2).Item("TOTAL")
                     '
                     If sGST <> 0 Then
                         sGST = sGST * dAMT
