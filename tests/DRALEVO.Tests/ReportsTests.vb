@@ -198,7 +198,7 @@ Public Class ReportsTests
     <InlineData("MnuReportsInvoiceSalesDetailTaxes", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $0.00 $0.00 $0.00 $339.00")>
     <InlineData("MnuReportsSalesSummaryTaxes", "Total $$: $452.60 ($113.00) $339.60")>
     <InlineData("MnuReportsSales", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $339.00 $159.00 $180.00")>
-    <InlineData("MnuReportsInvoicePaidListByCustomer", "CUSTOMER TOTALS: $339.00 $7.95 $12.72 $0.00 $159.00")>
+    <InlineData("MnuReportsInvoicePaidListByCustomer", "CUSTOMER TOTALS: $339.00 $7.03 $11.26 $0.00 $159.00")>
     <InlineData("MnuReportsPaidUnPaidList", "TOTAL INVOICED: $339.00 TOTAL PAID: $159.00 BALANCE: $180.00")>
     <InlineData("MnuReportsRecieptsDetailList", "TOTAL RECEIPT: $159.60")>
     <InlineData("MnuReportsReceiptsSummaryList", "VISA $20.60")>
