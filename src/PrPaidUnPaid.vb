@@ -322,7 +322,7 @@ Public Class PrPaidUnPaid
         Dim dsinv As New DataSet
         Dim tSQLStr As String
         Dim tFlds As String
-        Dim qryInvoice As VistaDBCommand
+        Dim qryInvoice As VistaDBCommand = Nothing
         Dim daInvoice As VistaDBDataAdapter
         tFlds = "CUST_ID, INVOICE, INVDATE, INVSTAT, PARTS, LABOUR, SUBTOT, SUPPLIES, LEVY, GST, PST, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, TOTAL, OUTSTAND, AMT_PAID, VOID, BADDEBT, SERVICECALL"
         tSQLStr = "SELECT " + tFlds.ToString + " FROM INVOICE"
@@ -350,12 +350,14 @@ Public Class PrPaidUnPaid
             daInvoice = New VistaDBDataAdapter
             daInvoice.SelectCommand = qryInvoice
             daInvoice.Fill(dsinv, "INVOICE")
+            qryInvoice.Dispose()
             qryInvoice = Nothing
             daInvoice.Dispose()
             daInvoice = Nothing
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
             If Not dsinv.Tables.Contains("INVOICE") Then dsinv.Tables.Add("INVOICE")
+            If qryInvoice IsNot Nothing Then qryInvoice.Dispose()
             qryInvoice = Nothing
             daInvoice = Nothing
         End Try
