@@ -416,8 +416,8 @@ Public Class PrPartTrans
 
         ' Create a new Adapter and fill it
         Try
-            ' A failed query only shows a message. It is not rethrown, and the code after the Try
-            ' still runs.
+            ' A failed query shows a message and leaves an empty PARTS table. It is not rethrown,
+            ' and the code after the Try still runs.
             Dim SQLAdp As New VistaDBDataAdapter With {
                 .SelectCommand = New VistaDBCommand(SQL2.ToString, SysVar.TConn)
             }
@@ -430,7 +430,7 @@ Public Class PrPartTrans
 
         For I = 0 To ds.Tables("PARTS").Rows.Count - 1
             For X = 1 To 3
-                GTotal(X) = 0.0#
+                PTotal(X) = 0.0#
             Next X
             ' llFound makes the part heading row print once, just before the first line from any
             ' of the three sources. A part with no purchases, non-core returns or invoices in the
@@ -632,9 +632,6 @@ Public Class PrPartTrans
             Next
 
             dsInner3.Dispose()
-
-            ' llFound is set back to False here, before the block below reads it.
-            llFound = False
 
             If llFound Then
                 iLine = iLine + 1
