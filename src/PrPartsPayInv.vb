@@ -314,8 +314,8 @@ Public Class PrPartsPayInv
         ' The fill is retried until it succeeds or the user cancels, and each failure shows the
         ' error and, on Retry, runs the query again.
         While Tdf = True
+            Dim MyCommand As New VistaDBDataAdapter()
             Try
-                Dim MyCommand As New VistaDBDataAdapter()
                 MyCommand.SelectCommand = New VistaDBCommand(lSQLStr.ToString, TConn)
                 MyCommand.SelectCommand.Parameters.AddWithValue("@VENDOR", lVendor.ToString)
                 If lInvNum.ToString.Trim.Length > 0 Then
@@ -324,12 +324,14 @@ Public Class PrPartsPayInv
                 Rs = New DataSet
                 MyCommand.Fill(Rs, "INADJ")
                 Tdf = False
-                MyCommand.Dispose()
             Catch ex As System.Exception
                 If MsgBox(ex.Message, MsgBoxStyle.RetryCancel + MsgBoxStyle.Critical, "Vendor Payables Invoice Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     Tdf = False
                     If Not Rs.Tables.Contains("INADJ") Then Rs.Tables.Add("INADJ")
                 End If
+            Finally
+                If MyCommand.SelectCommand IsNot Nothing Then MyCommand.SelectCommand.Dispose()
+                MyCommand.Dispose()
             End Try
         End While
 
