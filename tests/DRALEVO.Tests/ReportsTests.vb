@@ -333,6 +333,24 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The parts transaction list totals each part under its lines, the second part's
+    ''' totals leaving out the first's.</summary>
+    <Fact>
+    Public Sub PartsTransactionTotalsEachPart()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True)
+            Ins("PARTS", "PARTNO", "P2", "DESCRIPT", "STARTER", "ACTIVE", True)
+            Ins("INADJ", "ADJID", 1, "PARTNO", "P1", "DATEREC", New Date(2024, 2, 1), "TYPE", "REC", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "VENDOR", "V1")
+            Ins("INADJ", "ADJID", 2, "PARTNO", "P2", "DATEREC", New Date(2024, 2, 1), "TYPE", "REC", "QTY", 1, "COST", 10.0, "PRICE", 15.0, "VENDOR", "V1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsTransaction"), " +", " ")
+            Assert.Contains("Part Code TOTALS: 10 $200.00 $350.00", s)
+            Assert.Contains("Part Code TOTALS: 1 $10.00 $15.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>On an empty data file a report shows its headings and zero totals; the statement
     ''' asks for its customer.</summary>
     <Fact>
