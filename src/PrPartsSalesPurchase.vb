@@ -365,7 +365,7 @@ Public Class PrPartsSalesPurchase
             If ChkActive.Checked Then
                 strS = strS + " AND ACTIVE = True"
             End If
-        Else
+        ElseIf ChkActive.Checked Then
             strS = strS + " WHERE ACTIVE = True"
         End If
 
