@@ -300,6 +300,22 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>With Current Items Only unticked and no part or category, the parts sales and
+    ''' purchase list counts an inactive part too.</summary>
+    <Fact>
+    Public Sub PartsSalesPurchaseKeepsInactivePartsWhenUnticked()
+        OpenCompany()
+        Try
+            Seed()
+            Ins("PARTS", "PARTNO", "P9", "DESCRIPT", "OLD BELT", "CATCODE", "CAT1", "ACTIVE", False)
+            Ins("INVPART", "DETID", 9, "INVOICE", 1001, "INVDATE", New Date(2024, 3, 5), "PARTNO", "P9", "QTY", 1, "PRICE", 40.0, "TOTAL", 40.0)
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsSalesPurchase", Sub(f) Ctl(Of CheckBox)(f, "ChkActive").Checked = False), " +", " ")
+            Assert.Contains("TOTALS: $0.00 $140.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The core transaction list totals each core part on its own: received cores
     ''' count in, and the second part's totals leave out the first's.</summary>
     <Fact>
