@@ -139,18 +139,18 @@ Public Class PrPayPayType
         ' After each error the query runs again unless the user cancels, which ends the report,
         ' so the code below always gets a filled PAYTYPE table.
         While lPrintTotal = True
+            Dim tAdapter As New VistaDBDataAdapter
             Try
-                Dim tAdapter As VistaDBDataAdapter
-                tAdapter = New VistaDBDataAdapter
                 tAdapter.SelectCommand = New VistaDBCommand("SELECT * FROM PAYTYPE ORDER BY PAYTYPE", SysVar.TConn)
                 tAdapter.Fill(tDsTable, "PAYTYPE")
                 lPrintTotal = False
-                tAdapter.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     tDsTable.Dispose()
                     Exit Sub
                 End If
+            Finally
+                tAdapter.SelectCommand.Dispose() : tAdapter.Dispose()
             End Try
         End While
         For I = 0 To (tDsTable.Tables("PAYTYPE").Rows.Count - 1)
