@@ -132,6 +132,7 @@ Public Class PrRecDet
                 da.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+                If Not iDs.Tables.Contains("CUSTOMER") Then iDs.Tables.Add("CUSTOMER")
             End Try
             ' If several rows match, the last row's addresses are used.
             For Ictr As Integer = 0 To iDs.Tables("CUSTOMER").Rows.Count - 1
@@ -400,6 +401,7 @@ Public Class PrRecDet
             da.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Receipts Connection - SQL Error")
+            If Not iDs.Tables.Contains("CASH") Then iDs.Tables.Add("CASH")
         End Try
         For Ictr As Integer = 0 To iDs.Tables("CASH").Rows.Count - 1
             LCustCode = iDs.Tables("CASH").Rows(Ictr).Item("CUST_ID").ToString.Trim
