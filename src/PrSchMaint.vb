@@ -97,18 +97,21 @@ Public Class PrSchMaint
         If ValidateRepDataInput() Then
             Cursor.Current = Cursors.WaitCursor
             BtnSet(False)
-            PrintSchMaintList()
-            Pdoc.Generate()
-            Dim Preview As New PreviewNew(Pdoc, "Print Vehicle Scheduled Maintenance List", False)
-            Preview.ShowDialog(Me)
-            Preview.Dispose()
-            ' Clearing the document after the preview closes matters because each run adds another
-            ' table to its body and replaces its page header, so without this the next run would
-            ' also show the old list.
-            Pdoc.Clear()
-            GC.Collect()
-            BtnSet(True)
-            Cursor.Current = Cursors.Default
+            Try
+                PrintSchMaintList()
+                Pdoc.Generate()
+                Dim Preview As New PreviewNew(Pdoc, "Print Vehicle Scheduled Maintenance List", False)
+                Preview.ShowDialog(Me)
+                Preview.Dispose()
+                ' Clearing the document after the preview closes matters because each run adds another
+                ' table to its body and replaces its page header, so without this the next run would
+                ' also show the old list.
+                Pdoc.Clear()
+                GC.Collect()
+            Finally
+                BtnSet(True)
+                Cursor.Current = Cursors.Default
+            End Try
         End If
     End Sub
 
@@ -116,17 +119,20 @@ Public Class PrSchMaint
         If ValidateRepDataInput() Then
             Cursor.Current = Cursors.WaitCursor
             BtnSet(False)
-            PrintSchMaintList()
-            Pdoc.Generate()
+            Try
+                PrintSchMaintList()
+                Pdoc.Generate()
 
-            Dim Preview As New PreviewNew(Pdoc, "Print Vehicle Scheduled Maintenance List", True)
-            Preview.Show(Me)
-            Preview.Dispose()
-            Pdoc.Clear()
-            GC.Collect()
-            Me.Focus()
-            Cursor.Current = Cursors.Default
-            BtnSet(True)
+                Dim Preview As New PreviewNew(Pdoc, "Print Vehicle Scheduled Maintenance List", True)
+                Preview.Show(Me)
+                Preview.Dispose()
+                Pdoc.Clear()
+                GC.Collect()
+                Me.Focus()
+            Finally
+                Cursor.Current = Cursors.Default
+                BtnSet(True)
+            End Try
         End If
     End Sub
 
@@ -190,6 +196,7 @@ Public Class PrSchMaint
             End If
         End If
 
+        LblMsg.Visible = True
         Dim rh As New C1.C1Preview.RenderTable(Pdoc)
         Dim rt As New C1.C1Preview.RenderTable(Pdoc)
         ' Page Setup
