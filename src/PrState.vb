@@ -286,7 +286,7 @@ Public Class PrState
 
     ''' <summary>
     ''' Sums every transaction type dated before the From date. It returns 0 when there are no rows
-    ''' or when the query fails.
+    ''' and Double.NaN when the query fails.
     ''' </summary>
     Private Function ReturnOpeningBalance(ByVal cCust As String, ByVal dFromDate As Date) As Double
         Dim nStartBal As Double = 0.0
@@ -320,6 +320,7 @@ Public Class PrState
             blank.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Invoice Transaction Database Connection - SQL Error")
+            nStartBal = Double.NaN
         End Try
 
         ds.Dispose()
@@ -345,6 +346,7 @@ Public Class PrState
         ' end of the body.
         ClearResetAging(cCust.ToString)
         Dim dStartBal As Double = ReturnOpeningBalance(cCust.ToString, dFromDate)
+        If Double.IsNaN(dStartBal) Then Return False
         ' A balance brought forward above -0.05 and up to 0.05 counts as zero. For example, 0.03
         ' becomes 0.00, but -0.05 is kept. This decides whether an empty period still prints.
         If dStartBal > -0.05 And dStartBal <= 0.05 Then dStartBal = 0.0
