@@ -397,16 +397,18 @@ Public Class PrSublet
         ' The query is retried after each error message until the fill succeeds or the user
         ' cancels; on Cancel no job lines are printed.
         While xQ = True
+            Dim da1 As New VistaDB.Provider.VistaDBDataAdapter
             Try
-                Dim da1 As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)}
+                da1.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 da1.Fill(oDb, "SUBLET")
                 xQ = False
-                da1.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     xQ = False
                     If Not oDb.Tables.Contains("SUBLET") Then oDb.Tables.Add("SUBLET")
                 End If
+            Finally
+                da1.SelectCommand.Dispose() : da1.Dispose()
             End Try
         End While
 
