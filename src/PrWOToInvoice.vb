@@ -255,15 +255,17 @@ Public Class PrWOToInvoice
         ' Rows are ordered by company only, so the order within one company is not fixed.
         strTotal = strTotal.ToString & " ORDER BY COMPANY"
         Dim j As Integer
+        Dim da As New VistaDBDataAdapter(strTotal.ToString, SysVar.TConn)
         Try
-            Dim da As New VistaDBDataAdapter(strTotal.ToString, SysVar.TConn)
             If lCustParam Then da.SelectCommand.Parameters.AddWithValue("@CustId", strVal.ToString)
             If lUnitParam Then da.SelectCommand.Parameters.AddWithValue("@UnitNo", strUnit.ToString)
             If lUserParam Then da.SelectCommand.Parameters.AddWithValue("@AssignedUser", xAssignedUser.ToString)
-            da.Fill(DS1, "WORDER") : da.Dispose()
+            da.Fill(DS1, "WORDER")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
             If Not DS1.Tables.Contains("WORDER") Then DS1.Tables.Add("WORDER")
+        Finally
+            da.SelectCommand.Dispose() : da.Dispose()
         End Try
         For j = 0 To DS1.Tables("WORDER").Rows.Count - 1
             Dim xOrderNo As Long = DS1.Tables("WORDER").Rows(j).Item("ORDERNUM")
