@@ -102,14 +102,15 @@ Public Class PrWordDet
     Private Sub BtnSet(ByVal lSet As Boolean)
 
         ' Inputs stay disabled while the report is built so the range or customer cannot change
-        ' during generation; the same call with True enables them all again.
+        ' during generation; the same call with True enables them again, the unit box only when
+        ' a customer code is entered.
         BtnPreview.Enabled = lSet
         BtnExit.Enabled = lSet
         BtnPrint.Enabled = lSet
         C1DFromDate.Enabled = lSet
         C1DToDate.Enabled = lSet
         TxtCust_Code.Enabled = lSet
-        TxtUnitNo.Enabled = lSet
+        TxtUnitNo.Enabled = lSet AndAlso TxtCust_Code.Text.ToString.Trim.Length > 0
 
     End Sub
     '
