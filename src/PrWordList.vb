@@ -144,7 +144,7 @@ Public Class PrWordList
         Me.C1DFromDate.Enabled = lSet
         Me.C1DToDate.Enabled = lSet
         Me.TxtCust_Code.Enabled = lSet
-        Me.TxtUnitNo.Enabled = lSet
+        Me.TxtUnitNo.Enabled = lSet AndAlso Me.TxtCust_Code.Text.Trim.Length > 0
 
     End Sub
     Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
