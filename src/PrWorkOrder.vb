@@ -1694,7 +1694,8 @@ Public Class PrWorkOrder
         rHead.Cells(RowCount, 3).Text = cGSTNo.ToString.Trim
         RowCount = RowCount + 1
         If cInvHead.ToString.Trim.Length > 0 Then
-            rHead.Cells(RowCount, 0).SpanCols = 2
+            RowCount = RowCount + 1
+            rHead.Cells(RowCount, 0).SpanCols = 1
             rHead.Cells(RowCount, 0).Style.FontSize = 12
             rHead.Cells(RowCount, 0).Style.FontBold = True
             rHead.Cells(RowCount, 0).Style.FontItalic = True
