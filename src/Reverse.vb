@@ -38,8 +38,8 @@ Public Class Reverse
         ' After each error message the query is run again. The loop ends after a successful fill
         ' or on Cancel.
         Do While VProcess
+            Dim VistaDBDataAdapter As New VistaDBDataAdapter
             Try
-                Dim VistaDBDataAdapter As New VistaDBDataAdapter
                 VistaDBDataAdapter.SelectCommand = New VistaDBCommand("SELECT * FROM CASH WHERE CUST_ID = @CustId" & _
                                                 " ORDER BY TRANSNO DESC", _
                                                 SysVar.TConn)
@@ -50,11 +50,12 @@ Public Class Reverse
                 Me.DbGCash.SetDataBinding(dsCash, "CASH", True)
 
                 VProcess = False
-                VistaDBDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     VProcess = False
                 End If
+            Finally
+                VistaDBDataAdapter.SelectCommand.Dispose() : VistaDBDataAdapter.Dispose()
             End Try
         Loop
 
@@ -123,7 +124,7 @@ Public Class Reverse
                         MsgBox("Payments File locked by Another User. CANNOT Reverse until " & _
                                "lock released from the other user!", MsgBoxStyle.Critical, _
                                "Reverse Payment")
-                        Exit Sub
+                        GoTo SkipAll
                     End If
 
                     Cursor.Current = Cursors.WaitCursor
