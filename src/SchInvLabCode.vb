@@ -110,7 +110,7 @@ Public Class SchInvLabCode
         sFldStr = "CUST_ID, INVOICE.INVOICE, INVOICE.INVDATE, PARTS, LABOUR, TOTAL, " & _
                     "UNITNO, PLATENO, REGNO, SIXID, AMT_PAID, STATUS, COMPANY, PONUM, PHONE, ENGINESERIAL"
 
-        sFldStr = sFldStr.ToString & " VEH_ID, ORDERNUM, CLAIMNO, INVLAB.INVOICE, LABNO, INVLAB.DESCRIPT, INVLAB.PRICE"
+        sFldStr = sFldStr.ToString & ", VEH_ID, ORDERNUM, CLAIMNO, INVLAB.INVOICE, LABNO, INVLAB.DESCRIPT, INVLAB.PRICE"
 
         ' The range check runs before the labour-code check, so a reversed range is reported
         ' first. Both bounds are compared by .Date, so the time of day is ignored.
@@ -263,7 +263,8 @@ Public Class SchInvLabCode
 
     ''' <summary>
     ''' KeyPreview is set in the designer, so this handler sees Enter before the focused control and
-    ''' turns it into Tab. Suppressing the key stops the control from also acting on it.
+    ''' turns it into Tab, except in the grid, which handles Enter itself. Suppressing the key stops
+    ''' the control from also acting on it.
     ''' </summary>
     Private Sub SchInvLabCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter AndAlso Not DbGInv.ContainsFocus Then
