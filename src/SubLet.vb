@@ -14,8 +14,8 @@ Public Class SubLet
         ' Repeats the query until a fill succeeds; every failure shows its message and offers
         ' another try. Cancel leaves the grid empty.
         While lTryAgain
+            Dim daSub As New VistaDB.Provider.VistaDBDataAdapter
             Try
-                Dim daSub As New VistaDB.Provider.VistaDBDataAdapter
 
                 'Fill the dataadapter's select command object
                 daSub.SelectCommand = New VistaDB.Provider.VistaDBCommand("SELECT * FROM SUBLET WHERE INVOICE = @INVOICE" & _
@@ -25,11 +25,13 @@ Public Class SubLet
                 daSub.Fill(DSet, "SUBLET")
                 DbGSubLet.SetDataBinding(DSet, "SUBLET", True)
                 lTryAgain = False
-                daSub.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryAgain = False
                 End If
+            Finally
+                If daSub.SelectCommand IsNot Nothing Then daSub.SelectCommand.Dispose()
+                daSub.Dispose()
             End Try
         End While
     End Sub
