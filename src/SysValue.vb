@@ -232,20 +232,22 @@ Public Class SysValue
             SysVar.iClientName = TxtCompany.Text.ToString.Trim
             SysVar.iClientCountry = TxtCountry.Text.ToString.Trim
 
+        Else
+            bDeleteDecalRecs = False
         End If
-        ' The DECAL list is cleared only when the decal day count changed. The loop ends when the
+        ' The DECAL list is cleared only when a changed decal day count was saved. The loop ends when the
         ' delete succeeds or the user cancels; each failure shows the error and offers to try again.
         If bDeleteDecalRecs Then
             Dim bRetry As Boolean = True
             Dim sql As String = "DELETE FROM DECAL"
             Do While bRetry
                 Try
-                    Dim dataAdapter As New VistaDBDataAdapter
-                    dataAdapter.DeleteCommand = New VistaDBCommand(sql.ToString, SysVar.TConn)
-                    dataAdapter.DeleteCommand.ExecuteNonQuery()
+                    Using dataAdapter As New VistaDBDataAdapter, deleteCmd As New VistaDBCommand(sql.ToString, SysVar.TConn)
+                        dataAdapter.DeleteCommand = deleteCmd
+                        dataAdapter.DeleteCommand.ExecuteNonQuery()
+                    End Using
 
                     bRetry = False
-                    dataAdapter.Dispose()
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Decal Expiry List Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         bRetry = False
