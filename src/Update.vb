@@ -178,9 +178,8 @@ Module Update
             Dim DETID As Long
             Dim COREADJID As Long
 
-            ' Rows are checked in fixed pairs, because ROW1 moves on by two per pass: 0 with 1,
-            ' then 2 with 3, and so on. A match between rows 1 and 2 is never checked. With an odd
-            ' row count, the last row has no partner.
+            ' Each row is checked against the next one, because ROW1 moves on by one per pass: 0
+            ' with 1, then 1 with 2, and so on.
             Do While ROW1 <= row
                 PARTNO = myDataSet.Tables("COREADJ").Rows(ROW1).Item("PARTNO").ToString().Trim().ToUpper()
                 ADJDATE = myDataSet.Tables("COREADJ").Rows(ROW1).Item("ADJDATE")
@@ -205,8 +204,6 @@ Module Update
                         End If
                     End If
                 End If
-                ROW1 += 1
-                If ROW1 > row Then Exit Do
             Loop
             myDataSet.Dispose()
             COREADJTbl.Close()
