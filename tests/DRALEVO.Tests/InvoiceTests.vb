@@ -182,6 +182,21 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub WorkOrderSuppliesRecalcKeepsOtherTaxesThreeAndFour()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, ORDDATE) VALUES (501, 'ACME', '2026-01-10')")
+            Sql("INSERT INTO WOLAB (ORDERNUM, LABNO, PRICE, OTHERTAX3, OTHERTAX4) VALUES (501, 'TIRES', 100, 2.5, 1.25)")
+            SysFunc.CalcSuppliesWO(501, False, False)
+            Assert.Equal(2.5, CDbl(Scalar("SELECT OTHERTAX3 FROM WORDER WHERE ORDERNUM = 501")))
+            Assert.Equal(1.25, CDbl(Scalar("SELECT OTHERTAX4 FROM WORDER WHERE ORDERNUM = 501")))
+            Assert.Equal(103.75, CDbl(Scalar("SELECT TOTAL FROM WORDER WHERE ORDERNUM = 501")))
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EstimateWithPartsAndLabourSavedReopenedAndInvoiced()
         OpenCompany()
         Try
