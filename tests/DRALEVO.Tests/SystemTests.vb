@@ -500,6 +500,33 @@ Public Class SystemTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DefaultsHeldByAnotherUserKeepTheDecalList()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO DECAL (CUST_ID, TRUCKID, UNITNO) VALUES ('C1', 1, 'U1')")
+            Dim nDays = CLng(Scalar("SELECT DECALDAYS FROM SYSVALUE"))
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tSys = other.OpenTable("SYSVALUE", False, False)
+            tSys.First()
+            tSys.Lock(tSys.CurrentRow.RowId)
+            Dim m As New FrmMain
+            Ans(Of SysValue)(Sub(f)
+                                    Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NDecalDays").Value = nDays + 30
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                End Sub)
+            m.MnuSystemSysDefaults.PerformClick()
+            Assert.Contains(Said, Function(c) c.Contains("Lock failed"))
+            Assert.Equal(nDays, CLng(Scalar("SELECT DECALDAYS FROM SYSVALUE")))
+            Assert.Equal(1L, Count("DECAL", "1 = 1"))
+            tSys.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>Opens a defaults screen from its menu item, sets it, saves, and reads the column back.</summary>
     Private Sub SaveDefault(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal setIt As Action(Of T), ByVal cCol As String, ByVal oWant As Object)
         Ans(Of T)(Sub(f)
