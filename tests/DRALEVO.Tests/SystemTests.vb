@@ -756,6 +756,22 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub FileUpdateDropsTheDuplicateCoreRowAfterAnUnpairedRow()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO COREADJ (COREADJID, PARTNO, ADJDATE, DETID) VALUES (1, 'A1', '2026-01-10', 0), (2, 'P1', '2026-01-12', 0), (3, 'P1', '2026-01-12', 7)")
+            m.MnuSystemFileUpdate.PerformClick()
+            Assert.Contains("Done", Said)
+            Assert.Equal(0L, Count("COREADJ", "COREADJID = 3"))
+            Assert.Equal(2L, Count("COREADJ", "1 = 1"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InventoryResetAndZeroing()
         OpenCompany()
         Try
