@@ -439,6 +439,35 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub UserDeletedBeforeItsEditIsSavedLeavesTheOtherUsers()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO PASSWD (LOGINID, USERNAME, PASSWORD, USERRIGHTS) VALUES ('CLERK', 'Counter Clerk', 'PW1', 'NNNNNNNNNNNNN')")
+            Dim m As New FrmMain
+            Ans(Of UserEdit)(Sub(f)
+                                    Ctl(Of TextBox)(f, "TxtUserName").Text = "Changed"
+                                    Ctl(Of TextBox)(f, "TxtPassword").Text = "PW2"
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                    If Not f.IsDisposed AndAlso f.Visible Then Ctl(Of Button)(f, "BtnCancel").PerformClick()
+                                End Sub)
+            Ans(Of FrmUser)(Sub(f)
+                                   Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGUser").Bookmark = 1
+                                   ' Another user deletes the clerk while the list still shows him.
+                                   Exec("DELETE FROM PASSWD WHERE LOGINID = 'CLERK'")
+                                   Ctl(Of Button)(f, "BtnEdit").PerformClick()
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+            m.MnuSystemUser.PerformClick()
+            Assert.Equal(1L, Count("PASSWD", "1 = 1"))
+            Assert.Equal(0L, Count("PASSWD", "USERNAME = 'Changed'"))
+            Assert.Equal("ADMINSYS", CStr(Scalar("SELECT PASSWORD FROM PASSWD")).Trim)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoginTakesNoPasswordWrittenIntoTheProgram()
         OpenCompany()
         Try
