@@ -19,7 +19,7 @@ Public Class ViewPartPic
 
     Private Sub LoadPartsImage()
         Dim lFlag As Boolean = True
-        Dim oAdapter As VistaDBDataAdapter
+        Dim oAdapter As VistaDBDataAdapter = Nothing
         Dim ds As New DataSet
         Dim lNoImage As Boolean = False
 
@@ -47,11 +47,15 @@ Public Class ViewPartPic
                     End If
                 End If
                 lFlag = False
-                oAdapter.Dispose()
-                oAdapter = Nothing
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Image Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lFlag = False
+                End If
+            Finally
+                If oAdapter IsNot Nothing Then
+                    If oAdapter.SelectCommand IsNot Nothing Then oAdapter.SelectCommand.Dispose()
+                    oAdapter.Dispose()
+                    oAdapter = Nothing
                 End If
             End Try
         Loop
