@@ -21,7 +21,7 @@ Public Class ViewReceipt
 
     Private Sub OpenDatabases()
         Dim TrnDS As New DataSet
-        Dim VistaDBDataAdapter1 As VistaDBDataAdapter
+        Dim VistaDBDataAdapter1 As VistaDBDataAdapter = Nothing
         Dim boolDBetry As Boolean = True
 
         ' The loop repeats the query after each error message and ends when a fill succeeds or
@@ -31,6 +31,7 @@ Public Class ViewReceipt
                 VistaDBDataAdapter1 = New VistaDBDataAdapter()
                 VistaDBDataAdapter1.SelectCommand = New VistaDBCommand("SELECT * FROM TRANS WHERE INVOICE = @Invoice", SysVar.TConn)
                 VistaDBDataAdapter1.SelectCommand.Parameters.AddWithValue("@Invoice", nInvNo)
+                TrnDS.Clear()
                 VistaDBDataAdapter1.Fill(TrnDS, "TRANS")
 
                 DbGInvDet.SetDataBinding(TrnDS, "TRANS", True)
@@ -44,10 +45,15 @@ Public Class ViewReceipt
                 End If
 
                 boolDBetry = False
-                VistaDBDataAdapter1.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     boolDBetry = False
+                End If
+            Finally
+                If VistaDBDataAdapter1 IsNot Nothing Then
+                    If VistaDBDataAdapter1.SelectCommand IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose()
+                    VistaDBDataAdapter1.Dispose()
+                    VistaDBDataAdapter1 = Nothing
                 End If
             End Try
         End While
