@@ -602,6 +602,25 @@ Public Class SystemTests
         End Try
     End Sub
     <Fact>
+    Public Sub WorkOrderDefaultsKeepACounterEqualToTheLastOrderOnFile()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            ' The counter holds the last order number used (7); a new order takes 8. Leaving the
+            ' number box and saving must not move it on and skip a number.
+            Exec("INSERT INTO WORDER (ORDERNUM) VALUES (6), (7)")
+            Exec("UPDATE SYSVALUE SET ORDERNUM = 7")
+            SaveDefault(Of WODefault)(m.MnuSystemWODefault, Sub(f)
+                                                               f.C1NOrderNum.Focus()
+                                                               f.C1NWoLines.Focus()
+                                                           End Sub, "ORDERNUM", 7)
+            Assert.DoesNotContain("Work Order Number Already on File. Resetting to Last Work Order Number on File.", Said)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
     Public Sub LogoAndDocumentEditorLetter()
         OpenCompany()
         Try
