@@ -225,17 +225,19 @@ Partial Public Class WOPart
         ' After each error message the query runs again; the loop ends once Fill succeeds or the
         ' user cancels, and lCalc stays false until then.
         Do While lLoopAgain = True
+            Dim da As New VistaDBDataAdapter
             Try
-                Dim da As New VistaDBDataAdapter
                 da.SelectCommand = New VistaDBCommand(SQLSel.ToString, SysVar.TConn)
                 da.Fill(ds, "WORDER")
                 lLoopAgain = False
-                da.Dispose()
             Catch ex As System.Exception
                 If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lLoopAgain = False
                     ds.Tables.Add("WORDER")
                 End If
+            Finally
+                If da.SelectCommand IsNot Nothing Then da.SelectCommand.Dispose()
+                da.Dispose()
             End Try
         Loop
         ' If more than one row comes back, the last one wins; with no rows cCust stays empty and
