@@ -23,13 +23,14 @@ Partial Public Class WOPart
             ' successful Fill; Cancel keeps focus in the box, as in InvPart.
             While lTrans
                 Try
-                    Dim myAdapter As New VistaDBDataAdapter
-                    Dim myCmd As New VistaDBCommand(cMyStr.ToString, SysVar.TConn)
-                    myCmd.Parameters.AddWithValue("@PARTNO", cPrtNo.ToString())
-                    myAdapter.SelectCommand = myCmd
-                    myAdapter.Fill(ds, "PARTS")
-                    lTrans = False
-                    myAdapter.Dispose()
+                    Using myAdapter As New VistaDBDataAdapter
+                        Using myCmd As New VistaDBCommand(cMyStr.ToString, SysVar.TConn)
+                            myCmd.Parameters.AddWithValue("@PARTNO", cPrtNo.ToString())
+                            myAdapter.SelectCommand = myCmd
+                            myAdapter.Fill(ds, "PARTS")
+                            lTrans = False
+                        End Using
+                    End Using
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         e.Cancel = True : Exit Sub
@@ -60,6 +61,7 @@ Partial Public Class WOPart
                     C1NCoreQty.Value = 0
                     C1NCoreQty.Enabled = False
                 Else
+                    C1NCoreQty.Enabled = True
                     If C1DRetDate.ValueIsDbNull Then
                         C1DRetDate.Value = Now.Date
                     End If
