@@ -61,12 +61,13 @@ Public Class WOQSch
                 ' The query runs again after each error message until Fill succeeds or the user cancels.
                 While bQuery
                     Try
-                        Dim SDApp1 As New VistaDBDataAdapter
-                        Dim selectCmd1 As VistaDBCommand = New VistaDBCommand(sql1.ToString, SysVar.TConn)
-                        SDApp1.SelectCommand = selectCmd1
-                        SDApp1.Fill(dSet, "WORDER")
-                        bQuery = False
-                        SDApp1.Dispose()
+                        Using SDApp1 As New VistaDBDataAdapter
+                            Using selectCmd1 As VistaDBCommand = New VistaDBCommand(sql1.ToString, SysVar.TConn)
+                                SDApp1.SelectCommand = selectCmd1
+                                SDApp1.Fill(dSet, "WORDER")
+                                bQuery = False
+                            End Using
+                        End Using
                     Catch ex As Exception
                         If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                             dSet.Dispose()
@@ -83,6 +84,7 @@ Public Class WOQSch
                 dSet.Dispose()
                 If bFoundOne = False Then
                     MsgBox("Work Order Number Not on file or not assigned to User Logged In.", MsgBoxStyle.Critical, "Search Work Order")
+                    Return
                 End If
             Else
                 If DBFOpen.CheckIfRecordExistsInt64("WORDER", "ORDERNUM", nOrdNum) = True Then
