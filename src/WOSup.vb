@@ -33,7 +33,7 @@ Public Class WOSup
     ''' <summary>
     ''' Recomputes the order header from its parts and labour lines plus the entered shop supplies,
     ''' then writes subtotal, taxes and total back to the header. Returns True whether or not the
-    ''' header was found or locked.
+    ''' header was found or locked, and False if the user cancels after a query error.
     ''' </summary>
     Private Function PostTots() As Boolean
         Dim dTemp As Date
@@ -72,11 +72,13 @@ Public Class WOSup
             ' after each failed attempt.
             While bLOOP
                 Try
-                    Dim adapter As New VistaDB.Provider.VistaDBDataAdapter()
-                    adapter.SelectCommand = New VistaDB.Provider.VistaDBCommand(oSql.ToString, SysVar.TConn)
-                    adapter.Fill(OrdDS, "WOPART")
-                    bLOOP = False
-                    adapter.Dispose()
+                    Using adapter As New VistaDB.Provider.VistaDBDataAdapter()
+                        Using cmd As New VistaDB.Provider.VistaDBCommand(oSql.ToString, SysVar.TConn)
+                            adapter.SelectCommand = cmd
+                            adapter.Fill(OrdDS, "WOPART")
+                            bLOOP = False
+                        End Using
+                    End Using
                 Catch ex As Exception
                     If MsgBox(ex.Message, vbCritical + vbRetryCancel, "Work Order Detail - Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         OrdDS.Dispose()
@@ -226,8 +228,9 @@ Public Class WOSup
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
-        PostTots()
-        Me.DialogResult = DialogResult.OK
+        If PostTots() Then
+            Me.DialogResult = DialogResult.OK
+        End If
     End Sub
 
 
