@@ -58,12 +58,16 @@ Public Class WOTot
         adapter.SelectCommand.Parameters.AddWithValue("@ORDERNUM", nWONum)
         adapter.Fill(myDataSet, "WORDER")
         blnLoaded = False
-        adapter.Dispose()
       Catch myException As System.Exception
         If MsgBox(myException.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
           blnLoaded = False
           myDataSet.Tables.Add("WORDER")
         End If
+      Finally
+        If adapter.SelectCommand IsNot Nothing Then
+          adapter.SelectCommand.Dispose()
+        End If
+        adapter.Dispose()
       End Try
     End While
 
