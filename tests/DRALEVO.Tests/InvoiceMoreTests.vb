@@ -219,6 +219,24 @@ Public Class InvoiceMoreTests
         End Try
     End Sub
     <Fact>
+    Public Sub WorkOrderSearchWithItsDateClearedListsTheLast30Days()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, COMPANY, ORDDATE, INVOICE, CANCELLEDWO) VALUES (501, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 0, 0)")
+            Dim f As New WorkOrder(0, "WORDER_ORDERNUM")
+            f.Show()
+            Application.DoEvents()
+            Dim d = Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DOrdDate")
+            d.Value = DBNull.Value
+            Leave(d)
+            Assert.Equal(1, Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGWo").RowCount)
+            f.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
     Public Sub ShopSuppliesEnteredOnTheOpenInvoiceOnly()
         OpenCompany()
         Try
