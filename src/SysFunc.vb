@@ -3319,10 +3319,12 @@ Module SysFunc
     Public Function ReturnNextPartDetId() As Long
         Dim nReturn As Long
         SysVar.TSysValueTable.First()
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
         nReturn = DBFOpen.GetInt64Data(SysVar.TSysValueTable, "DetPartId")
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64("DetPartId", nReturn)
 
@@ -3337,10 +3339,12 @@ Module SysFunc
     Public Function ReturnNextLabDetId() As Long
         Dim nReturn As Long
         SysVar.TSysValueTable.First()
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
         nReturn = DBFOpen.GetInt64Data(SysVar.TSysValueTable, "DetLabId")
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64("DetLabId", nReturn)
 
