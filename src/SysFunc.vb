@@ -2394,15 +2394,15 @@ Module SysFunc
 
         Try
             'Define VistaDBDataAdapter object and set its update to Update command
-            Dim vDataAdapter = New VistaDBDataAdapter With {
+            Using vDataAdapter = New VistaDBDataAdapter With {
                 .UpdateCommand = New VistaDBCommand(oSql.ToString, SysVar.TConn)
             }
 
-            'Execute the update command
-            vDataAdapter.UpdateCommand.ExecuteNonQuery()
-
-            'Dispose of this DataAdapter
-            vDataAdapter.Dispose()
+                'Execute the update command
+                Using vDataAdapter.UpdateCommand
+                    vDataAdapter.UpdateCommand.ExecuteNonQuery()
+                End Using
+            End Using
 
         Catch SBSException As Exception
             MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
