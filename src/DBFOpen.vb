@@ -427,7 +427,7 @@ Module DBFOpen
         cSql = "(CUST_ID, TRANSNO, OFFNUM, INVOICE, AMOUNT, TRANSDATE, TRANSTYPE, LINETYPE, POSTED)"
         cData = "VALUES (" + PrepareStr(cCust.ToString.Trim) + ", " + CStr(nTrans) + ", " + CStr(nOffNum)
         cData = cData.ToString + ", " + CStr(nInv) + ", " + CStr(nAmt)
-        cData = cData.ToString + ", '" & Format(SysVar.dPostDate.Date, "MMMM dd, yyyy") + "', "
+        cData = cData.ToString + ", '" & SysVar.dPostDate.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) + "', "
         cData = cData.ToString + PrepareStr(cTrType.ToString.Trim) + ", " + PrepareStr(cLType.ToString.Trim)
         cData = cData.ToString + ", False)"
 

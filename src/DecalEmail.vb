@@ -178,8 +178,8 @@ Public Class DecalEmail
 
             Dim daFuel As New VistaDBDataAdapter
 
-            ' Stored as text with the full month name, which follows the current culture.
-            daFuel.UpdateCommand = New VistaDBCommand("UPDATE TRUCK SET NOTIFYDATE = '" & Format(Now.Date, "MMMM dd, yyyy") & "' WHERE TRUCKID = " & nId, SysVar.TConn)
+            ' Stored as text with the full month name, in English (invariant culture).
+            daFuel.UpdateCommand = New VistaDBCommand("UPDATE TRUCK SET NOTIFYDATE = '" & Now.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE TRUCKID = " & nId, SysVar.TConn)
             daFuel.UpdateCommand.ExecuteNonQuery()
 
             daFuel.Dispose()

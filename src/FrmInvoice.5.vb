@@ -398,14 +398,14 @@ Partial Public Class FrmInvoice
                 cFields = "(TRANSNO, CUST_ID, TRANSTYPE, TRANSDATE, INVOICE, INVDATE, GST, PST, OTHERTAX1, OTHERTAX2, OTHERTAX3, OTHERTAX4, LEVY, SERVICECALL, TOTAL, PAYTYPE, CHEQNO, NOTES, DEDPAY, DEDUCTIBLE, REOPEN, CHGDATE, USERID)"
                 ' Dates are written as text with the full month name, a two-digit day and a
                 ' four-digit year. The customer id is upper-cased and quoted through PrepareStr.
-                cValues = "VALUES (" & nTr.ToString & "," & PrepareStr(CustId.Trim.ToUpper) & ", 'I', '" & Format(dPostDate.Date, "MMMM dd, yyyy") & "'," & Inv.ToString & ", '" & Format(InvDate.Date, "MMMM dd, yyyy") & "',"
+                cValues = "VALUES (" & nTr.ToString & "," & PrepareStr(CustId.Trim.ToUpper) & ", 'I', '" & dPostDate.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) & "'," & Inv.ToString & ", '" & InvDate.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',"
                 cValues += GetDoubleData(TInvoiceTable, "Gst").ToString & "," & GetDoubleData(TInvoiceTable, "Pst").ToString & "," & GetDoubleData(TInvoiceTable, "OtherTax1").ToString & ", " & GetDoubleData(TInvoiceTable, "OtherTax2").ToString
                 cValues += ", " & GetDoubleData(TInvoiceTable, "OtherTax3").ToString & ", " & GetDoubleData(TInvoiceTable, "OtherTax4").ToString
                 cValues += ", " & GetDoubleData(TInvoiceTable, "Levy").ToString & ", " & GetDoubleData(TInvoiceTable, "ServiceCall").ToString
                 ' CHGDATE is formatted from Now, so it carries the current date and time.
                 ' PAYTYPE and CHEQNO are single blanks, DEDPAY and REOPEN
                 ' are False, and DEDUCTIBLE is 0.
-                cValues += ", " & GetDoubleData(TInvoiceTable, "Total").ToString & ",' ',' ','Invoice Posting', False, 0, False, '" & Format(Now, "MMMM dd, yyyy hh:mm tt") & "', " & PrepareStr(iUserId.ToString.Trim) & ")"
+                cValues += ", " & GetDoubleData(TInvoiceTable, "Total").ToString & ",' ',' ','Invoice Posting', False, 0, False, '" & Now.ToString("MMMM dd, yyyy hh:mm tt", System.Globalization.CultureInfo.InvariantCulture) & "', " & PrepareStr(iUserId.ToString.Trim) & ")"
                 cSql = "INSERT INTO TRANS " + cFields.ToString.Trim + " " + cValues.ToString
                 ' Each error is shown to the user, who may retry the same INSERT or cancel.
                 ' Cancelling unlocks the invoice row and leaves it open.

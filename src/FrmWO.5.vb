@@ -361,7 +361,7 @@ Partial Public Class FrmWO
 						tPs = New VistaDBDataAdapter()
 						' INVDATE is written as text with the month name spelled out, a two-digit
 						' day and a four-digit year, not as a date value.
-						tPs.UpdateCommand = New VistaDBCommand("UPDATE TRUCK SET INVDATE = '" + Format(Now.Date, "MMMM dd, yyyy") + "' WHERE TRUCKID = " & iTruckId, SysVar.TConn)
+						tPs.UpdateCommand = New VistaDBCommand("UPDATE TRUCK SET INVDATE = '" + Now.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) + "' WHERE TRUCKID = " & iTruckId, SysVar.TConn)
 						tPs.UpdateCommand.ExecuteNonQuery()
 					End If
 

@@ -592,9 +592,9 @@ Public Class PTransWO
         Try
             Dim da As New VistaDB.Provider.VistaDBDataAdapter
             ' Stock on hand drops and QTYOUT rises by the same quantity. LASTDATE is stored as
-            ' text with the month name in the current culture.
+            ' text with the month name in English (invariant culture).
             da.UpdateCommand = New Provider.VistaDBCommand("UPDATE PARTS SET QTY = QTY - " & nQty & ", QTYOUT = QTYOUT + " & nQty & ", " _
-                            & "LASTDATE = '" & Format(dOrdDate.Date, "MMMM dd, yyyy") & "' WHERE PARTNO = " & PrepareStr(cPartNo.ToString), TConn)
+                            & "LASTDATE = '" & dOrdDate.Date.ToString("MMMM dd, yyyy", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE PARTNO = " & PrepareStr(cPartNo.ToString), TConn)
             da.UpdateCommand.ExecuteNonQuery()
             da = New VistaDB.Provider.VistaDBDataAdapter
             ' Core counts change only for parts flagged COREPART. Both updates share one Try, so a

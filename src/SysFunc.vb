@@ -1925,11 +1925,11 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' Full month name, two-digit day and four-digit year, with the month name in the current
-    ''' culture's language.
+    ''' Full month name, two-digit day and four-digit year, with the month name in English
+    ''' (invariant culture).
     ''' </summary>
     Public Function RetDBDateFormat(ByVal dRetDate As Date) As String
-        Return (Format(dRetDate.Date, "MMMM dd yyyy"))
+        Return (dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture))
     End Function
 
     ''' <summary>
@@ -1937,14 +1937,14 @@ Module SysFunc
     ''' </summary>
     Public Function RetDBDateFormatTime(ByVal dRetDate As Date) As String
         Dim cDateText As String
-        cDateText = Format(dRetDate.Date, "MMMM dd yyyy")
+        cDateText = dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture)
         cDateText = cDateText.ToString & " 11:59:59 PM"
         Return (cDateText.ToString)
     End Function
 
     Public Function RetDBFromDateFormatTime(ByVal dRetDate As Date) As String
         Dim cDateText As String
-        cDateText = Format(dRetDate.Date, "MMMM dd yyyy")
+        cDateText = dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture)
         cDateText = cDateText.ToString & " 00:00:00 AM"
         Return (cDateText.ToString)
     End Function
