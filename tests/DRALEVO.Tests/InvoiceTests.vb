@@ -438,6 +438,29 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub ClosingAnInvoiceOnAJapaneseMachineStoresItsInvoiceDate()
+        Dim oCulture = Threading.Thread.CurrentThread.CurrentCulture
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-05-06', 'OPEN', 'DUE', 50, 0)")
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            AnswerMsg("Yes")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            inv.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
+            Assert.Equal(#5/6/2025#, CDate(Scalar("SELECT INVDATE FROM TRANS")))
+            Assert.Empty(errs)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InvoiceHeaderRefusesAnUnknownCustomerCodeTypedTwice()
         OpenCompany()
         Try
