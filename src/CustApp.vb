@@ -337,7 +337,7 @@ Public Class CustApp
 
   Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
     ' Setting DialogResult closes the form when it is shown modally. Nothing is saved.
-    DialogResult = System.Windows.Forms.DialogResult.OK
+    DialogResult = System.Windows.Forms.DialogResult.Cancel
   End Sub
 
   Private Sub BtnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFont.Click
@@ -357,7 +357,7 @@ Public Class CustApp
     SaveRec()
   End Sub
   Private Sub BtnCancel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel1.Click
-    DialogResult = System.Windows.Forms.DialogResult.OK
+    DialogResult = System.Windows.Forms.DialogResult.Cancel
   End Sub
 
   ''' <summary>

@@ -41,7 +41,7 @@ Public Class EstDefault
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         iRetVal = ""
-        Me.DialogResult = DialogResult.OK
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSave.Click

@@ -63,7 +63,7 @@ Public Class PartsDef
     End Sub
 
     Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
-        DialogResult = DialogResult.OK
+        DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
