@@ -46,8 +46,8 @@ Public Class EstDefault
 
     Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSave.Click
         TSysValueTable.First()
-        ' The fields are written only if the lock succeeds; if it fails, the form still closes and
-        ' nothing is saved.
+        ' The fields are written only if the lock succeeds; if it fails, nothing is saved and the
+        ' form stays open.
         If LockRecord(TSysValueTable, "Estimates Default record") Then
             TSysValueTable.PutInt64("EstNum", CLng(C1NEstNum.Value))
             TSysValueTable.PutString("LegalEst", TxtLegalEst.Text.ToString)
@@ -56,8 +56,8 @@ Public Class EstDefault
             TSysValueTable.Post()
             ' Release the lock after Post so other users can edit the record.
             TSysValueTable.Unlock(TSysValueTable.CurrentRow.RowId)
+            Me.Close()
         End If
-        Me.Close()
     End Sub
 
     ''' <summary>

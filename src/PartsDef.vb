@@ -69,7 +69,7 @@ Public Class PartsDef
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
 
         SysVar.TSysValueTable.First()
-        ' If the lock is refused, nothing is written and the dialog still closes with OK below.
+        ' If the lock is refused, nothing is written and the dialog stays open.
         If DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") Then             ' lock sys record.
             SysVar.TSysValueTable.PutBoolean("PoToPayable", ChkPoToPayable.Checked)
             SysVar.TSysValueTable.PutDouble("PMarkUp", C1NPMarkup.Value)
@@ -83,9 +83,8 @@ Public Class PartsDef
             ' Post runs before Unlock so the new values are stored while the row is still held.
             SysVar.TSysValueTable.Post()
             SysVar.TSysValueTable.Unlock(SysVar.TSysValueTable.CurrentRow.RowId) ' unlock SysVar records now.
+            DialogResult = DialogResult.OK
         End If
-
-        DialogResult = DialogResult.OK
 
     End Sub
 

@@ -202,7 +202,7 @@ Public Class TaxDefault
         SysVar.TSysValueTable.First()
 
         ' Every write below depends on this lock. When LockRecord returns False nothing is stored,
-        ' yet LoadDefaults still runs and the dialog still closes with OK.
+        ' yet LoadDefaults still runs; the dialog stays open.
         If DBFOpen.LockRecord(SysVar.TSysValueTable, "System Tax Defaults Record") Then
             SysVar.TSysValueTable.PutDouble("GstRate", C1NGstRate.Value)
             SysVar.TSysValueTable.PutDouble("OldGstRate", C1NOldGstRate.Value)
@@ -255,13 +255,12 @@ Public Class TaxDefault
             ' Unlock comes after Post so the lock covers the whole write. The row id is read from
             ' the current row, which is still the first row positioned above.
             SysVar.TSysValueTable.Unlock(SysVar.TSysValueTable.CurrentRow.RowId)
+            DialogResult = Windows.Forms.DialogResult.OK
 
         End If
 
         ' Runs on both paths, whether or not the lock was obtained.
         SysFunc.LoadDefaults()
-
-        DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 
