@@ -158,6 +158,7 @@ Public Class FrmDed
             Exit Sub
         End If
 
+        Try
         SysVar.TInvoiceTable.PutString("InsPhone", Me.TdbInsPhone.Value.ToString.Trim)
         SysVar.TInvoiceTable.PutString("Insured", Me.TxtInsured.Text.ToString.Trim)
         SysVar.TInvoiceTable.PutString("InsAddr1", Me.TxtInsAddr1.Text.ToString.Trim)
@@ -176,7 +177,9 @@ Public Class FrmDed
         ' Post has to come before Unlock so the changes are committed while the row is still held.
         ' The unlock is reached only after a successful lock.
         SysVar.TInvoiceTable.Post()
-        SysVar.TInvoiceTable.Unlock(SysVar.TInvoiceTable.CurrentRow.RowId)
+        Finally
+            SysVar.TInvoiceTable.Unlock(SysVar.TInvoiceTable.CurrentRow.RowId)
+        End Try
 
         ' OK is returned only after the record has been posted.
         Me.DialogResult = Windows.Forms.DialogResult.OK
