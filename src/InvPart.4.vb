@@ -326,6 +326,7 @@ Partial Public Class InvPart
                         TCoreAdjustTable.PutInt64("Qty", C1NCoreQty.Value)
                         TCoreAdjustTable.PutInt64("QtyIn", C1NCoreQty.Value)
                         TCoreAdjustTable.PutDouble("Cost", C1NCost.Value)
+                        TCoreAdjustTable.PutDouble("TotalCost", Math.Round(CLng(C1NCoreQty.Value) * C1NCost.Value, 2))
                         If C1DRetDate.ValueIsDbNull = False Then
                             TCoreAdjustTable.PutDateTime("AdjDate", CDate(C1DRetDate.Value))
                         End If
@@ -343,12 +344,10 @@ Partial Public Class InvPart
                 TCoreAdjustTable.PutInt64("Qty", C1NCoreQty.Value)
                 TCoreAdjustTable.PutBoolean("Complete", False)
                 TCoreAdjustTable.PutInt64("DetId", nDetId)
-                ' On a new core record Qty holds the core quantity, while QtyIn and TotalCost are
-                ' based on the line quantity.
-                TCoreAdjustTable.PutInt64("QtyIn", C1NQty.Value)
+                TCoreAdjustTable.PutInt64("QtyIn", C1NCoreQty.Value)
                 TCoreAdjustTable.PutInt64("QtyOut", 0)
                 TCoreAdjustTable.PutDouble("Cost", C1NCost.Value)
-                Dim nUnit As Long = C1NQty.Value
+                Dim nUnit As Long = C1NCoreQty.Value
                 ' TotalCost is rounded to cents. For example, 4 × 12.50 gives 50.00.
                 TCoreAdjustTable.PutDouble("TotalCost", Math.Round(nUnit * C1NCost.Value, 2))
                 If C1DRetDate.ValueIsDbNull = False Then
