@@ -58,6 +58,7 @@ Partial Public Class InvPart
                 If lCorePart = False Then
                     C1NCoreQty.Value = 0 : C1NCoreQty.Enabled = False
                 Else
+                    C1NCoreQty.Enabled = True
                     ' For core parts, the return date and core cost only get defaults when they
                     ' are still empty or zero, so entered values stay.
                     If C1DRetDate.ValueIsDbNull Then C1DRetDate.Value = Now.Date
