@@ -116,8 +116,8 @@ Public Class OpenWO
         lColChg = False
         lDClick = False
 
-        C1DOrdDate.Value = DateAdd(DateInterval.Day, -30, Now)
         dSetDate = DateAdd(DateInterval.Day, -30, Now)
+        C1DOrdDate.Value = dSetDate
 
         ' The saved layout is loaded before the first bind, so the kept columns come from that
         ' file.
