@@ -239,6 +239,47 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceCorePartLineStoresItsCoreQuantityAndCost()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE PARTS SET COREPART = 1, COREPRICE = 15 WHERE PARTNO = 'BRK200'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            ' Two pads sold, one core taken back; then the core count is edited to two.
+            Dim cFirst As String = ""
+            Answer(Of InvPart)(Sub(p)
+                                   Ctl(Of Button)(p, "BtnAdd").PerformClick()
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NQty").Value = 2
+                                   Ctl(Of TextBox)(p, "TxtPartNo").Text = "BRK200"
+                                   Leave(Ctl(Of TextBox)(p, "TxtPartNo"))
+                                   Leave(Ctl(Of Control)(p, "C1NQty"))
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 1
+                                   Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                   cFirst = Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString
+                                   Ctl(Of Button)(p, "BtnEdit").PerformClick()
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 2
+                                   Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            inv.Dispose()
+            Assert.Equal("1 1 15.0", cFirst)
+            Assert.Equal("2 2 30.0", Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString)
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EstimateWithPartsAndLabourSavedReopenedAndInvoiced()
         OpenCompany()
         Try
