@@ -1011,6 +1011,7 @@ Public Class PrEmailOutStand
             If oSet.Tables("SYSVALUE").Rows(nRows).Item("FAX").ToString.Trim.Length > 0 Then
                 cCompPhone = cCompPhone & "   FAX  " & ReturnPhoneFormat(oSet.Tables("SYSVALUE").Rows(nRows).Item("FAX").ToString).ToString.Trim
             End If
+            cCompWww = ""
             If oSet.Tables("SYSVALUE").Rows(nRows).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cCompWww = cCompWww & oSet.Tables("SYSVALUE").Rows(nRows).Item("EMAIL").ToString.Trim
             End If

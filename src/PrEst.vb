@@ -907,6 +907,7 @@ Public Class PrEst
             If dsTemp.Tables("SYSVALUE").Rows(i).Item("FAX").ToString.Trim.Length > 0 Then
                 cPh = cPh & "   FAX  " & ReturnPhoneFormat(dsTemp.Tables("SYSVALUE").Rows(i).Item("FAX").ToString).ToString.Trim
             End If
+            cWebEmail = ""
             If dsTemp.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cWebEmail = cWebEmail & dsTemp.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim
             End If

@@ -98,6 +98,7 @@ Partial Public Class PrInvoice
             If JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString.Trim.Length > 0 Then
                 cClientPhone = cClientPhone + "   FAX  " + SysFunc.ReturnPhoneFormat(JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString).ToString.Trim
             End If
+            cClientEmail = ""
             If JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cClientEmail = cClientEmail + JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim
             End If
@@ -379,6 +380,7 @@ Partial Public Class PrInvoice
             If JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString.Trim.Length > 0 Then
                 cClientPhone = cClientPhone + "   FAX  " + SysFunc.ReturnPhoneFormat(JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString).ToString.Trim
             End If
+            cClientEmail = ""
             If JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cClientEmail = cClientEmail + JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim
             End If

@@ -691,7 +691,7 @@ Public Class PrState
                 End If
             End Try
         End While
-        ' If SYSVALUE has several rows, the address and phone come from the last one.
+        ' If SYSVALUE has several rows, the address, phone and web lines come from the last one.
         For I As Integer = 0 To VSDset.Tables("SYSVALUE").Rows.Count - 1
             sAdd1 = VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR1").ToString.Trim
             If VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR2").ToString.Trim.Length > 0 Then sAdd1 = sAdd1 + "   " + VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR2").ToString.Trim
@@ -701,6 +701,7 @@ Public Class PrState
             sPhFax = "Telephone " + SysFunc.ReturnPhoneFormat(VSDset.Tables("SYSVALUE").Rows(I).Item("PHONE").ToString).ToString.Trim
             If VSDset.Tables("SYSVALUE").Rows(I).Item("FAX").ToString.Trim.Length > 0 Then sPhFax = sPhFax + "   FAX  " + SysFunc.ReturnPhoneFormat(VSDset.Tables("SYSVALUE").Rows(I).Item("FAX").ToString).ToString.Trim
 
+            sWeb = ""
             If VSDset.Tables("SYSVALUE").Rows(I).Item("EMAIL").ToString.Trim.Length > 0 Then
                 sWeb = sWeb + VSDset.Tables("SYSVALUE").Rows(I).Item("EMAIL").ToString.Trim
             End If
