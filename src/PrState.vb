@@ -194,6 +194,7 @@ Public Class PrState
                     ' The PDF is always written as STATE.PDF in the user data path, replacing any
                     ' earlier file. The E-Mail form receives only that file name.
                     Pdoc.Export(SysFunc.ReturnUserDataPath.ToString + "STATE.PDF", True)
+                    Pdoc.Clear()
 
                     sTo = ""
                     sTo2 = ""
