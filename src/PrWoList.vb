@@ -97,7 +97,7 @@ Public Class PrWoList
       C1DFromDate.Enabled = lSet
       C1DToDate.Enabled = lSet
       TxtCust_Code.Enabled = lSet
-      TxtUnitNo.Enabled = lSet
+      TxtUnitNo.Enabled = lSet AndAlso TxtCust_Code.Text.Trim.Length > 0
    End Sub
    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
       Dialogresult = Windows.Forms.DialogResult.OK
