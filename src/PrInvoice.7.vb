@@ -551,9 +551,10 @@ Partial Public Class PrInvoice
 
         nRow = nRow + 1
 
-        ' The INVHEAD text spans columns 0 and 1 in this layout.
+        ' The INVHEAD text stays in column 0, below the address block and beside the logo in
+        ' column 1.
         If cINVHEAD.ToString.Trim.Length > 0 Then
-            rt.Cells(nRow, 0).SpanCols = 2
+            rt.Cells(nRow, 0).SpanCols = 1
             rt.Cells(nRow, 0).Style.FontSize = 12
             rt.Cells(nRow, 0).Style.FontBold = True
             rt.Cells(nRow, 0).Style.FontItalic = True
