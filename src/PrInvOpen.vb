@@ -283,7 +283,7 @@ Public Class PrInvOpen
         Dim DateNow, DateFrom As Date
         Dim ds As DataSet
         Dim tstring As String
-        Dim SCmd As VistaDB.Provider.VistaDBCommand
+        Dim SCmd As VistaDB.Provider.VistaDBCommand = Nothing
         Dim vsaAdp As VistaDB.Provider.VistaDBDataAdapter
         Dim lStartPage As Boolean = True
         Dim lDataYes As Boolean = False
@@ -320,9 +320,11 @@ Public Class PrInvOpen
             vsaAdp.SelectCommand = SCmd
             vsaAdp.Fill(ds, "INVOICE")
             vsaAdp.Dispose()
+            SCmd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
             If Not ds.Tables.Contains("INVOICE") Then ds.Tables.Add("INVOICE")
+            If SCmd IsNot Nothing Then SCmd.Dispose()
         End Try
         lInvCustId = ""
         For iRec = 0 To ds.Tables("INVOICE").Rows.Count - 1

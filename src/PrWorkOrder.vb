@@ -90,7 +90,7 @@ Public Class PrWorkOrder
     Private Sub LoadSysvalueWoDef()
         Dim flagus As Boolean = True
         Dim SysValueSet As New DataSet
-        Dim SysCmd As VistaDBCommand
+        Dim SysCmd As VistaDBCommand = Nothing
         Dim SysDA As VistaDBDataAdapter
         Dim cSysValue As String
 
@@ -108,11 +108,13 @@ Public Class PrWorkOrder
                 SysDA.Fill(SysValueSet, "SYSVALUE")
                 flagus = False
                 SysDA.Dispose()
+                SysCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     flagus = False
                     If Not SysValueSet.Tables.Contains("SYSVALUE") Then SysValueSet.Tables.Add("SYSVALUE")
                 End If
+                If SysCmd IsNot Nothing Then SysCmd.Dispose()
             End Try
         Loop
 
@@ -250,7 +252,7 @@ Public Class PrWorkOrder
             cCust_Id = SysFunc.FillInSpace(cCust_Id.ToString, 20)
             Dim iCount As Integer
             Dim CustSet1 As New DataSet
-            Dim CustCmd As VistaDBCommand
+            Dim CustCmd As VistaDBCommand = Nothing
             Dim CustDA As VistaDBDataAdapter
             Dim cCustomer, cSql As String
             cCustomer = "CUST_ID, EMAIL, EMAIL2, EMAIL3"
@@ -264,9 +266,11 @@ Public Class PrWorkOrder
                 CustDA.SelectCommand = CustCmd
                 CustDA.Fill(CustSet1, "CUSTOMER")
                 CustDA.Dispose()
+                CustCmd.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
                 If Not CustSet1.Tables.Contains("CUSTOMER") Then CustSet1.Tables.Add("CUSTOMER")
+                If CustCmd IsNot Nothing Then CustCmd.Dispose()
             End Try
 
             For iCount = 0 To CustSet1.Tables("CUSTOMER").Rows.Count - 1
@@ -560,7 +564,7 @@ Public Class PrWorkOrder
         Dim iCount As Integer
         Dim lDo As Boolean = True
         Dim WoSet As New DataSet
-        Dim WoCmd As VistaDBCommand
+        Dim WoCmd As VistaDBCommand = Nothing
         Dim WoDA As VistaDBDataAdapter
         Dim cSql As String
         cSql = "SELECT * FROM WORDDET WHERE ORDERNUM = " & nOrdNum
@@ -574,11 +578,13 @@ Public Class PrWorkOrder
                 WoDA.Fill(WoSet, "WORDDET")
                 lDo = False
                 WoDA.Dispose()
+                WoCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lDo = False
                     If Not WoSet.Tables.Contains("WORDDET") Then WoSet.Tables.Add("WORDDET")
                 End If
+                If WoCmd IsNot Nothing Then WoCmd.Dispose()
             End Try
         Loop
 
@@ -650,7 +656,7 @@ Public Class PrWorkOrder
         If cWh.ToString.Trim.ToUpper = "PARTS" Then
             Dim lDo As Boolean = True
             Dim WoPartSet As New DataSet
-            Dim WoCmd As VistaDBCommand
+            Dim WoCmd As VistaDBCommand = Nothing
             Dim WoDA As VistaDBDataAdapter
             Dim cSql As String
 
@@ -663,11 +669,13 @@ Public Class PrWorkOrder
                     WoDA.Fill(WoPartSet, "WOPART")
                     lDo = False
                     WoDA.Dispose()
+                    WoCmd.Dispose()
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lDo = False
                         If Not WoPartSet.Tables.Contains("WOPART") Then WoPartSet.Tables.Add("WOPART")
                     End If
+                    If WoCmd IsNot Nothing Then WoCmd.Dispose()
                 End Try
             Loop
             Dim iCount As Integer
@@ -683,7 +691,7 @@ Public Class PrWorkOrder
 
             Dim lDo As Boolean = True
             Dim WoLabSet As New DataSet
-            Dim WoCmd As VistaDBCommand
+            Dim WoCmd As VistaDBCommand = Nothing
             Dim WoDA As VistaDBDataAdapter
             Dim cSql As String
 
@@ -696,11 +704,13 @@ Public Class PrWorkOrder
                     WoDA.Fill(WoLabSet, "WOLAB")
                     lDo = False
                     WoDA.Dispose()
+                    WoCmd.Dispose()
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lDo = False
                         If Not WoLabSet.Tables.Contains("WOLAB") Then WoLabSet.Tables.Add("WOLAB")
                     End If
+                    If WoCmd IsNot Nothing Then WoCmd.Dispose()
                 End Try
             Loop
 
@@ -789,7 +799,7 @@ Public Class PrWorkOrder
         Dim lDo As Boolean = True
         Dim PartSet As New DataSet
         Dim cSql As String
-        Dim WoCmd As VistaDBCommand
+        Dim WoCmd As VistaDBCommand = Nothing
         Dim WoDA As VistaDBDataAdapter
 
         cSql = "SELECT ORDERNUM, QTY, DESCRIPT, EACH, PRICE FROM WOPART WHERE ORDERNUM = " & nOrdNum
@@ -801,11 +811,13 @@ Public Class PrWorkOrder
                 WoDA.Fill(PartSet, "WOPART")
                 lDo = False
                 WoDA.Dispose()
+                WoCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Parts Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lDo = False
                     If Not PartSet.Tables.Contains("WOPART") Then PartSet.Tables.Add("WOPART")
                 End If
+                If WoCmd IsNot Nothing Then WoCmd.Dispose()
             End Try
         Loop
 
@@ -841,11 +853,13 @@ Public Class PrWorkOrder
                 WoDA.Fill(labSet, "WOLAB")
                 lDo = False
                 WoDA.Dispose()
+                WoCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "Work Order Labor Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lDo = False
                     If Not labSet.Tables.Contains("WOLAB") Then labSet.Tables.Add("WOLAB")
                 End If
+                If WoCmd IsNot Nothing Then WoCmd.Dispose()
             End Try
         Loop
 
@@ -939,7 +953,7 @@ Public Class PrWorkOrder
             cCust_Id = SysFunc.FillInSpace(cCust_Id.ToString, 20)
             Dim iCount As Integer
             Dim CustSet1 As New DataSet
-            Dim CustCmd As VistaDBCommand
+            Dim CustCmd As VistaDBCommand = Nothing
             Dim CustDA As VistaDBDataAdapter
 
             cCustomer = "CUST_ID, COMPANY, COMP2, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, CELLNO, CONTACT"
@@ -953,9 +967,11 @@ Public Class PrWorkOrder
                 CustDA.SelectCommand = CustCmd
                 CustDA.Fill(CustSet1, "CUSTOMER")
                 CustDA.Dispose()
+                CustCmd.Dispose()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
                 If Not CustSet1.Tables.Contains("CUSTOMER") Then CustSet1.Tables.Add("CUSTOMER")
+                If CustCmd IsNot Nothing Then CustCmd.Dispose()
             End Try
 
             ' When there is no matching row, the address, phone and contact stay blank. When there
@@ -1319,7 +1335,7 @@ Public Class PrWorkOrder
         Dim lSV As Boolean = True
         Dim lPrEach As Boolean = True
         Dim SysSet As New DataSet
-        Dim SysCmd As VistaDBCommand
+        Dim SysCmd As VistaDBCommand = Nothing
         Dim SysDA As VistaDBDataAdapter
         Dim cSql As String
         Dim iCount As Integer
@@ -1332,11 +1348,13 @@ Public Class PrWorkOrder
                 SysDA.Fill(SysSet, "SYSVALUE")
                 lSV = False
                 SysDA.Dispose()
+                SysCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lSV = False
                     If Not SysSet.Tables.Contains("SYSVALUE") Then SysSet.Tables.Add("SYSVALUE")
                 End If
+                If SysCmd IsNot Nothing Then SysCmd.Dispose()
             End Try
         Loop
 
@@ -1540,7 +1558,7 @@ Public Class PrWorkOrder
 
         Dim lPrEach As Boolean = True
         Dim SysSet As New DataSet
-        Dim SysCmd As VistaDBCommand
+        Dim SysCmd As VistaDBCommand = Nothing
         Dim SysDA As VistaDBDataAdapter
         Dim cSql As String
         Dim iCount As Integer
@@ -1553,11 +1571,13 @@ Public Class PrWorkOrder
                 SysDA.Fill(SysSet, "SYSVALUE")
                 lSV = False
                 SysDA.Dispose()
+                SysCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lSV = False
                     If Not SysSet.Tables.Contains("SYSVALUE") Then SysSet.Tables.Add("SYSVALUE")
                 End If
+                If SysCmd IsNot Nothing Then SysCmd.Dispose()
             End Try
         Loop
 
@@ -1832,7 +1852,7 @@ Public Class PrWorkOrder
     ''' </summary>
     Private Function ReturnCustDrAndExiry(ByVal cCust As String) As String
         Dim CustSet As New DataSet
-        Dim CustCmd As VistaDBCommand
+        Dim CustCmd As VistaDBCommand = Nothing
         Dim CustDA As VistaDBDataAdapter
         Dim cSql, cCustomer As String
 
@@ -1850,9 +1870,11 @@ Public Class PrWorkOrder
             CustDA.SelectCommand = CustCmd
             CustDA.Fill(CustSet, "CUSTOMER")
             CustDA.Dispose()
+            CustCmd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Customer Database Connection - SQL Error")
             If Not CustSet.Tables.Contains("CUSTOMER") Then CustSet.Tables.Add("CUSTOMER")
+            If CustCmd IsNot Nothing Then CustCmd.Dispose()
         End Try
         Dim iCount As Integer
 
