@@ -1727,6 +1727,7 @@ Public Class AgedAr
     Private Sub UpdateAgingDays()
         If C1NCol1To.Value <= C1NCol1Zero.Value Then
             C1NCol1To.Value = 30
+            C1NCol2From.Value = C1NCol1To.Value + 1
         Else
             C1NCol2From.Value = C1NCol1To.Value + 1
         End If
@@ -1744,6 +1745,7 @@ Public Class AgedAr
             C1NCol2To.Value = C1NCol2From.Value + 15
         End If
         If C1NCol2To.Value > C1NCol3To.Value Then
+            C1NCol3From.Value = C1NCol2To.Value + 1
             C1NCol3To.Value = C1NCol3From.Value + 15
         End If
         If C1NCol1To.Value > C1NCol2From.Value Then
