@@ -32,7 +32,7 @@ Public Class PayableDet
 
     ''' <summary>
     ''' Binds the grid to this invoice's lines in PAYABLEDETID order and shows the first row, or a
-    ''' blank line when there are none. The query is retried until it succeeds.
+    ''' blank line when there are none. The query is retried until it succeeds or the user cancels.
     ''' </summary>
     Private Sub OpenPayDetDb()
         Dim bBadFlag As Boolean = True
@@ -64,7 +64,9 @@ Public Class PayableDet
                     Call LoadPayableDetRec()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payable Detail Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Detail Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bBadFlag = False
+                End If
             End Try
         Loop  'While an error occurs keep re-running until solved.
     End Sub
@@ -88,7 +90,7 @@ Public Class PayableDet
 
         Dim cFields As String = "SELECT GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE, GSTONLEVY, PSTONLEVY FROM SYSVALUE"
 
-        ' A failed query shows the error and is run again; the loop ends only when Fill succeeds.
+        ' A failed query shows the error and is run again on Retry; Cancel leaves both rates 0.
         Do While bBadFlag = True  'While an error occurs keep re-running until solved.
             Try
                 Dim daCommand As New VistaDBDataAdapter() With {.SelectCommand = New VistaDBCommand(cFields.ToString, SysVar.TConn)}
@@ -98,7 +100,10 @@ Public Class PayableDet
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bBadFlag = False
+                    If Not dsTax.Tables.Contains("SYSVALUE") Then dsTax.Tables.Add("SYSVALUE")
+                End If
             End Try
         Loop  'While an error occurs keep re-running until solved.
 
@@ -328,7 +333,10 @@ Public Class PayableDet
                     .Dispose()
                 End With
             Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Critical, "Payable Database Connection - SQL Error")
+                If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payable Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                    bBadFlag = False
+                    If Not dsMain.Tables.Contains("PAYABLE") Then dsMain.Tables.Add("PAYABLE")
+                End If
             End Try
         Loop  'While an error occurs keep re-running until solved.
 
@@ -363,7 +371,10 @@ Public Class PayableDet
                         .Dispose()
                     End With
                 Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
+                    If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Vendor Database Connection - SQL Error") = MsgBoxResult.Cancel Then
+                        bBadFlag = False
+                        If Not dsSub.Tables.Contains("VENDOR") Then dsSub.Tables.Add("VENDOR")
+                    End If
                 End Try
             Loop  'While an error occurs keep re-running until solved.
 
