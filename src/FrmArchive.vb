@@ -163,6 +163,7 @@ Public Class FrmArchive
 
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
+            If Not Data3.Tables.Contains("CUSTOMER") Then Data3.Tables.Add("CUSTOMER")
         End Try
 
         For IntCount = 0 To Data3.Tables("CUSTOMER").Rows.Count - 1
@@ -189,6 +190,7 @@ Public Class FrmArchive
 
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error")
+            If Not Data4.Tables.Contains("WORDER") Then Data4.Tables.Add("WORDER")
         End Try
 
 
