@@ -260,19 +260,19 @@ Public Class PrPayPayType
         Dim lSearch As Boolean = True
         Dim tDsT2 As New DataSet
         While lSearch = True
+            Dim tAdapter232 As New VistaDBDataAdapter
             Try
-                Dim tAdapter232 As VistaDBDataAdapter
-                tAdapter232 = New VistaDBDataAdapter
                 tAdapter232.SelectCommand = New VistaDBCommand(lValueToCB.ToString, SysVar.TConn)
                 tDsT2 = New DataSet
                 tAdapter232.Fill(tDsT2, "PAYCASH")
                 lSearch = False
-                tAdapter232.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lSearch = False
                     If Not tDsT2.Tables.Contains("PAYCASH") Then tDsT2.Tables.Add("PAYCASH")
                 End If
+            Finally
+                tAdapter232.SelectCommand.Dispose() : tAdapter232.Dispose()
             End Try
         End While
         For ctR = 0 To (tDsT2.Tables("PAYCASH").Rows.Count - 1)

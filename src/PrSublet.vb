@@ -465,14 +465,16 @@ Public Class PrSublet
         cSQLStr = "SELECT " & cSQLStr.ToString & " FROM VENDOR " & "WHERE VENDOR = @VENDOR"
 
         ' Unlike the header and job-line queries, this fill is tried only once.
+        Dim da2 As New VistaDB.Provider.VistaDBDataAdapter
         Try
-            Dim da2 As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)}
+            da2.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
             da2.SelectCommand.Parameters.AddWithValue("@VENDOR", cVendorId.ToString)
             da2.Fill(oCust, "VENDOR")
-            da2.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Vendor Database Connection - SQL Error")
             If Not oCust.Tables.Contains("VENDOR") Then oCust.Tables.Add("VENDOR")
+        Finally
+            da2.SelectCommand.Dispose() : da2.Dispose()
         End Try
 
         Dim xCalc As Integer = oCust.Tables("VENDOR").Rows.Count - 1
@@ -691,16 +693,18 @@ Public Class PrSublet
             ' As in FillPartsDetail, the fill is retried after each error message until it
             ' succeeds or the user cancels.
             While xQ9 = True
+                Dim da As New VistaDB.Provider.VistaDBDataAdapter
                 Try
-                    Dim da As VistaDB.Provider.VistaDBDataAdapter = New VistaDB.Provider.VistaDBDataAdapter With {.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)}
+                    da.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                     da.Fill(oDbSysVal, "SYSVALUE")
                     xQ9 = False
-                    da.Dispose()
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         xQ9 = False
                         If Not oDbSysVal.Tables.Contains("SYSVALUE") Then oDbSysVal.Tables.Add("SYSVALUE")
                     End If
+                Finally
+                    da.SelectCommand.Dispose() : da.Dispose()
                 End Try
             End While
             Dim xCalc As Integer = oDbSysVal.Tables("SYSVALUE").Rows.Count - 1

@@ -223,17 +223,18 @@ SkipAll:
         Dim sqlStmt As String = "DELETE FROM FEES WHERE TRANSTYPE = 'AR' AND TRANSNO = " & CStr(nTrans)
 
         Do While VProcess
+            Dim VistaDBDataAdapter As New VistaDBDataAdapter
             Try
-                Dim VistaDBDataAdapter As New VistaDBDataAdapter
                 VistaDBDataAdapter.DeleteCommand = New VistaDBCommand(sqlStmt.ToString, SysVar.TConn)
                 VistaDBDataAdapter.DeleteCommand.ExecuteNonQuery()
                 VProcess = False
-                VistaDBDataAdapter.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - " & _
                        "SQL Error") = MsgBoxResult.Cancel Then
                     Return False
                 End If
+            Finally
+                VistaDBDataAdapter.DeleteCommand.Dispose() : VistaDBDataAdapter.Dispose()
             End Try
         Loop
         Return True

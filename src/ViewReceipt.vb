@@ -61,7 +61,7 @@ Public Class ViewReceipt
 
     Private Sub OpenFeesList(ByVal nTrans As Long)
         Dim TrnFDS As New DataSet
-        Dim VistaDBDataAdapter1 As VistaDBDataAdapter
+        Dim VistaDBDataAdapter1 As VistaDBDataAdapter = Nothing
         Dim boolDBetry As Boolean = True
 
         While boolDBetry = True
@@ -75,10 +75,15 @@ Public Class ViewReceipt
                 DbGFees.SetDataBinding(TrnFDS, "FEES", True)
 
                 boolDBetry = False
-                VistaDBDataAdapter1.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Credit Card Processing Fees Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     boolDBetry = False
+                End If
+            Finally
+                If VistaDBDataAdapter1 IsNot Nothing Then
+                    If VistaDBDataAdapter1.SelectCommand IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose()
+                    VistaDBDataAdapter1.Dispose()
+                    VistaDBDataAdapter1 = Nothing
                 End If
             End Try
         End While

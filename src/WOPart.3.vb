@@ -265,18 +265,20 @@ Partial Public Class WOPart
                 "WHERE CUST_ID = @CUSTID"
 
             Do While lLoopAgain = True
+                Dim da2 As New VistaDBDataAdapter
                 Try
-                    Dim da2 As New VistaDBDataAdapter
                     da2.SelectCommand = New VistaDBCommand(SQLSel.ToString, SysVar.TConn)
                     da2.SelectCommand.Parameters.AddWithValue("@CUSTID", cCust.ToString)
                     da2.Fill(ds2, "CUSTOMER")
                     lLoopAgain = False
-                    da2.Dispose()
                 Catch ex As System.Exception
                     If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lLoopAgain = False
                         ds2.Tables.Add("CUSTOMER")
                     End If
+                Finally
+                    If da2.SelectCommand IsNot Nothing Then da2.SelectCommand.Dispose()
+                    da2.Dispose()
                 End Try
             Loop
             For iCount = 0 To ds2.Tables("CUSTOMER").Rows.Count - 1
@@ -305,8 +307,8 @@ Partial Public Class WOPart
             "PARTNO, EACH, TOTAL, QTY, PARTGROUP"
 
         Do While lLoopAgain = True
+            Dim da As New VistaDBDataAdapter
             Try
-                Dim da As New VistaDBDataAdapter
                 da.SelectCommand = New VistaDBCommand("SELECT " & cField.ToString &
                     " FROM WOPART WHERE ORDERNUM = " & nOrdNum &
                     " ORDER BY PARTGROUP, DETID", SysVar.TConn)
@@ -320,11 +322,13 @@ Partial Public Class WOPart
 
                 End With
                 lLoopAgain = False
-                da.Dispose()
             Catch ex As System.Exception
                 If MsgBox(ex.Message + " " + ex.StackTrace, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lLoopAgain = False
                 End If
+            Finally
+                If da.SelectCommand IsNot Nothing Then da.SelectCommand.Dispose()
+                da.Dispose()
             End Try
         Loop
 

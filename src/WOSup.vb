@@ -113,11 +113,13 @@ Public Class WOSup
             oSql = oSql.ToString & " FROM WOLAB WHERE ORDERNUM = " & nWoNum
             While bLOOP
                 Try
-                    Dim adapter As New VistaDB.Provider.VistaDBDataAdapter()
-                    adapter.SelectCommand = New VistaDB.Provider.VistaDBCommand(oSql.ToString, SysVar.TConn)
-                    adapter.Fill(OrdDS, "WOLAB")
-                    bLOOP = False
-                    adapter.Dispose()
+                    Using adapter As New VistaDB.Provider.VistaDBDataAdapter()
+                        Using cmd As New VistaDB.Provider.VistaDBCommand(oSql.ToString, SysVar.TConn)
+                            adapter.SelectCommand = cmd
+                            adapter.Fill(OrdDS, "WOLAB")
+                            bLOOP = False
+                        End Using
+                    End Using
                 Catch ex As Exception
                     If MsgBox(ex.Message, vbCritical + vbRetryCancel, "Work Order Detail - Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         OrdDS.Dispose()
