@@ -53,7 +53,7 @@ Public Class PrWOToInvoice
         C1DFromDate.Enabled = lSet
         C1DToDate.Enabled = lSet
         TxtCust_Code.Enabled = lSet
-        TxtUnitNo.Enabled = lSet
+        TxtUnitNo.Enabled = lSet AndAlso TxtCust_Code.Text.ToString.Trim.Length > 0
     End Sub
 #End Region
 
