@@ -62,17 +62,18 @@ Partial Public Class PrInvoice
         ' Fill is retried until it succeeds or the user cancels. Each failure shows the SQL error in a
         ' message box and, on Retry, loops back; on Cancel the header is built from no rows.
         Do While myRetryFlag = True
+            Dim objAdapter1 As New VistaDBDataAdapter
             Try
-                Dim objAdapter1 As New VistaDBDataAdapter
                 objAdapter1.SelectCommand = New VistaDBCommand(sSql.ToString, SysVar.TConn)
                 objAdapter1.Fill(JobDs, "SYSVALUE")
                 myRetryFlag = False
-                objAdapter1.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     myRetryFlag = False
                     If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
                 End If
+            Finally
+                objAdapter1.Dispose()
             End Try
         Loop
 
@@ -97,6 +98,7 @@ Partial Public Class PrInvoice
             If JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString.Trim.Length > 0 Then
                 cClientPhone = cClientPhone + "   FAX  " + SysFunc.ReturnPhoneFormat(JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString).ToString.Trim
             End If
+            cClientEmail = ""
             If JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cClientEmail = cClientEmail + JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim
             End If
@@ -347,17 +349,18 @@ Partial Public Class PrInvoice
         rt.Cols(3).CellStyle.Padding.Left = "2mm"
 
         Do While myRetryFlag = True
+            Dim objAdapter1 As New VistaDBDataAdapter
             Try
-                Dim objAdapter1 As New VistaDBDataAdapter
                 objAdapter1.SelectCommand = New VistaDBCommand(sSql.ToString, SysVar.TConn)
                 objAdapter1.Fill(JobDs, "SYSVALUE")
                 myRetryFlag = False
-                objAdapter1.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     myRetryFlag = False
                     If Not JobDs.Tables.Contains("SYSVALUE") Then JobDs.Tables.Add("SYSVALUE")
                 End If
+            Finally
+                objAdapter1.Dispose()
             End Try
         Loop
 
@@ -377,6 +380,7 @@ Partial Public Class PrInvoice
             If JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString.Trim.Length > 0 Then
                 cClientPhone = cClientPhone + "   FAX  " + SysFunc.ReturnPhoneFormat(JobDs.Tables("SYSVALUE").Rows(i).Item("FAX").ToString).ToString.Trim
             End If
+            cClientEmail = ""
             If JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim.Length > 0 Then
                 cClientEmail = cClientEmail + JobDs.Tables("SYSVALUE").Rows(i).Item("EMAIL").ToString.Trim
             End If
@@ -547,9 +551,10 @@ Partial Public Class PrInvoice
 
         nRow = nRow + 1
 
-        ' The INVHEAD text spans columns 0 and 1 in this layout.
+        ' The INVHEAD text stays in column 0, below the address block and beside the logo in
+        ' column 1.
         If cINVHEAD.ToString.Trim.Length > 0 Then
-            rt.Cells(nRow, 0).SpanCols = 2
+            rt.Cells(nRow, 0).SpanCols = 1
             rt.Cells(nRow, 0).Style.FontSize = 12
             rt.Cells(nRow, 0).Style.FontBold = True
             rt.Cells(nRow, 0).Style.FontItalic = True

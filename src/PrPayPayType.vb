@@ -139,18 +139,18 @@ Public Class PrPayPayType
         ' After each error the query runs again unless the user cancels, which ends the report,
         ' so the code below always gets a filled PAYTYPE table.
         While lPrintTotal = True
+            Dim tAdapter As New VistaDBDataAdapter
             Try
-                Dim tAdapter As VistaDBDataAdapter
-                tAdapter = New VistaDBDataAdapter
                 tAdapter.SelectCommand = New VistaDBCommand("SELECT * FROM PAYTYPE ORDER BY PAYTYPE", SysVar.TConn)
                 tAdapter.Fill(tDsTable, "PAYTYPE")
                 lPrintTotal = False
-                tAdapter.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payment Type Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     tDsTable.Dispose()
                     Exit Sub
                 End If
+            Finally
+                tAdapter.SelectCommand.Dispose() : tAdapter.Dispose()
             End Try
         End While
         For I = 0 To (tDsTable.Tables("PAYTYPE").Rows.Count - 1)
@@ -260,19 +260,19 @@ Public Class PrPayPayType
         Dim lSearch As Boolean = True
         Dim tDsT2 As New DataSet
         While lSearch = True
+            Dim tAdapter232 As New VistaDBDataAdapter
             Try
-                Dim tAdapter232 As VistaDBDataAdapter
-                tAdapter232 = New VistaDBDataAdapter
                 tAdapter232.SelectCommand = New VistaDBCommand(lValueToCB.ToString, SysVar.TConn)
                 tDsT2 = New DataSet
                 tAdapter232.Fill(tDsT2, "PAYCASH")
                 lSearch = False
-                tAdapter232.Dispose()
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lSearch = False
                     If Not tDsT2.Tables.Contains("PAYCASH") Then tDsT2.Tables.Add("PAYCASH")
                 End If
+            Finally
+                tAdapter232.SelectCommand.Dispose() : tAdapter232.Dispose()
             End Try
         End While
         For ctR = 0 To (tDsT2.Tables("PAYCASH").Rows.Count - 1)

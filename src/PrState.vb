@@ -194,6 +194,7 @@ Public Class PrState
                     ' The PDF is always written as STATE.PDF in the user data path, replacing any
                     ' earlier file. The E-Mail form receives only that file name.
                     Pdoc.Export(SysFunc.ReturnUserDataPath.ToString + "STATE.PDF", True)
+                    Pdoc.Clear()
 
                     sTo = ""
                     sTo2 = ""
@@ -286,7 +287,7 @@ Public Class PrState
 
     ''' <summary>
     ''' Sums every transaction type dated before the From date. It returns 0 when there are no rows
-    ''' or when the query fails.
+    ''' and Double.NaN when the query fails.
     ''' </summary>
     Private Function ReturnOpeningBalance(ByVal cCust As String, ByVal dFromDate As Date) As Double
         Dim nStartBal As Double = 0.0
@@ -320,6 +321,7 @@ Public Class PrState
             blank.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Invoice Transaction Database Connection - SQL Error")
+            nStartBal = Double.NaN
         End Try
 
         ds.Dispose()
@@ -345,6 +347,7 @@ Public Class PrState
         ' end of the body.
         ClearResetAging(cCust.ToString)
         Dim dStartBal As Double = ReturnOpeningBalance(cCust.ToString, dFromDate)
+        If Double.IsNaN(dStartBal) Then Return False
         ' A balance brought forward above -0.05 and up to 0.05 counts as zero. For example, 0.03
         ' becomes 0.00, but -0.05 is kept. This decides whether an empty period still prints.
         If dStartBal > -0.05 And dStartBal <= 0.05 Then dStartBal = 0.0
@@ -689,7 +692,7 @@ Public Class PrState
                 End If
             End Try
         End While
-        ' If SYSVALUE has several rows, the address and phone come from the last one.
+        ' If SYSVALUE has several rows, the address, phone and web lines come from the last one.
         For I As Integer = 0 To VSDset.Tables("SYSVALUE").Rows.Count - 1
             sAdd1 = VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR1").ToString.Trim
             If VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR2").ToString.Trim.Length > 0 Then sAdd1 = sAdd1 + "   " + VSDset.Tables("SYSVALUE").Rows(I).Item("ADDR2").ToString.Trim
@@ -699,6 +702,7 @@ Public Class PrState
             sPhFax = "Telephone " + SysFunc.ReturnPhoneFormat(VSDset.Tables("SYSVALUE").Rows(I).Item("PHONE").ToString).ToString.Trim
             If VSDset.Tables("SYSVALUE").Rows(I).Item("FAX").ToString.Trim.Length > 0 Then sPhFax = sPhFax + "   FAX  " + SysFunc.ReturnPhoneFormat(VSDset.Tables("SYSVALUE").Rows(I).Item("FAX").ToString).ToString.Trim
 
+            sWeb = ""
             If VSDset.Tables("SYSVALUE").Rows(I).Item("EMAIL").ToString.Trim.Length > 0 Then
                 sWeb = sWeb + VSDset.Tables("SYSVALUE").Rows(I).Item("EMAIL").ToString.Trim
             End If

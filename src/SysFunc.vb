@@ -1048,6 +1048,8 @@ Module SysFunc
                 SysVar.TWOrderTable.PutDouble("Pst", nPst + nPstAmt)
                 SysVar.TWOrderTable.PutDouble("OtherTax1", nOtherTax1)
                 SysVar.TWOrderTable.PutDouble("OtherTax2", nOtherTax2)
+                SysVar.TWOrderTable.PutDouble("OtherTax3", nOtherTax3)
+                SysVar.TWOrderTable.PutDouble("OtherTax4", nOtherTax4)
 
                 ' Total adds all four other taxes and the supplies PST and GST to the subtotal.
                 nSubTot = nSubTot + nGst + nPst + nPstAmt + nOtherTax1 + nOtherTax2 + nOtherTax3 + nOtherTax4 + nSupGst
@@ -1923,11 +1925,11 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' Full month name, two-digit day and four-digit year, with the month name in the current
-    ''' culture's language.
+    ''' Full month name, two-digit day and four-digit year, with the month name in English
+    ''' (invariant culture).
     ''' </summary>
     Public Function RetDBDateFormat(ByVal dRetDate As Date) As String
-        Return (Format(dRetDate.Date, "MMMM dd yyyy"))
+        Return (dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture))
     End Function
 
     ''' <summary>
@@ -1935,14 +1937,14 @@ Module SysFunc
     ''' </summary>
     Public Function RetDBDateFormatTime(ByVal dRetDate As Date) As String
         Dim cDateText As String
-        cDateText = Format(dRetDate.Date, "MMMM dd yyyy")
+        cDateText = dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture)
         cDateText = cDateText.ToString & " 11:59:59 PM"
         Return (cDateText.ToString)
     End Function
 
     Public Function RetDBFromDateFormatTime(ByVal dRetDate As Date) As String
         Dim cDateText As String
-        cDateText = Format(dRetDate.Date, "MMMM dd yyyy")
+        cDateText = dRetDate.Date.ToString("MMMM dd yyyy", System.Globalization.CultureInfo.InvariantCulture)
         cDateText = cDateText.ToString & " 00:00:00 AM"
         Return (cDateText.ToString)
     End Function
@@ -2392,15 +2394,15 @@ Module SysFunc
 
         Try
             'Define VistaDBDataAdapter object and set its update to Update command
-            Dim vDataAdapter = New VistaDBDataAdapter With {
+            Using vDataAdapter = New VistaDBDataAdapter With {
                 .UpdateCommand = New VistaDBCommand(oSql.ToString, SysVar.TConn)
             }
 
-            'Execute the update command
-            vDataAdapter.UpdateCommand.ExecuteNonQuery()
-
-            'Dispose of this DataAdapter
-            vDataAdapter.Dispose()
+                'Execute the update command
+                Using vDataAdapter.UpdateCommand
+                    vDataAdapter.UpdateCommand.ExecuteNonQuery()
+                End Using
+            End Using
 
         Catch SBSException As Exception
             MsgBox(SBSException.Message, MsgBoxStyle.Critical, "System Defaults Database Connection - SQL Error")
@@ -2414,10 +2416,13 @@ Module SysFunc
     Public Function ReturnNextInt64Id(ByVal cTableName As String, ByVal cFieldName As String) As Long
         SysVar.TSysValueTable.First()
 
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
+
         Dim nReturn As Long = DBFOpen.GetInt64Data(SysVar.TSysValueTable, cFieldName.ToString.Trim.ToUpper)
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64(cFieldName.ToString.Trim.ToUpper, nReturn)
 
@@ -2437,8 +2442,8 @@ Module SysFunc
     Public Function ReturnNextInt64Id2(ByVal cTableName As String, ByVal cTableName2 As String, ByVal cSysFieldName As String, ByVal cDataFieldName As String) As Long
         Dim nReturn As Long = GetCurrentID(cSysFieldName.ToString.Trim.ToUpper)
 
-        ' Each pass steps past a number found in cTableName, then past one found in cTableName2.
-        ' The loop ends on the first pass where cTableName2 does not hold the current number.
+        ' Each pass steps past a number found in cTableName, or else past one found in cTableName2.
+        ' The loop ends on the first pass where neither table holds the current number.
         ' Found is never changed, so only Exit Do leaves the loop.
         nReturn = nReturn + 1
         ' Check if record exists before creating ID
@@ -2449,6 +2454,7 @@ Module SysFunc
             ' Check if record exists in TableName
             If DBFOpen.CheckIfRecordExistsInt64(cTableName.ToString.Trim.ToUpper, cDataFieldName.ToString.Trim.ToUpper, nReturn) = True Then
                 nReturn = nReturn + 1
+                Continue Do
             End If
             ' Check if record exists in TableName2
             If DBFOpen.CheckIfRecordExistsInt64(cTableName2.ToString.Trim.ToUpper, cDataFieldName.ToString.Trim.ToUpper, nReturn) = True Then
@@ -3313,10 +3319,12 @@ Module SysFunc
     Public Function ReturnNextPartDetId() As Long
         Dim nReturn As Long
         SysVar.TSysValueTable.First()
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
         nReturn = DBFOpen.GetInt64Data(SysVar.TSysValueTable, "DetPartId")
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64("DetPartId", nReturn)
 
@@ -3331,10 +3339,12 @@ Module SysFunc
     Public Function ReturnNextLabDetId() As Long
         Dim nReturn As Long
         SysVar.TSysValueTable.First()
+        ' The counter is read only while the row is locked.
+        Do Until DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record") = True
+        Loop
+        SysVar.TSysValueTable.First()
         nReturn = DBFOpen.GetInt64Data(SysVar.TSysValueTable, "DetLabId")
         nReturn = nReturn + 1
-
-        DBFOpen.LockRecord(SysVar.TSysValueTable, "System Defaults Record")
 
         SysVar.TSysValueTable.PutInt64("DetLabId", nReturn)
 

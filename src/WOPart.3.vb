@@ -225,17 +225,19 @@ Partial Public Class WOPart
         ' After each error message the query runs again; the loop ends once Fill succeeds or the
         ' user cancels, and lCalc stays false until then.
         Do While lLoopAgain = True
+            Dim da As New VistaDBDataAdapter
             Try
-                Dim da As New VistaDBDataAdapter
                 da.SelectCommand = New VistaDBCommand(SQLSel.ToString, SysVar.TConn)
                 da.Fill(ds, "WORDER")
                 lLoopAgain = False
-                da.Dispose()
             Catch ex As System.Exception
                 If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lLoopAgain = False
                     ds.Tables.Add("WORDER")
                 End If
+            Finally
+                If da.SelectCommand IsNot Nothing Then da.SelectCommand.Dispose()
+                da.Dispose()
             End Try
         Loop
         ' If more than one row comes back, the last one wins; with no rows cCust stays empty and
@@ -263,18 +265,20 @@ Partial Public Class WOPart
                 "WHERE CUST_ID = @CUSTID"
 
             Do While lLoopAgain = True
+                Dim da2 As New VistaDBDataAdapter
                 Try
-                    Dim da2 As New VistaDBDataAdapter
                     da2.SelectCommand = New VistaDBCommand(SQLSel.ToString, SysVar.TConn)
                     da2.SelectCommand.Parameters.AddWithValue("@CUSTID", cCust.ToString)
                     da2.Fill(ds2, "CUSTOMER")
                     lLoopAgain = False
-                    da2.Dispose()
                 Catch ex As System.Exception
                     If MsgBox(ex.Message, vbRetryCancel + MsgBoxStyle.Critical, "Customer Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                         lLoopAgain = False
                         ds2.Tables.Add("CUSTOMER")
                     End If
+                Finally
+                    If da2.SelectCommand IsNot Nothing Then da2.SelectCommand.Dispose()
+                    da2.Dispose()
                 End Try
             Loop
             For iCount = 0 To ds2.Tables("CUSTOMER").Rows.Count - 1
@@ -303,8 +307,8 @@ Partial Public Class WOPart
             "PARTNO, EACH, TOTAL, QTY, PARTGROUP"
 
         Do While lLoopAgain = True
+            Dim da As New VistaDBDataAdapter
             Try
-                Dim da As New VistaDBDataAdapter
                 da.SelectCommand = New VistaDBCommand("SELECT " & cField.ToString &
                     " FROM WOPART WHERE ORDERNUM = " & nOrdNum &
                     " ORDER BY PARTGROUP, DETID", SysVar.TConn)
@@ -318,11 +322,13 @@ Partial Public Class WOPart
 
                 End With
                 lLoopAgain = False
-                da.Dispose()
             Catch ex As System.Exception
                 If MsgBox(ex.Message + " " + ex.StackTrace, vbRetryCancel + MsgBoxStyle.Critical, "Work Order Detail - Part Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lLoopAgain = False
                 End If
+            Finally
+                If da.SelectCommand IsNot Nothing Then da.SelectCommand.Dispose()
+                da.Dispose()
             End Try
         Loop
 

@@ -182,6 +182,104 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub WorkOrderSuppliesRecalcKeepsOtherTaxesThreeAndFour()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, ORDDATE) VALUES (501, 'ACME', '2026-01-10')")
+            Sql("INSERT INTO WOLAB (ORDERNUM, LABNO, PRICE, OTHERTAX3, OTHERTAX4) VALUES (501, 'TIRES', 100, 2.5, 1.25)")
+            SysFunc.CalcSuppliesWO(501, False, False)
+            Assert.Equal(2.5, CDbl(Scalar("SELECT OTHERTAX3 FROM WORDER WHERE ORDERNUM = 501")))
+            Assert.Equal(1.25, CDbl(Scalar("SELECT OTHERTAX4 FROM WORDER WHERE ORDERNUM = 501")))
+            Assert.Equal(103.75, CDbl(Scalar("SELECT TOTAL FROM WORDER WHERE ORDERNUM = 501")))
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkOrderCorePartLineStoresItsCoreQuantityAndCost()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE PARTS SET COREPART = 1, COREPRICE = 15 WHERE PARTNO = 'BRK200'")
+            Dim m As New FrmMain
+            m.MnuWorkOrderHeader.PerformClick()
+            Dim wo = Application.OpenForms.OfType(Of FrmWO).First()
+            Answer(Of EditWD)(Sub(h)
+                                  Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                  Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                  Answer(Of WODet)(Sub(d) Ctl(Of Button)(d, "BtnExit").PerformClick())
+                                  Ctl(Of Button)(h, "BtnSave").PerformClick()
+                              End Sub)
+            wo.MnuWONew.PerformClick()
+            ' Two pads sold, one core taken back; then the core count is edited to two.
+            Dim cFirst As String = ""
+            Answer(Of WOPart)(Sub(p)
+                                  Ctl(Of Button)(p, "BtnAdd").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NQty").Value = 2
+                                  Ctl(Of TextBox)(p, "TxtPartNo").Text = "BRK200"
+                                  Leave(Ctl(Of TextBox)(p, "TxtPartNo"))
+                                  Leave(Ctl(Of Control)(p, "C1NQty"))
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 1
+                                  Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                  cFirst = Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString
+                                  Ctl(Of Button)(p, "BtnEdit").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 2
+                                  Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                  Ctl(Of Button)(p, "BtnExit").PerformClick()
+                              End Sub)
+            wo.MnuWOParts.PerformClick()
+            wo.Dispose()
+            Assert.Equal("1 1 15.0", cFirst)
+            Assert.Equal("2 2 30.0", Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString)
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceCorePartLineStoresItsCoreQuantityAndCost()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE PARTS SET COREPART = 1, COREPRICE = 15 WHERE PARTNO = 'BRK200'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            ' Two pads sold, one core taken back; then the core count is edited to two.
+            Dim cFirst As String = ""
+            Answer(Of InvPart)(Sub(p)
+                                   Ctl(Of Button)(p, "BtnAdd").PerformClick()
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NQty").Value = 2
+                                   Ctl(Of TextBox)(p, "TxtPartNo").Text = "BRK200"
+                                   Leave(Ctl(Of TextBox)(p, "TxtPartNo"))
+                                   Leave(Ctl(Of Control)(p, "C1NQty"))
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 1
+                                   Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                   cFirst = Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString
+                                   Ctl(Of Button)(p, "BtnEdit").PerformClick()
+                                   Ctl(Of C1.Win.C1Input.C1NumericEdit)(p, "C1NCoreQty").Value = 2
+                                   Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            inv.Dispose()
+            Assert.Equal("1 1 15.0", cFirst)
+            Assert.Equal("2 2 30.0", Scalar("SELECT QTY || ' ' || QTYIN || ' ' || TOTALCOST FROM COREADJ").ToString)
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EstimateWithPartsAndLabourSavedReopenedAndInvoiced()
         OpenCompany()
         Try
@@ -376,6 +474,29 @@ Public Class InvoiceTests
             inv.Dispose()
             Assert.Empty(errs)
         Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAnInvoiceOnAJapaneseMachineStoresItsInvoiceDate()
+        Dim oCulture = Threading.Thread.CurrentThread.CurrentCulture
+        OpenCompany()
+        Try
+            Masters()
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-05-06', 'OPEN', 'DUE', 50, 0)")
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            AnswerMsg("Yes")
+            inv.MnuInvStatusCloseDisplayedInvoice.PerformClick()
+            inv.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
+            Assert.Equal(#5/6/2025#, CDate(Scalar("SELECT INVDATE FROM TRANS")))
+            Assert.Empty(errs)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oCulture
             CloseCompany()
         End Try
     End Sub

@@ -198,7 +198,7 @@ Public Class ReportsTests
     <InlineData("MnuReportsInvoiceSalesDetailTaxes", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $0.00 $0.00 $0.00 $339.00")>
     <InlineData("MnuReportsSalesSummaryTaxes", "Total $$: $452.60 ($113.00) $339.60")>
     <InlineData("MnuReportsSales", "Mar 05, 2024 1001 $300.00 $15.00 $24.00 $0.00 $339.00 $159.00 $180.00")>
-    <InlineData("MnuReportsInvoicePaidListByCustomer", "CUSTOMER TOTALS: $339.00 $7.95 $12.72 $0.00 $159.00")>
+    <InlineData("MnuReportsInvoicePaidListByCustomer", "CUSTOMER TOTALS: $339.00 $7.03 $11.26 $0.00 $159.00")>
     <InlineData("MnuReportsPaidUnPaidList", "TOTAL INVOICED: $339.00 TOTAL PAID: $159.00 BALANCE: $180.00")>
     <InlineData("MnuReportsRecieptsDetailList", "TOTAL RECEIPT: $159.60")>
     <InlineData("MnuReportsReceiptsSummaryList", "VISA $20.60")>
@@ -300,6 +300,22 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>With Current Items Only unticked and no part or category, the parts sales and
+    ''' purchase list counts an inactive part too.</summary>
+    <Fact>
+    Public Sub PartsSalesPurchaseKeepsInactivePartsWhenUnticked()
+        OpenCompany()
+        Try
+            Seed()
+            Ins("PARTS", "PARTNO", "P9", "DESCRIPT", "OLD BELT", "CATCODE", "CAT1", "ACTIVE", False)
+            Ins("INVPART", "DETID", 9, "INVOICE", 1001, "INVDATE", New Date(2024, 3, 5), "PARTNO", "P9", "QTY", 1, "PRICE", 40.0, "TOTAL", 40.0)
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsSalesPurchase", Sub(f) Ctl(Of CheckBox)(f, "ChkActive").Checked = False), " +", " ")
+            Assert.Contains("TOTALS: $0.00 $140.00", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>The core transaction list totals each core part on its own: received cores
     ''' count in, and the second part's totals leave out the first's.</summary>
     <Fact>
@@ -328,6 +344,24 @@ Public Class ReportsTests
             Ins("PARTRDET", "RETDETID", 1, "PARTNO", "P1", "RETDATE", New Date(2024, 2, 1), "VENDOR", "V1", "QTY", 2, "PRICE", 40.0)
             Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsTransaction"), " +", " ")
             Assert.Contains("V1 Feb 01, 2024 RETURNS (2) $40.00 ($40.00)", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    ''' <summary>The parts transaction list totals each part under its lines, the second part's
+    ''' totals leaving out the first's.</summary>
+    <Fact>
+    Public Sub PartsTransactionTotalsEachPart()
+        OpenCompany()
+        Try
+            Ins("PARTS", "PARTNO", "P1", "DESCRIPT", "BRAKE PAD", "ACTIVE", True)
+            Ins("PARTS", "PARTNO", "P2", "DESCRIPT", "STARTER", "ACTIVE", True)
+            Ins("INADJ", "ADJID", 1, "PARTNO", "P1", "DATEREC", New Date(2024, 2, 1), "TYPE", "REC", "QTY", 10, "COST", 20.0, "PRICE", 35.0, "VENDOR", "V1")
+            Ins("INADJ", "ADJID", 2, "PARTNO", "P2", "DATEREC", New Date(2024, 2, 1), "TYPE", "REC", "QTY", 1, "COST", 10.0, "PRICE", 15.0, "VENDOR", "V1")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsPartsTransaction"), " +", " ")
+            Assert.Contains("Part Code TOTALS: 10 $200.00 $350.00", s)
+            Assert.Contains("Part Code TOTALS: 1 $10.00 $15.00", s)
         Finally
             CloseCompany()
         End Try

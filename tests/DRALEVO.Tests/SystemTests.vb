@@ -439,6 +439,35 @@ Public Class SystemTests
     End Sub
 
     <Fact>
+    Public Sub UserDeletedBeforeItsEditIsSavedLeavesTheOtherUsers()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO PASSWD (LOGINID, USERNAME, PASSWORD, USERRIGHTS) VALUES ('CLERK', 'Counter Clerk', 'PW1', 'NNNNNNNNNNNNN')")
+            Dim m As New FrmMain
+            Ans(Of UserEdit)(Sub(f)
+                                    Ctl(Of TextBox)(f, "TxtUserName").Text = "Changed"
+                                    Ctl(Of TextBox)(f, "TxtPassword").Text = "PW2"
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                    If Not f.IsDisposed AndAlso f.Visible Then Ctl(Of Button)(f, "BtnCancel").PerformClick()
+                                End Sub)
+            Ans(Of FrmUser)(Sub(f)
+                                   Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGUser").Bookmark = 1
+                                   ' Another user deletes the clerk while the list still shows him.
+                                   Exec("DELETE FROM PASSWD WHERE LOGINID = 'CLERK'")
+                                   Ctl(Of Button)(f, "BtnEdit").PerformClick()
+                                   Ctl(Of Button)(f, "BtnExit").PerformClick()
+                               End Sub)
+            m.MnuSystemUser.PerformClick()
+            Assert.Equal(1L, Count("PASSWD", "1 = 1"))
+            Assert.Equal(0L, Count("PASSWD", "USERNAME = 'Changed'"))
+            Assert.Equal("ADMINSYS", CStr(Scalar("SELECT PASSWORD FROM PASSWD")).Trim)
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoginTakesNoPasswordWrittenIntoTheProgram()
         OpenCompany()
         Try
@@ -500,6 +529,33 @@ Public Class SystemTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DefaultsHeldByAnotherUserKeepTheDecalList()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO DECAL (CUST_ID, TRUCKID, UNITNO) VALUES ('C1', 1, 'U1')")
+            Dim nDays = CLng(Scalar("SELECT DECALDAYS FROM SYSVALUE"))
+            Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+            Dim tSys = other.OpenTable("SYSVALUE", False, False)
+            tSys.First()
+            tSys.Lock(tSys.CurrentRow.RowId)
+            Dim m As New FrmMain
+            Ans(Of SysValue)(Sub(f)
+                                    Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NDecalDays").Value = nDays + 30
+                                    Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                End Sub)
+            m.MnuSystemSysDefaults.PerformClick()
+            Assert.Contains(Said, Function(c) c.Contains("Lock failed"))
+            Assert.Equal(nDays, CLng(Scalar("SELECT DECALDAYS FROM SYSVALUE")))
+            Assert.Equal(1L, Count("DECAL", "1 = 1"))
+            tSys.Close()
+            other.Close()
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>Opens a defaults screen from its menu item, sets it, saves, and reads the column back.</summary>
     Private Sub SaveDefault(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal setIt As Action(Of T), ByVal cCol As String, ByVal oWant As Object)
         Ans(Of T)(Sub(f)
@@ -540,6 +596,25 @@ Public Class SystemTests
                                                                          Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DFiscalEnd").Value = New Date(2026, 12, 31)
                                                                      End Sub, "date(FISCALEND)", "2026-12-31")
             Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub WorkOrderDefaultsKeepACounterEqualToTheLastOrderOnFile()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            ' The counter holds the last order number used (7); a new order takes 8. Leaving the
+            ' number box and saving must not move it on and skip a number.
+            Exec("INSERT INTO WORDER (ORDERNUM) VALUES (6), (7)")
+            Exec("UPDATE SYSVALUE SET ORDERNUM = 7")
+            SaveDefault(Of WODefault)(m.MnuSystemWODefault, Sub(f)
+                                                               f.C1NOrderNum.Focus()
+                                                               f.C1NWoLines.Focus()
+                                                           End Sub, "ORDERNUM", 7)
+            Assert.DoesNotContain("Work Order Number Already on File. Resetting to Last Work Order Number on File.", Said)
             m.Dispose()
         Finally
             CloseCompany()
@@ -722,6 +797,22 @@ Public Class SystemTests
             Assert.Equal(0.5, CDbl(Scalar("SELECT OUTSTAND FROM INVOICE WHERE INVOICE = 1001")))
             Assert.Equal("DUE", CStr(Scalar("SELECT STATUS FROM INVOICE WHERE INVOICE = 1001")).Trim)
             Assert.DoesNotContain(Said, Function(s) s.Contains("SQL"))
+            m.Dispose()
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileUpdateDropsTheDuplicateCoreRowAfterAnUnpairedRow()
+        OpenCompany()
+        Try
+            Dim m As New FrmMain
+            Exec("INSERT INTO COREADJ (COREADJID, PARTNO, ADJDATE, DETID) VALUES (1, 'A1', '2026-01-10', 0), (2, 'P1', '2026-01-12', 0), (3, 'P1', '2026-01-12', 7)")
+            m.MnuSystemFileUpdate.PerformClick()
+            Assert.Contains("Done", Said)
+            Assert.Equal(0L, Count("COREADJ", "COREADJID = 3"))
+            Assert.Equal(2L, Count("COREADJ", "1 = 1"))
             m.Dispose()
         Finally
             CloseCompany()
