@@ -52,11 +52,7 @@ Public Class ViewPartPic
                     lFlag = False
                 End If
             Finally
-                If oAdapter IsNot Nothing Then
-                    If oAdapter.SelectCommand IsNot Nothing Then oAdapter.SelectCommand.Dispose()
-                    oAdapter.Dispose()
-                    oAdapter = Nothing
-                End If
+                If oAdapter IsNot Nothing Then oAdapter.SelectCommand.Dispose() : oAdapter.Dispose()
             End Try
         Loop
         Cursor.Current = Cursors.Default

@@ -50,11 +50,7 @@ Public Class ViewReceipt
                     boolDBetry = False
                 End If
             Finally
-                If VistaDBDataAdapter1 IsNot Nothing Then
-                    If VistaDBDataAdapter1.SelectCommand IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose()
-                    VistaDBDataAdapter1.Dispose()
-                    VistaDBDataAdapter1 = Nothing
-                End If
+                If VistaDBDataAdapter1 IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose() : VistaDBDataAdapter1.Dispose()
             End Try
         End While
     End Sub
@@ -80,11 +76,7 @@ Public Class ViewReceipt
                     boolDBetry = False
                 End If
             Finally
-                If VistaDBDataAdapter1 IsNot Nothing Then
-                    If VistaDBDataAdapter1.SelectCommand IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose()
-                    VistaDBDataAdapter1.Dispose()
-                    VistaDBDataAdapter1 = Nothing
-                End If
+                If VistaDBDataAdapter1 IsNot Nothing Then VistaDBDataAdapter1.SelectCommand.Dispose() : VistaDBDataAdapter1.Dispose()
             End Try
         End While
     End Sub
