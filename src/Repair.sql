@@ -1,7 +1,7 @@
 -- Blank company data file (Repair.VDB6) for a new set of books: the schema and first rows.
 -- Built after every build into the output folder:  sqlite3 Repair.VDB6 < Repair.sql
 -- Tables and columns are the ones the program names (SQL text, Get/Put on tables, data rows,
--- ReIndex.3.vb); column order follows the grids that read SELECT * by position. Text keys are
+-- ReIndex.IndexDefinitions.vb); column order follows the grids that read SELECT * by position. Text keys are
 -- padded to their width by the program (FillInSpace), so text compares ignore trailing blanks
 -- (COLLATE RTRIM). Index names are TABLE_NAME for the VistaDB index NAME on TABLE.
 PRAGMA page_size = 4096;
