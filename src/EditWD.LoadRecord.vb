@@ -7,8 +7,8 @@ Partial Public Class EditWD
 
     Private Sub LoadContactInfo(ByVal cSearch As String, ByVal cWhich As String)
 
-        Dim cCatrSql As [String]
-        Dim cCatrSkl As [String]
+        Dim cSQLStr As [String]
+        Dim cFields As [String]
         Dim TmpDs As DataSet
 
 
@@ -21,12 +21,12 @@ Partial Public Class EditWD
             LcCustomer = cSearch.ToString.Trim.ToUpper
             LcCustomer = SysFunc.FillInSpace(LcCustomer.ToString, 20)
             TmpDs = New DataSet
-            cCatrSkl = "CUST_ID, FLEETCUST, CONTACT"
-            cCatrSql = "SELECT " + cCatrSkl.ToString + " FROM CUSTOMER WHERE CUST_ID = @CUST_ID"
+            cFields = "CUST_ID, FLEETCUST, CONTACT"
+            cSQLStr = "SELECT " + cFields.ToString + " FROM CUSTOMER WHERE CUST_ID = @CUST_ID"
 
             Try
                 Dim tAdapter As New VistaDBDataAdapter
-                tAdapter.SelectCommand = New VistaDBCommand(cCatrSql.ToString, SysVar.TConn)
+                tAdapter.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 tAdapter.SelectCommand.Parameters.AddWithValue("@CUST_ID", LcCustomer.ToString)
                 tAdapter.Fill(TmpDs, "CUSTOMER")
                 tAdapter.Dispose()
@@ -61,11 +61,11 @@ Partial Public Class EditWD
             LcPhone = cSearch.ToString.Trim.ToUpper
             TmpDs = New DataSet
             LcPhone = SysFunc.FillInSpace(LcPhone.ToString, 14)
-            cCatrSql = "SELECT PHONE, CONTACT FROM CASHCUST WHERE PHONE = @PHONE"
+            cSQLStr = "SELECT PHONE, CONTACT FROM CASHCUST WHERE PHONE = @PHONE"
 
             Try
                 Dim tAdapter As New VistaDBDataAdapter
-                tAdapter.SelectCommand = New VistaDBCommand(cCatrSql.ToString, SysVar.TConn)
+                tAdapter.SelectCommand = New VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 tAdapter.SelectCommand.Parameters.AddWithValue("@PHONE", LcPhone.ToString)
                 tAdapter.Fill(TmpDs, "CASHCUST")
                 tAdapter.Dispose()
