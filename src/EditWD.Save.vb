@@ -110,12 +110,12 @@ Partial Public Class EditWD
         Dim lSaveOK As Boolean
         Dim OCashTable As IVistaDBTable
 
-        If Not CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            If Not CType(Me.C1DIns_From, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
+        If Not Me.C1DInsTo.ValueIsDbNull Then
+            If Not Me.C1DIns_From.ValueIsDbNull Then
                 ' Only the date parts are compared, so From and To on the same day pass whatever
                 ' their times. The check runs only when both dates are entered. On failure both
                 ' are cleared and nothing is saved.
-                If CType(CType(Me.C1DIns_From, C1.Win.C1Input.C1TextBox).Value, Date).Date > CType(CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).Value, Date).Date Then
+                If CType(Me.C1DIns_From.Value, Date).Date > CType(Me.C1DInsTo.Value, Date).Date Then
                     MsgBox("Error in Insurance From and To Date", vbCritical, "Insurance From and To Date Validation")
                     Me.C1DIns_From.Clear()
                     Me.C1DInsTo.Clear()
@@ -210,8 +210,8 @@ Partial Public Class EditWD
             End If
         End If
 
-        If Not CType(Me.TdbPhone, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutString("Phone", CType(Me.TdbPhone, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.TdbPhone.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutString("Phone", Me.TdbPhone.Value)
         Else
             SysVar.TWOrderTable.PutNull("Phone")
         End If
@@ -229,8 +229,8 @@ Partial Public Class EditWD
         SysVar.TWOrderTable.PutString("UnitNo", Me.TxtUnitNo.Text.ToString.Trim)
         SysVar.TWOrderTable.PutString("Decal", Me.RemoveSpaces.ToString.Trim)
         SysVar.TWOrderTable.PutString("BodyStyle", Me.TxtBodyStyle.Text.ToString.Trim)
-        SysVar.TWOrderTable.PutInt32("Year", CType(Me.C1NYear, C1.Win.C1Input.C1TextBox).Value)
-        SysVar.TWOrderTable.PutDouble("Hours", CType(Me.C1NHours, C1.Win.C1Input.C1TextBox).Value)
+        SysVar.TWOrderTable.PutInt32("Year", Me.C1NYear.Value)
+        SysVar.TWOrderTable.PutDouble("Hours", Me.C1NHours.Value)
         SysVar.TWOrderTable.PutString("Mech", Me.TxtMech.Text.ToString.Trim)
         SysVar.TWOrderTable.PutString("Make", Me.C1CMake.Text.ToString.Trim)
         SysVar.TWOrderTable.PutString("AssignedUser", Me.C1CAssignedUser.Text.ToString.Trim)
@@ -248,22 +248,22 @@ Partial Public Class EditWD
         SysVar.TWOrderTable.PutString("GLCode", Me.C1CGLCode.Text.ToString.Trim)
         SysVar.TWOrderTable.PutString("CostCenter", Me.TxtCostCenter.Text.ToString.Trim)
         SysVar.TWOrderTable.PutString("ClaimNo", Me.TxtClaimNo.Text.ToString.Trim)
-        SysVar.TWOrderTable.PutDouble("Mileage", CType(Me.C1NMileage, C1.Win.C1Input.C1TextBox).Value)
+        SysVar.TWOrderTable.PutDouble("Mileage", Me.C1NMileage.Value)
         SysVar.TWOrderTable.PutInt64("TruckId", Me.nTruckId)
 
         ' An empty order date is saved as the current date and time, so OrdDate is never null.
-        If Not CType(Me.C1DOrdDate, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("OrdDate", CType(Me.C1DOrdDate, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DOrdDate.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("OrdDate", Me.C1DOrdDate.Value)
         Else
             SysVar.TWOrderTable.PutDateTime("OrdDate", Now())
         End If
-        If Not CType(Me.C1DMVDate, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("MvDate", CType(Me.C1DMVDate, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DMVDate.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("MvDate", Me.C1DMVDate.Value)
         Else
             SysVar.TWOrderTable.PutNull("MvDate")
         End If
-        If Not CType(Me.C1DPickupDate, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("PickUpDate", CType(Me.C1DPickupDate, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DPickupDate.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("PickUpDate", Me.C1DPickupDate.Value)
         Else
             SysVar.TWOrderTable.PutNull("PickUpDate")
         End If
@@ -275,18 +275,18 @@ Partial Public Class EditWD
             SysVar.TWOrderTable.PutBoolean("Acct", True)
         End If
 
-        If Not CType(Me.C1DInspection_Date, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("Inspection_Date", CType(Me.C1DInspection_Date, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DInspection_Date.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("Inspection_Date", Me.C1DInspection_Date.Value)
         Else
             SysVar.TWOrderTable.PutNull("Inspection_Date")
         End If
-        If Not CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("InsTo", CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DInsTo.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("InsTo", Me.C1DInsTo.Value)
         Else
             SysVar.TWOrderTable.PutNull("InsTo")
         End If
-        If Not CType(Me.C1DIns_From, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
-            SysVar.TWOrderTable.PutDateTime("Ins_From", CType(Me.C1DIns_From, C1.Win.C1Input.C1TextBox).Value)
+        If Not Me.C1DIns_From.ValueIsDbNull Then
+            SysVar.TWOrderTable.PutDateTime("Ins_From", Me.C1DIns_From.Value)
         Else
             SysVar.TWOrderTable.PutNull("Ins_From")
         End If
@@ -311,7 +311,7 @@ Partial Public Class EditWD
 
 
         'SAVE CUSTOMER INFO -  CASH CUSTOMER ONLY
-        cPhoneNum = CType(Me.TdbPhone, C1.Win.C1Input.C1TextBox).Value.ToString.Trim
+        cPhoneNum = Me.TdbPhone.Value.ToString.Trim
         ' One-time customers are recorded only when no customer code is entered and a phone number
         ' is given.
         If Me.TxtCust_Id.Text.ToString.Trim.ToString.Trim.Length = 0 And cPhoneNum.ToString.Trim.Length > 0 Then
@@ -334,7 +334,7 @@ Partial Public Class EditWD
                 lSaveOK = True
             End If
             If lSaveOK Then
-                OCashTable.PutString("Phone", CType(Me.TdbPhone, C1.Win.C1Input.C1TextBox).Value.ToString.Trim)
+                OCashTable.PutString("Phone", Me.TdbPhone.Value.ToString.Trim)
                 OCashTable.PutString("Company", Me.TxtCompany.Text.ToString.Trim)
                 OCashTable.PutString("Comp2", Me.TxtComp2.Text.ToString.Trim)
                 OCashTable.PutString("Addr1", Me.TxtAddr1.Text.ToString.Trim)
@@ -388,7 +388,7 @@ Partial Public Class EditWD
         ' Customer insurance is carried forward only when RetIsItUS is true, an insurance To date
         ' is entered and the customer code is found.
         If SysFunc.RetIsItUS() Then
-            If CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).ValueIsDbNull Then
+            If Me.C1DInsTo.ValueIsDbNull Then
                 Exit Sub
             End If
             cCustCode = Me.TxtCust_Id.Text.ToString.Trim
@@ -399,13 +399,13 @@ Partial Public Class EditWD
                 Exit Sub
             End If
             cInsPol = Me.TxtIns_Policy.Text.ToString.Trim
-            dInsExpiry = CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).Value
+            dInsExpiry = Me.C1DInsTo.Value
             lDateChange = False
             lPolChange = False
             ' The stored expiry is only moved later or filled in when empty. An entered date on or
             ' before the stored one leaves it unchanged.
             If Not SysVar.TCustomerTable.Get("Ins_Expiry").IsNull Then
-                If CType(CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).Value, Date).Date > CType(SysVar.TCustomerTable.Get("Ins_Expiry").Value, Date).Date Then
+                If CType(Me.C1DInsTo.Value, Date).Date > CType(SysVar.TCustomerTable.Get("Ins_Expiry").Value, Date).Date Then
                     lDateChange = True
                 End If
             End If
@@ -426,7 +426,7 @@ Partial Public Class EditWD
                 ' The work order has already been saved at this point.
                 If Not DBFOpen.LockRecord(SysVar.TCustomerTable, "Customer Record") Then Exit Sub
                 If lDateChange Then
-                    SysVar.TCustomerTable.PutDateTime("Ins_Expiry", CType(Me.C1DInsTo, C1.Win.C1Input.C1TextBox).Value)
+                    SysVar.TCustomerTable.PutDateTime("Ins_Expiry", Me.C1DInsTo.Value)
                 End If
                 If lPolChange Then
                     SysVar.TCustomerTable.PutString("Ins_Policy", cInsPol.ToString.Trim)
