@@ -220,7 +220,7 @@ Module EstToInv
 
                 ' Quantity times unit price is rounded to cents before any tax is worked out, so
                 ' the taxes follow the rounded line amount.
-                dTax = Math.Round(CDbl(nQty * dEach), 2)
+                dTax = Math.Round(nQty * dEach, 2)
                 dPrice = dTax
 
                 dNewPrice = dTax
@@ -363,38 +363,38 @@ Module EstToInv
                 nNextDetId = ReturnNextInt64Id3("INVPART", "DETPARTID", "DETID")
 
                 SysVar.TInvPartTable.Insert()
-                SysVar.TInvPartTable.PutInt64("DetId", CLng(nNextDetId))
+                SysVar.TInvPartTable.PutInt64("DetId", nNextDetId)
                 ' PSTAmt is written as 0. The PST amount for the line goes in Pst.
                 SysVar.TInvPartTable.PutDouble("PSTAmt", 0)
-                SysVar.TInvPartTable.PutInt64("Invoice", CLng(nInvoice))
+                SysVar.TInvPartTable.PutInt64("Invoice", nInvoice)
                 SysVar.TInvPartTable.PutInt64("WarrantyInvoice", 0)
-                SysVar.TInvPartTable.PutString("PartNo", CStr(cPartNo.ToString.Trim))
-                SysVar.TInvPartTable.PutString("Descript", CStr(GetStrData(tTable, "Descript").ToString.Trim))
-                SysVar.TInvPartTable.PutDouble("Each", CDbl(dEach))
-                SysVar.TInvPartTable.PutInt64("Qty", CLng(nQty))
+                SysVar.TInvPartTable.PutString("PartNo", cPartNo.ToString.Trim)
+                SysVar.TInvPartTable.PutString("Descript", GetStrData(tTable, "Descript").ToString.Trim)
+                SysVar.TInvPartTable.PutDouble("Each", dEach)
+                SysVar.TInvPartTable.PutInt64("Qty", nQty)
                 SysVar.TInvPartTable.PutInt64("CoreQty", 0)
-                SysVar.TInvPartTable.PutDouble("Price", CDbl(dLineTotal))
-                SysVar.TInvPartTable.PutDouble("Total", CDbl(dTot))
-                SysVar.TInvPartTable.PutDouble("Gst", CDbl(dGst))
-                SysVar.TInvPartTable.PutDouble("Pst", CDbl(dPstAmt))
-                SysVar.TInvPartTable.PutDouble("OtherTax1", CDbl(dOtherTax1))
-                SysVar.TInvPartTable.PutDouble("OtherTax2", CDbl(dOtherTax2))
-                SysVar.TInvPartTable.PutDouble("OtherTax3", CDbl(dOtherTax3))
-                SysVar.TInvPartTable.PutDouble("OtherTax4", CDbl(dOtherTax4))
-                SysVar.TInvPartTable.PutDouble("Cost", CDbl(dCost))
-                SysVar.TInvPartTable.PutDouble("LevyEach", CDbl(dLevyEach))
-                SysVar.TInvPartTable.PutDouble("Levy", CDbl(dLevy))
-                SysVar.TInvPartTable.PutBoolean("ChgPst", CBool(lChgPartPst))
-                SysVar.TInvPartTable.PutBoolean("ChgGst", CBool(lChgPartGst))
-                SysVar.TInvPartTable.PutBoolean("ChgOtherTax1", CBool(lChgOtherTax1))
-                SysVar.TInvPartTable.PutBoolean("ChgOtherTax2", CBool(lChgOtherTax2))
-                SysVar.TInvPartTable.PutBoolean("ChgOtherTax3", CBool(lChgOtherTax3))
-                SysVar.TInvPartTable.PutBoolean("ChgOtherTax4", CBool(lChgOtherTax4))
-                SysVar.TInvPartTable.PutDateTime("InvDate", CDate(dPriceDate.Date))
+                SysVar.TInvPartTable.PutDouble("Price", dLineTotal)
+                SysVar.TInvPartTable.PutDouble("Total", dTot)
+                SysVar.TInvPartTable.PutDouble("Gst", dGst)
+                SysVar.TInvPartTable.PutDouble("Pst", dPstAmt)
+                SysVar.TInvPartTable.PutDouble("OtherTax1", dOtherTax1)
+                SysVar.TInvPartTable.PutDouble("OtherTax2", dOtherTax2)
+                SysVar.TInvPartTable.PutDouble("OtherTax3", dOtherTax3)
+                SysVar.TInvPartTable.PutDouble("OtherTax4", dOtherTax4)
+                SysVar.TInvPartTable.PutDouble("Cost", dCost)
+                SysVar.TInvPartTable.PutDouble("LevyEach", dLevyEach)
+                SysVar.TInvPartTable.PutDouble("Levy", dLevy)
+                SysVar.TInvPartTable.PutBoolean("ChgPst", lChgPartPst)
+                SysVar.TInvPartTable.PutBoolean("ChgGst", lChgPartGst)
+                SysVar.TInvPartTable.PutBoolean("ChgOtherTax1", lChgOtherTax1)
+                SysVar.TInvPartTable.PutBoolean("ChgOtherTax2", lChgOtherTax2)
+                SysVar.TInvPartTable.PutBoolean("ChgOtherTax3", lChgOtherTax3)
+                SysVar.TInvPartTable.PutBoolean("ChgOtherTax4", lChgOtherTax4)
+                SysVar.TInvPartTable.PutDateTime("InvDate", dPriceDate.Date)
                 ' The rates for the price date are stored even when that tax is not charged on the
                 ' line.
-                SysVar.TInvPartTable.PutDouble("PstPer", CDbl(GetPSTPercent(dPriceDate)))
-                SysVar.TInvPartTable.PutDouble("GstPer", CDbl(GetGSTPercent(dPriceDate)))
+                SysVar.TInvPartTable.PutDouble("PstPer", GetPSTPercent(dPriceDate))
+                SysVar.TInvPartTable.PutDouble("GstPer", GetGSTPercent(dPriceDate))
                 ' PartGroup holds the trimmed labour code, tying the part line to the labour it
                 ' came from.
                 SysVar.TInvPartTable.PutString("PartGroup", cLabNo.ToString.Trim)
@@ -404,7 +404,7 @@ Module EstToInv
                 SysVar.TInvPartTable.PutDouble("WarrantyCost", 0)
 
                 SysVar.TInvPartTable.PutString("UserId", SysVar.iUserId.ToString.Trim)
-                SysVar.TInvPartTable.PutDateTime("ChgDate", CDate(Now))
+                SysVar.TInvPartTable.PutDateTime("ChgDate", Now)
                 SysVar.TInvPartTable.Post()
                 SysVar.TInvPartTable.Unlock(SysVar.TInvPartTable.CurrentRow.RowId)
 
@@ -532,7 +532,7 @@ Module EstToInv
                 Dim dLineTotal As Double
                 Dim dLevy As Double
 
-                dTax = Math.Round(CDbl(nQty * dEach), 2)
+                dTax = Math.Round(nQty * dEach, 2)
                 dPrice = dTax
 
                 dNewPrice = dTax
@@ -672,35 +672,35 @@ Module EstToInv
                 nNextDetId = ReturnNextInt64Id3("WOPART", "DETPARTID", "DETID")
 
                 SysVar.TWOPartTable.Insert()
-                SysVar.TWOPartTable.PutInt64("DetId", CLng(nNextDetId))
+                SysVar.TWOPartTable.PutInt64("DetId", nNextDetId)
                 SysVar.TWOPartTable.PutInt64("WarrantyInvoice", 0)
-                SysVar.TWOPartTable.PutInt64("OrdernUm", CLng(nWONum))
+                SysVar.TWOPartTable.PutInt64("OrdernUm", nWONum)
                 ' PSTAmt is written as 0. The PST amount goes in Pst.
                 SysVar.TWOPartTable.PutDouble("PSTAmt", 0)
-                SysVar.TWOPartTable.PutString("PartNo", CStr(cPartNo.ToString.Trim))
-                SysVar.TWOPartTable.PutString("Descript", CStr(GetStrData(tTable, "Descript").ToString.Trim))
-                SysVar.TWOPartTable.PutDouble("Each", CDbl(dEach))
-                SysVar.TWOPartTable.PutInt64("Qty", CLng(nQty))
-                SysVar.TWOPartTable.PutDouble("Price", CDbl(dLineTotal))
-                SysVar.TWOPartTable.PutDouble("Total", CDbl(dTot))
-                SysVar.TWOPartTable.PutDouble("Gst", CDbl(dGst))
-                SysVar.TWOPartTable.PutDouble("Pst", CDbl(dPstAmt))
-                SysVar.TWOPartTable.PutDouble("OtherTax1", CDbl(dOtherTax1))
-                SysVar.TWOPartTable.PutDouble("OtherTax2", CDbl(dOtherTax2))
-                SysVar.TWOPartTable.PutDouble("OtherTax3", CDbl(dOtherTax3))
-                SysVar.TWOPartTable.PutDouble("OtherTax4", CDbl(dOtherTax4))
-                SysVar.TWOPartTable.PutDouble("Levy", CDbl(dLevy))
-                SysVar.TWOPartTable.PutDouble("LevyEach", CDbl(dLevyEach))
-                SysVar.TWOPartTable.PutDouble("Cost", CDbl(dCost))
-                SysVar.TWOPartTable.PutBoolean("ChgPst", CBool(lChgPartPst))
-                SysVar.TWOPartTable.PutBoolean("ChgGst", CBool(lChgPartGst))
-                SysVar.TWOPartTable.PutBoolean("ChgOtherTax1", CBool(lChgOtherTax1))
-                SysVar.TWOPartTable.PutBoolean("ChgOtherTax2", CBool(lChgOtherTax2))
-                SysVar.TWOPartTable.PutBoolean("ChgOtherTax3", CBool(lChgOtherTax3))
-                SysVar.TWOPartTable.PutBoolean("ChgOtherTax4", CBool(lChgOtherTax4))
-                SysVar.TWOPartTable.PutDateTime("WODate", CDate(dPriceDate.Date))
-                SysVar.TWOPartTable.PutDouble("PstPer", CDbl(GetPSTPercent(dPriceDate)))
-                SysVar.TWOPartTable.PutDouble("GstPer", CDbl(GetGSTPercent(dPriceDate)))
+                SysVar.TWOPartTable.PutString("PartNo", cPartNo.ToString.Trim)
+                SysVar.TWOPartTable.PutString("Descript", GetStrData(tTable, "Descript").ToString.Trim)
+                SysVar.TWOPartTable.PutDouble("Each", dEach)
+                SysVar.TWOPartTable.PutInt64("Qty", nQty)
+                SysVar.TWOPartTable.PutDouble("Price", dLineTotal)
+                SysVar.TWOPartTable.PutDouble("Total", dTot)
+                SysVar.TWOPartTable.PutDouble("Gst", dGst)
+                SysVar.TWOPartTable.PutDouble("Pst", dPstAmt)
+                SysVar.TWOPartTable.PutDouble("OtherTax1", dOtherTax1)
+                SysVar.TWOPartTable.PutDouble("OtherTax2", dOtherTax2)
+                SysVar.TWOPartTable.PutDouble("OtherTax3", dOtherTax3)
+                SysVar.TWOPartTable.PutDouble("OtherTax4", dOtherTax4)
+                SysVar.TWOPartTable.PutDouble("Levy", dLevy)
+                SysVar.TWOPartTable.PutDouble("LevyEach", dLevyEach)
+                SysVar.TWOPartTable.PutDouble("Cost", dCost)
+                SysVar.TWOPartTable.PutBoolean("ChgPst", lChgPartPst)
+                SysVar.TWOPartTable.PutBoolean("ChgGst", lChgPartGst)
+                SysVar.TWOPartTable.PutBoolean("ChgOtherTax1", lChgOtherTax1)
+                SysVar.TWOPartTable.PutBoolean("ChgOtherTax2", lChgOtherTax2)
+                SysVar.TWOPartTable.PutBoolean("ChgOtherTax3", lChgOtherTax3)
+                SysVar.TWOPartTable.PutBoolean("ChgOtherTax4", lChgOtherTax4)
+                SysVar.TWOPartTable.PutDateTime("WODate", dPriceDate.Date)
+                SysVar.TWOPartTable.PutDouble("PstPer", GetPSTPercent(dPriceDate))
+                SysVar.TWOPartTable.PutDouble("GstPer", GetGSTPercent(dPriceDate))
                 SysVar.TWOPartTable.PutString("PartGroup", cLabNo.ToString.Trim)
 
                 SysVar.TWOPartTable.PutBoolean("WarrantyReplacement", False)
@@ -708,7 +708,7 @@ Module EstToInv
                 SysVar.TWOPartTable.PutDouble("WarrantyCost", 0)
 
                 SysVar.TWOPartTable.PutString("UserId", SysVar.iUserId.ToString.Trim)
-                SysVar.TWOPartTable.PutDateTime("ChgDate", CDate(Now))
+                SysVar.TWOPartTable.PutDateTime("ChgDate", Now)
                 SysVar.TWOPartTable.Post()
                 SysVar.TWOPartTable.Unlock(SysVar.TWOPartTable.CurrentRow.RowId)
 
@@ -745,7 +745,7 @@ Module EstToInv
             ' The header starts with every money field at zero. TotalInvoiceDetailRecords fills
             ' them in, so it must run after both TrLabour and TrParts.
             SysVar.TInvoiceTable.Insert()
-            SysVar.TInvoiceTable.PutInt64("Invoice", CLng(nNextInvoice))
+            SysVar.TInvoiceTable.PutInt64("Invoice", nNextInvoice)
             SysVar.TInvoiceTable.PutInt64("LeinId", 0)
             SysVar.TInvoiceTable.PutString("InvStat", "OPEN")
             SysVar.TInvoiceTable.PutString("Status", "DUE")
@@ -813,7 +813,7 @@ Module EstToInv
             SysVar.TInvoiceTable.PutDouble("Mileage", GetDoubleData(EstTable, "Mileage"))
             ' The header date includes the time of day. The copied detail lines use today's date
             ' only.
-            SysVar.TInvoiceTable.PutDateTime("InvDate", CDate(Now))
+            SysVar.TInvoiceTable.PutDateTime("InvDate", Now)
             SysVar.TInvoiceTable.PutNull("MvDate")
             SysVar.TInvoiceTable.PutNull("WarrantyDate")
             SysVar.TInvoiceTable.PutNull("ServiceDue")
@@ -841,7 +841,7 @@ Module EstToInv
             ' The estimate is marked with the invoice number only if its record can be locked. The
             ' invoice is created and returned either way.
             If LockRecord(EstTable, "Estimates Header Record") Then
-                EstTable.PutInt64("Invoice", CLng(nNextInvoice))
+                EstTable.PutInt64("Invoice", nNextInvoice)
                 EstTable.Post()
                 EstTable.Unlock(EstTable.CurrentRow.RowId)
             End If
@@ -875,8 +875,8 @@ Module EstToInv
                 nNextDetId = ReturnNextInt64Id3("INVLAB", "DETLABID", "DETID")
 
                 SysVar.TInvLabTable.Insert()
-                SysVar.TInvLabTable.PutInt64("DetId", CLng(nNextDetId))
-                SysVar.TInvLabTable.PutInt64("Invoice", CLng(nInv))
+                SysVar.TInvLabTable.PutInt64("DetId", nNextDetId)
+                SysVar.TInvLabTable.PutInt64("Invoice", nInv)
                 SysVar.TInvLabTable.PutString("LabNo", GetStrData(EstLabTable, "LabNo").ToString)
                 SysVar.TInvLabTable.PutString("Descript", GetStrData(EstLabTable, "Descript").ToString)
                 SysVar.TInvLabTable.PutDouble("Each", GetDoubleData(EstLabTable, "Each"))
@@ -897,9 +897,9 @@ Module EstToInv
                 SysVar.TInvLabTable.PutBoolean("ChgOtherTax3", GetBooleanData(EstLabTable, "ChgOtherTax3"))
                 SysVar.TInvLabTable.PutBoolean("ChgOtherTax4", GetBooleanData(EstLabTable, "ChgOtherTax4"))
                 SysVar.TInvLabTable.PutBoolean("SupYn", GetBooleanData(EstLabTable, "SupYn"))
-                SysVar.TInvLabTable.PutDateTime("InvDate", CDate(Now.Date))
+                SysVar.TInvLabTable.PutDateTime("InvDate", Now.Date)
                 SysVar.TInvLabTable.PutString("UserId", SysVar.iUserId.ToString.Trim)
-                SysVar.TInvLabTable.PutDateTime("ChgDate", CDate(Now))
+                SysVar.TInvLabTable.PutDateTime("ChgDate", Now)
                 SysVar.TInvLabTable.Post()
                 SysVar.TInvLabTable.Unlock(SysVar.TInvLabTable.CurrentRow.RowId)
                 EstLabTable.Next()
@@ -927,8 +927,8 @@ Module EstToInv
                 nNextDetId = ReturnNextInt64Id3("INVPART", "DETPARTID", "DETID")
 
                 SysVar.TInvPartTable.Insert()
-                SysVar.TInvPartTable.PutInt64("DetId", CLng(nNextDetId))
-                SysVar.TInvPartTable.PutInt64("Invoice", CLng(nInv))
+                SysVar.TInvPartTable.PutInt64("DetId", nNextDetId)
+                SysVar.TInvPartTable.PutInt64("Invoice", nInv)
                 SysVar.TInvPartTable.PutString("PartNo", GetStrData(EstPartTable, "PartNo").ToString)
                 SysVar.TInvPartTable.PutString("Descript", GetStrData(EstPartTable, "Descript").ToString)
                 SysVar.TInvPartTable.PutDouble("Each", GetDoubleData(EstPartTable, "Each"))
@@ -952,7 +952,7 @@ Module EstToInv
                 SysVar.TInvPartTable.PutBoolean("ChgOtherTax2", GetBooleanData(EstPartTable, "ChgOtherTax2"))
                 SysVar.TInvPartTable.PutBoolean("ChgOtherTax3", GetBooleanData(EstPartTable, "ChgOtherTax3"))
                 SysVar.TInvPartTable.PutBoolean("ChgOtherTax4", GetBooleanData(EstPartTable, "ChgOtherTax4"))
-                SysVar.TInvPartTable.PutDateTime("InvDate", CDate(Now.Date))
+                SysVar.TInvPartTable.PutDateTime("InvDate", Now.Date)
 
                 SysVar.TInvPartTable.PutBoolean("WarrantyReplacement", False)
                 SysVar.TInvPartTable.PutNull("WarrantyToDate")
@@ -961,7 +961,7 @@ Module EstToInv
                 SysVar.TInvPartTable.PutDouble("PSTAmt", 0)
                 SysVar.TInvPartTable.PutInt64("WarrantyInvoice", 0)
                 SysVar.TInvPartTable.PutString("UserId", SysVar.iUserId.ToString.Trim)
-                SysVar.TInvPartTable.PutDateTime("ChgDate", CDate(Now))
+                SysVar.TInvPartTable.PutDateTime("ChgDate", Now)
                 SysVar.TInvPartTable.Post()
                 SysVar.TInvPartTable.Unlock(SysVar.TInvPartTable.CurrentRow.RowId)
 
