@@ -41,7 +41,7 @@ Public Class FrmEst
         If cCustCode.ToString.Trim.Length > 0 Then
             ' Codes shorter than 20 characters go through SysFunc.FillInSpace with width 20 before
             ' the equality lookup. Keep this in step with how CUST_ID is stored.
-            If cCustCode.ToString.Length < 20 Then cCustCode = SysFunc.FillInSpace(CStr(cCustCode.ToString), 20)
+            If cCustCode.ToString.Length < 20 Then cCustCode = SysFunc.FillInSpace(cCustCode.ToString, 20)
             Me.LblCellNo.ResetText()
             Me.LblContact.ResetText()
             Me.LblFax.ResetText()
@@ -55,7 +55,7 @@ Public Class FrmEst
                 Dim TRDA_Cust As New VistaDBDataAdapter
                 Try
                     TRDA_Cust.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect1.ToString, SysVar.TConn)
-                    TRDA_Cust.SelectCommand.Parameters.AddWithValue("@CustId", CStr(cCustCode.ToString))
+                    TRDA_Cust.SelectCommand.Parameters.AddWithValue("@CustId", cCustCode.ToString)
                     TRDA_Cust.Fill(DS_CustComments, "CUSTOMER")
                     bcustLock = False
                     Exit Do
@@ -82,8 +82,8 @@ Public Class FrmEst
             ' FillInSpace to width 14 when shorter.
             cPhone = DBFOpen.GetStrData(TESTTable, "Phone").ToString
             If cPhone.ToString.Trim.Length > 0 Then
-                If cPhone.ToString.Trim.Length < 14 Then cPhone = SysFunc.FillInSpace(CStr(cPhone.ToString), 14)
-                Me.LblContact.Text = DBFOpen.ReturnNameOrDecription("CASHCUST", "PHONE", CStr(cPhone.ToString), "CONTACT", "").ToString.Trim
+                If cPhone.ToString.Trim.Length < 14 Then cPhone = SysFunc.FillInSpace(cPhone.ToString, 14)
+                Me.LblContact.Text = DBFOpen.ReturnNameOrDecription("CASHCUST", "PHONE", cPhone.ToString, "CONTACT", "").ToString.Trim
             End If
         End If
 
