@@ -364,10 +364,10 @@ Public Class FrmEst
             Dim StatusFr As New FrmStatus
             StatusFr.Show("Creating New Invoice from Estimate. Please Wait...")
             ' Returns the new invoice number. A value of 0 or below gives no message.
-            Dim frm As Int64 = EstToInv.EstimateToInvoice(iEstNum)
+            Dim nInvoice As Int64 = EstToInv.EstimateToInvoice(iEstNum)
             StatusFr.Dispose()
-            If frm > 0 Then
-                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(frm), 0, "Estimate Transfer to Invoice Complete")
+            If nInvoice > 0 Then
+                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(nInvoice), 0, "Estimate Transfer to Invoice Complete")
             End If
         End If
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
