@@ -367,7 +367,7 @@ Public Class FrmEst
             Dim nInvoice As Int64 = EstToInv.EstimateToInvoice(iEstNum)
             StatusFr.Dispose()
             If nInvoice > 0 Then
-                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(nInvoice), 0, "Estimate Transfer to Invoice Complete")
+                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(nInvoice), vbOKOnly, "Estimate Transfer to Invoice Complete")
             End If
         End If
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
