@@ -64,7 +64,7 @@ Public Class FrmDecal
     Private Sub FrmDecal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown 'Change enter to tab keystroke
         ' KeyPreview lets the form see Enter before the focused control does, and it is turned
         ' into Tab.
-        If e.KeyCode = 13 Then 'Enter key hit
+        If e.KeyCode = Keys.Enter Then 'Enter key hit
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
