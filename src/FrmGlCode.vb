@@ -425,7 +425,7 @@ Public Class FrmGlCode
         lDClick = False
     End Sub
     Private Sub DbGLCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DbGLCode.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             e.Handled = True
             BtnEdit_Click(sender, e)
         End If
