@@ -197,7 +197,7 @@ Public Class FrmCollet
 		If DbGColl.Bookmark >= 0 Then
 			If SysFunc.ScrAccess(5, "W") Then
 				' 6 is the Yes answer of a Yes/No box.
-				If MsgBox("Delete Collection Letter Record Selected?", vbYesNo, "Delete Collection Letter Record") = 6 Then
+				If MsgBox("Delete Collection Letter Record Selected?", vbYesNo, "Delete Collection Letter Record") = MsgBoxResult.Yes Then
 					nCode = Val(DbGColl(DbGColl.Bookmark, 4).ToString)
 					DBFOpen.DeleteInt64RecordFromTable("COLLET", "COLLNUM", nCode)
 					OpenDatabases()
