@@ -67,34 +67,34 @@ Public Class EstDefault
     ''' </summary>
     Private Sub C1NEstNum_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1NEstNum.Validating
         Dim lRecNo As Long = CLng(C1NEstNum.Value)
-        Dim tInvitTable As VistaDB.DDA.IVistaDBTable = OpenOneFile("ESTIMATE")
+        Dim EstTable As VistaDB.DDA.IVistaDBTable = OpenOneFile("ESTIMATE")
         If lRecNo > 0 Then
-            If tInvitTable.Find("ESTNUM:" & lRecNo, "ESTIMATE_ESTNUM", False, False) = True Then
-                tInvitTable.ActiveIndex = "ESTIMATE_ESTNUM"
-                tInvitTable.Last()
-                If lRecNo < GetInt64Data(tInvitTable, "EstNum") Then
+            If EstTable.Find("ESTNUM:" & lRecNo, "ESTIMATE_ESTNUM", False, False) = True Then
+                EstTable.ActiveIndex = "ESTIMATE_ESTNUM"
+                EstTable.Last()
+                If lRecNo < GetInt64Data(EstTable, "EstNum") Then
                     MsgBox("Estimate Number Already on File. Resetting to Last Estimate number on File.", MsgBoxStyle.Critical, "Set Next Estimate Number")
-                    tInvitTable.ActiveIndex = "ESTIMATE_ESTNUM"
-                    tInvitTable.Last()
-                    C1NEstNum.Value = GetInt64Data(tInvitTable, "EstNum") + 1L
+                    EstTable.ActiveIndex = "ESTIMATE_ESTNUM"
+                    EstTable.Last()
+                    C1NEstNum.Value = GetInt64Data(EstTable, "EstNum") + 1L
                 End If
             Else
-                tInvitTable.ActiveIndex = "ESTIMATE_ESTNUM"
-                tInvitTable.Last()
-                If lRecNo < GetInt64Data(tInvitTable, "EstNum") Then
+                EstTable.ActiveIndex = "ESTIMATE_ESTNUM"
+                EstTable.Last()
+                If lRecNo < GetInt64Data(EstTable, "EstNum") Then
                     MsgBox("Estimate Number Already on File. Resetting to Last Estimate number on File.", MsgBoxStyle.Critical, "Set Next Estimate Number")
-                    tInvitTable.ActiveIndex = "ESTIMATE_ESTNUM"
-                    tInvitTable.Last()
-                    C1NEstNum.Value = GetInt64Data(tInvitTable, "EstNum") + 1L
+                    EstTable.ActiveIndex = "ESTIMATE_ESTNUM"
+                    EstTable.Last()
+                    C1NEstNum.Value = GetInt64Data(EstTable, "EstNum") + 1L
                 End If
             End If
         Else 'Reset to last entry Plus 1
-            tInvitTable.ActiveIndex = "ESTIMATE_ESTNUM"
-            tInvitTable.Last()
-            C1NEstNum.Value = GetInt64Data(tInvitTable, "EstNum") + 1L
+            EstTable.ActiveIndex = "ESTIMATE_ESTNUM"
+            EstTable.Last()
+            C1NEstNum.Value = GetInt64Data(EstTable, "EstNum") + 1L
         End If
         ' The estimate table is opened on each validation, so it is closed here every time.
-        tInvitTable.Close()
-        tInvitTable.Dispose()
+        EstTable.Close()
+        EstTable.Dispose()
     End Sub
 End Class
