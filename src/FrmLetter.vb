@@ -219,7 +219,7 @@ Public Class FrmLetter
                     sStr = New System.Text.StringBuilder()
                     ' LoadXml is given a file path, so the stored text is written to Letter.TXT in
                     ' the user data folder first. That file is overwritten on every open.
-                    sStr.Append(DirectCast(TLETTable.CurrentRow("LetterText"), VistaDB.IVistaDBValue).Value.ToString())
+                    sStr.Append(TLETTable.CurrentRow("LetterText").Value.ToString())
                     System.IO.File.WriteAllText(SysFunc.ReturnUserDataPath.ToString & "Letter.TXT", sStr.ToString)
                     C1EditorLetter.LoadXml(SysFunc.ReturnUserDataPath.ToString & "Letter.TXT")
                     '
