@@ -25,9 +25,9 @@ Public Class FrmCCard
             TxtNameOnCard.Clear()
             TdbCVV.Clear()
             CmbMonth.SelectedIndex = 0
-            Dim iRetVal As Integer
-            iRetVal = Now.Date.Year
-            CmbYear.SelectedIndex = CmbYear.FindStringExact(Str(iRetVal).ToString.Trim)
+            Dim iYear As Integer
+            iYear = Now.Date.Year
+            CmbYear.SelectedIndex = CmbYear.FindStringExact(Str(iYear).ToString.Trim)
 
             CmbPayType.Focus()
         Else
