@@ -324,7 +324,7 @@ Public Class EstPart
                     LoadEstPartRec()
                 Else
                     'Assign the Detail Id only when the record is loaded from the table.
-                    nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4)))
+                    nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4))
                     LoadEstPartRec()
                 End If
             Catch ex As Exception
@@ -638,7 +638,7 @@ Public Class EstPart
             LoadEstPartRec()
         Else
             'Assign the Detail Id only when the record is loaded from the table.
-            nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString))
+            nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString)
             LoadEstPartRec()
         End If
         C1SpellCheck.SetActiveSpellChecking(TxtDescript, True)
@@ -676,7 +676,7 @@ Public Class EstPart
             If DbGEstPart.Bookmark >= 0 Then
                 If SysFunc.ScrAccess(6, "W") = True Then
                     If MsgBox("Delete Estimate Part Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Estimate Part Detail Record") = vbYes Then
-                        Dim nDelId As Long = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString))
+                        Dim nDelId As Long = Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString)
                         ' The delete goes straight to the table by detail id. The totals are then
                         ' rebuilt and the grid reloaded so the screen and header match the
                         ' remaining lines.
@@ -689,7 +689,7 @@ Public Class EstPart
                             LoadEstPartRec()
                         Else
                             'Assign the Detail Id only when the record is loaded from the table.
-                            nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4)))
+                            nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4))
                             LoadEstPartRec()
                         End If
                         MsgBox("Estimate Part Detail Record Deleted!", MsgBoxStyle.Critical, "Delete Estimate Part Detail Record")
@@ -877,7 +877,7 @@ Public Class EstPart
 
         If Not cMode.ToString = "VIEW" Then
             If DbGEstPart.Bookmark >= 0 Then
-                nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString))
+                nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString)
                 If SysFunc.ScrAccess(6, "W") = True Then
                     lNewRec = False
                     LoadEstPartRec()
@@ -1010,7 +1010,7 @@ Public Class EstPart
             'User row change. Don't load record if the Highlighted row was changed by an Update or Save
             If nRow <> nLastRow Then
                 'Assign the Detail Id only when the record is loaded from the table.
-                nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4)))
+                nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4))
                 LoadEstPartRec()
             End If
         End If
@@ -1351,7 +1351,7 @@ Public Class EstPart
             LoadEstPartRec()
         Else
             'Assign the Detail Id only when the record is loaded from the table.
-            nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4)))
+            nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4))
             LoadEstPartRec()
         End If
     End Sub
@@ -1362,7 +1362,7 @@ Public Class EstPart
             LoadEstPartRec()
         Else
             'Assign the Detail Id only when the record is loaded from the table.
-            nDetId = CDbl(Val(DbGEstPart(DbGEstPart.Bookmark, 4)))
+            nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4))
             LoadEstPartRec()
         End If
     End Sub
