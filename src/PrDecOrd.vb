@@ -49,7 +49,7 @@ Public Class PrDecOrd
         Dim cHead As String
 
         Dim myHeader As RenderTable = New RenderTable(Pdoc)
-        Dim myPatron1 As RenderTable = New RenderTable(Pdoc)
+        Dim myDecalTable As RenderTable = New RenderTable(Pdoc)
 
         '--------------------------- Start of Printing ---------------------
         Pdoc.PageLayout.PageSettings.Landscape = True
@@ -104,33 +104,33 @@ Public Class PrDecOrd
 
         ' Marks row 0 as a table page header, so the column titles repeat on every page the list
         ' spans.
-        myPatron1.RowGroups(0, 1).PageHeader = True
-        myPatron1.Cells(0, 0).Text = "MVI DECAL #"
-        myPatron1.Cells(0, 1).Text = "INS. DATE"
-        myPatron1.Cells(0, 2).Text = "EXPIRY DATE"
-        myPatron1.Cells(0, 3).Text = "REGISTRATION #"
-        myPatron1.Cells(0, 4).Text = "PLATE #"
-        myPatron1.Cells(0, 5).Text = "OWNER"
-        myPatron1.Cells(0, 6).Text = "VIN"
-        myPatron1.Cells(0, 7).Text = "CONFIRM. #"
+        myDecalTable.RowGroups(0, 1).PageHeader = True
+        myDecalTable.Cells(0, 0).Text = "MVI DECAL #"
+        myDecalTable.Cells(0, 1).Text = "INS. DATE"
+        myDecalTable.Cells(0, 2).Text = "EXPIRY DATE"
+        myDecalTable.Cells(0, 3).Text = "REGISTRATION #"
+        myDecalTable.Cells(0, 4).Text = "PLATE #"
+        myDecalTable.Cells(0, 5).Text = "OWNER"
+        myDecalTable.Cells(0, 6).Text = "VIN"
+        myDecalTable.Cells(0, 7).Text = "CONFIRM. #"
 
         ' The widths total 10.3. Keep the total within the landscape width left after the 0.3in
         ' margins when changing any one of them.
-        myPatron1.Cols(0).Width = 1
-        myPatron1.Cols(1).Width = 1
-        myPatron1.Cols(2).Width = 1
-        myPatron1.Cols(3).Width = 1.4
-        myPatron1.Cols(4).Width = 0.9
-        myPatron1.Cols(5).Width = 2.2
-        myPatron1.Cols(6).Width = 1.5
-        myPatron1.Cols(7).Width = 1.3
+        myDecalTable.Cols(0).Width = 1
+        myDecalTable.Cols(1).Width = 1
+        myDecalTable.Cols(2).Width = 1
+        myDecalTable.Cols(3).Width = 1.4
+        myDecalTable.Cols(4).Width = 0.9
+        myDecalTable.Cols(5).Width = 2.2
+        myDecalTable.Cols(6).Width = 1.5
+        myDecalTable.Cols(7).Width = 1.3
 
 
-        myPatron1.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-        myPatron1.Rows(0).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Bottom
-        myPatron1.Rows(0).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Center
+        myDecalTable.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        myDecalTable.Rows(0).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Bottom
+        myDecalTable.Rows(0).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Center
 
-        myPatron1.Rows(0).Style.BackColor = System.Drawing.Color.FromArgb(225, 225, 225)
+        myDecalTable.Rows(0).Style.BackColor = System.Drawing.Color.FromArgb(225, 225, 225)
 
         ' Data starts at row 1 because row 0 holds the column titles.
         xRec = 1
@@ -156,29 +156,29 @@ Public Class PrDecOrd
         ' With no matching decals the loop does not run, and the table prints only its heading
         ' row, the blank row and "TOTAL: 0".
         For xRow = 0 To dsData.Tables("DECINV").Rows.Count - 1
-            myPatron1.Cells(xRec, 0).Text = dsData.Tables("DECINV").Rows(xRow).Item("DECAL").ToString.Trim
+            myDecalTable.Cells(xRec, 0).Text = dsData.Tables("DECINV").Rows(xRow).Item("DECAL").ToString.Trim
 
             If Not (IsDBNull(dsData.Tables("DECINV").Rows(xRow).Item("INSDATE"))) Then
-                myPatron1.Cells(xRec, 1).Text = VB.Format(dsData.Tables("DECINV").Rows(xRow).Item("INSDATE"), "MMM dd, yyyy")
+                myDecalTable.Cells(xRec, 1).Text = VB.Format(dsData.Tables("DECINV").Rows(xRow).Item("INSDATE"), "MMM dd, yyyy")
             End If
 
             If Not (IsDBNull(dsData.Tables("DECINV").Rows(xRow).Item("MVDATE"))) Then
-                myPatron1.Cells(xRec, 2).Text = VB.Format(dsData.Tables("DECINV").Rows(xRow).Item("MVDATE"), "MMM dd, yyyy")
+                myDecalTable.Cells(xRec, 2).Text = VB.Format(dsData.Tables("DECINV").Rows(xRow).Item("MVDATE"), "MMM dd, yyyy")
             End If
 
-            myPatron1.Cells(xRec, 3).Text = dsData.Tables("DECINV").Rows(xRow).Item("REGNO").ToString.Trim
-            myPatron1.Cells(xRec, 4).Text = dsData.Tables("DECINV").Rows(xRow).Item("PLATENO").ToString.Trim
+            myDecalTable.Cells(xRec, 3).Text = dsData.Tables("DECINV").Rows(xRow).Item("REGNO").ToString.Trim
+            myDecalTable.Cells(xRec, 4).Text = dsData.Tables("DECINV").Rows(xRow).Item("PLATENO").ToString.Trim
 
             cCustId = dsData.Tables("DECINV").Rows(xRow).Item("CUST_ID").ToString.Trim
             ' The CUST_ID is trimmed, then passed through FillInSpace to width 20, the same
             ' treatment as the order number, before the CUSTOMER lookup.
             cCustId = FillInSpace(cCustId.ToString, 20)
-            myPatron1.Cells(xRec, 5).Text = DBFOpen.ReturnNameOrDecription("CUSTOMER", "CUST_ID", cCustId.ToString, "COMPANY", "").ToString.Trim
+            myDecalTable.Cells(xRec, 5).Text = DBFOpen.ReturnNameOrDecription("CUSTOMER", "CUST_ID", cCustId.ToString, "COMPANY", "").ToString.Trim
 
-            myPatron1.Cells(xRec, 6).Text = dsData.Tables("DECINV").Rows(xRow).Item("VEH_ID").ToString.Trim
-            myPatron1.Cells(xRec, 7).Text = dsData.Tables("DECINV").Rows(xRow).Item("CONFIRMATION").ToString.Trim
+            myDecalTable.Cells(xRec, 6).Text = dsData.Tables("DECINV").Rows(xRow).Item("VEH_ID").ToString.Trim
+            myDecalTable.Cells(xRec, 7).Text = dsData.Tables("DECINV").Rows(xRow).Item("CONFIRMATION").ToString.Trim
 
-            myPatron1.Rows(xRec).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
+            myDecalTable.Rows(xRec).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
             xRec = xRec + 1
             xCounter = xCounter + 1
 
@@ -188,22 +188,22 @@ Public Class PrDecOrd
 
         ' Leaves one empty row spanning all eight columns between the last decal and the total.
         ' With three decals, rows 1 to 3 hold data, row 4 is blank and row 5 holds the total.
-        myPatron1.Cells(xRec, 0).SpanCols = 8
+        myDecalTable.Cells(xRec, 0).SpanCols = 8
 
         xRec = xRec + 1
 
-        myPatron1.Cells(xRec, 0).SpanCols = 2
-        myPatron1.Cells(xRec, 0).Text = "TOTAL: " & xCounter
+        myDecalTable.Cells(xRec, 0).SpanCols = 2
+        myDecalTable.Cells(xRec, 0).Text = "TOTAL: " & xCounter
 
-        myPatron1.Rows(xRec).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-        myPatron1.CellStyle.FontSize = 9
-        myPatron1.CellStyle.Padding.All = "1mm"
-        myPatron1.Style.Borders.All = New LineDef("1pt", System.Drawing.Color.Black)
-        myPatron1.Style.GridLines.All = New LineDef("1pt", System.Drawing.Color.Black)
-        myPatron1.Style.GridLines.Horz = New LineDef("1pt", System.Drawing.Color.Black)
-        myPatron1.Style.GridLines.Vert = New LineDef("1pt", System.Drawing.Color.Black)
+        myDecalTable.Rows(xRec).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        myDecalTable.CellStyle.FontSize = 9
+        myDecalTable.CellStyle.Padding.All = "1mm"
+        myDecalTable.Style.Borders.All = New LineDef("1pt", System.Drawing.Color.Black)
+        myDecalTable.Style.GridLines.All = New LineDef("1pt", System.Drawing.Color.Black)
+        myDecalTable.Style.GridLines.Horz = New LineDef("1pt", System.Drawing.Color.Black)
+        myDecalTable.Style.GridLines.Vert = New LineDef("1pt", System.Drawing.Color.Black)
 
-        Pdoc.Body.Children.Add(myPatron1)
+        Pdoc.Body.Children.Add(myDecalTable)
 
     End Sub
 
