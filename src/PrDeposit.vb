@@ -8,13 +8,13 @@ Public Class PrDeposit
         ' The lookup hands its choice back through SysVar.iStrData, which is read only when the
         ' dialog returns OK.
         SysVar.iStrData = " "
-        Dim LookupV1 As New LookCust(TxtCust_Code.Text.ToString, "CUSTID")
+        Dim LookC As New LookCust(TxtCust_Code.Text.ToString, "CUSTID")
         '*************************************************************************
-        If LookupV1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If LookC.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TxtCust_Code.Text = SysVar.iStrData.ToString
         End If
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
-        LookupV1.Dispose()
+        LookC.Dispose()
     End Sub
 #End Region
     Private Sub PrDeposit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -237,7 +237,7 @@ Public Class PrDeposit
         ' The list is built on the UI thread without pumping messages, so Refresh is needed for
         ' the label to repaint.
         LblMsg.Refresh()
-        Dim DS15 As New DataSet : Dim SQL As String
+        Dim dsDeposit As New DataSet : Dim SQL As String
         Dim tadp1 As VistaDBDataAdapter
 
         Dim Fields As String = "CUST_ID, ZEROBAL, DEPDATE, PAYTYPE, AMOUNT, APPLIED, BALANCE"
@@ -261,25 +261,25 @@ Public Class PrDeposit
             If iStrData.ToString.Trim.Length > 0 Then
                 tadp1.SelectCommand.Parameters.AddWithValue("@CustID", iStrData.ToString)
             End If
-            tadp1.Fill(DS15, "DEPOSIT")
+            tadp1.Fill(dsDeposit, "DEPOSIT")
             tadp1.Dispose()
         Catch emsg1 As Exception
             MsgBox(emsg1.Message, MsgBoxStyle.Critical, "Deposits Database Connection - SQL Error")
-            If Not DS15.Tables.Contains("DEPOSIT") Then DS15.Tables.Add("DEPOSIT")
+            If Not dsDeposit.Tables.Contains("DEPOSIT") Then dsDeposit.Tables.Add("DEPOSIT")
         End Try
         For i = 1 To 3
             CallTotal(i) = 0.0
         Next i
         TempCust_ID = ""
-        For i = 0 To DS15.Tables("DEPOSIT").Rows.Count - 1
+        For i = 0 To dsDeposit.Tables("DEPOSIT").Rows.Count - 1
             ' Option Compare Text makes this comparison ignore case. Both sides are trimmed, so
             ' the padding added to TempCust_ID further down does not make every row look like a
             ' new customer. Example: rows A 100/40/60, A 50/0/50 and B 30/10/20 print the two A
             ' rows, an A subtotal of 150/40/110, the B row, a B subtotal of 30/10/20, a blank row
             ' and grand totals of 180/50/130.
-            If Not TempCust_ID.ToString.Trim.ToUpper = DS15.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim Then
+            If Not TempCust_ID.ToString.Trim.ToUpper = dsDeposit.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim Then
                 If NewCust = True Then
-                    TempCust_ID = DS15.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim
+                    TempCust_ID = dsDeposit.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim
                 End If
                 ' This next condition prints the Customer Total when the customer changes.
                 If NewCust = False Then
@@ -306,24 +306,24 @@ Public Class PrDeposit
                 Next ColTotal
                 ' TempCust_ID moves to the new customer only here, because the subtotal written
                 ' above still needs the previous customer's code.
-                TempCust_ID = DS15.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim
+                TempCust_ID = dsDeposit.Tables("DEPOSIT").Rows(i).Item("CUST_ID").ToString.Trim
             End If
             NewCust = False
             LblMsg.Text = "Processing Customer: " & TempCust_ID.ToString.Trim
             LblMsg.Refresh()
             ' A null DEPDATE leaves the date cell blank.
-            If Not IsDBNull(DS15.Tables("DEPOSIT").Rows(i).Item("DEPDATE")) Then tbl2.Cells(RowCtr, 0).Text = Format(DS15.Tables("DEPOSIT").Rows(i).Item("DEPDATE"), "MMM dd, yyyy")
+            If Not IsDBNull(dsDeposit.Tables("DEPOSIT").Rows(i).Item("DEPDATE")) Then tbl2.Cells(RowCtr, 0).Text = Format(dsDeposit.Tables("DEPOSIT").Rows(i).Item("DEPDATE"), "MMM dd, yyyy")
             ' The code goes to the name lookup in the same 20-wide form used when validating. The
             ' lookup runs once for every deposit row, not once per customer.
             TempCust_ID = FillInSpace(TempCust_ID.ToString, 20)
             tbl2.Cells(RowCtr, 1).Text = TempCust_ID.ToString.Trim & "  " & ReturnNameOrDecription("CUSTOMER", "CUST_ID", TempCust_ID.ToString, "COMPANY", "").ToString.Trim
-            tbl2.Cells(RowCtr, 2).Text = Format(DS15.Tables("DEPOSIT").Rows(i).Item("AMOUNT"), "$###,###,##0.00")
-            tbl2.Cells(RowCtr, 3).Text = Format(DS15.Tables("DEPOSIT").Rows(i).Item("APPLIED"), "$###,###,##0.00")
-            tbl2.Cells(RowCtr, 4).Text = Format(DS15.Tables("DEPOSIT").Rows(i).Item("BALANCE"), "$###,###,##0.00")
+            tbl2.Cells(RowCtr, 2).Text = Format(dsDeposit.Tables("DEPOSIT").Rows(i).Item("AMOUNT"), "$###,###,##0.00")
+            tbl2.Cells(RowCtr, 3).Text = Format(dsDeposit.Tables("DEPOSIT").Rows(i).Item("APPLIED"), "$###,###,##0.00")
+            tbl2.Cells(RowCtr, 4).Text = Format(dsDeposit.Tables("DEPOSIT").Rows(i).Item("BALANCE"), "$###,###,##0.00")
             '
-            CallTotal(1) += DS15.Tables("DEPOSIT").Rows(i).Item("AMOUNT")
-            CallTotal(2) += DS15.Tables("DEPOSIT").Rows(i).Item("APPLIED")
-            CallTotal(3) += DS15.Tables("DEPOSIT").Rows(i).Item("BALANCE")
+            CallTotal(1) += dsDeposit.Tables("DEPOSIT").Rows(i).Item("AMOUNT")
+            CallTotal(2) += dsDeposit.Tables("DEPOSIT").Rows(i).Item("APPLIED")
+            CallTotal(3) += dsDeposit.Tables("DEPOSIT").Rows(i).Item("BALANCE")
             tbl2.Cells(RowCtr, 2).Style.TextAlignHorz = AlignHorzEnum.Right
             tbl2.Cells(RowCtr, 3).Style.TextAlignHorz = AlignHorzEnum.Right
             tbl2.Cells(RowCtr, 4).Style.TextAlignHorz = AlignHorzEnum.Right
@@ -383,7 +383,7 @@ Public Class PrDeposit
         tbl2.Style.GridLines.Horz = New LineDef("1pt", Color.Black)
         tbl2.Style.GridLines.Vert = New LineDef("1pt", Color.Black)
         Pdoc.Body.Children.Add(tbl2)
-        DS15.Dispose()
+        dsDeposit.Dispose()
         LblMsg.Visible = False
     End Sub
 End Class
