@@ -63,11 +63,11 @@ Partial Public Class PrInvoice
 
         Dim nRowCount As Integer = 2
         Dim lTryNow As Boolean = True
-        Dim Sqldv_i As DataSet
+        Dim InvLabDataSet As DataSet
         Dim SqlStatement As String
         Dim k As Integer
 
-        Sqldv_i = New DataSet
+        InvLabDataSet = New DataSet
         SqlStatement = "SELECT" &
                         " INVOICE" &
                         ", HOURS" &
@@ -84,7 +84,7 @@ Partial Public Class PrInvoice
                     .SelectCommand = New VistaDBCommand(SqlStatement.ToString(), SysVar.TConn)
                 }
                 ' Use base class' Fill method to load the table from the database
-                    .Fill(Sqldv_i, "INVLAB")
+                    .Fill(InvLabDataSet, "INVLAB")
                     lTryNow = False
                     .Dispose()
 
@@ -93,19 +93,19 @@ Partial Public Class PrInvoice
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Labour Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryNow = False
-                    If Not Sqldv_i.Tables.Contains("INVLAB") Then Sqldv_i.Tables.Add("INVLAB")
+                    If Not InvLabDataSet.Tables.Contains("INVLAB") Then InvLabDataSet.Tables.Add("INVLAB")
                 End If
             End Try
         Loop
 
-        For k = 0 To Sqldv_i.Tables("INVLAB").Rows.Count - 1
+        For k = 0 To InvLabDataSet.Tables("INVLAB").Rows.Count - 1
             ' The "#" placeholders print nothing for zero, so 0 hours shows blank and 1234.5 shows
             ' "1,234.5". EACH and PRICE use "0.00" and always show cents: 0 gives "$0.00", 1234.5
             ' gives "$1,234.50".
-            rDetail.Cells(nRowCount, 0).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("HOURS"), "###,###.##")
-            rDetail.Cells(nRowCount, 1).Text = Sqldv_i.Tables("INVLAB").Rows(k)("DESCRIPT").ToString.Trim
-            rDetail.Cells(nRowCount, 2).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("EACH"), "$###,###,##0.00")
-            rDetail.Cells(nRowCount, 3).Text = Format(Sqldv_i.Tables("INVLAB").Rows(k)("PRICE"), "$###,###,##0.00")
+            rDetail.Cells(nRowCount, 0).Text = Format(InvLabDataSet.Tables("INVLAB").Rows(k)("HOURS"), "###,###.##")
+            rDetail.Cells(nRowCount, 1).Text = InvLabDataSet.Tables("INVLAB").Rows(k)("DESCRIPT").ToString.Trim
+            rDetail.Cells(nRowCount, 2).Text = Format(InvLabDataSet.Tables("INVLAB").Rows(k)("EACH"), "$###,###,##0.00")
+            rDetail.Cells(nRowCount, 3).Text = Format(InvLabDataSet.Tables("INVLAB").Rows(k)("PRICE"), "$###,###,##0.00")
 
             rDetail.Rows(nRowCount).Style.FontBold = False
             If lHoriZontal = False Then
@@ -116,7 +116,7 @@ Partial Public Class PrInvoice
             nFormat2Lines += 1
 
         Next
-        Sqldv_i.Dispose()
+        InvLabDataSet.Dispose()
 
         Return rDetail
     End Function
@@ -166,11 +166,11 @@ Partial Public Class PrInvoice
 
         Dim nRowCount As Integer = 2
         Dim lTryNow As Boolean = True
-        Dim Sqldv_i As DataSet
+        Dim InvLabDataSet As DataSet
         Dim SqlStatement As String
         Dim k As Integer
 
-        Sqldv_i = New DataSet
+        InvLabDataSet = New DataSet
         SqlStatement = "SELECT" &
                         " INVOICE" &
                         ", DETID" &
@@ -197,7 +197,7 @@ Partial Public Class PrInvoice
                     .SelectCommand = New VistaDBCommand(SqlStatement.ToString(), SysVar.TConn)
                 }
                 ' Use base class' Fill method to load the table from the database
-                    .Fill(Sqldv_i, "INVPART")
+                    .Fill(InvLabDataSet, "INVPART")
                     lTryNow = False
                     .Dispose()
 
@@ -206,16 +206,16 @@ Partial Public Class PrInvoice
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Invoice Parts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lTryNow = False
-                    If Not Sqldv_i.Tables.Contains("INVPART") Then Sqldv_i.Tables.Add("INVPART")
+                    If Not InvLabDataSet.Tables.Contains("INVPART") Then InvLabDataSet.Tables.Add("INVPART")
                 End If
             End Try
         Loop
 
-        For k = 0 To Sqldv_i.Tables("INVPART").Rows.Count - 1
-            rDetail.Cells(nRowCount, 0).Text = Format(Sqldv_i.Tables("INVPART").Rows(k)("QTY"), "###,###,###")
-            rDetail.Cells(nRowCount, 1).Text = Sqldv_i.Tables("INVPART").Rows(k)("DESCRIPT").ToString.Trim
-            rDetail.Cells(nRowCount, 2).Text = Format(Sqldv_i.Tables("INVPART").Rows(k)("EACH"), "$###,###,##0.00")
-            rDetail.Cells(nRowCount, 3).Text = Format(Sqldv_i.Tables("INVPART").Rows(k)("PRICE"), "$###,###,##0.00")
+        For k = 0 To InvLabDataSet.Tables("INVPART").Rows.Count - 1
+            rDetail.Cells(nRowCount, 0).Text = Format(InvLabDataSet.Tables("INVPART").Rows(k)("QTY"), "###,###,###")
+            rDetail.Cells(nRowCount, 1).Text = InvLabDataSet.Tables("INVPART").Rows(k)("DESCRIPT").ToString.Trim
+            rDetail.Cells(nRowCount, 2).Text = Format(InvLabDataSet.Tables("INVPART").Rows(k)("EACH"), "$###,###,##0.00")
+            rDetail.Cells(nRowCount, 3).Text = Format(InvLabDataSet.Tables("INVPART").Rows(k)("PRICE"), "$###,###,##0.00")
 
             rDetail.Rows(nRowCount).Style.FontBold = False
             If lHoriZontal = False Then
@@ -224,7 +224,7 @@ Partial Public Class PrInvoice
             nRowCount = nRowCount + 1
             nFormat2Lines += 1
         Next
-        Sqldv_i.Dispose()
+        InvLabDataSet.Dispose()
         ' nFormat2Lines is not reset here, so it carries the labour lines counted in
         ' FillLabourDetailFormat2 plus these part lines. Labour must be filled first, and padding
         ' stops once the combined count passes 6. For example, 2 labour + 3 parts = 5, so two
@@ -288,14 +288,14 @@ Partial Public Class PrInvoice
             ' also does for CUSTOMER. Keep the two in step.
             sCustId = SysFunc.FillInSpace(sCustId.ToString, 20)
 
-            Dim Sqldv_i As DataSet
+            Dim InvLabDataSet As DataSet
             Dim i As Integer
             Dim SqlStatement As String
             Dim strParameters As String
             Dim sCustFields As String
 
 
-            Sqldv_i = New DataSet
+            InvLabDataSet = New DataSet
             sCustFields = "CUST_ID, COMPANY, COMP2, ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, CELLNO, CONTACT"
 
             strParameters = "SELECT " & sCustFields.ToString &
@@ -310,51 +310,51 @@ Partial Public Class PrInvoice
                     .SelectCommand = cmdCust
                 }
                 ' Use base class' Fill method to load the table from the database
-                    .Fill(Sqldv_i, "CUSTOMER")
+                    .Fill(InvLabDataSet, "CUSTOMER")
                     .Dispose()
                 End With
 
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
-                If Not Sqldv_i.Tables.Contains("CUSTOMER") Then Sqldv_i.Tables.Add("CUSTOMER")
+                If Not InvLabDataSet.Tables.Contains("CUSTOMER") Then InvLabDataSet.Tables.Add("CUSTOMER")
             End Try
 
 
             ' Each customer row restarts nCount at 1, so if several rows match, the last one wins.
             ' With no rows, every address slot, phone and contact stay blank.
-            For i = 0 To Sqldv_i.Tables("CUSTOMER").Rows.Count - 1
+            For i = 0 To InvLabDataSet.Tables("CUSTOMER").Rows.Count - 1
                 nCount = 1
-                sCustInfo(nCount) = Sqldv_i.Tables("CUSTOMER").Rows(i)("COMPANY").ToString.Trim
+                sCustInfo(nCount) = InvLabDataSet.Tables("CUSTOMER").Rows(i)("COMPANY").ToString.Trim
                 nCount = nCount + 1
-                If Sqldv_i.Tables("CUSTOMER").Rows(i)("COMP2").ToString.Trim.Length > 0 Then
-                    sCustInfo(nCount) = Sqldv_i.Tables("CUSTOMER").Rows(i)("COMP2").ToString.Trim
+                If InvLabDataSet.Tables("CUSTOMER").Rows(i)("COMP2").ToString.Trim.Length > 0 Then
+                    sCustInfo(nCount) = InvLabDataSet.Tables("CUSTOMER").Rows(i)("COMP2").ToString.Trim
                     nCount = nCount + 1
                 End If
 
-                sCustInfo(nCount) = Sqldv_i.Tables("CUSTOMER").Rows(i)("ADDR1").ToString.Trim
+                sCustInfo(nCount) = InvLabDataSet.Tables("CUSTOMER").Rows(i)("ADDR1").ToString.Trim
                 nCount = nCount + 1
-                If Sqldv_i.Tables("CUSTOMER").Rows(i)("ADDR2").ToString.Trim.Length > 0 Then
-                    sCustInfo(nCount) = Sqldv_i.Tables("CUSTOMER").Rows(i)("ADDR2").ToString.Trim
+                If InvLabDataSet.Tables("CUSTOMER").Rows(i)("ADDR2").ToString.Trim.Length > 0 Then
+                    sCustInfo(nCount) = InvLabDataSet.Tables("CUSTOMER").Rows(i)("ADDR2").ToString.Trim
                     nCount = nCount + 1
                 End If
-                sCityProvPostal = SysFunc.CityProv(Sqldv_i.Tables("CUSTOMER").Rows(i)("CITY").ToString, Sqldv_i.Tables("CUSTOMER").Rows(i)("PROVINCE").ToString, Sqldv_i.Tables("CUSTOMER").Rows(i)("POSTALCODE").ToString)
+                sCityProvPostal = SysFunc.CityProv(InvLabDataSet.Tables("CUSTOMER").Rows(i)("CITY").ToString, InvLabDataSet.Tables("CUSTOMER").Rows(i)("PROVINCE").ToString, InvLabDataSet.Tables("CUSTOMER").Rows(i)("POSTALCODE").ToString)
                 If sCityProvPostal.ToString.Trim.Length > 1 Then
                     sCustInfo(nCount) = sCityProvPostal.ToString
                 End If
 
-                strPhone = SysFunc.ReturnPhoneFormat(Sqldv_i.Tables("CUSTOMER").Rows(i)("PHONE").ToString)
-                If Sqldv_i.Tables("CUSTOMER").Rows(i)("CELLNO").ToString.Trim.Length > 0 Then
-                    strPhone = strPhone.ToString.Trim & "  Cell: " & SysFunc.ReturnPhoneFormat(Sqldv_i.Tables("CUSTOMER").Rows(i)("CELLNO").ToString).ToString.Trim
+                strPhone = SysFunc.ReturnPhoneFormat(InvLabDataSet.Tables("CUSTOMER").Rows(i)("PHONE").ToString)
+                If InvLabDataSet.Tables("CUSTOMER").Rows(i)("CELLNO").ToString.Trim.Length > 0 Then
+                    strPhone = strPhone.ToString.Trim & "  Cell: " & SysFunc.ReturnPhoneFormat(InvLabDataSet.Tables("CUSTOMER").Rows(i)("CELLNO").ToString).ToString.Trim
                 End If
-                sName = Sqldv_i.Tables("CUSTOMER").Rows(i)("CONTACT").ToString.Trim
+                sName = InvLabDataSet.Tables("CUSTOMER").Rows(i)("CONTACT").ToString.Trim
                 ' The fax number is appended to the contact line only for this one licence code.
                 If SysVar.iLicCode.ToString.Trim = "LICENSE-CODE-PLACEHOLDER" Then
-                    If Sqldv_i.Tables("CUSTOMER").Rows(i)("FAX").ToString.Trim.Length > 0 Then
-                        sName = sName & "  FAX: " & SysFunc.ReturnPhoneFormat(Sqldv_i.Tables("CUSTOMER").Rows(i)("FAX").ToString).ToString.Trim
+                    If InvLabDataSet.Tables("CUSTOMER").Rows(i)("FAX").ToString.Trim.Length > 0 Then
+                        sName = sName & "  FAX: " & SysFunc.ReturnPhoneFormat(InvLabDataSet.Tables("CUSTOMER").Rows(i)("FAX").ToString).ToString.Trim
                     End If
                 End If
             Next
-            Sqldv_i.Dispose()
+            InvLabDataSet.Dispose()
         End If
 
         rCust.Cells(0, 0).Text = " "
