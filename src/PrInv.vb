@@ -109,8 +109,6 @@ Public Class PrInv
 
         Dim zCustId As String
 
-        Dim Kols As C1.Win.C1TrueDBGrid.ValueItemCollection
-
         ' Range rule: when both numbers are set, From must not exceed To. When only one is set,
         ' From 500 with To 0 is rejected, while From 0 with To 500 passes and searches 0 to 500.
         If Me.C1NToInv.Value > 0 And Me.C1NFromInv.Value > 0 Then
@@ -260,8 +258,7 @@ Public Class PrInv
         Dim boolitems As C1.Win.C1TrueDBGrid.ValueItemCollection = New C1.Win.C1TrueDBGrid.ValueItemCollection
         boolitems.Add(New C1.Win.C1TrueDBGrid.ValueItem("True", "True"))
         boolitems.Add(New C1.Win.C1TrueDBGrid.ValueItem("False", "False"))
-        Kols = boolitems
-        Me.DbGInv.Columns(17).ValueItems.Values = Kols
+        Me.DbGInv.Columns(17).ValueItems.Values = boolitems
         Me.DbGInv.Columns(17).ValueItems.Translate = True
         Me.DbGInv.Columns(17).ValueItems.Presentation = PresentationEnum.CheckBox
 
