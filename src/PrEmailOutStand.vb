@@ -65,7 +65,7 @@ Public Class PrEmailOutStand
         Dim lTrySQL As Boolean = True
         Dim cSqlString As String
         Dim cFields As String
-        Dim sYsTrapsql As New DataSet
+        Dim dsCustomer As New DataSet
 
         ' The literal 'False' AS SELECTED becomes grid column 6, a text column. Every selection
         ' check compares its text with "TRUE", so column 0 must stay CUST_ID and column 6 must
@@ -88,8 +88,8 @@ Public Class PrEmailOutStand
                 Dim DataAdpt As New VistaDBDataAdapter With {
                     .SelectCommand = New VistaDB.Provider.VistaDBCommand(cSqlString.ToString, TConn)
                 }
-                DataAdpt.Fill(sYsTrapsql, "CUSTOMER")
-                Me.DbGCust.SetDataBinding(sYsTrapsql, "CUSTOMER", True)
+                DataAdpt.Fill(dsCustomer, "CUSTOMER")
+                Me.DbGCust.SetDataBinding(dsCustomer, "CUSTOMER", True)
                 lTrySQL = False
                 DataAdpt.Dispose()
             Catch ex As Exception
