@@ -104,8 +104,7 @@ Public Class PrEmailOutStand
         Dim s As New C1.Win.C1TrueDBGrid.ValueItemCollection()
         s.Add(New C1.Win.C1TrueDBGrid.ValueItem("True", "True"))
         s.Add(New C1.Win.C1TrueDBGrid.ValueItem("False", "False"))
-        Dim styLock As C1.Win.C1TrueDBGrid.ValueItemCollection = s
-        Me.DbGCust.Columns(6).ValueItems.Values = styLock
+        Me.DbGCust.Columns(6).ValueItems.Values = s
         'Translate
         Me.DbGCust.Columns(6).ValueItems.Translate = True
         'Presentation
