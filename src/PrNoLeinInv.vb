@@ -435,23 +435,23 @@ Public Class PrNoLeinInv
 
             ' A null INVDATE leaves the date cell blank.
             If Not IsDBNull(dsx.Tables("INVOICE").Rows(I).Item("INVDATE")) Then
-                rTab2.Cells(nLine, 0).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("INVDATE"), "MMM dd, yyyy"))
+                rTab2.Cells(nLine, 0).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("INVDATE"), "MMM dd, yyyy")
             End If
             rTab2.Cells(nLine, 1).Text = dsx.Tables("INVOICE").Rows(I).Item("INVOICE").ToString.Trim
-            rTab2.Cells(nLine, 2).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("PARTS"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 3).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("LABOUR"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 4).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("SUBTOT"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 5).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("GST"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 6).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("PST"), "$###,###,##0.00"))
+            rTab2.Cells(nLine, 2).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("PARTS"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 3).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("LABOUR"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 4).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("SUBTOT"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 5).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("GST"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 6).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("PST"), "$###,###,##0.00")
 
             ' The four OTHERTAX fields are added with late binding, so each must hold a number.
             ' The sum prints in column 7 and goes into total index 6.
             Dim dotr As Double = CDbl(dsx.Tables("INVOICE").Rows(I).Item("OTHERTAX1") + dsx.Tables("INVOICE").Rows(I).Item("OTHERTAX2") + dsx.Tables("INVOICE").Rows(I).Item("OTHERTAX3") + dsx.Tables("INVOICE").Rows(I).Item("OTHERTAX4"))
-            rTab2.Cells(nLine, 7).Text = CStr(Format(dotr, "$###,###,##0.00"))
+            rTab2.Cells(nLine, 7).Text = Format(dotr, "$###,###,##0.00")
 
-            rTab2.Cells(nLine, 8).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("SUPPLIES"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 9).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("TOTAL"), "$###,###,##0.00"))
-            rTab2.Cells(nLine, 10).Text = CStr(Format(dsx.Tables("INVOICE").Rows(I).Item("OUTSTAND"), "$###,###,##0.00"))
+            rTab2.Cells(nLine, 8).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("SUPPLIES"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 9).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("TOTAL"), "$###,###,##0.00")
+            rTab2.Cells(nLine, 10).Text = Format(dsx.Tables("INVOICE").Rows(I).Item("OUTSTAND"), "$###,###,##0.00")
             rTab2.Rows(nLine).Style.Font = (New Font("TIMES NEW ROMAN", 8, FontStyle.Regular))
 
             ' Adding Sub Total #1
