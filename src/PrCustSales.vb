@@ -124,7 +124,7 @@ Public Class PrCustSales
         Dim TmpStr As String
         Dim TmpStr1 As String
 
-        TmpStr = CType(TxtCust_Code.Text.ToString, String).ToUpper.Trim
+        TmpStr = TxtCust_Code.Text.ToString.ToUpper.Trim
         LblCustName.ResetText()
         If TmpStr.ToString.Trim.Length > 0 Then
             ' Pads to 20 characters before the lookup, the same padding PrintOutList uses for the
