@@ -514,7 +514,7 @@ Public Class PrCoreTrans
         InvAdjTable.Dispose()
         ' TblDetail is added to Body on every call. Callers must Clear the document after
         ' Generate, or the tables from earlier runs pile up in the next report.
-        Pdoc.Body.Children.Add(CType(TblDetail, C1.C1Preview.RenderObject))
+        Pdoc.Body.Children.Add(TblDetail)
         LblMsg.Visible = False
         GC.Collect()
     End Sub
