@@ -234,11 +234,11 @@ Public Class PrCoreRet
             'Set up Page Header with corporate logo and address
             .Style.Borders.Bottom = LineDef.Default
             .Style.Spacing.Bottom = ".5mm"
-            CType(.Cols(0), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(2), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(3), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(1), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-            CType(.Cols(2), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
+            .Cols(0).SizingMode = TableSizingModeEnum.Auto
+            .Cols(2).SizingMode = TableSizingModeEnum.Auto
+            .Cols(3).SizingMode = TableSizingModeEnum.Auto
+            .Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
             .Style.MeasureTrailingSpaces = True
 
             'Add corporate logo:
@@ -318,8 +318,8 @@ Public Class PrCoreRet
             .Cells(1, 1).Style.FontItalic = True
             .Cells(1, 1).Style.TextAlignVert = AlignVertEnum.Center
 
-            CType(.Cols(2), TableVector).Style.FontBold = True
-            CType(.Cols(3), TableVector).Style.FontBold = True
+            .Cols(2).Style.FontBold = True
+            .Cols(3).Style.FontBold = True
         End With
     End Sub
     Private Sub MakeBody()
@@ -345,7 +345,7 @@ Public Class PrCoreRet
             .CellStyle.Padding.Top = "1mm"
 
             .Style.FontSize = 10
-            CType(.Rows(0), TableVector).Style.TextColor = Color.Black
+            .Rows(0).Style.TextColor = Color.Black
             .Cells(0, 0).SpanCols = 4
             .Cells(0, 0).Text = "RETURN REQUEST"
             .Cells(0, 0).Style.FontSize = 16
@@ -365,14 +365,14 @@ Public Class PrCoreRet
 
             .Cells(1, 3).Text = "FOR"
 
-            CType(.Cols(0), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-            CType(.Cols(1), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(1), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-            CType(.Cols(2), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(2), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-            CType(.Cols(3), TableVector).SizingMode = TableSizingModeEnum.Auto
-            CType(.Cols(3), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Cols(0).SizingMode = TableSizingModeEnum.Auto
+            .Cols(0).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Cols(1).SizingMode = TableSizingModeEnum.Auto
+            .Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Cols(2).SizingMode = TableSizingModeEnum.Auto
+            .Cols(2).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Cols(3).SizingMode = TableSizingModeEnum.Auto
+            .Cols(3).Style.TextAlignHorz = AlignHorzEnum.Center
 
             If TPRETTable.Get("ReturnDate").IsNull = False Then
                 ' Three-letter month, two-digit day and four-digit year. The cell stays empty when
@@ -387,20 +387,20 @@ Public Class PrCoreRet
             ' The copy name in the FOR cell, such as VENDOR, OFFICE or ACCOUNTING, comes from
             ' cWhich, set in PrHead.
             .Cells(2, 3).Text = cWhich.ToString.Trim
-            CType(.Rows(2), TableVector).Style.FontBold = True
+            .Rows(2).Style.FontBold = True
         End With
         '/////////////////START OF SECOND TABLE
         Dim rtSecTbl As RenderTable
         rtSecTbl = New RenderTable(Pdoc)
         With rtSecTbl
-            CType(.Rows(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-            CType(.Rows(0), TableVector).CellStyle.Padding.All = "1mm"
+            .Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
+            .Rows(0).CellStyle.Padding.All = "1mm"
             ' Rows 1 and 2 of the vendor table repeat at the top of each page.
             .RowGroups(1, 2).Header = TableHeaderEnum.Page
 
-            CType(.Rows(0), TableVector).Style.Borders.All = LineDef.Empty ' Defaults
+            .Rows(0).Style.Borders.All = LineDef.Empty ' Defaults
 
-            CType(.Rows(0), TableVector).Style.FontBold = True
+            .Rows(0).Style.FontBold = True
 
             Dim rtVendRT As RenderTable
             rtVendRT = New RenderTable(Pdoc)
@@ -443,7 +443,7 @@ Public Class PrCoreRet
         '
         rtTotTbl.Cells(0, 0).RenderObject = rtSign
         rtTotTbl.Cells(0, 1).RenderObject = rtTot
-        CType(rtTotTbl.Cols(1), TableVector).SizingMode = TableSizingModeEnum.Auto
+        rtTotTbl.Cols(1).SizingMode = TableSizingModeEnum.Auto
         ' Auto width keeps the totals table only as wide as its text, inside the right column of
         ' rtTotTbl.
         rtTot.Width = Unit.Auto
@@ -463,8 +463,8 @@ Public Class PrCoreRet
 
         ' Set up the Column Headings
         rDetail.RowGroups(0, 1).Header = TableHeaderEnum.Page
-        CType(rDetail.Rows(0), TableVector).Style.TextColor = Color.Black
-        CType(rDetail.Rows(0), TableVector).Style.BackColor = Color.LightGray
+        rDetail.Rows(0).Style.TextColor = Color.Black
+        rDetail.Rows(0).Style.BackColor = Color.LightGray
         rDetail.Cells(0, 0).Text = "QTY"
         rDetail.Cells(0, 1).Text = "MFR. CODE"
         rDetail.Cells(0, 2).Text = "PART CODE"
@@ -483,11 +483,11 @@ Public Class PrCoreRet
         rDetail.Cols(6).Width = 1.1
 
         'set text alignment for various columns:
-        CType(rDetail.Cols(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
-        CType(rDetail.Cols(5), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
-        CType(rDetail.Cols(6), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
+        rDetail.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        rDetail.Cols(5).Style.TextAlignHorz = AlignHorzEnum.Right
+        rDetail.Cols(6).Style.TextAlignHorz = AlignHorzEnum.Right
 
-        CType(rDetail.Rows(0), TableVector).Style.FontBold = True
+        rDetail.Rows(0).Style.FontBold = True
         rDetail.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
         rDetail.Cells(0, 1).Style.TextAlignHorz = AlignHorzEnum.Center
         rDetail.Cells(0, 2).Style.TextAlignHorz = AlignHorzEnum.Center
@@ -507,7 +507,7 @@ Public Class PrCoreRet
         Dim cReason As String
         ' Set up Parts Data Table
         Dim partcatTable As IVistaDBTable = DBFOpen.OpenOneFile("PARTS")
-        CType(rDetail.Cols(3), TableVector).Style.WordWrap = True
+        rDetail.Cols(3).Style.WordWrap = True
 
         ' Puts TPRETTable back on this return, because FillSigNature reads Notes from the table's
         ' current row.
@@ -557,8 +557,8 @@ Public Class PrCoreRet
             ' placeholders.
             rDetail.Cells(iCnt, 5).Text = Format(ds2.Tables("PARTRDET").Rows(X)("PRICE"), "$###,###,##0.00")
             rDetail.Cells(iCnt, 6).Text = Format(ds2.Tables("PARTRDET").Rows(X)("TOTAL"), "$###,###,##0.00")
-            CType(rDetail.Rows(iCnt), TableVector).Style.TextColor = Color.Black
-            CType(rDetail.Rows(iCnt), TableVector).Style.FontBold = True
+            rDetail.Rows(iCnt).Style.TextColor = Color.Black
+            rDetail.Rows(iCnt).Style.FontBold = True
             ' The grand total adds the stored TOTAL column and does not recompute it from QTY
             ' times PRICE, so it always matches the printed TOTAL cells.
             nGrandTotal = nGrandTotal + ds2.Tables("PARTRDET").Rows(X)("TOTAL")
@@ -581,8 +581,8 @@ Public Class PrCoreRet
                 ' Five columns starting at column 2 cover part code through total.
                 rDetail.Cells(iCnt, 2).SpanCols = 5
                 rDetail.Cells(iCnt, 2).Text = cReason.ToString.Trim
-                CType(rDetail.Rows(iCnt), TableVector).Style.TextColor = Color.Black
-                CType(rDetail.Rows(iCnt), TableVector).Style.FontBold = False
+                rDetail.Rows(iCnt).Style.TextColor = Color.Black
+                rDetail.Rows(iCnt).Style.FontBold = False
 
                 iCnt = iCnt + 1
             End If
@@ -687,10 +687,10 @@ Public Class PrCoreRet
         rVend.Cells(1, 0).Text = "VENDOR: "
 
 
-        CType(rVend.Cols(0), TableVector).CellStyle.Padding.Right = "5mm"
+        rVend.Cols(0).CellStyle.Padding.Right = "5mm"
 
-        CType(rVend.Cols(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
-        CType(rVend.Cols(1), TableVector).Style.TextAlignHorz = AlignHorzEnum.Left
+        rVend.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        rVend.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Left
 
         ' Always emits six lines. Bottom alignment keeps the filled lines next to the "VENDOR:"
         ' label when there are fewer.
@@ -705,13 +705,13 @@ Public Class PrCoreRet
         rTot.Style.Borders.All = LineDef.Empty
         rTot.Style.GridLines.All = LineDef.Empty
 
-        CType(rTot.Cols(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
-        CType(rTot.Cols(1), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
+        rTot.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Right
+        rTot.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
         rTot.CellStyle.Padding.All = ".5mm"
 
-        CType(rTot.Cols(0), TableVector).CellStyle.Padding.Left = "15mm"
-        CType(rTot.Cols(0), TableVector).CellStyle.Padding.Right = "5mm"
-        CType(rTot.Cols(1), TableVector).CellStyle.Padding.Left = "15mm"
+        rTot.Cols(0).CellStyle.Padding.Left = "15mm"
+        rTot.Cols(0).CellStyle.Padding.Right = "5mm"
+        rTot.Cols(1).CellStyle.Padding.Left = "15mm"
 
         rTot.Cells(0, 0).Text = "Total: "
         ' Uses the same currency format as the detail lines, so the total lines up with the TOTAL
