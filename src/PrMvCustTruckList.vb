@@ -215,13 +215,13 @@ Public Class PrMvCustTruckList
         Pdoc.Style.FontName = "Times New Roman"
 
         Pdoc.PageLayout.PageHeader = rr
-        CType(rr.Cols(0), TableVector).SizingMode = TableSizingModeEnum.Auto
-        CType(rr.Cols(1), TableVector).SizingMode = TableSizingModeEnum.Auto
-        CType(rr.Cols(2), TableVector).SizingMode = TableSizingModeEnum.Auto
-        CType(rr, RenderObject).Style.Spacing.Bottom = "2mm"
-        CType(rr.Cols(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Left
-        CType(rr.Cols(1), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-        CType(rr.Cols(2), TableVector).Style.TextAlignHorz = AlignHorzEnum.Right
+        rr.Cols(0).SizingMode = TableSizingModeEnum.Auto
+        rr.Cols(1).SizingMode = TableSizingModeEnum.Auto
+        rr.Cols(2).SizingMode = TableSizingModeEnum.Auto
+        rr.Style.Spacing.Bottom = "2mm"
+        rr.Cols(0).Style.TextAlignHorz = AlignHorzEnum.Left
+        rr.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Center
+        rr.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
 
         rr.Cells(0, 0).SpanCols = 3
         rr.Cells(0, 0).Style.TextAlignHorz = AlignHorzEnum.Center
@@ -270,10 +270,10 @@ Public Class PrMvCustTruckList
         rt.Cols(6).Width = 1.6
         rt.Cols(7).Width = 1
         rt.Cols(8).Width = 0.8
-        CType(rt.Rows(0), TableVector).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-        CType(rt.Rows(0), TableVector).Style.TextAlignVert = AlignVertEnum.Center
-        CType(rt.Rows(0), TableVector).Style.TextAlignHorz = AlignHorzEnum.Center
-        CType(rt.Rows(0), TableVector).Style.BackColor = Color.FromArgb(&HE1, &HE1, &HE1)
+        rt.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        rt.Rows(0).Style.TextAlignVert = AlignVertEnum.Center
+        rt.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
+        rt.Rows(0).Style.BackColor = Color.FromArgb(&HE1, &HE1, &HE1)
         ' Data starts at row 1 because row 0 holds the column titles.
         iRow = 1
 
@@ -311,7 +311,7 @@ Public Class PrMvCustTruckList
                 ' invoice show a blank cell.
                 rt.Cells(iRow, 8).Text = Format(GetLastTruckInvoiceNumber(CLng(oTruckDS.Tables("TRUCK").Rows(I)("TRUCKID"))), "##########")
             End If
-            CType(rt.Rows(iRow), TableVector).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
+            rt.Rows(iRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
             iRow = iRow + 1
         Next I
 
@@ -322,10 +322,10 @@ Public Class PrMvCustTruckList
         rt.Cells(iRow, 0).Text = "TOTAL: " + Format(nTotal, "###,###,##0")
         rt.CellStyle.FontSize = 9
         rt.CellStyle.Padding.All = "1mm"
-        CType(rt, RenderObject).Style.Borders.All = New LineDef("1pt", Color.Black)
-        CType(rt, RenderObject).Style.GridLines.All = New LineDef("1pt", Color.Black)
-        CType(rt, RenderObject).Style.GridLines.Horz = New LineDef("1pt", Color.Black)
-        CType(rt, RenderObject).Style.GridLines.Vert = New LineDef("1pt", Color.Black)
+        rt.Style.Borders.All = New LineDef("1pt", Color.Black)
+        rt.Style.GridLines.All = New LineDef("1pt", Color.Black)
+        rt.Style.GridLines.Horz = New LineDef("1pt", Color.Black)
+        rt.Style.GridLines.Vert = New LineDef("1pt", Color.Black)
 
         Pdoc.Body.Children.Add(rt)
         oTruckDS.Dispose()
