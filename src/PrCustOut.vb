@@ -247,7 +247,7 @@ Public Class PrCustOut
                 dLastPay = Now.Date
                 nAMT = 0
 
-                Dim POpk As New DataSet
+                Dim CashDs As New DataSet
 
                 BULState = True
 
@@ -257,14 +257,14 @@ Public Class PrCustOut
                     Try
                         CashApt.SelectCommand = New VistaDBCommand("SELECT CUST_ID, TRANSDATE, AMOUNT FROM CASH WHERE CUST_ID = @CUSTID ORDER BY TRANSDATE", SysVar.TConn)
                         CashApt.SelectCommand.Parameters.AddWithValue("@CUSTID", cCUSTID.ToString)
-                        CashApt.Fill(POpk, "CASH")
+                        CashApt.Fill(CashDs, "CASH")
                         BULState = False
 
                     Catch ex As Exception
 
                         If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Receipts Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                             BULState = False
-                            If Not POpk.Tables.Contains("CASH") Then POpk.Tables.Add("CASH")
+                            If Not CashDs.Tables.Contains("CASH") Then CashDs.Tables.Add("CASH")
                         End If
 
                     Finally
@@ -276,17 +276,17 @@ Public Class PrCustOut
                 ' CASH rows come back in ascending TRANSDATE order, and each dated row overwrites
                 ' the previous one. The result is the latest dated payment. Rows with a null date
                 ' are ignored, including their amount.
-                For L = 0 To POpk.Tables("CASH").Rows.Count - 1
-                    If Not IsDBNull(POpk.Tables("CASH").Rows(L).Item("TRANSDATE")) Then
+                For L = 0 To CashDs.Tables("CASH").Rows.Count - 1
+                    If Not IsDBNull(CashDs.Tables("CASH").Rows(L).Item("TRANSDATE")) Then
 
-                        dLastPay = POpk.Tables("CASH").Rows(L).Item("TRANSDATE")
-                        nAMT = POpk.Tables("CASH").Rows(L).Item("AMOUNT")
+                        dLastPay = CashDs.Tables("CASH").Rows(L).Item("TRANSDATE")
+                        nAMT = CashDs.Tables("CASH").Rows(L).Item("AMOUNT")
 
                     End If
 
                 Next L
 
-                POpk.Dispose()
+                CashDs.Dispose()
 
                 rtBody.Cells(iRow, 0).Text = InvDs.Tables("CUSTOMER").Rows(iCust).Item("CUST_ID").ToString.Trim
                 rtBody.Cells(iRow, 1).Text = InvDs.Tables("CUSTOMER").Rows(iCust).Item("COMPANY").ToString.Trim
