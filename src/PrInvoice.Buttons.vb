@@ -29,8 +29,7 @@ Partial Public Class PrInvoice
             Dim rtPaid As New RenderText("PAID", New Font("STENCIL", 36, FontStyle.Regular), Color.Gray, AlignHorzEnum.Center)
             ' The stamp sits 5 pixels below the top of the page.
             rtPaid.Y = New Unit(5, UnitTypeEnum.Pixel)
-            Dim rtStamp As RenderText = rtPaid
-            pgl.Watermark = rtStamp
+            pgl.Watermark = rtPaid
             Pdoc.PageLayout = pgl
         End If
         Pdoc.PageLayout.PageSettings.LeftMargin = New Unit(".3in")
