@@ -198,8 +198,7 @@ Public Class PrFaxCover
         }
         ' Without a fixed height the image scales to the page size.
         Rimg.Height = CType("2cm", Unit) 'Need to set the height otherwise it adjusts to the page size
-        Dim R1 As RenderImage = Rimg
-        Header.Cells(0, 0).RenderObject = R1
+        Header.Cells(0, 0).RenderObject = Rimg
         ' The logo spans rows 0 to 3. In column 1, the company name is in row 0 and the address
         ' block spans rows 1 to 3.
         Header.Cells(0, 0).SpanRows = 4
