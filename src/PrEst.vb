@@ -858,9 +858,8 @@ Public Class PrEst
                 .Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(cPath.ToString & "Logo.Bmp")))
                 }
         img.Height = "2.25cm"
-        Dim rImage As RenderImage = img
         rHeadTable.RowGroups(0, 2).Header = TableHeaderEnum.Page
-        rHeadTable.Cells(0, 0).RenderObject = rImage
+        rHeadTable.Cells(0, 0).RenderObject = img
         ' The logo spans rows 0 to 3, and the address block below spans rows 1 to 4.
         rHeadTable.Cells(0, 0).SpanRows = 4
 
