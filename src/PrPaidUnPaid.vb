@@ -116,7 +116,7 @@ Public Class PrPaidUnPaid
         ' is shown.
         Pdoc.Generate()
         Dim dlg As New PreviewNew(Pdoc, "Print Paid/Outstanding Invoice List", False) '   Preview / Print the Document
-        dlg.ShowDialog(CType(Me, Windows.Forms.IWin32Window))
+        dlg.ShowDialog(Me)
         dlg.Dispose()
         ' The document is cleared so the next run does not add a second table to the same body.
         Pdoc.Clear()
@@ -133,7 +133,7 @@ Public Class PrPaidUnPaid
         PrintInvList()
         Pdoc.Generate()
         Dim dlg As New PreviewNew(Pdoc, "Print Paid/Outstanding Invoice List", True) '   Preview / Print the Document
-        dlg.Show(CType(Me, Windows.Forms.IWin32Window))
+        dlg.Show(Me)
         dlg.Dispose()
         Pdoc.Clear()
         System.GC.Collect()
