@@ -253,10 +253,10 @@ Public Class PrPayDetail
 
         '   page header
         Dim paGehdr As New RenderTable(Pdoc)
-        ' paGehdr is the page header repeated on every page. paGehdr0 is the report body. Its row
+        ' paGehdr is the page header repeated on every page. rptBody is the report body. Its row
         ' 0 is marked as a page header row group, so the column titles repeat at the top of each
         ' page.
-        Dim paGehdr0 As New RenderTable(Pdoc)
+        Dim rptBody As New RenderTable(Pdoc)
         Pdoc.PageLayout.PageSettings.Landscape = True
 
         Pdoc.PageLayout.PageSettings.BottomMargin = ".3in"
@@ -304,53 +304,53 @@ Public Class PrPayDetail
         paGehdr.Cells(2, 0).Style.FontSize = 10
         paGehdr.Cells(2, 0).Style.FontBold = True
 
-        paGehdr0.RowGroups(0, 1).PageHeader = True
-        paGehdr0.Cells(0, 0).Text = "PAYABLE TYPE"
-        paGehdr0.Cells(0, 1).Text = "QTY"
-        paGehdr0.Cells(0, 2).Text = "EACH"
-        paGehdr0.Cells(0, 3).Text = "AMOUNT"
+        rptBody.RowGroups(0, 1).PageHeader = True
+        rptBody.Cells(0, 0).Text = "PAYABLE TYPE"
+        rptBody.Cells(0, 1).Text = "QTY"
+        rptBody.Cells(0, 2).Text = "EACH"
+        rptBody.Cells(0, 3).Text = "AMOUNT"
 
-        paGehdr0.Cells(0, 4).Text = SysVar.iGstText.ToString.Trim
-        paGehdr0.Cells(0, 5).Text = SysVar.iPstText.ToString.Trim
+        rptBody.Cells(0, 4).Text = SysVar.iGstText.ToString.Trim
+        rptBody.Cells(0, 5).Text = SysVar.iPstText.ToString.Trim
 
-        paGehdr0.Cells(0, 6).Text = "SUB TOTAL"
-        paGehdr0.Cells(0, 7).Text = "FREIGHT"
-        paGehdr0.Cells(0, 8).Text = "OTHER"
-        paGehdr0.Cells(0, 9).Text = "TOTAL"
+        rptBody.Cells(0, 6).Text = "SUB TOTAL"
+        rptBody.Cells(0, 7).Text = "FREIGHT"
+        rptBody.Cells(0, 8).Text = "OTHER"
+        rptBody.Cells(0, 9).Text = "TOTAL"
         If ChkDetail.Checked = True Then
-            paGehdr0.Cells(0, 10).Text = "OUTSTANDING / W/O#"
+            rptBody.Cells(0, 10).Text = "OUTSTANDING / W/O#"
         Else
-            paGehdr0.Cells(0, 10).Text = "OUTSTANDING"
+            rptBody.Cells(0, 10).Text = "OUTSTANDING"
         End If
 
-        paGehdr0.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
-        paGehdr0.Rows(0).Style.TextAlignVert = AlignVertEnum.Center
-        paGehdr0.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
-        paGehdr0.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
+        rptBody.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
+        rptBody.Rows(0).Style.TextAlignVert = AlignVertEnum.Center
+        rptBody.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
+        rptBody.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
 
         ' The eleven column widths total 9.5.
-        paGehdr0.Cols(0).Width = 1.3
-        paGehdr0.Cols(1).Width = 0.7
-        paGehdr0.Cols(2).Width = 0.8
-        paGehdr0.Cols(3).Width = 0.8
-        paGehdr0.Cols(4).Width = 0.7
-        paGehdr0.Cols(5).Width = 0.7
-        paGehdr0.Cols(6).Width = 0.9
-        paGehdr0.Cols(7).Width = 0.8
-        paGehdr0.Cols(8).Width = 0.8
-        paGehdr0.Cols(9).Width = 1.0
-        paGehdr0.Cols(10).Width = 1.0
+        rptBody.Cols(0).Width = 1.3
+        rptBody.Cols(1).Width = 0.7
+        rptBody.Cols(2).Width = 0.8
+        rptBody.Cols(3).Width = 0.8
+        rptBody.Cols(4).Width = 0.7
+        rptBody.Cols(5).Width = 0.7
+        rptBody.Cols(6).Width = 0.9
+        rptBody.Cols(7).Width = 0.8
+        rptBody.Cols(8).Width = 0.8
+        rptBody.Cols(9).Width = 1.0
+        rptBody.Cols(10).Width = 1.0
 
-        paGehdr0.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(4).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(5).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(6).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(7).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(8).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(9).Style.TextAlignHorz = AlignHorzEnum.Right
-        paGehdr0.Cols(10).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(1).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(4).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(5).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(6).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(7).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(8).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(9).Style.TextAlignHorz = AlignHorzEnum.Right
+        rptBody.Cols(10).Style.TextAlignHorz = AlignHorzEnum.Right
         LblMsg.Visible = True
         LblMsg.Text = "Processing Vendor Payable Invoice List..."
         LblMsg.Refresh()
@@ -436,41 +436,41 @@ Public Class PrPayDetail
                 ' PAYID rows share a vendor and invoice, only the first is summed, but details for
                 ' every one of them still print under that single heading.
                 If (strLastInv.ToString.Trim.ToUpper <> strDesc.ToString.Trim.ToUpper) Or (strLastVend.ToString.Trim.ToUpper <> strRowVend.ToString.Trim.ToUpper) Then
-                    paGehdr0.Cells(iNumRow, 0).SpanCols = 11
+                    rptBody.Cells(iNumRow, 0).SpanCols = 11
                     strh = "VENODR:  " & DBFOpen.GetStrData(dbPay, "Vendor").ToString.Trim
                     strh = strh.ToString & "     INVOICE: " & DBFOpen.GetStrData(dbPay, "InvoiceNum").ToString.Trim
                     If dbPay.Get("InvDate").IsNull = False Then
                         strh = strh.ToString & "     INVOICE DATE: " & Format(dbPay.Get("INVDATE").Value, "MMM dd, yyyy")
                     End If
-                    paGehdr0.Cells(iNumRow, 0).Text = strh.ToString
-                    paGehdr0.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+                    rptBody.Cells(iNumRow, 0).Text = strh.ToString
+                    rptBody.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
                     iNumRow = iNumRow + 1
                     LblMsg.Text = "Processing Vendor Invoice: " & strDesc.ToString
                     LblMsg.Refresh()
                     strLastInv = strDesc.ToString
                     strLastVend = strRowVend.ToString
-                    paGehdr0.Cells(iNumRow, 0).Text = DBFOpen.GetStrData(dbPay, "ApCode").ToString.Trim
+                    rptBody.Cells(iNumRow, 0).Text = DBFOpen.GetStrData(dbPay, "ApCode").ToString.Trim
                     ' Columns 1 and 2 are merged and left empty on the summary row, since QTY and
                     ' EACH apply only to detail lines.
-                    paGehdr0.Cells(iNumRow, 1).SpanCols = 2
-                    paGehdr0.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Amount"), "$##,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 4).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Gst"), "$#,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 5).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Pst"), "$#,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 6).Text = Format$(DBFOpen.GetDoubleData(dbPay, "SubTot"), "$##,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 7).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Freight"), "$#,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 8).Text = Format$(DBFOpen.GetDoubleData(dbPay, "OtherAmt"), "$#,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 9).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Total"), "$##,###,##0.00")
-                    paGehdr0.Cells(iNumRow, 10).Text = Format$(DBFOpen.GetDoubleData(dbPay, "OutStand"), "$#,###,##0.00")
-                    paGehdr0.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+                    rptBody.Cells(iNumRow, 1).SpanCols = 2
+                    rptBody.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Amount"), "$##,###,##0.00")
+                    rptBody.Cells(iNumRow, 4).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Gst"), "$#,###,##0.00")
+                    rptBody.Cells(iNumRow, 5).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Pst"), "$#,###,##0.00")
+                    rptBody.Cells(iNumRow, 6).Text = Format$(DBFOpen.GetDoubleData(dbPay, "SubTot"), "$##,###,##0.00")
+                    rptBody.Cells(iNumRow, 7).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Freight"), "$#,###,##0.00")
+                    rptBody.Cells(iNumRow, 8).Text = Format$(DBFOpen.GetDoubleData(dbPay, "OtherAmt"), "$#,###,##0.00")
+                    rptBody.Cells(iNumRow, 9).Text = Format$(DBFOpen.GetDoubleData(dbPay, "Total"), "$##,###,##0.00")
+                    rptBody.Cells(iNumRow, 10).Text = Format$(DBFOpen.GetDoubleData(dbPay, "OutStand"), "$#,###,##0.00")
+                    rptBody.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
                     iNumRow = iNumRow + 1
 
                     ' The invoice description prints only when details are off. With details on,
                     ' each line's own description is printed instead.
                     If ChkDetail.Checked = False Then
                         If DBFOpen.GetStrData(dbPay, "Descript").ToString.Trim.Length > 0 Then
-                            paGehdr0.Cells(iNumRow, 2).SpanCols = 9
-                            paGehdr0.Cells(iNumRow, 2).Style.TextAlignHorz = AlignHorzEnum.Left
-                            paGehdr0.Cells(iNumRow, 2).Text = DBFOpen.GetStrData(dbPay, "Descript").ToString.Trim
+                            rptBody.Cells(iNumRow, 2).SpanCols = 9
+                            rptBody.Cells(iNumRow, 2).Style.TextAlignHorz = AlignHorzEnum.Left
+                            rptBody.Cells(iNumRow, 2).Text = DBFOpen.GetStrData(dbPay, "Descript").ToString.Trim
                             iNumRow = iNumRow + 1
                         End If
                     End If
@@ -490,20 +490,20 @@ Public Class PrPayDetail
                     ' invoice's lines sitting together in the order Next walks.
                     If dbDet.Find("PAYABLEID:" & lngPayId, "PAYABLEDET_PAYABLEID", False, False) = True Then
                         Do While DBFOpen.GetInt64Data(dbDet, "PayableId") = lngPayId And dbDet.EndOfTable = False
-                            paGehdr0.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbDet, "Qty"), "#,###,##0")
-                            paGehdr0.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Each"), "$#,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Amount"), "$##,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 4).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Gst"), "$#,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 5).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Pst"), "$#,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 6).Text = Format$(DBFOpen.GetDoubleData(dbDet, "SubTot"), "$##,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 7).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Freight"), "$#,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 8).Text = Format$(DBFOpen.GetDoubleData(dbDet, "OtherAmt"), "$#,###,##0.00")
-                            paGehdr0.Cells(iNumRow, 9).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Total"), "$##,###,##0.00")
+                            rptBody.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbDet, "Qty"), "#,###,##0")
+                            rptBody.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Each"), "$#,###,##0.00")
+                            rptBody.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Amount"), "$##,###,##0.00")
+                            rptBody.Cells(iNumRow, 4).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Gst"), "$#,###,##0.00")
+                            rptBody.Cells(iNumRow, 5).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Pst"), "$#,###,##0.00")
+                            rptBody.Cells(iNumRow, 6).Text = Format$(DBFOpen.GetDoubleData(dbDet, "SubTot"), "$##,###,##0.00")
+                            rptBody.Cells(iNumRow, 7).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Freight"), "$#,###,##0.00")
+                            rptBody.Cells(iNumRow, 8).Text = Format$(DBFOpen.GetDoubleData(dbDet, "OtherAmt"), "$#,###,##0.00")
+                            rptBody.Cells(iNumRow, 9).Text = Format$(DBFOpen.GetDoubleData(dbDet, "Total"), "$##,###,##0.00")
                             ' In detail mode column 10 holds the work order number, which is why
                             ' the header reads "OUTSTANDING / W/O#".
-                            paGehdr0.Cells(iNumRow, 10).Text = Format$(DBFOpen.GetInt64Data(dbDet, "WorderNum"), "##########")
+                            rptBody.Cells(iNumRow, 10).Text = Format$(DBFOpen.GetInt64Data(dbDet, "WorderNum"), "##########")
 
-                            paGehdr0.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+                            rptBody.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
                             iNumRow = iNumRow + 1
 
                             ' A detail line with AdjId > 0 is linked to an INADJ row. Part and
@@ -517,21 +517,21 @@ Public Class PrPayDetail
 
                                     If DBFOpen.GetInt64Data(dbAdj, "CoreQty") <> 0 Then
                                         If DBFOpen.GetInt64Data(dbAdj, "Qty") <> 0 Then
-                                            paGehdr0.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbAdj, "Qty"), "#,###,##0")
-                                            paGehdr0.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "Cost"), "$#,###,##0.00")
-                                            paGehdr0.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "TotalPart"), "$##,###,##0.00")
-                                            paGehdr0.Cells(iNumRow, 4).SpanCols = 4
-                                            paGehdr0.Cells(iNumRow, 4).Text = strh.ToString.Trim & "   PART"
-                                            paGehdr0.Cells(iNumRow, 4).Style.TextAlignHorz = AlignHorzEnum.Left
+                                            rptBody.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbAdj, "Qty"), "#,###,##0")
+                                            rptBody.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "Cost"), "$#,###,##0.00")
+                                            rptBody.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "TotalPart"), "$##,###,##0.00")
+                                            rptBody.Cells(iNumRow, 4).SpanCols = 4
+                                            rptBody.Cells(iNumRow, 4).Text = strh.ToString.Trim & "   PART"
+                                            rptBody.Cells(iNumRow, 4).Style.TextAlignHorz = AlignHorzEnum.Left
                                             iNumRow = iNumRow + 1
                                         End If
 
-                                        paGehdr0.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbAdj, "CoreQty"), "#,###,##0")
-                                        paGehdr0.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "CoreCost"), "$#,###,##0.00")
-                                        paGehdr0.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "TotalCore"), "$##,###,##0.00")
-                                        paGehdr0.Cells(iNumRow, 4).SpanCols = 4
-                                        paGehdr0.Cells(iNumRow, 4).Text = strh.ToString.Trim & "   CORE"
-                                        paGehdr0.Cells(iNumRow, 4).Style.TextAlignHorz = AlignHorzEnum.Left
+                                        rptBody.Cells(iNumRow, 1).Text = Format$(DBFOpen.GetInt64Data(dbAdj, "CoreQty"), "#,###,##0")
+                                        rptBody.Cells(iNumRow, 2).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "CoreCost"), "$#,###,##0.00")
+                                        rptBody.Cells(iNumRow, 3).Text = Format$(DBFOpen.GetDoubleData(dbAdj, "TotalCore"), "$##,###,##0.00")
+                                        rptBody.Cells(iNumRow, 4).SpanCols = 4
+                                        rptBody.Cells(iNumRow, 4).Text = strh.ToString.Trim & "   CORE"
+                                        rptBody.Cells(iNumRow, 4).Style.TextAlignHorz = AlignHorzEnum.Left
                                         iNumRow = iNumRow + 1
                                     End If
                                 End If
@@ -539,10 +539,10 @@ Public Class PrPayDetail
 
                             If DBFOpen.GetStrData(dbDet, "Descript").ToString.Trim.Length > 0 Then
                                 strh = DBFOpen.GetStrData(dbDet, "Descript").ToString.Trim
-                                paGehdr0.Cells(iNumRow, 2).SpanCols = 9
-                                paGehdr0.Cells(iNumRow, 2).Style.TextAlignHorz = AlignHorzEnum.Left
-                                paGehdr0.Cells(iNumRow, 2).Text = strh.ToString.Trim
-                                paGehdr0.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
+                                rptBody.Cells(iNumRow, 2).SpanCols = 9
+                                rptBody.Cells(iNumRow, 2).Style.TextAlignHorz = AlignHorzEnum.Left
+                                rptBody.Cells(iNumRow, 2).Text = strh.ToString.Trim
+                                rptBody.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
                                 iNumRow = iNumRow + 1
                             End If
                             dbDet.Next()
@@ -554,28 +554,28 @@ Public Class PrPayDetail
         Next iTable
         ' The totals row follows the last data row, or sits at row 1 when no invoice matched, in
         ' which case every total shows $0.00.
-        paGehdr0.Cells(iNumRow, 0).SpanCols = 2
-        paGehdr0.Cells(iNumRow, 0).Text = "REPORT TOTALS"
-        paGehdr0.Cells(iNumRow, 3).Text = Format$(dblInv(1), "$##,###,##0.00")
-        paGehdr0.Cells(iNumRow, 4).Text = Format$(dblInv(2), "$#,###,##0.00")
-        paGehdr0.Cells(iNumRow, 5).Text = Format$(dblInv(3), "$#,###,##0.00")
-        paGehdr0.Cells(iNumRow, 6).Text = Format$(dblInv(4), "$##,###,##0.00")
-        paGehdr0.Cells(iNumRow, 7).Text = Format$(dblInv(5), "$#,###,##0.00")
-        paGehdr0.Cells(iNumRow, 8).Text = Format$(dblInv(6), "$#,###,##0.00")
-        paGehdr0.Cells(iNumRow, 9).Text = Format$(dblInv(7), "$##,###,##0.00")
-        paGehdr0.Cells(iNumRow, 10).Text = Format$(dblInv(8), "$#,###,##0.00")
+        rptBody.Cells(iNumRow, 0).SpanCols = 2
+        rptBody.Cells(iNumRow, 0).Text = "REPORT TOTALS"
+        rptBody.Cells(iNumRow, 3).Text = Format$(dblInv(1), "$##,###,##0.00")
+        rptBody.Cells(iNumRow, 4).Text = Format$(dblInv(2), "$#,###,##0.00")
+        rptBody.Cells(iNumRow, 5).Text = Format$(dblInv(3), "$#,###,##0.00")
+        rptBody.Cells(iNumRow, 6).Text = Format$(dblInv(4), "$##,###,##0.00")
+        rptBody.Cells(iNumRow, 7).Text = Format$(dblInv(5), "$#,###,##0.00")
+        rptBody.Cells(iNumRow, 8).Text = Format$(dblInv(6), "$#,###,##0.00")
+        rptBody.Cells(iNumRow, 9).Text = Format$(dblInv(7), "$##,###,##0.00")
+        rptBody.Cells(iNumRow, 10).Text = Format$(dblInv(8), "$#,###,##0.00")
 
-        paGehdr0.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        rptBody.Rows(iNumRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
 
         ' Styles are set after the cells are filled and apply to the whole table, including the
         ' header row.
-        paGehdr0.CellStyle.FontSize = 9
-        paGehdr0.CellStyle.Padding.All = "1mm"
-        paGehdr0.Style.Borders.All = New LineDef("1pt", Color.Black)
-        paGehdr0.Style.GridLines.All = New LineDef("1pt", Color.Black) ' Add inside grid lines.
+        rptBody.CellStyle.FontSize = 9
+        rptBody.CellStyle.Padding.All = "1mm"
+        rptBody.Style.Borders.All = New LineDef("1pt", Color.Black)
+        rptBody.Style.GridLines.All = New LineDef("1pt", Color.Black) ' Add inside grid lines.
 
-        paGehdr0.Style.GridLines.Horz = New LineDef("1pt", Color.Black) ' Add inside grid lines - Horz ONLY.
-        paGehdr0.Style.GridLines.Vert = New LineDef("1pt", Color.Black) ' Add inside grid lines - Vert ONLY.
+        rptBody.Style.GridLines.Horz = New LineDef("1pt", Color.Black) ' Add inside grid lines - Horz ONLY.
+        rptBody.Style.GridLines.Vert = New LineDef("1pt", Color.Black) ' Add inside grid lines - Vert ONLY.
 
         dbPay.Close()
         dbPay.Dispose()
@@ -584,7 +584,7 @@ Public Class PrPayDetail
         dbAdj.Close()
         dbAdj.Dispose()
         ' The table is added only after every row is in place and the tables are closed.
-        Pdoc.Body.Children.Add(paGehdr0)
+        Pdoc.Body.Children.Add(rptBody)
         tSet.Dispose()
         LblMsg.Visible = False
         GC.Collect()
