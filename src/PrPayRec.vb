@@ -798,13 +798,13 @@ Public Class PrPayRec
                 Dim sCust_Id3 As String = DBFOpen.GetStrData(TARCASHTable, "Cust_Id").ToString.Trim
                 sCust_Id3 = SysFunc.FillInSpace(sCust_Id3.ToString, 20)
                 Dim rCust3 As New DataSet
-                Dim sRet4 As String
-                Dim sRet41 As String = "CUST_ID, EMAIL, EMAIL2, EMAIL3"
-                sRet4 = "SELECT " & sRet41.ToString & " FROM CUSTOMER WHERE CUST_ID = @CUSTID"
+                Dim sRetrieve4 As String
+                Dim sRetrieve5 As String = "CUST_ID, EMAIL, EMAIL2, EMAIL3"
+                sRetrieve4 = "SELECT " & sRetrieve5.ToString & " FROM CUSTOMER WHERE CUST_ID = @CUSTID"
                 Dim i2 As Integer
                 Try
                     Dim sysDA As New VistaDB.Provider.VistaDBDataAdapter
-                    sysDA.SelectCommand = New VistaDB.Provider.VistaDBCommand(sRet4.ToString, SysVar.TConn)
+                    sysDA.SelectCommand = New VistaDB.Provider.VistaDBCommand(sRetrieve4.ToString, SysVar.TConn)
                     sysDA.SelectCommand.Parameters.AddWithValue("@CUSTID", sCust_Id3.ToString)
                     sysDA.Fill(rCust3, "CUSTOMER")
                     sysDA.Dispose()
