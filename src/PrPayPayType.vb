@@ -297,8 +297,7 @@ Public Class PrPayPayType
                     Next
                 End If
                 TableBody.Cells(ctPrintR, 0).SpanCols = 7
-                Dim tTypeName2 = "PAYMENT TYPE: " & tDsT2.Tables("PAYCASH").Rows(ctR).Item("PAYTYPE").ToString.Trim
-                TableBody.Cells(ctPrintR, 0).Text = tTypeName2.ToString
+                TableBody.Cells(ctPrintR, 0).Text = "PAYMENT TYPE: " & tDsT2.Tables("PAYCASH").Rows(ctR).Item("PAYTYPE").ToString.Trim
                 TableBody.Rows(ctPrintR).Style.Font = New System.Drawing.Font("TIMES NEW ROMAN", 10, FontStyle.Bold)
                 ctPrintR += 1
                 tTPayType = tDsT2.Tables("PAYCASH").Rows(ctR).Item("PAYTYPE").ToString.Trim
