@@ -239,7 +239,7 @@ Public Class PrPayPayType
         Dim lTPayments As Boolean = True
         Dim tTPayType As String = ""
         Dim tVendorCode As String
-        Dim lValueToCB As String
+        Dim tSQLStr As String
         Dim ctPrintR As Integer = 1
         Dim tTotalPayment As Double = 0
         Dim tCInvNum As Long
@@ -251,20 +251,20 @@ Public Class PrPayPayType
         Dim tDate2 As Date
         tDate1 = C1DFromDate.Value
         tDate2 = C1DToDate.Value
-        lValueToCB = "SELECT * FROM PAYCASH WHERE "
+        tSQLStr = "SELECT * FROM PAYCASH WHERE "
         ' Both ends of the range are inclusive (>= and <=).
-        lValueToCB = lValueToCB.ToString & "(PAYDATE >= '" & SysFunc.RetDBFromDateFormatTime(tDate1.Date) & "' AND PAYDATE <= '" & SysFunc.RetDBDateFormatTime(tDate2.Date) & "')"
+        tSQLStr = tSQLStr.ToString & "(PAYDATE >= '" & SysFunc.RetDBFromDateFormatTime(tDate1.Date) & "' AND PAYDATE <= '" & SysFunc.RetDBDateFormatTime(tDate2.Date) & "')"
         ' PAYTYPE must be the first sort key. The loop starts a new heading whenever the type
         ' changes, so unsorted rows would split one type into several groups.
-        lValueToCB = lValueToCB.ToString & " ORDER BY PAYTYPE, PAYDATE, VENDOR"
+        tSQLStr = tSQLStr.ToString & " ORDER BY PAYTYPE, PAYDATE, VENDOR"
         Dim lSearch As Boolean = True
         Dim tDsT2 As New DataSet
         While lSearch = True
-            Dim tAdapter232 As New VistaDBDataAdapter
+            Dim tAdapter2 As New VistaDBDataAdapter
             Try
-                tAdapter232.SelectCommand = New VistaDBCommand(lValueToCB.ToString, SysVar.TConn)
+                tAdapter2.SelectCommand = New VistaDBCommand(tSQLStr.ToString, SysVar.TConn)
                 tDsT2 = New DataSet
-                tAdapter232.Fill(tDsT2, "PAYCASH")
+                tAdapter2.Fill(tDsT2, "PAYCASH")
                 lSearch = False
             Catch exp As Exception
                 If MsgBox(exp.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Payables Payments Database Connection - SQL Error") = MsgBoxResult.Cancel Then
@@ -272,7 +272,7 @@ Public Class PrPayPayType
                     If Not tDsT2.Tables.Contains("PAYCASH") Then tDsT2.Tables.Add("PAYCASH")
                 End If
             Finally
-                tAdapter232.SelectCommand.Dispose() : tAdapter232.Dispose()
+                tAdapter2.SelectCommand.Dispose() : tAdapter2.Dispose()
             End Try
         End While
         For ctR = 0 To (tDsT2.Tables("PAYCASH").Rows.Count - 1)
