@@ -252,21 +252,21 @@ Public Class PrSublet
                 .Cells(1, 2).Text = SysFunc.GetTaxText("GST", Now.Date).ToString.Trim & (" No.")
             End If
             .Cells(1, 3).Text = "FOR"
-            Dim oCum As TableVector = .Cols(0)
-            oCum.SizingMode = TableSizingModeEnum.Auto
-            oCum.Style.TextAlignHorz = AlignHorzEnum.Center
+            Dim oCol As TableVector = .Cols(0)
+            oCol.SizingMode = TableSizingModeEnum.Auto
+            oCol.Style.TextAlignHorz = AlignHorzEnum.Center
 
-            oCum = .Cols(1)
-            oCum.SizingMode = TableSizingModeEnum.Auto
-            oCum.Style.TextAlignHorz = AlignHorzEnum.Center
+            oCol = .Cols(1)
+            oCol.SizingMode = TableSizingModeEnum.Auto
+            oCol.Style.TextAlignHorz = AlignHorzEnum.Center
 
-            oCum = .Cols(2)
-            oCum.SizingMode = TableSizingModeEnum.Auto
-            oCum.Style.TextAlignHorz = AlignHorzEnum.Center
+            oCol = .Cols(2)
+            oCol.SizingMode = TableSizingModeEnum.Auto
+            oCol.Style.TextAlignHorz = AlignHorzEnum.Center
 
-            oCum = .Cols(3)
-            oCum.SizingMode = TableSizingModeEnum.Auto
-            oCum.Style.TextAlignHorz = AlignHorzEnum.Center
+            oCol = .Cols(3)
+            oCol.SizingMode = TableSizingModeEnum.Auto
+            oCol.Style.TextAlignHorz = AlignHorzEnum.Center
             .Rows(0).Style.FontBold = True
             'row with actual data
             If TSUBTable.Get("SubDate").IsNull = False Then
@@ -356,7 +356,7 @@ Public Class PrSublet
     End Function
     Private Function FillPartsDetail(rDetail As RenderTable) As RenderTable
         Dim xTemp As Integer
-        Dim xQ As Boolean
+        Dim lRetry As Boolean
         Dim oDb As DataSet
         Dim cSQLStr As String
         cSQLStr = ""
@@ -373,21 +373,21 @@ Public Class PrSublet
         rDetail.Cells(0, 1).Text = ("DESCRIPTION")
         rDetail.Cells(0, 2).Text = ("PER HOUR")
         rDetail.Cells(0, 3).Text = ("AMOUNT")
-        Dim oCum As TableVector = rDetail.Cols(0)
-        oCum.SizingMode = TableSizingModeEnum.Auto
-        oCum.Style.TextAlignHorz = AlignHorzEnum.Right
+        Dim oCol As TableVector = rDetail.Cols(0)
+        oCol.SizingMode = TableSizingModeEnum.Auto
+        oCol.Style.TextAlignHorz = AlignHorzEnum.Right
 
-        oCum = rDetail.Cols(2)
-        oCum.SizingMode = TableSizingModeEnum.Auto
-        oCum.Style.TextAlignHorz = AlignHorzEnum.Right
+        oCol = rDetail.Cols(2)
+        oCol.SizingMode = TableSizingModeEnum.Auto
+        oCol.Style.TextAlignHorz = AlignHorzEnum.Right
 
-        oCum = rDetail.Cols(3)
-        oCum.SizingMode = TableSizingModeEnum.Auto
-        oCum.Style.TextAlignHorz = AlignHorzEnum.Right
+        oCol = rDetail.Cols(3)
+        oCol.SizingMode = TableSizingModeEnum.Auto
+        oCol.Style.TextAlignHorz = AlignHorzEnum.Right
         rDetail.Rows(0).Style.FontBold = True
         xTemp = 1
 
-        xQ = True
+        lRetry = True
 
         oDb = New DataSet 'Holds database SUBLET 
         ' nSubLetId is a Long, so the value joined into the SQL text is always a number.
@@ -396,15 +396,15 @@ Public Class PrSublet
         Dim nCurrent As Integer
         ' The query is retried after each error message until the fill succeeds or the user
         ' cancels; on Cancel no job lines are printed.
-        While xQ = True
+        While lRetry = True
             Dim da1 As New VistaDB.Provider.VistaDBDataAdapter
             Try
                 da1.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                 da1.Fill(oDb, "SUBLET")
-                xQ = False
+                lRetry = False
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Sublet Database Connection - SQL Error") = MsgBoxResult.Cancel Then
-                    xQ = False
+                    lRetry = False
                     If Not oDb.Tables.Contains("SUBLET") Then oDb.Tables.Add("SUBLET")
                 End If
             Finally
@@ -518,10 +518,10 @@ Public Class PrSublet
         End If
 
 
-        Dim oCum As TableVector = rCust.Cols(0)
-        oCum.Style.TextAlignHorz = AlignHorzEnum.Left
-        oCum.SizingMode = TableSizingModeEnum.Auto
-        oCum.CellStyle.Padding.Right = "3mm"
+        Dim oCol As TableVector = rCust.Cols(0)
+        oCol.Style.TextAlignHorz = AlignHorzEnum.Left
+        oCol.SizingMode = TableSizingModeEnum.Auto
+        oCol.CellStyle.Padding.Right = "3mm"
 
         rCust.Cells(0, 0).Text = " "          'Vendor information
         rCust.Cells(1, 0).Text = aTextLines(1).ToString()
@@ -681,7 +681,7 @@ Public Class PrSublet
             Dim CompAddr2 As String = ""
             Dim CompAddr3 As String = ""
             Dim CompAddr4 As String = ""
-            Dim xQ9 As Boolean
+            Dim lRetry As Boolean
 
             Dim oDbSysVal As DataSet
             Dim cSQLStr As String
@@ -689,18 +689,18 @@ Public Class PrSublet
             oDbSysVal = New DataSet 'Holds database SysValue
             cSQLStr = "SELECT ADDR1, ADDR2, CITY, PROVINCE, POSTALCODE, PHONE, FAX, EMAIL, WEBSITE " &
                     " FROM SYSVALUE"
-            xQ9 = True
+            lRetry = True
             ' As in FillPartsDetail, the fill is retried after each error message until it
             ' succeeds or the user cancels.
-            While xQ9 = True
+            While lRetry = True
                 Dim da As New VistaDB.Provider.VistaDBDataAdapter
                 Try
                     da.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSQLStr.ToString, SysVar.TConn)
                     da.Fill(oDbSysVal, "SYSVALUE")
-                    xQ9 = False
+                    lRetry = False
                 Catch ex As Exception
                     If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
-                        xQ9 = False
+                        lRetry = False
                         If Not oDbSysVal.Tables.Contains("SYSVALUE") Then oDbSysVal.Tables.Add("SYSVALUE")
                     End If
                 Finally
