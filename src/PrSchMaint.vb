@@ -7,11 +7,11 @@ Public Class PrSchMaint
     Private Sub LookCustomer()
         SysVar.iStrData = " "
         'call customer lookup
-        Dim LookCematery As New LookCust(TxtCust_Code.Text.ToString, "CUSTID")
-        If LookCematery.ShowDialog = Windows.Forms.DialogResult.OK Then
+        Dim LookC As New LookCust(TxtCust_Code.Text.ToString, "CUSTID")
+        If LookC.ShowDialog = Windows.Forms.DialogResult.OK Then
             TxtCust_Code.Text = SysVar.iStrData.ToString
         End If
-        LookCematery.Dispose()
+        LookC.Dispose()
     End Sub
 
     Private Sub PrSchMaint_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
