@@ -104,9 +104,9 @@ Public Class PrPayAge
             PrPayAgedList()
         End If
         Pdoc.Generate()
-        Dim ordinalPrint As PreviewNew = New PreviewNew(Pdoc, "Payable Aging List", True)
-        ordinalPrint.Show(Me)
-        ordinalPrint.Dispose()
+        Dim oPrint As PreviewNew = New PreviewNew(Pdoc, "Payable Aging List", True)
+        oPrint.Show(Me)
+        oPrint.Dispose()
         Pdoc.Clear()
         GC.Collect()
         Me.Focus()
