@@ -445,14 +445,14 @@ Public Class PrPaidList
         dTable.Cells(nRow, 0).SpanCols = 3
         dTable.Rows(nRow).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
         dTable.Cells(nRow, 0).Text = " CUSTOMER TOTALS:"
-        dTable.Cells(nRow, 3).Text = Format(CDbl(aTots(1)), "$###,###,##0.00")
-        dTable.Cells(nRow, 4).Text = Format(CDbl(aTots(2)), "$###,###,##0.00")
-        dTable.Cells(nRow, 5).Text = Format(CDbl(aTots(3)), "$###,###,##0.00")
-        dTable.Cells(nRow, 6).Text = Format(CDbl(aTots(4)), "$###,###,##0.00")
-        dTable.Cells(nRow, 7).Text = Format(CDbl(aTots(5)), "$###,###,##0.00")
-        dTable.Cells(nRow, 8).Text = Format(CDbl(aTots(6)), "$###,###,##0.00")
-        dTable.Cells(nRow, 9).Text = Format(CDbl(aTots(7)), "$###,###,##0.00")
-        dTable.Cells(nRow, 10).Text = Format(CDbl(aTots(8)), "$###,###,##0.00")
+        dTable.Cells(nRow, 3).Text = Format(aTots(1), "$###,###,##0.00")
+        dTable.Cells(nRow, 4).Text = Format(aTots(2), "$###,###,##0.00")
+        dTable.Cells(nRow, 5).Text = Format(aTots(3), "$###,###,##0.00")
+        dTable.Cells(nRow, 6).Text = Format(aTots(4), "$###,###,##0.00")
+        dTable.Cells(nRow, 7).Text = Format(aTots(5), "$###,###,##0.00")
+        dTable.Cells(nRow, 8).Text = Format(aTots(6), "$###,###,##0.00")
+        dTable.Cells(nRow, 9).Text = Format(aTots(7), "$###,###,##0.00")
+        dTable.Cells(nRow, 10).Text = Format(aTots(8), "$###,###,##0.00")
 
         dTable.CellStyle.FontSize = 8
         dTable.CellStyle.Padding.All = "1mm"
