@@ -490,7 +490,7 @@ Public Class PrTaxSub
             ' offset amounts already added. With no bad-debt rows this loop never runs and the
             ' offset totals stay unrounded.
             For I10 = 1 To 18
-                oAmt(I10) = Math.Round(CDbl(oAmt(I10)), 2)
+                oAmt(I10) = Math.Round(oAmt(I10), 2)
             Next I10
         Next I4
         iBad.Dispose()
