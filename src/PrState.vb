@@ -310,15 +310,15 @@ Public Class PrState
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            Dim blank As New VistaDB.Provider.VistaDBDataAdapter
-            blank.SelectCommand = New VistaDB.Provider.VistaDBCommand(sSelText.ToString, SysVar.TConn)
-            blank.SelectCommand.Parameters.AddWithValue("@CUST_ID", cCust.ToString)
-            blank.Fill(ds, "TRANS")
+            Dim daTrans As New VistaDB.Provider.VistaDBDataAdapter
+            daTrans.SelectCommand = New VistaDB.Provider.VistaDBCommand(sSelText.ToString, SysVar.TConn)
+            daTrans.SelectCommand.Parameters.AddWithValue("@CUST_ID", cCust.ToString)
+            daTrans.Fill(ds, "TRANS")
             ' SUM over no rows still returns one row holding NULL, so the balance stays 0.
             If Not IsDBNull(ds.Tables("TRANS").Rows(0).Item("TOTALINV")) Then
                 nStartBal = ds.Tables("TRANS").Rows(0).Item("TOTALINV")
             End If
-            blank.Dispose()
+            daTrans.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Invoice Transaction Database Connection - SQL Error")
             nStartBal = Double.NaN
@@ -370,11 +370,11 @@ Public Class PrState
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            Dim blank As New VistaDB.Provider.VistaDBDataAdapter
-            blank.SelectCommand = New VistaDB.Provider.VistaDBCommand(sSelText.ToString, SysVar.TConn)
-            blank.SelectCommand.Parameters.AddWithValue("@CUST_ID", cCust.ToString)
-            blank.Fill(ds, "TRANS")
-            blank.Dispose()
+            Dim daTrans As New VistaDB.Provider.VistaDBDataAdapter
+            daTrans.SelectCommand = New VistaDB.Provider.VistaDBCommand(sSelText.ToString, SysVar.TConn)
+            daTrans.SelectCommand.Parameters.AddWithValue("@CUST_ID", cCust.ToString)
+            daTrans.Fill(ds, "TRANS")
+            daTrans.Dispose()
         Catch sqlExc As Exception
             MsgBox(sqlExc.Message, MsgBoxStyle.Critical, "Invoice Transaction Database Connection - SQL Error")
             Return False
