@@ -257,7 +257,7 @@ Public Class PrSales
         RBP.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
         RBP.Rows(0).Style.TextAlignVert = C1.C1Preview.AlignVertEnum.Center
         RBP.Rows(0).Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Center
-        RBP.Rows(0).Style.BackColor = System.Drawing.Color.FromArgb((CType((CType(225, Integer)), Byte)), CType((CType(225, Integer)), Byte), CType((CType(225, Integer)), Byte))
+        RBP.Rows(0).Style.BackColor = System.Drawing.Color.FromArgb(225, 225, 225)
         RBP.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right
         RBP.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Right
         RBP.Cols(4).Style.TextAlignHorz = AlignHorzEnum.Right
@@ -332,14 +332,14 @@ Public Class PrSales
                     RBP.Cells(lcRow, 8).Text = Format(lCTPS(7), "$###,###,##0.00")
                     lcRow = lcRow + 1
                     ' This shaded empty row separates one customer's block from the next.
-                    RBP.Rows(lcRow).Style.BackColor = System.Drawing.Color.FromArgb((CType((CType(225, Integer)), Byte)), CType((CType(225, Integer)), Byte), CType((CType(225, Integer)), Byte))
+                    RBP.Rows(lcRow).Style.BackColor = System.Drawing.Color.FromArgb(225, 225, 225)
                     lcRow = lcRow + 1
                 End If
                 lCustID = myTrans.Tables("INVOICE").Rows(X).Item("CUST_ID").ToString.Trim
                 LblMsg.Text = "Processing Customer: " & lCustID.ToString.Trim
                 LblMsg.Refresh()
                 RBP.Cells(lcRow, 0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-                RBP.Rows(lcRow).Style.BackColor = System.Drawing.Color.FromArgb((CType((CType(225, Integer)), Byte)), CType((CType(225, Integer)), Byte), CType((CType(225, Integer)), Byte))
+                RBP.Rows(lcRow).Style.BackColor = System.Drawing.Color.FromArgb(225, 225, 225)
                 RBP.Cells(lcRow, 0).SpanCols = 10
                 lCustID = SysFunc.FillInSpace(lCustID.ToString, 20)
                 lCustPrintName = DBFOpen.ReturnNameOrDecription("CUSTOMER", "CUST_ID", lCustID.ToString, "COMPANY", "").ToString.Trim & "  " & lCustID.ToString.Trim
