@@ -301,7 +301,7 @@ Public Class PrTaxDet
         rtInv.Rows(0).Style.Font = New Font("TIMES NEW ROMAN", 8, FontStyle.Bold)
         rtInv.Rows(0).Style.TextAlignVert = AlignVertEnum.Center
         rtInv.Rows(0).Style.TextAlignHorz = AlignHorzEnum.Center
-        rtInv.Rows(0).Style.BackColor = Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer))
+        rtInv.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
 
         rtInv.Cols(2).Style.TextAlignHorz = AlignHorzEnum.Right      'Allign text header
         rtInv.Cols(3).Style.TextAlignHorz = AlignHorzEnum.Right      'Allign text header
@@ -381,13 +381,13 @@ Public Class PrTaxDet
                     rtInv.Cells(lRow, 9).Text = Format(lCustTot(8), "$###,###,##0.00")
 
                     lRow = lRow + 1
-                    rtInv.Rows(lRow).Style.BackColor = Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer))
+                    rtInv.Rows(lRow).Style.BackColor = Color.FromArgb(225, 225, 225)
                     lRow = lRow + 1
                 End If
                 lCust_Key = lDs.Tables("INVOICE").Rows(nCtr)("CUST_ID").ToString.Trim
                 LblMsg.Text = "Processing Customer: " & lCust_Key.ToString.Trim : LblMsg.Refresh()
                 rtInv.Cells(lRow, 0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-                rtInv.Rows(lRow).Style.BackColor = Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer))
+                rtInv.Rows(lRow).Style.BackColor = Color.FromArgb(225, 225, 225)
 
                 rtInv.Cells(lRow, 0).SpanCols = 10                          'SpanCols across table
                 ' The padded key is used for the name lookup. The key is trimmed again for
