@@ -88,7 +88,7 @@ Public Class PrWorkOrder
     ''' cWoFormat and lHorizontal keep the defaults the caller set when no row is returned.
     ''' </summary>
     Private Sub LoadSysvalueWoDef()
-        Dim flagus As Boolean = True
+        Dim lRetry As Boolean = True
         Dim SysValueSet As New DataSet
         Dim SysCmd As VistaDBCommand = Nothing
         Dim SysDA As VistaDBDataAdapter
@@ -100,18 +100,18 @@ Public Class PrWorkOrder
         cSysValue = "SELECT SHOWDOLLARSWO, WOFORMAT, WOHORIZONTAL FROM SYSVALUE"
         ' Retries until Fill succeeds, showing the error each time. Success or Cancel on the error
         ' ends the loop.
-        Do While flagus
+        Do While lRetry
             Try
                 SysDA = New VistaDBDataAdapter
                 SysCmd = New VistaDBCommand(cSysValue.ToString, SysVar.TConn)
                 SysDA.SelectCommand = SysCmd
                 SysDA.Fill(SysValueSet, "SYSVALUE")
-                flagus = False
+                lRetry = False
                 SysDA.Dispose()
                 SysCmd.Dispose()
             Catch ex As Exception
                 If MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
-                    flagus = False
+                    lRetry = False
                     If Not SysValueSet.Tables.Contains("SYSVALUE") Then SysValueSet.Tables.Add("SYSVALUE")
                 End If
                 If SysCmd IsNot Nothing Then SysCmd.Dispose()
