@@ -265,7 +265,7 @@ Public Class SchInv
     End Sub
 
     Private Sub DbGInv_MouseUp(sender As Object, e As MouseEventArgs) Handles DbGInv.MouseUp
-        If DbGInv.PointAt(e.X, e.Y) = CType(9, C1.Win.C1TrueDBGrid.PointAtEnum) Then
+        If DbGInv.PointAt(e.X, e.Y) = C1.Win.C1TrueDBGrid.PointAtEnum.AtDataArea Then
             lDClick = True
         Else
             lDClick = False
