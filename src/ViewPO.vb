@@ -127,7 +127,7 @@ Public Class ViewPO
     End Sub
 
     Private Sub DbGVPO_KeyDown(sender As Object, e As KeyEventArgs) Handles DbGVPO.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             e.Handled = True            'Don't let the return key sound
             Call BtnSelect_Click(sender, e) 'Simulate Select Button being clicked
         End If
