@@ -24,7 +24,7 @@ Public Class Reverse
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim iCustCode As String = CStr(Me.TxtSchCustCode.Text.ToString.Trim.ToUpper)
+        Dim iCustCode As String = Me.TxtSchCustCode.Text.ToString.Trim.ToUpper
 
         If iCustCode.ToString.Trim.Length = 0 Then
             ' A blank code is searched as twenty Z characters rather than as an empty key.
@@ -257,7 +257,7 @@ SkipAll:
                          ByVal e As System.ComponentModel.CancelEventArgs) _
                          Handles TxtSchCustCode.Validating
 
-        Dim iCustCode As String = CStr(Me.TxtSchCustCode.Text.ToString.ToUpper.Trim)
+        Dim iCustCode As String = Me.TxtSchCustCode.Text.ToString.ToUpper.Trim
 
         ' The name is cleared first so it is never left showing for a rejected code.
         Me.LblCompany.ResetText()
