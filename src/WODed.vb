@@ -50,7 +50,7 @@ Public Class WODed
                 cMode = "VIEW"
             End If
 
-            TdbInsPhone.Value = CStr(DBFOpen.GetStrData(SysVar.TWOrderTable, "InsPhone").ToString.Trim)
+            TdbInsPhone.Value = DBFOpen.GetStrData(SysVar.TWOrderTable, "InsPhone").ToString.Trim
             TxtInsured.Text = DBFOpen.GetStrData(SysVar.TWOrderTable, "Insured").ToString.Trim
             TxtInsAddr1.Text = DBFOpen.GetStrData(SysVar.TWOrderTable, "InsAddr1").ToString.Trim
             TxtInsAddr2.Text = DBFOpen.GetStrData(SysVar.TWOrderTable, "InsAddr2").ToString.Trim
