@@ -172,7 +172,7 @@ Public Class SelVdb
                 Dim cFil As String
                 For Each fRes In arFiles
                     cFil = fRes.Name
-                    LstFile.Items.Add(CType(cFil.ToString, String))
+                    LstFile.Items.Add(cFil.ToString)
                 Next
             Else
                 Dim arFiles As FileInfo() = drInfo.GetFiles("*.VDB6")
@@ -180,7 +180,7 @@ Public Class SelVdb
                 Dim cFil As String
                 For Each fRes In arFiles
                     cFil = fRes.Name
-                    LstFile.Items.Add(CType(cFil.ToString, String))
+                    LstFile.Items.Add(cFil.ToString)
                 Next
             End If
         End If
