@@ -3430,7 +3430,7 @@ Module SysFunc
         Dim TempTable As IVistaDBTable = DBFOpen.OpenOneFile("GRLAYOUT")
         If TempTable.Find("USERID:" & PrepareStr(SysVar.iUserId.ToString) & ";GRIDNAME:" & PrepareStr(cGridname.ToString), "GRLAYOUT_USERGR", False, False) = True Then
             Dim oDoc As New StringBuilder
-            oDoc.Append(CType(TempTable.CurrentRow("GridLayout"), IVistaDBValue).Value.ToString)
+            oDoc.Append(TempTable.CurrentRow("GridLayout").Value.ToString)
             If oDoc.ToString.Trim.Length > 10 Then
                 System.IO.File.WriteAllText(ReturnUserDataPath.ToString & cName.ToString.Trim & ".TXT", oDoc.ToString)
                 lFound = True
