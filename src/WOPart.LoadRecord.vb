@@ -316,7 +316,7 @@ Partial Public Class WOPart
         lIxsator = False
         ' TCoreAdjustTable is opened in Load and is released only here.
         TCoreAdjustTable.Close()
-        CType(TCoreAdjustTable, IDisposable).Dispose()
+        TCoreAdjustTable.Dispose()
         GC.Collect()
 
     End Sub
