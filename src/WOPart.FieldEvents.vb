@@ -136,10 +136,9 @@ Partial Public Class WOPart
                     ' on a new line.
                     If lFleet Or cSetPrice = "FLEET" Then
                         If Not ds.Tables("PARTS").Rows(i).Item("FLEETPRICE") = nTemp Then
-                            ' Style 4 is Yes/No, and 6 is the Yes result. Answering No keeps the
-                            ' entered price.
-                            If MsgBox("Inventory Item Selling price do not match Selling price entered. Change Price?", 4,
-                                      "Selling Price") = 6 Then
+                            ' Answering No keeps the entered price.
+                            If MsgBox("Inventory Item Selling price do not match Selling price entered. Change Price?", MsgBoxStyle.YesNo,
+                                      "Selling Price") = MsgBoxResult.Yes Then
                                 C1NEach.Value = ds.Tables("PARTS").Rows(i).Item("FLEETPRICE")
                                 If ds.Tables("PARTS").Rows(i).Item("OVERRIDETAX") = False Then
                                     ChkChgPst.Checked = lFleetPST
@@ -156,8 +155,8 @@ Partial Public Class WOPart
                             nPrice = ds.Tables("PARTS").Rows(i).Item("PRICE3")
                         End If
                         If nPrice <> nTemp Then
-                            If MsgBox("Inventory Item Selling price do not match Selling price entered. Change Price?", 4,
-                                     "Selling Price") = 6 Then
+                            If MsgBox("Inventory Item Selling price do not match Selling price entered. Change Price?", MsgBoxStyle.YesNo,
+                                     "Selling Price") = MsgBoxResult.Yes Then
                                 C1NEach.Value = nPrice
                             End If
                         End If
@@ -180,13 +179,13 @@ Partial Public Class WOPart
                 If ds.Tables("PARTS").Rows(i).Item("REORDER") = True And nQty <> 0 Then
                     If ds.Tables("PARTS").Rows(i).Item("QTY") - nQty <= ds.Tables("PARTS").Rows(i).Item("REORDQTY") Then
                         MsgBox("Quantity in Stock is less then or will be less then Reorder Quantity after this selection.",
-                               64, "Parts Quantity Check")
+                               MsgBoxStyle.Information, "Parts Quantity Check")
                     End If
                 End If
             Next
             ' Cancelling keeps focus in the part number box after it has been cleared.
             If lOK = False Then
-                MsgBox("Parts Code NOT on file!", 16, "Parts Code Validation")
+                MsgBox("Parts Code NOT on file!", MsgBoxStyle.Critical, "Parts Code Validation")
                 TxtPartNo.Text = ""
                 LblOnHand.Text = "Qty On Hand: 0"
                 e.Cancel = True
@@ -239,7 +238,7 @@ Partial Public Class WOPart
         ' unchecked.
         If ChkChgGST.Checked = False Then
             If SysFunc.RetIsItUS() = False AndAlso ChkChgGST.Focused Then
-                MsgBox(SysVar.iGstText.ToString.Trim + " removed. Are you sure " + SysVar.iGstText.ToString.Trim + " does not apply", 64,
+                MsgBox(SysVar.iGstText.ToString.Trim + " removed. Are you sure " + SysVar.iGstText.ToString.Trim + " does not apply", MsgBoxStyle.Information,
                        SysVar.iGstText.ToString.Trim + " validation")
             End If
         End If
@@ -295,11 +294,11 @@ Partial Public Class WOPart
             If cTemp.ToString.Trim.Length > 0 Then
                 LblVendor.Text = cTemp.ToString.Trim
             Else
-                MsgBox("Vendor (Supplier) Code NOT on file!", 16, "Vendor Code Validation")
+                MsgBox("Vendor (Supplier) Code NOT on file!", MsgBoxStyle.Critical, "Vendor Code Validation")
                 TxtVendor.Clear()
             End If
         Else
-            MsgBox("Blank Vendor Code. Enter valid Vendor Code", 16, "Vendor Code Validation")
+            MsgBox("Blank Vendor Code. Enter valid Vendor Code", MsgBoxStyle.Critical, "Vendor Code Validation")
         End If
     End Sub
 
