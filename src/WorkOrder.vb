@@ -371,9 +371,9 @@ Public Class WorkOrder
         End If
     End Sub
     Private Sub DbGWo_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DbGWo.MouseUp
-        ' lDClick records whether the last mouse release hit area 9. A double-click moves focus to
+        ' lDClick records whether the last mouse release hit the data area. A double-click moves focus to
         ' Select only then, and every double-click resets the flag.
-        If DbGWo.PointAt(e.X, e.Y) = 9 Then
+        If DbGWo.PointAt(e.X, e.Y) = PointAtEnum.AtDataArea Then
             lDClick = True
         Else
             lDClick = False
