@@ -548,7 +548,7 @@ Public Class SchInvDet
 
         If DbGInv.Bookmark >= 0 Then
             ' If the access check fails, nothing opens and no message is shown.
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
                 BtnSet(False)
                 ' This must be set before the loop, or no view opens at all.
@@ -580,7 +580,7 @@ Public Class SchInvDet
         Dim nWONum As Long
 
         If DbGInv.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
 
                 ' Same alternating loop as the Labour view, but Parts is shown first.
@@ -610,7 +610,7 @@ Public Class SchInvDet
         Dim nWONum As Long
 
         If DbGInv.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
                 BtnSet(False)
                 nWONum = DbGInv(DbGInv.Bookmark, 1)

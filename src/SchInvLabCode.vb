@@ -352,7 +352,7 @@ Public Class SchInvLabCode
 
             ' The detail screen opens only when SysFunc.ScrAccess allows it. Otherwise the click
             ' does nothing.
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
                 Dim xNum As Long
                 ' Column 1 of the current row holds the invoice number. Val reads its leading
@@ -404,7 +404,7 @@ Public Class SchInvLabCode
 
         If DbGInv.Bookmark >= 0 Then
 
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
                 Dim xNum As Long
                 xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))
@@ -424,7 +424,7 @@ Public Class SchInvLabCode
     Private Sub BtnViewParts_Click(sender As Object, e As EventArgs) Handles BtnViewParts.Click
         If DbGInv.Bookmark >= 0 Then
 
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 
                 Dim xNum As Long
                 xNum = CLng(Val(DbGInv.Item(DbGInv.Bookmark, 1).ToString))

@@ -268,7 +268,7 @@ Public Class SchInvPart
     Private Sub BtnBoth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBoth.Click
         ' Nothing happens, and no message is shown, without a highlighted row and screen access 6
         ' "WV". The same rule applies to the parts and labour buttons.
-        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
+        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             BtnSet(False)
             Dim l_Invnum As Long
             ' Column 1 of the highlighted row is taken as the invoice number.
@@ -304,7 +304,7 @@ Public Class SchInvPart
     End Sub
 
     Private Sub BtnViewLabour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewLabour.Click
-        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
+        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 1).ToString)
             BtnSet(False)
             Dim oInvLab As New InvLab(lInvNum, "VIEW")
@@ -316,7 +316,7 @@ Public Class SchInvPart
     End Sub
 
     Private Sub BtnViewParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnViewParts.Click
-        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(6, "WV") Then
+        If DbGInv.Bookmark >= 0 AndAlso SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Dim lInvNum As Long = Val(DbGInv(DbGInv.Bookmark, 1).ToString)
             BtnSet(False)
             Dim oInvPart As New InvPart(lInvNum, "VIEW")

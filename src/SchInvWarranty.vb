@@ -291,10 +291,10 @@ Public Class SchInvWarranty
     End Sub
 
     Private Sub BtnBoth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBoth.Click
-        ' All three view buttons need a highlighted row and pass the same SysFunc.ScrAccess(6,
+        ' All three view buttons need a highlighted row and pass the same SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE,
         ' "WV") check. The invoice number is read from grid column 1 of that row.
         If DbGInv.Bookmark < 0 Then Exit Sub
-        If Not SysFunc.ScrAccess(6, "WV") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Call BtnSet(False)
@@ -332,7 +332,7 @@ Public Class SchInvWarranty
 
     Private Sub BtnViewLabour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnViewLabour.Click
         If DbGInv.Bookmark < 0 Then Exit Sub
-        If Not SysFunc.ScrAccess(6, "WV") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 1).ToString)
@@ -346,7 +346,7 @@ Public Class SchInvWarranty
 
     Private Sub BtnViewParts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnViewParts.Click
         If DbGInv.Bookmark < 0 Then Exit Sub
-        If Not SysFunc.ScrAccess(6, "WV") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim InvNo As Long = Val(DbGInv(Me.DbGInv.Bookmark, 1).ToString)

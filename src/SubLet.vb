@@ -92,7 +92,7 @@ Public Class SubLet
     End Sub
 
     Private Sub BtnAddNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddNew.Click
-        If SysFunc.ScrAccess(6, "W") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             Dim dWin As EditSubLet = New EditSubLet(nInvoice, 0, True, "ADD")
             ' The buttons stay disabled while the dialog is open and are enabled again whichever
             ' result it returns.
@@ -116,7 +116,7 @@ Public Class SubLet
     Private Sub BtnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         ' A negative Bookmark means no row is selected, so nothing is deleted.
         If DbGSubLet.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(1, "W") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
                 BtnSet(False)
                 If MsgBox("Delete Invoice Sublet Job record Selected?", MsgBoxStyle.YesNo, "Delete Invoice Sublet Job Record") = MsgBoxResult.Yes Then
                     Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
@@ -131,7 +131,7 @@ Public Class SubLet
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If DbGSubLet.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(6, "W") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
                 Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
                 Dim dWin As EditSubLet = New EditSubLet(nInvoice, nCode, False, "EDIT")
                 BtnSet(False)
@@ -154,7 +154,7 @@ Public Class SubLet
 
     Private Sub BtnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
         If DbGSubLet.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(6, "WV") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 Dim nCode As Long = Val(DbGSubLet.Item(DbGSubLet.Bookmark, 8).ToString)
                 Dim dWin As PrSublet = New PrSublet(nInvoice, nCode)
                 BtnSet(False)

@@ -155,7 +155,7 @@ Module SysFunc
         AssignedWOUser = True
 
         If SysVar.iWOAssignedUser = True Then
-            If ChkAccess(6, "W") = True Or SuperRight() = True Then
+            If ChkAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Or SuperRight() = True Then
                 bWOPs = True
             Else
                 bWOPs = False

@@ -158,7 +158,7 @@ Partial Public Class WODet
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         If cMode.ToString <> "VIEW" Then
-            If SysFunc.ScrAccess(10, "W") Then
+            If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
                 BtnSet(True)
                 ' lNewRec is set before LoadWODetRec so the text box is cleared rather than filled
                 ' from the selected row.
@@ -179,7 +179,7 @@ Partial Public Class WODet
             lNewRec = False
 
             If DbGWODet.Bookmark >= 0 Then
-                If SysFunc.ScrAccess(10, "W") Then
+                If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
                     If MsgBox("Delete Work Order Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Work Order Detail Record") = MsgBoxResult.Yes Then
                         Dim nWodDet As Int64
                         ' The id is read before OpenDatabases rebinds the grid and moves the
@@ -210,7 +210,7 @@ Partial Public Class WODet
             If DbGWODet.Bookmark >= 0 Then
                 nWODetId = Val(DbGWODet.Item(DbGWODet.Bookmark, 1))
 
-                If SysFunc.ScrAccess(10, "W") Then
+                If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
                     lNewRec = False
                     LoadWODetRec()
                     BtnSet(True)

@@ -398,7 +398,7 @@ Partial Public Class WOLab
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         If cMode.ToString <> "VIEW" Then
-            If ScrAccess(10, "W") = True Then
+            If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = True Then
                 ' BtnSet runs before LoadWOLabRec, so the new-record branch has the final say on
                 ' whether ChkSupYn is enabled.
                 BtnSet(True)
@@ -423,7 +423,7 @@ Partial Public Class WOLab
         If cMode.ToString <> "VIEW" Then
             lNewRec = False
             If DbGWOLab.Bookmark >= 0 Then
-                If ScrAccess(10, "W") = True Then
+                If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = True Then
                     If MsgBox("Delete Work Order " & cLabSpell.ToString & " Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Work Order " & cLabSpell.ToString & " Detail Record") = MsgBoxResult.Yes Then
                         ' Grid column 4 holds the row's DETID, the key used for delete and reload.
                         nLabRec = CLng(Val(DbGWOLab.Item(DbGWOLab.Bookmark, 4).ToString))
@@ -455,7 +455,7 @@ Partial Public Class WOLab
                 ' nDetId is taken from the selected row before the access check, so it changes
                 ' even when access is denied.
                 nDetId = CLng(Val(DbGWOLab.Item(DbGWOLab.Bookmark, 4).ToString))
-                If ScrAccess(10, "W") = True Then
+                If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = True Then
                     lNewRec = False
                     lUserPst = False
                     LoadWOLabRec()

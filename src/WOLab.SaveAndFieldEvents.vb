@@ -562,7 +562,7 @@ Partial Public Class WOLab
 
 
     ''' <summary>
-    ''' Opens hours entry for the current grid row, only when ScrAccess(10, "WV") allows it. A new
+    ''' Opens hours entry for the current grid row, only when ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") allows it. A new
     ''' line opens in ADD mode. Hours and description are passed in, and the form is disposed after
     ''' it closes.
     ''' </summary>
@@ -574,7 +574,7 @@ Partial Public Class WOLab
 
         nDetId = Val(DbGWOLab.Item(DbGWOLab.Bookmark, 4))
 
-        If ScrAccess(10, "WV") = True Then
+        If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") = True Then
 
             Dim lAddMode As Boolean = False
             Dim cHoursMode As String = cMode.ToString

@@ -460,8 +460,8 @@ Partial Public Class WOPart
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         If cMode.ToString <> "VIEW" Then
-            ' Adding only goes ahead when ScrAccess(10, "W") returns True.
-            If ScrAccess(10, "W") = True Then
+            ' Adding only goes ahead when ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") returns True.
+            If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = True Then
                 ' BtnSet runs before LoadWOPartRec, so the return date is already enabled when the
                 ' new-record branch clears it.
                 BtnSet(True)

@@ -19,7 +19,7 @@ Partial Public Class WOPart
         End If
         lNewRec = False
         If DbGWOPart.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(10, "W") = False Then
+            If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = False Then
                 Exit Sub
             End If
             If MsgBox("Delete Work Order Part Detail Record Selected?", vbYesNo, "Delete Work Order Part Detail Record") = vbYes Then
@@ -65,7 +65,7 @@ Partial Public Class WOPart
             ' The id is read before the access check, so a denied user still moves nDetId to the
             ' selected row.
             nDetId = CLng(Val(DbGWOPart(DbGWOPart.Bookmark, 4)))
-            If SysFunc.ScrAccess(10, "W") = False Then
+            If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") = False Then
                 Exit Sub
             End If
             lNewRec = False

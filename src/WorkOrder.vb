@@ -271,7 +271,7 @@ Public Class WorkOrder
     Private Sub BtnPrintList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnPrintList.Click
         ' The print list opens only when ScrAccess allows it. The buttons stay disabled while the
         ' modal report is open.
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             BtnSet(False)
 
             Windows.Forms.Cursor.Current = Cursors.WaitCursor
