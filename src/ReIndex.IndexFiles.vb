@@ -507,13 +507,13 @@ Partial Public Class ReIndex
 
     Private Sub DelIndFile()
 
-        Dim i As IVistaDBIndexCollection
-        Dim p As IVistaDBIndexInformation
+        Dim tIndexColl As IVistaDBIndexCollection
+        Dim tIndex As IVistaDBIndexInformation
         ' Only regular indexes are dropped. Every one of them on the current TTable goes, not just
         ' INDDATE_FILENAME.
-        i = TTable.RegularIndexes
-        For Each p In i
-            TTable.DropIndex(p.Name)
+        tIndexColl = TTable.RegularIndexes
+        For Each tIndex In tIndexColl
+            TTable.DropIndex(tIndex.Name)
         Next
     End Sub
 
