@@ -365,7 +365,7 @@ Partial Public Class WOLab
     ''' the stored code. The query is repeated after each error message until the fill completes.
     ''' </summary>
     Private Sub TxtLabNo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLabNo.Validating
-        Dim b As Boolean
+        Dim lOK As Boolean
         Dim cTempData As String
 
         Dim DtSet As DataSet
@@ -382,7 +382,7 @@ Partial Public Class WOLab
                 cTempData = FillInSpace(cTempData.ToString, 20)
             End If
 
-            b = False
+            lOK = False
 
             DtSet = New DataSet
             cTabName = "LABOUR"
@@ -413,7 +413,7 @@ Partial Public Class WOLab
             ' False while the fields fill and is set True before the single CalcTaxes call at the
             ' end.
             For i = 0 To DtSet.Tables(cTabName).Rows.Count - 1
-                b = True
+                lOK = True
                 If cOldLabNo.ToString.Trim <> cTempData.ToString.Trim Or lNewRec = True Then
                     lCalc = False
                     If lShopSupplies = True Then
@@ -506,7 +506,7 @@ Partial Public Class WOLab
 
             ' For an unknown code, the field is cleared, the customer rate is applied, PST status
             ' is rechecked, and Cancel keeps focus in the field.
-            If b = False Then
+            If lOK = False Then
                 MsgBox(cLabSpell.ToString & " Code NOT on file!", MsgBoxStyle.Critical, cLabSpell.ToString & " Code Validation")
                 TxtLabNo.Clear()
                 If nCustLabRate > 0 Then
