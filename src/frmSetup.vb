@@ -170,8 +170,7 @@ Public Class FrmSetup
         ' back. If the user answers No, the box stays checked and nothing is saved; it must be
         ' unchecked and checked again to be asked once more.
         If (ChkClose.Checked) Then
-            Dim X As MsgBoxResult = MsgBox("Area you sure you do not want this screen to come up again?", MsgBoxStyle.YesNo, "Close this screen and do not display again")
-            If X = MsgBoxResult.Yes Then
+            If MsgBox("Area you sure you do not want this screen to come up again?", MsgBoxStyle.YesNo, "Close this screen and do not display again") = MsgBoxResult.Yes Then
                 Cursor.Current = Cursors.Hand
                 Try
                     ' Create Update Command.
