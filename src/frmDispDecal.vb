@@ -94,8 +94,7 @@ Public Class FrmDispDecal
         If lColChg = True Then
             ' The save prompt is shown only when a column was moved or resized during this
             ' session.
-            Dim iMsg As Object = MsgBox("Grid Layout changed. Save Changes?", vbYesNo, "Save Changes To Grid Layout")
-            If iMsg = vbYes Then
+            If MsgBox("Grid Layout changed. Save Changes?", vbYesNo, "Save Changes To Grid Layout") = vbYes Then
                 DbGTruck.SaveLayout((SysFunc.ReturnUserDataPath().ToString & "RDECAL.txt"))
                 SysFunc.SaveGridLayOut("RDECAL")
             End If
