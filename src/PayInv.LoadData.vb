@@ -44,8 +44,8 @@ Partial Public Class PayInv
         nGstPer = 0.0
         nPstPer = 0.0
         Dim lData As Boolean = True
-        Dim dsT1 As New DataSet
-        Dim adpT2 As VistaDBDataAdapter
+        Dim dsSysValue As New DataSet
+        Dim adpSysValue As VistaDBDataAdapter
         Dim cSQL As String
         Dim nRecs As Integer
         cSQL = "SELECT GSTDATE, GSTRATE, OLDGSTRATE, PSTDATE, PSTRATE, OLDPSTRATE FROM SYSVALUE"
@@ -53,49 +53,49 @@ Partial Public Class PayInv
         ' the only other way out, leaving both rates at 0.
         Do While lData
             Try
-                adpT2 = New VistaDBDataAdapter
-                adpT2.SelectCommand = New VistaDBCommand(cSQL.ToString, SysVar.TConn)
-                adpT2.Fill(dsT1, "SYSVALUE")
+                adpSysValue = New VistaDBDataAdapter
+                adpSysValue.SelectCommand = New VistaDBCommand(cSQL.ToString, SysVar.TConn)
+                adpSysValue.Fill(dsSysValue, "SYSVALUE")
                 lData = False
-                adpT2.Dispose()
+                adpSysValue.Dispose()
             Catch myError As Exception
                 If MsgBox(myError.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
                     lData = False
-                    If Not dsT1.Tables.Contains("SYSVALUE") Then dsT1.Tables.Add("SYSVALUE")
+                    If Not dsSysValue.Tables.Contains("SYSVALUE") Then dsSysValue.Tables.Add("SYSVALUE")
                 End If
             End Try
         Loop
         ' If SYSVALUE has several rows, the last row's rates win. With no rows, both rates stay 0.
-        For nRecs = 0 To dsT1.Tables("SYSVALUE").Rows.Count - 1
-            If IsDBNull(dsT1.Tables("SYSVALUE").Rows(nRecs)("GSTDATE")) = False Then
+        For nRecs = 0 To dsSysValue.Tables("SYSVALUE").Rows.Count - 1
+            If IsDBNull(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("GSTDATE")) = False Then
                 ' The new rate applies from its effective date onward. For example, with GSTDATE
                 ' on the first of next month, today still uses OLDGSTRATE.
-                If Now.Date >= CDate(dsT1.Tables("SYSVALUE").Rows(nRecs)("GSTDATE")).Date Then
-                    nGstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("GSTRATE"))
+                If Now.Date >= CDate(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("GSTDATE")).Date Then
+                    nGstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("GSTRATE"))
                 Else
-                    nGstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("OLDGSTRATE"))
+                    nGstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("OLDGSTRATE"))
                 End If
             Else
-                nGstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("GSTRATE"))
+                nGstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("GSTRATE"))
             End If
-            If IsDBNull(dsT1.Tables("SYSVALUE").Rows(nRecs)("PSTDATE")) = False Then
-                If Now.Date >= CDate(dsT1.Tables("SYSVALUE").Rows(nRecs)("PSTDATE")).Date Then
-                    nPstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("PSTRATE"))
+            If IsDBNull(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("PSTDATE")) = False Then
+                If Now.Date >= CDate(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("PSTDATE")).Date Then
+                    nPstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("PSTRATE"))
                 Else
-                    nPstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("OLDPSTRATE"))
+                    nPstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("OLDPSTRATE"))
                 End If
             Else
-                nPstPer = CDbl(dsT1.Tables("SYSVALUE").Rows(nRecs)("PSTRATE"))
+                nPstPer = CDbl(dsSysValue.Tables("SYSVALUE").Rows(nRecs)("PSTRATE"))
             End If
         Next
-        dsT1.Dispose()
+        dsSysValue.Dispose()
     End Sub
     Private Sub PostCust(ByVal cCust As String)
         Dim cSQL As String
         Dim cFields As String
         Dim nCount As Integer
         Dim dsCust As New DataSet
-        Dim adpY1 As VistaDBDataAdapter
+        Dim adpCust As VistaDBDataAdapter
         ' Reset first so a previous customer's setting does not carry over. If no customer row is
         ' found, it stays False.
         lChargePST = False
@@ -106,10 +106,10 @@ Partial Public Class PayInv
         cFields = "CUST_ID, COMPANY, PHONE, PSTNO"
         cSQL = "SELECT " & cFields.ToString & " FROM CUSTOMER WHERE CUST_ID = " & SysFunc.PrepareStr(cCust.ToString)
         Try
-            adpY1 = New VistaDBDataAdapter
-            adpY1.SelectCommand = New VistaDBCommand(cSQL.ToString, SysVar.TConn)
-            adpY1.Fill(dsCust, "CUSTOMER")
-            adpY1.Dispose()
+            adpCust = New VistaDBDataAdapter
+            adpCust.SelectCommand = New VistaDBCommand(cSQL.ToString, SysVar.TConn)
+            adpCust.Fill(dsCust, "CUSTOMER")
+            adpCust.Dispose()
         Catch mySQLError As Exception
             MsgBox(mySQLError.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
             If Not dsCust.Tables.Contains("CUSTOMER") Then dsCust.Tables.Add("CUSTOMER")
