@@ -128,7 +128,7 @@ Public Class LookLabCat
     End Sub
     Private Sub DbGLabCat_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DbGLabCat.MouseUp
         ' Double-click selects only when the last mouse-up hit this PointAt area.
-        If Me.DbGLabCat.PointAt(e.X, e.Y) = CType(9, C1.Win.C1TrueDBGrid.PointAtEnum) Then
+        If Me.DbGLabCat.PointAt(e.X, e.Y) = C1.Win.C1TrueDBGrid.PointAtEnum.AtDataArea Then
             lDClick = True
         Else
             lDClick = False
