@@ -219,7 +219,7 @@ Public Class OpenWO
         End If
     End Sub
     Private Sub DbGWo_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DbGWo.MouseUp
-        If DbGWo.PointAt(e.X, e.Y) = CType(9, PointAtEnum) Then
+        If DbGWo.PointAt(e.X, e.Y) = PointAtEnum.AtDataArea Then
             lDClick = True
         Else
             lDClick = False
