@@ -44,82 +44,82 @@ Public Class LookTruck
                 ' View All button path: lists every vehicle of this customer, ignoring the search
                 ' text and the checkbox.
                 If lCustAll Then
-                    cCustId = CStr(cCustId).Trim()
+                    cCustId = cCustId.Trim()
                     cCustId = FillInSpace(cCustId.ToString, 20)
                     cFilter = ""
-                    cFilter = "SELECT " + CStr([cStr]) + " FROM TRUCK Where CUST_ID = " + PrepareStr(cCustId.ToString)
-                    cSort   = CStr(cFilter) + " ORDER BY UNITNO"
+                    cFilter = "SELECT " + [cStr] + " FROM TRUCK Where CUST_ID = " + PrepareStr(cCustId.ToString)
+                    cSort   = cFilter + " ORDER BY UNITNO"
                 ElseIf ChkViewAll.Checked Then
-                    cSort = "SELECT " + CStr([cStr]) + " FROM TRUCK ORDER BY CUST_ID, UNITNO"
+                    cSort = "SELECT " + [cStr] + " FROM TRUCK ORDER BY CUST_ID, UNITNO"
                 Else
                     ' With no customer id the search runs over all customers' vehicles.
-                    If CStr(cCustId).Trim().Length > 0 Then
-                        cCustId = CStr(cCustId).Trim()
+                    If cCustId.Trim().Length > 0 Then
+                        cCustId = cCustId.Trim()
                         cCustId = FillInSpace(cCustId.ToString, 20)
                         cFilter = ""
-                        cFilter = "SELECT " + CStr([cStr]) + " FROM TRUCK Where CUST_ID = " + PrepareStr(cCustId.ToString)
-                        cSort   = CStr(cFilter)
-                        cFind   = CStr(cFData).Trim()
-                        If CStr(cFind).Length > 0 Then
+                        cFilter = "SELECT " + [cStr] + " FROM TRUCK Where CUST_ID = " + PrepareStr(cCustId.ToString)
+                        cSort   = cFilter
+                        cFind   = cFData.Trim()
+                        If cFind.Length > 0 Then
                             ' The trailing % makes a prefix match: "AB" finds "AB12" but not
                             ' "XAB".
-                            cFind = CStr(cFind) + "%"
+                            cFind = cFind + "%"
                             ' Under Option Compare Text these tests ignore case. A cWhich outside
                             ' these five names leaves cSort as the plain customer filter, with no
                             ' search and no ORDER BY.
                             If cWhich = "UNITNO" Then
-                                cSort = CStr(cFilter) + " AND UNITNO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY UNITNO"
+                                cSort = cFilter + " AND UNITNO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY UNITNO"
                             End If
                             If cWhich = "PLATENO" Then
-                                cSort = CStr(cFilter) + " AND PLATENO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY PLATENO"
+                                cSort = cFilter + " AND PLATENO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY PLATENO"
                             End If
                             If cWhich = "SIXID" Then
-                                cSort = CStr(cFilter) + " AND SIXID Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY SIXID"
+                                cSort = cFilter + " AND SIXID Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY SIXID"
                             End If
                             If cWhich = "VEH_ID" Then
-                                cSort = CStr(cFilter) + " AND VEH_ID Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY VEH_ID"
+                                cSort = cFilter + " AND VEH_ID Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY VEH_ID"
                             End If
                             If cWhich = "REGNO" Then
-                                cSort = CStr(cFilter) + " AND REGNO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY REGNO"
+                                cSort = cFilter + " AND REGNO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY REGNO"
                             End If
                         Else
-                            cSort = CStr(cFilter) + " ORDER BY UNITNO"
+                            cSort = cFilter + " ORDER BY UNITNO"
                         End If
                     Else
-                        cFilter = "SELECT " + CStr([cStr]) + " FROM TRUCK"
-                        cSort   = CStr(cFilter)
-                        cFind   = CStr(cFData).Trim()
-                        If CStr(cFind).Length > 0 Then
-                            cFind = CStr(cFind) + "%"
+                        cFilter = "SELECT " + [cStr] + " FROM TRUCK"
+                        cSort   = cFilter
+                        cFind   = cFData.Trim()
+                        If cFind.Length > 0 Then
+                            cFind = cFind + "%"
                             ' Same five names as above. Any other cWhich returns every vehicle
                             ' with no ORDER BY.
                             If cWhich = "UNITNO" Then
-                                cSort = CStr(cFilter) + " WHERE UNITNO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY UNITNO"
+                                cSort = cFilter + " WHERE UNITNO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY UNITNO"
                             End If
                             If cWhich = "PLATENO" Then
-                                cSort = CStr(cFilter) + " WHERE PLATENO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY PLATENO"
+                                cSort = cFilter + " WHERE PLATENO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY PLATENO"
                             End If
                             If cWhich = "SIXID" Then
-                                cSort = CStr(cFilter) + " WHERE SIXID Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY SIXID"
+                                cSort = cFilter + " WHERE SIXID Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY SIXID"
                             End If
                             If cWhich = "VEH_ID" Then
-                                cSort = CStr(cFilter) + " WHERE VEH_ID Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY VEH_ID"
+                                cSort = cFilter + " WHERE VEH_ID Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY VEH_ID"
                             End If
                             If cWhich = "REGNO" Then
-                                cSort = CStr(cFilter) + " WHERE REGNO Like " + PrepareStr(cFind.ToString)
-                                cSort = CStr(cSort) + " ORDER BY REGNO"
+                                cSort = cFilter + " WHERE REGNO Like " + PrepareStr(cFind.ToString)
+                                cSort = cSort + " ORDER BY REGNO"
                             End If
                         Else
-                            cSort = CStr(cFilter) + " ORDER BY CUST_ID, UNITNO"
+                            cSort = cFilter + " ORDER BY CUST_ID, UNITNO"
                         End If
                     End If
                 End If
@@ -147,7 +147,7 @@ Public Class LookTruck
         BtnExit.Enabled = lSet
         ' Add is touched only when a customer id exists. If Load disabled it for an empty id,
         ' BtnSet(True) never turns it back on.
-        If CStr(cCustId).Length > 0 Then
+        If cCustId.Length > 0 Then
             BtnAdd.Enabled = lSet
         End If
     End Sub
@@ -157,7 +157,7 @@ Public Class LookTruck
             If MsgBox("Grid Layout changed. Save Changes?", MsgBoxStyle.YesNo, "Save Changes To Grid Layout") = MsgBoxResult.Yes Then
                 ' The file name and the "SCHTRUCK" key here must match those read in
                 ' LookTruck_Load.
-                DbGTruck.SaveLayout(CStr(ReturnUserDataPath()) + "SCHTRUCK.txt")
+                DbGTruck.SaveLayout(ReturnUserDataPath() + "SCHTRUCK.txt")
                 SaveGridLayOut("SCHTRUCK")
             End If
         End If
@@ -185,8 +185,8 @@ Public Class LookTruck
         ToolTip.SetToolTip(BtnExit,    "Close and Exit Customer Vehicle Search/Browse Screen")
         ToolTip.SetToolTip(BtnBrowse,  "View All Customer Vehicle Records")
         lDClick = False
-        cCustId = CStr(cCustId).Trim().ToUpper()
-        If CStr(cCustId).Length > 0 Then
+        cCustId = cCustId.Trim().ToUpper()
+        If cCustId.Length > 0 Then
             cCustId = FillInSpace(cCustId.ToString, 20)
         Else
             BtnAdd.Enabled = False
@@ -195,7 +195,7 @@ Public Class LookTruck
         ' Only column moves and resizes after this point mark the layout as changed.
         lColChg = False
         If ExistGridLayout("SCHTRUCK") Then
-            DbGTruck.LoadLayout(CStr(ReturnUserDataPath().ToString + "SCHTruck.txt"))
+            DbGTruck.LoadLayout(ReturnUserDataPath().ToString + "SCHTruck.txt")
         End If
         DbGTruck.FilterBar = True
         ' FilterBar is set after LoadLayout, so it is on whatever the saved layout holds.
@@ -259,7 +259,7 @@ Public Class LookTruck
         If DbGTruck.Bookmark >= 0 Then
             ' cReturn was trimmed and upper-cased in the constructor, so any casing of TRUCKID
             ' matches. Any other value returns column 0.
-            If CStr(cReturn).Trim() = "TRUCKID" Then
+            If cReturn.Trim() = "TRUCKID" Then
                 ' Val then CStr normalises the id, so "00125" becomes "125".
                 iStrData = CStr(Val(DbGTruck(DbGTruck.Bookmark, 10).ToString()))
             Else
