@@ -330,13 +330,13 @@ Public Class OnePay
                 tbCashT.Insert()
                 tbCashT.PutString("Cust_Id", cCustCode.ToString.Trim.ToUpper)
 
-                If Not CType(C1DTransDate.ValueIsDbNull, Boolean) Then
+                If Not C1DTransDate.ValueIsDbNull Then
                     tbCashT.PutDateTime("TransDate", CDate(C1DTransDate.Value))
                 Else
                     tbCashT.PutDateTime("TransDate", Date.Now.Date)
                 End If
 
-                If Not CType(C1DChequeDate.ValueIsDbNull, Boolean) Then
+                If Not C1DChequeDate.ValueIsDbNull Then
                     tbCashT.PutDateTime("CheqDate", CDate(C1DChequeDate.Value))
                 Else
                     tbCashT.PutDateTime("CheqDate", Date.Now.Date)
@@ -364,7 +364,7 @@ Public Class OnePay
                     tbTransT.PutString("Cust_Id", cCustCode.ToString.Trim.ToUpper)
                     tbTransT.PutInt64("TransNo", nTransNo)
                     tbTransT.PutString("TransType", "P")
-                    If Not CType(C1DTransDate.ValueIsDbNull, Boolean) Then
+                    If Not C1DTransDate.ValueIsDbNull Then
                         tbTransT.PutDateTime("TransDate", CDate(C1DTransDate.Value))
                     Else
                         tbTransT.PutDateTime("TransDate", Date.Now.Date)
@@ -384,7 +384,7 @@ Public Class OnePay
                     tbTransT.PutBoolean("DedPay", False)
                     tbTransT.PutString("PayType", CmbPayType.Text.ToString().ToUpper)
                     tbTransT.PutString("CheqNo", TxtCheqNo.Text.ToString.Trim.ToUpper)
-                    If Not CType(C1DChequeDate.ValueIsDbNull, Boolean) Then
+                    If Not C1DChequeDate.ValueIsDbNull Then
                         tbTransT.PutDateTime("CheqDate", CDate(C1DChequeDate.Value))
                     Else
                         tbTransT.PutDateTime("CheqDate", Date.Now.Date)
@@ -445,7 +445,7 @@ Public Class OnePay
                         tbFeesT.PutString("TransType", "AR")
                         tbFeesT.PutString("Cust_Id", cCustCode.ToString.Trim)
                         tbFeesT.PutString("PayType", CmbPayType.Text.ToString.Trim.ToUpper)
-                        If Not CType(C1DTransDate.ValueIsDbNull, Boolean) Then
+                        If Not C1DTransDate.ValueIsDbNull Then
                             tbFeesT.PutDateTime("TransDate", CDate(C1DTransDate.Value))
                         Else
                             tbFeesT.PutDateTime("TransDate", Now.Date)
@@ -695,13 +695,13 @@ Public Class OnePay
                 C1NAmount.Value = nOutStand - C1NDep.Value
                 LblTot.Text = "Total Payment: " & Format(nOutStand, "$##,###,##0.00")
                 If C1NDep.Value > 0.0 Then
-                    LblTot.Text = LblTot.Text & "  (Payment Includes Deposit of: " & Format(CType(C1NDep.Value, Object), "$##,###,##0.00") & ")"
+                    LblTot.Text = LblTot.Text & "  (Payment Includes Deposit of: " & Format(C1NDep.Value, "$##,###,##0.00") & ")"
                 End If
             End If
         Else
             LblTot.Text = "Total Payment: " & Format(C1NAmount.Value + C1NDep.Value, "$##,###,##0.00")
             If C1NDep.Value > 0.0 Then
-                LblTot.Text = LblTot.Text & "  (Payment Includes Deposit of: " & Format(CType(C1NDep.Value, Object), "$##,###,##0.00") & ")"
+                LblTot.Text = LblTot.Text & "  (Payment Includes Deposit of: " & Format(C1NDep.Value, "$##,###,##0.00") & ")"
             End If
         End If
         TotalProcessingFee()
@@ -729,7 +729,7 @@ Public Class OnePay
         End If
         LblTot.Text = "Total Payment: " & Format(C1NAmount.Value + C1NDep.Value + C1NFeeTotal.Value, "$##,###,##0.00")
         If C1NDep.Value > 0.0 Then
-            LblTot.Text = LblTot.Text & "  (Payment Includes Credit Card Processing Fee and Deposit of: " & Format(CType(C1NDep.Value, Object), "$##,###,##0.00") & ")"
+            LblTot.Text = LblTot.Text & "  (Payment Includes Credit Card Processing Fee and Deposit of: " & Format(C1NDep.Value, "$##,###,##0.00") & ")"
         End If
 
         TotalProcessingFee()
