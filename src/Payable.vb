@@ -21,7 +21,7 @@ Public Class Payable
     ''' </summary>
     Private Sub LookVendor()
         iStrData = " "
-        Dim obj1 As New LookVend(CType(TxtVendor.Text.ToString(), String))
+        Dim obj1 As New LookVend(TxtVendor.Text.ToString())
         If obj1.ShowDialog() = DialogResult.OK Then
             TxtVendor.Text = iStrData.ToString()
         End If
@@ -32,7 +32,7 @@ Public Class Payable
     ''' </summary>
     Private Sub LookSchVendor()
         iStrData = " "
-        Dim obj1 As New LookVend(CType(TxtSchVendor.Text.ToString(), String))
+        Dim obj1 As New LookVend(TxtSchVendor.Text.ToString())
         If obj1.ShowDialog() = DialogResult.OK Then
             TxtSchVendor.Text = iStrData.ToString()
         End If
