@@ -126,7 +126,7 @@ Public Class PartPurchHist
     End Sub
 
     Private Sub DbGPHist_KeyDown(sender As Object, e As KeyEventArgs) Handles DbGPHist.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             e.Handled = True
             BtnPrint_Click(sender, e)
         End If
