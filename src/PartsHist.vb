@@ -147,7 +147,7 @@ Public Class PartsHist
 
     Private Sub PartsHist_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'If Enter is pressed, move to the next line in the winform (tab forward)
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
