@@ -55,7 +55,7 @@ Public Class PrApRec
     Private Sub PrApRec_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Enter (key code 13) is turned into Tab and the key press is suppressed, so Enter moves
         ' focus.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
 
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
