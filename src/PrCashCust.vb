@@ -43,7 +43,7 @@ Public Class PrCashCust
         ' Key code 13 is Enter. KeyPreview is on, so the form sees it first and turns it into a
         ' Tab to move to the next field. It is then suppressed so the focused control does not get
         ' the Enter keypress.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
