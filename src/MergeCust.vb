@@ -150,9 +150,9 @@ Public Class MergeCust
     End Sub
     Private Sub ChangeCust()
         Dim iCont As Integer = (VB.MsgBox("Are You Sure?", MsgBoxStyle.YesNo, "Merge Customer Code"))
-        ' 7 is the No result of MsgBox, so any answer other than No goes ahead. This is the second
-        ' confirmation, after the one in BtnMerge_Click.
-        If Not iCont = 7 Then
+        ' Any answer other than No goes ahead. This is the second confirmation, after the one in
+        ' BtnMerge_Click.
+        If Not iCont = vbNo Then
             ' The codes are read again from the text boxes rather than passed in, so the boxes
             ' must not change between the checks in BtnMerge_Click and this point.
             Dim sFromCust As String = (TxtFromCustCode.Text.ToString.Trim)
