@@ -39,20 +39,20 @@ Partial Public Class PayInv
         Dim CurGST As Double = 0
         Dim CurPst As Double = 0
         ' The rate is applied as a plain multiplier, so 0.025 on 400.00 gives a fee of 10.00.
-        Dim Deadline As Double = CurPer * CurAmt
+        Dim CurFee As Double = CurPer * CurAmt
         ' The fee is rounded before the taxes are worked out, so both taxes are taken from the
         ' same value shown in C1NFeeAmount.
-        Deadline = Math.Round(Deadline, 2)
+        CurFee = Math.Round(CurFee, 2)
 
-        C1NFeeAmount.Value = Deadline
+        C1NFeeAmount.Value = CurFee
         'Adding GST option to the process.    6/23/2004.
 
-        If ChkChgGst_AR.Checked Then CurGST = Math.Round(Deadline * nGstPer, 2)
-        If ChkChgPST_AR.Checked Then CurPst = Math.Round(Deadline * nPstPer, 2)        'Adding PST option to TPF.     6/23/2004.
+        If ChkChgGst_AR.Checked Then CurGST = Math.Round(CurFee * nGstPer, 2)
+        If ChkChgPST_AR.Checked Then CurPst = Math.Round(CurFee * nPstPer, 2)        'Adding PST option to TPF.     6/23/2004.
         C1NGST.Value = CurGST
         C1NPst.Value = CurPst
 
-        C1NFeeTotal.Value = Math.Round(Deadline + CurGST + CurPst, 2)
+        C1NFeeTotal.Value = Math.Round(CurFee + CurGST + CurPst, 2)
         ' The deposit is not part of this total, unlike the label text set in
         ' C1NAmount_Validating.
         C1NTotalPay.Value = Math.Round(C1NAmount.Value + C1NFeeTotal.Value, 2)
