@@ -36,21 +36,21 @@ Public Class LookMsg
         '
         Do While lRetry
             Try
-                Dim terminal As New VistaDB.Provider.VistaDBDataAdapter
-                terminal.SelectCommand = New VistaDB.Provider.VistaDBCommand([cStr].ToString, SysVar.TConn)
+                Dim da As New VistaDB.Provider.VistaDBDataAdapter
+                da.SelectCommand = New VistaDB.Provider.VistaDBCommand([cStr].ToString, SysVar.TConn)
                 ' The parameter is added only when the SQL above has the LIKE clause. Both depend
                 ' on the same trimmed-length test.
                 If cSearchStr.Length > 0 Then
-                    terminal.SelectCommand.Parameters.AddWithValue("@TXTMSGCODE", cSearchStr.ToString)
+                    da.SelectCommand.Parameters.AddWithValue("@TXTMSGCODE", cSearchStr.ToString)
                 End If
-                terminal.Fill(ds, "TXTMSG")
+                da.Fill(ds, "TXTMSG")
                 ' Each call binds a fresh DataSet, so Browse replaces the filtered rows rather
                 ' than adding to them.
                 DbGTxtMsg.SetDataBinding(ds, "TXTMSG", True)
                 ' The loop runs once: success clears lRetry, and failure leaves the sub after the
                 ' message.
                 lRetry = False
-                terminal.Dispose()
+                da.Dispose()
             Catch SQLException As Exception
                 MsgBox(SQLException.Message, MsgBoxStyle.Critical, _
                       "SMS Message Database Connection - SQL Error")
