@@ -91,16 +91,16 @@ Public Class PartsDef
     Private Sub C1NPONum_Validating(sender As Object, e As CancelEventArgs) Handles C1NPONum.Validating
 
 
-        Dim XPOill As Int64 = C1NPONum.Value
+        Dim XPONum As Int64 = C1NPONum.Value
 
         Dim PartsPOTable = DBFOpen.OpenOneFile("PO")
 
-        If XPOill > 0 Then
-            If PartsPOTable.Find("PONUM:" & XPOill, "PO_PONUM", False, False) Then ' Found it - is it the last one - else find the last one and use it.
+        If XPONum > 0 Then
+            If PartsPOTable.Find("PONUM:" & XPONum, "PO_PONUM", False, False) Then ' Found it - is it the last one - else find the last one and use it.
                 PartsPOTable.ActiveIndex = "PO_PONUM"
                 PartsPOTable.Last()
 
-                If XPOill <> DBFOpen.GetInt64Data(PartsPOTable, "PoNum") Then
+                If XPONum <> DBFOpen.GetInt64Data(PartsPOTable, "PoNum") Then
                     ' Reset PO Number to last PO on file.
                     MsgBox("Parts Purchase Order Number Already on File. Resetting to Last P.O number on File.", vbCritical, "Set Next P.O Number")
 
