@@ -20,7 +20,7 @@ Public Class LookVend
     ' --------------------------------------------------
     Private Sub OpenDatabases(ByVal cSearch As String, ByVal cWhich As String)
         Dim lTryAgain As Boolean = True, cSqlcmd As String, cSrchExp As String, cFields As String
-        Dim DiCusts As New DataSet()
+        Dim dbVend As New DataSet()
 
         cFields = "NAME, VENDOR, ADDR1, CITY, PHONE, CONTACT, EMAIL"
 
@@ -53,10 +53,10 @@ Public Class LookVend
                     TCmd.Parameters.AddWithValue("@SRCH", cSearch.ToString)
                 End If
                 TAdp.SelectCommand = TCmd
-                TAdp.Fill(DiCusts, "VENDOR")
+                TAdp.Fill(dbVend, "VENDOR")
                 ' Each call fills a new DataSet and rebinds the grid, replacing the rows shown
                 ' before.
-                DbgVend.SetDataBinding(DiCusts, "VENDOR", True)
+                DbgVend.SetDataBinding(dbVend, "VENDOR", True)
                 lTryAgain = False
                 TAdp.Dispose()
             Catch myexception As Exception
@@ -132,18 +132,18 @@ Public Class LookVend
         If SysFunc.ScrAccess(2, "W") = False Then
             Exit Sub
         End If
-        Dim InKey As New Vendor(" ", True)
+        Dim AddVendor As New Vendor(" ", True)
         ' Buttons stay disabled while the modal Vendor form is open and are enabled again
         ' afterwards.
         BtnSet(False)
         ' After OK, the full list is reloaded and the grid moves to the row matching
         ' SysVar.iRetVal.
-        If InKey.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If AddVendor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             OpenDatabases(" ", "VENDOR")
             HighlightRec(SysVar.iRetVal.ToString)
         End If
         BtnSet(True)
-        InKey.Dispose()
+        AddVendor.Dispose()
     End Sub
     Private Sub BtnBrowse_Click(sender As Object, e As System.EventArgs) Handles BtnBrowse.Click
 
@@ -160,13 +160,13 @@ Public Class LookVend
         If SysFunc.ScrAccess(2, "W") = False Then
             Exit Sub
         End If
-        Dim InKey As New Vendor(cSelCode.ToString, False)
+        Dim EditVendor As New Vendor(cSelCode.ToString, False)
         BtnSet(False)
-        If InKey.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If EditVendor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             OpenDatabases(" ", "VENDOR")
             HighlightRec(SysVar.iRetVal.ToString)
         End If
-        InKey.Dispose()
+        EditVendor.Dispose()
         BtnSet(True)
     End Sub
     Private Sub BtnExit_Click(sender As System.Object, e As System.EventArgs) Handles BtnExit.Click
