@@ -191,7 +191,7 @@ Public Class PoInAdj
         If C1DDateRec.ValueIsDbNull = False Then
             TPAdjustPTable.PutDateTime("DateRec", C1DDateRec.Value)
         Else
-            TPAdjustPTable.PutDateTime("DateRec", CDate(Now.Date))
+            TPAdjustPTable.PutDateTime("DateRec", Now.Date)
         End If
 
         TPAdjustPTable.PutString("PayableInvoice", "")
