@@ -176,7 +176,7 @@ Public Class LabPart
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             BtnSet(True)
             lNewLabPart = True
             lAddErr = False
@@ -195,8 +195,8 @@ Public Class LabPart
 
         lNewLabPart = False
         If DbGLabPart.Bookmark >= 0 Then
-            If ScrAccess(2, "W") Then
-                ' Add, edit and delete all pass the same ScrAccess(2, "W") check first.
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
+                ' Add, edit and delete all pass the same ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") check first.
                 If MsgBox("Delete Part linked to " & cLabSpell.ToString & _
                           " Rates Code list Record Selected?", _
                           MsgBoxStyle.YesNo, "Delete Part Code linked to " & _
@@ -231,7 +231,7 @@ Public Class LabPart
         lNewLabPart = False
         If DbGLabPart.Bookmark >= 0 Then
             nLabPartId = Val(DbGLabPart(DbGLabPart.Bookmark, 4))
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 LoadLabPartRec()
                 BtnSet(True)
                 TxtPartNo.Focus()
