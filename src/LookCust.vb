@@ -187,7 +187,7 @@ Public Class LookCust
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
 
-        If Not SysFunc.ScrAccess(4, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Exit Sub
         End If
 
@@ -211,7 +211,7 @@ Public Class LookCust
         End If
         ' Bookmark below zero means no current row. The code is read before the access check.
         Dim cCode As String = DbgCust(DbgCust.Bookmark, 0).ToString()
-        If Not SysFunc.ScrAccess(4, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Exit Sub
         End If
 
