@@ -131,7 +131,7 @@ Exit_Sub:
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim nForm As EmpEdit
 
             nForm = New EmpEdit(" ", True)
@@ -162,7 +162,7 @@ Exit_Sub:
         If DbGEmp.Bookmark >= 0 Then
             ' ID is the first selected field, so column 0 holds the code.
             cCode = DbGEmp(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 nForm = New EmpEdit(cCode.ToString, False)
                 Call BtnSet(False)
                 If nForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
