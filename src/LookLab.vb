@@ -256,7 +256,7 @@ Public Class LookLab
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
 
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -288,7 +288,7 @@ Public Class LookLab
 
         cSelLabCode = DbGSchLab(DbGSchLab.Bookmark, 0).ToString
 
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
