@@ -82,7 +82,7 @@ Public Class LookPCat
         Me.DialogResult = Windows.Forms.DialogResult.No
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(3, "W") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = True Then
             Dim _EditPartCat As New EditPartCat(" ", True)
             BtnSet(False)
             ' " " reloads without a filter, so the returned code is in the grid to highlight.
@@ -91,7 +91,7 @@ Public Class LookPCat
         End If
     End Sub
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If ScrAccess(3, "W") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = True Then
             Dim cCode As String
             If Me.DbGPartCat.Bookmark < 0 Then Exit Sub
             cCode = DbGPartCat(Me.DbGPartCat.Bookmark, 0).ToString.Trim.ToUpper
