@@ -534,7 +534,7 @@ Public Class LookParts
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(3, "W") Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
             Dim oPartEdit As New PartEdit(" ", True)
             BtnSet(False)
             If oPartEdit.ShowDialog(Me) = DialogResult.OK Then
@@ -559,7 +559,7 @@ Public Class LookParts
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If DbGPart.Bookmark < 0 Then Exit Sub
-        If ScrAccess(3, "W") Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
             Dim cTPartNo As String = DbGPart(DbGPart.Bookmark, 0).ToString
             Dim oPartEdit As New PartEdit(cTPartNo.ToString, False)
             BtnSet(False)
