@@ -206,7 +206,7 @@ Public Class LookTruck
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         Dim TruckId As EditTruck
 
-        If ScrAccess(4, "W") Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             TruckId = New EditTruck(0L, cCustId.ToString, True, "ADD")
             BtnSet(False)
             If TruckId.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -230,7 +230,7 @@ Public Class LookTruck
         If DbGTruck.Bookmark < 0 Then
             Exit Sub
         End If
-        If ScrAccess(4, "W") Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             ' Grid columns 10 (TRUCKID) and 0 (CUST_ID) are read by index as the record id and the
             ' customer value. HighlightRec and BtnSelect_Click use the same indexes, so all of them
             ' must stay in step with the grid's column collection. Val turns non-numeric text into 0.
