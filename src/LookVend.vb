@@ -129,7 +129,7 @@ Public Class LookVend
     Private Sub BtnAdd_Click(sender As Object, e As System.EventArgs) Handles BtnAdd.Click
 
         ' Add and Edit stop without a message unless ScrAccess grants "W".
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         Dim AddVendor As New Vendor(" ", True)
@@ -157,7 +157,7 @@ Public Class LookVend
         End If
         Dim cSelCode As String
         cSelCode = DbgVend(DbgVend.Bookmark, 1).ToString
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         Dim EditVendor As New Vendor(cSelCode.ToString, False)
