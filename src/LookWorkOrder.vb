@@ -166,7 +166,7 @@ Public Class LookWorkOrder
         If DbGWo.Bookmark < 0 Then Exit Sub
         nOrderNum = CLng(Val(DbGWo(DbGWo.Bookmark, 1).ToString))
 
-        If Not ScrAccess(10, "W") Then Exit Sub       'Check Security Access On Screen Number
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then Exit Sub       'Check Security Access On Screen Number
         BtnSet(False)
 
         Dim FrmAdd As New WODet(nOrderNum, "EDIT")
@@ -181,7 +181,7 @@ Public Class LookWorkOrder
         Dim nOrderNum As Long     'Passed Work Order #
         nOrderNum = CLng(Val(DbGWo(DbGWo.Bookmark, 1).ToString))
 
-        If Not ScrAccess(10, "W") Then Exit Sub       'Check Security Access On Screen Number
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then Exit Sub       'Check Security Access On Screen Number
         BtnSet(False)
 
         Dim FrmAdd As New EditWD(nOrderNum, "EDIT")
