@@ -832,7 +832,7 @@ Public Class OnePay
     End Sub
     Private Sub BtnCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCard.Click
 
-        If SysFunc.ScrAccess(4, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then Exit Sub
 
         'ADD CARD NUMBER
         Dim cRcptform As New FrmCCard(0, cCustCode.ToString, True)
