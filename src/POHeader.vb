@@ -292,7 +292,7 @@ Public Class POHeader
 
     End Sub
     Private Sub BtnAddPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddPO.Click
-        If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
         ' The buttons are disabled while the modal dialog is open and enabled again afterwards.
         ' iPONum is cleared first so a value left by an earlier dialog is not highlighted.
         BtnSet(False) : SysVar.iPONum = 0
@@ -306,7 +306,7 @@ Public Class POHeader
     End Sub
 
     Private Sub BtnAddPODET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddPODET.Click
-        If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
         If DbGPO.Bookmark >= 0 Then
             Dim nPONum As Long = Val(DbGPO(DbGPO.Bookmark, 0).ToString)
             ' This is cleared before the dialog so HighlightDetRec only follows an id set during
@@ -342,7 +342,7 @@ Public Class POHeader
         If DbGPoDet.Bookmark >= 0 Then
             nPODetid = Val(DbGPoDet(DbGPoDet.Bookmark, 6).ToString)
             nPONum = Val(DbGPO(DbGPO.Bookmark, 0).ToString)
-            If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
             If IsItOkayToDeletePODET(nPODetid) Then
                 If MsgBox("Delete Highlighted PO Parts Detail record?", MsgBoxStyle.YesNo, "Delete PO Parts Detail Record from PO") = MsgBoxResult.Yes Then
                     ' The order total is recalculated after the line is removed, before the grid
@@ -399,7 +399,7 @@ Public Class POHeader
                 MsgBox("PO Closed - Cannot Edit - Notes is the only item you can change", MsgBoxStyle.Information, "Edit P.O")
                 cEditMode = "VIEW"
             End If
-            If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
             BtnSet(False)
             If lComplete Then
                 Dim Editp1 As New EditPoHeader(nPONum, "EDIT", nInvoice, nWoNum, True)
@@ -435,7 +435,7 @@ Public Class POHeader
                 MsgBox("PO Closed - Cannot Edit", MsgBoxStyle.Information, "Edit P.O")
                 cEditMode = "VIEW"
             End If
-            If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
             BtnSet(False)
             Dim editd As New PODetail(nPONum, nPODetId, cEditMode.ToString)
             If editd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -471,7 +471,7 @@ Public Class POHeader
         If DbGPoDet.Bookmark >= 0 Then
             nPODetId = Val(DbGPoDet(DbGPoDet.Bookmark, 6).ToString)
             nPONum = Val(DbGPO(DbGPO.Bookmark, 0).ToString)
-            If Not SysFunc.ScrAccess(3, "W") Then
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
                 MsgBox("Cannot Receive Part Purchase Order Detail Line. Already received", MsgBoxStyle.Critical, "Receive Parts Purchase order Detail Line")
                 Exit Sub
             End If
@@ -523,7 +523,7 @@ Public Class POHeader
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         If DbGPO.Bookmark >= 0 Then
             Dim nPONum As Long = Val(DbGPO(DbGPO.Bookmark, 0).ToString)
-            If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
             BtnSet(False)
             If CheckifOutstandingPO(nPONum) Then
                 CompletepoStatus(nPONum)
@@ -545,7 +545,7 @@ Public Class POHeader
         If DbGPO.Bookmark >= 0 Then
             Dim nPONum As Long = Val(DbGPO(DbGPO.Bookmark, 0).ToString)
             Dim cPoNum As String = DbGPO(DbGPO.Bookmark, 1).ToString.Trim
-            If Not SysFunc.ScrAccess(3, "W") Then Exit Sub
+            If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then Exit Sub
             BtnSet(False)
             Dim invw As New POInvWo(nPONum, cPoNum.ToString)
             If invw.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
