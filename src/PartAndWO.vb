@@ -127,7 +127,7 @@ Public Class PartAndWO
 
         ' A negative bookmark means there is no current row, as with an empty grid.
         If DbGPHist.Bookmark < 0 Then Exit Sub
-        If Not ScrAccess(3, "WV") Then Exit Sub
+        If Not ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") Then Exit Sub
 
         ' Val returns 0 for blank or non-numeric text, so such a cell counts as no transfer.
         nTrID = Val(DbGPHist(DbGPHist.Bookmark, 10).ToString)               'invtrns primary key ID
