@@ -155,7 +155,7 @@ Public Class PartPurchHist
 
     Private Sub BtnDetail_Click(sender As Object, e As EventArgs) Handles BtnDetail.Click
         If DbGPHist.Bookmark < 0 Then Return
-        If Not SysFunc.ScrAccess(3, "WV") Then Return
+        If Not SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") Then Return
 
         ' Column 10 holds the work order number; a blank or non-numeric cell gives 0 and is
         ' refused below.
