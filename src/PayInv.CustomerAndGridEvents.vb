@@ -429,8 +429,8 @@ Partial Public Class PayInv
         Dim oNewCardNum As FrmCCard
         Dim cTmpCard As String
 
-        ' Only users for whom ScrAccess(4, "W") returns True can add a card.
-        If ScrAccess(4, "W") = True Then
+        ' Only users for whom ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") returns True can add a card.
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
             oNewCardNum = New FrmCCard(0, cCustCode.ToString, True)
             ' Distribute and Exit stay disabled while the card dialog is open and are re-enabled
             ' after it closes, whatever its result.
