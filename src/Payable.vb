@@ -562,7 +562,7 @@ Public Class Payable
         lFirstTime = False
     End Sub
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        If Not ScrAccess(9, "W") Then
+        If Not ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         ' lEditMode is set before loading, so the new-record defaults go through CalcTaxes when
@@ -593,7 +593,7 @@ Public Class Payable
         If DbGPayable.Bookmark < 0 Then
             Exit Sub
         End If
-        If Not ScrAccess(9, "W") Then
+        If Not ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         If MsgBox("Delete Payable Invoice Selected?", MsgBoxStyle.YesNo, "Delete Payable Invoice Record") = MsgBoxResult.Yes Then
@@ -646,7 +646,7 @@ Public Class Payable
             MsgBox("Cannot Edit Payable Invoice. Payment against Invoice on File.", MsgBoxStyle.Critical, "Edit Payable Invoice")
             Exit Sub
         End If
-        If Not ScrAccess(9, "W") Then
+        If Not ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         lNewRec = False
@@ -693,7 +693,7 @@ Public Class Payable
         If CheckIfRecordExistsInt64("PAYDET", "PAYID", nPayId) Then
             cMode = "VIEW"
         End If
-        If Not ScrAccess(9, "WV") Then
+        If Not ScrAccess(SysVar.AP_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim obj1 As New PayableDet(nPayId, cMode.ToString())
@@ -1061,7 +1061,7 @@ Public Class Payable
             MsgBox("Invoice Paid For. Cannot Enter Payment against Invoice.", MsgBoxStyle.Critical, "Pay Payable Invoice")
             Exit Sub
         End If
-        If Not ScrAccess(9, "W") Then
+        If Not ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         nHighPayId = nPayId
