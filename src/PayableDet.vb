@@ -613,7 +613,7 @@ Public Class PayableDet
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If Not SysFunc.ScrAccess(9, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then Exit Sub
         Call BtnSet(True)
         lNewRec = True
         lAddErr = False
@@ -630,7 +630,7 @@ Public Class PayableDet
     Private Sub BtnDel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         lNewRec = False
         If DbGPayDet.Bookmark < 0 Then Exit Sub
-        If Not SysFunc.ScrAccess(9, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then Exit Sub
         If MsgBox("Delete Payables Detail Line Selected?", MsgBoxStyle.YesNo, "Delete Payables Detail Record") <> MsgBoxResult.Yes Then
             Exit Sub
         End If
@@ -657,7 +657,7 @@ Public Class PayableDet
         'Edit Start
         If DbGPayDet.Bookmark < 0 OrElse cMode = "VIEW" Then Exit Sub
         nPayableDetId = Val(DbGPayDet(DbGPayDet.Bookmark, 0).ToString)
-        If Not SysFunc.ScrAccess(9, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then Exit Sub
         lNewRec = False
         lAddErr = False
         Call LoadPayableDetRec()
