@@ -66,7 +66,7 @@ Public Class MergeCust
             If Result.ToString.Trim.Length > 0 Then
                 LblFromCustName.Text = Result.ToString.Trim
             Else
-                Dim Response As Integer = (VB.MsgBox("From Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation"))
+                VB.MsgBox("From Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation")
                 ' The box is cleared and e.Cancel keeps focus here, so an unknown code cannot stay
                 ' in the field.
                 TxtFromCustCode.Clear()
@@ -94,7 +94,7 @@ Public Class MergeCust
             If Result.ToString.Trim.Length > 0 Then
                 LblToCustName.Text = Result.ToString.Trim
             Else
-                Dim Response As Integer = (VB.MsgBox("To Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation"))
+                VB.MsgBox("To Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation")
                 TxtToCustCode.Clear()
                 e.Cancel = True
             End If
@@ -117,19 +117,19 @@ Public Class MergeCust
             ' boxes can be changed after they were validated.
             Dim tIsValidCust As Boolean = (CheckIfRecordExists("CUSTOMER", "CUST_ID", "", "", sFromCustCode.ToString, "", ""))
             If tIsValidCust = False Then        'From Cust Code Not On File for Validation
-                Dim Response As Integer = (VB.MsgBox("FROM Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation"))
+                VB.MsgBox("FROM Customer Code NOT on File.", MsgBoxStyle.Critical, "Customer Code Validation")
                 Exit Sub
             End If
             Dim tIsValidCOrgCust As Boolean = (CheckIfRecordExists("CUSTOMER", "CUST_ID", "", "", sToCustCode.ToString, "", ""))
             If tIsValidCOrgCust = False Then         'To Cust Code Not On File for Validation
-                Dim Response As Integer = (VB.MsgBox("To Customer Code NOT on file. Please Enter a Unique customer Code that is on file.", MsgBoxStyle.Critical, "Customer Code Validation"))
+                VB.MsgBox("To Customer Code NOT on file. Please Enter a Unique customer Code that is on file.", MsgBoxStyle.Critical, "Customer Code Validation")
                 Exit Sub
             End If
             ' Option Compare Text makes this equality test case-insensitive. Both values have also
             ' been through FillInSpace, so they are compared in the same 20-wide form used for the
             ' lookups.
             If sFromCustCode.ToString.Trim = sToCustCode.ToString.Trim Then
-                Dim Response As Integer = (VB.MsgBox("Merge FROM and TO Customers CANNOT be Same", MsgBoxStyle.Critical, "Merge Customer Codes"))
+                VB.MsgBox("Merge FROM and TO Customers CANNOT be Same", MsgBoxStyle.Critical, "Merge Customer Codes")
                 Exit Sub
             End If
             ' This is the first of two confirmations, and ChangeCust asks again.
@@ -140,10 +140,10 @@ Public Class MergeCust
             End If
         Else
             If sFromCustCode.ToString.Length = 0 Then
-                Dim Response As Integer = (VB.MsgBox("From Customer Code Blank!", MsgBoxStyle.Critical, "Change Customer Code"))
+                VB.MsgBox("From Customer Code Blank!", MsgBoxStyle.Critical, "Change Customer Code")
             Else
                 If sToCustCode.ToString.Length = 0 Then
-                    Dim Response As Integer = (VB.MsgBox("To Customer Code Blank!", MsgBoxStyle.Critical, "Change Customer Code"))
+                    VB.MsgBox("To Customer Code Blank!", MsgBoxStyle.Critical, "Change Customer Code")
                 End If
             End If
         End If
@@ -226,7 +226,7 @@ Public Class MergeCust
                 End Using
                 bMerged = True
             Catch ex As Exception
-                Dim Response As Integer = (VB.MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error"))
+                VB.MsgBox(ex.Message, MsgBoxStyle.Critical, "Customer Database Connection - SQL Error")
             Finally
                 If tDa.UpdateCommand IsNot Nothing Then tDa.UpdateCommand.Dispose()
                 tDa.Dispose()
@@ -238,7 +238,7 @@ Public Class MergeCust
                 ' Runs once every table points at the TO code, so the credit limit is refreshed for
                 ' the merged customer.
                 Call SysFunc.UpdateCreditLimit(sToCustCode.ToString)
-                Dim Response1 As Integer = (VB.MsgBox("Customer Code Merge Complete.", MsgBoxStyle.OkOnly, "Merge Customer Code"))
+                VB.MsgBox("Customer Code Merge Complete.", MsgBoxStyle.OkOnly, "Merge Customer Code")
             End If
             ' Controls are re-enabled only after the completion message is dismissed.
             BtnMerge.Enabled = True         'Enable Merge Button
