@@ -7,8 +7,7 @@ Public Class PrAppointments
     Private Sub LookCustomer()
         SysVar.iStrData = " "
         Dim VbL As New LookCust(TxtCust_Code.Text.ToString, "CUSTID")
-        Dim rVb As DialogResult = VbL.ShowDialog()
-        If rVb = Windows.Forms.DialogResult.OK Then
+        If VbL.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TxtCust_Code.Text = SysVar.iStrData.ToString
         End If
         VbL.Dispose()
