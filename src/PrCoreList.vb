@@ -151,7 +151,7 @@ Public Class PrCoreList
         'Report Options:
         'where stmt: is core = True.
 
-        Dim Action_Renamed As Integer ' use as row counter
+        Dim nRow As Integer ' use as row counter
         Dim PartCnt As Long  'to count the number of parts on the report
         Dim TotalValue As Double      'to compute total value of all parts
 
@@ -237,7 +237,7 @@ Public Class PrCoreList
         rt2.Rows(0).Style.BackColor = Color.FromArgb(225, 225, 225)
 
         '------------------------------------------------------------------------------------------------
-        Action_Renamed = 1
+        nRow = 1
         PartCnt = 0
         TotalValue = 0
 
@@ -292,46 +292,46 @@ Public Class PrCoreList
             LblMsg.Refresh()
 
             'set values on table for specific part
-            rt2.Cells(Action_Renamed, 0).Text = Ds.Tables("PARTS").Rows(j).Item("PARTNO").ToString.Trim
-            rt2.Cells(Action_Renamed, 1).Text = Ds.Tables("PARTS").Rows(j).Item("DESCRIPT").ToString.Trim
-            rt2.Cells(Action_Renamed, 2).Text = Ds.Tables("PARTS").Rows(j).Item("VENDOR").ToString.Trim
-            rt2.Cells(Action_Renamed, 3).Text = Ds.Tables("PARTS").Rows(j).Item("FACTPARTNO").ToString.Trim
+            rt2.Cells(nRow, 0).Text = Ds.Tables("PARTS").Rows(j).Item("PARTNO").ToString.Trim
+            rt2.Cells(nRow, 1).Text = Ds.Tables("PARTS").Rows(j).Item("DESCRIPT").ToString.Trim
+            rt2.Cells(nRow, 2).Text = Ds.Tables("PARTS").Rows(j).Item("VENDOR").ToString.Trim
+            rt2.Cells(nRow, 3).Text = Ds.Tables("PARTS").Rows(j).Item("FACTPARTNO").ToString.Trim
             ' For example, 1234.5 prints as "$1,234.50". Column 6 uses the same pattern without
             ' the dollar sign.
-            rt2.Cells(Action_Renamed, 4).Text = Format(Ds.Tables("PARTS").Rows(j).Item("COREPRICE"), "$###,###,##0.00")
-            rt2.Cells(Action_Renamed, 5).Text = Format(Ds.Tables("PARTS").Rows(j).Item("COREQTY"), "###,###,##0")
+            rt2.Cells(nRow, 4).Text = Format(Ds.Tables("PARTS").Rows(j).Item("COREPRICE"), "$###,###,##0.00")
+            rt2.Cells(nRow, 5).Text = Format(Ds.Tables("PARTS").Rows(j).Item("COREQTY"), "###,###,##0")
 
             ' Value is core price times COREQTY, the same field shown as quantity. For example,
             ' 12.50 times 4 gives 50.00.
             coreextprice = Ds.Tables("PARTS").Rows(j).Item("COREPRICE") * Ds.Tables("PARTS").Rows(j).Item("COREQTY")
-            rt2.Cells(Action_Renamed, 6).Text = Format(coreextprice, "###,###,##0.00")
+            rt2.Cells(nRow, 6).Text = Format(coreextprice, "###,###,##0.00")
 
             ' Price, quantity and value columns are right aligned so the digits line up.
-            rt2.Cells(Action_Renamed, 4).Style.TextAlignHorz = AlignHorzEnum.Right
-            rt2.Cells(Action_Renamed, 5).Style.TextAlignHorz = AlignHorzEnum.Right
-            rt2.Cells(Action_Renamed, 6).Style.TextAlignHorz = AlignHorzEnum.Right
+            rt2.Cells(nRow, 4).Style.TextAlignHorz = AlignHorzEnum.Right
+            rt2.Cells(nRow, 5).Style.TextAlignHorz = AlignHorzEnum.Right
+            rt2.Cells(nRow, 6).Style.TextAlignHorz = AlignHorzEnum.Right
 
-            rt2.Rows(Action_Renamed).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
+            rt2.Rows(nRow).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Regular)
 
             'sum partvalue to compute total value of parts in stock
             TotalValue += coreextprice
-            Action_Renamed += 1
+            nRow += 1
         Next j
 
         'total lines
         '------------------------------------------------------------------------------------------
-        rt2.Cells(Action_Renamed, 0).SpanCols = 7
+        rt2.Cells(nRow, 0).SpanCols = 7
         ' This row stays empty, spans all 7 columns and is shaded as a separator. With no parts it
         ' lands at row 1, directly under the captions.
-        rt2.Rows(Action_Renamed).Style.BackColor = Color.FromArgb(225, 225, 225)
-        Action_Renamed += 1
-        rt2.Cells(Action_Renamed, 0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-        rt2.Cells(Action_Renamed, 0).Text = " TOTAL:"
+        rt2.Rows(nRow).Style.BackColor = Color.FromArgb(225, 225, 225)
+        nRow += 1
+        rt2.Cells(nRow, 0).Style.Font = New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        rt2.Cells(nRow, 0).Text = " TOTAL:"
         ' PartCnt goes up once per data row, so it equals the number of parts listed. For example,
         ' parts valued 50.00 and 6.00 give a count of 2 and a total of "$56.00".
-        rt2.Cells(Action_Renamed, 1).Text = "Total Core Inventory Items: " & Format(PartCnt, "###,###,##0")
-        rt2.Cells(Action_Renamed, 6).Text = Format(TotalValue, "$###,###,##0.00")
-        rt2.Cells(Action_Renamed, 6).Style.TextAlignHorz = AlignHorzEnum.Right
+        rt2.Cells(nRow, 1).Text = "Total Core Inventory Items: " & Format(PartCnt, "###,###,##0")
+        rt2.Cells(nRow, 6).Text = Format(TotalValue, "$###,###,##0.00")
+        rt2.Cells(nRow, 6).Style.TextAlignHorz = AlignHorzEnum.Right
 
         'set table line and font
         '-------------------------------------------------------------------------------------------------------------------------------------
