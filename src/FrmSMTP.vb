@@ -42,7 +42,7 @@ Public Class FrmSMTP
 
         ' KeyPreview lets the form see Enter first; suppressing it stops the focused control from
         ' also acting on it.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             System.Windows.Forms.SendKeys.Send("{Tab}")
             e.SuppressKeyPress = True
             e.Handled = True
