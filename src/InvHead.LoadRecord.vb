@@ -114,11 +114,11 @@ Partial Public Class InvHead
             ' as a cash-customer key. The invoice fields below are assigned after this call, so
             ' for those controls the invoice row's own values are what show.
             If cOldCustCode.ToString.Trim.Length > 0 Then
-                LoadContactInfo("CUSTOMER", CStr(cOldCustCode.ToString))
+                LoadContactInfo("CUSTOMER", cOldCustCode.ToString)
             Else
                 Dim cCustomPhone As String = DBFOpen.GetStrData(SysVar.TInvoiceTable, "Phone").ToString.Trim
                 If cCustomPhone.ToString.Length > 0 Then
-                    LoadContactInfo("CASHCUST", CStr(cCustomPhone.ToString))
+                    LoadContactInfo("CASHCUST", cCustomPhone.ToString)
                 End If
             End If
 
@@ -221,7 +221,7 @@ Partial Public Class InvHead
             C1CGLCode.SelectedIndex = C1CGLCode.FindString(DBFOpen.GetStrData(SysVar.TInvoiceTable, "GlCode").ToString.Trim())
             ' Make is upper-cased before lookup, so it is matched against the list entries as
             ' loaded from TRMAKE.
-            C1CMake.SelectedIndex = C1CMake.FindString(CType(DBFOpen.GetStrData(SysVar.TInvoiceTable, "Make").ToString.Trim.ToUpper, String))
+            C1CMake.SelectedIndex = C1CMake.FindString(DBFOpen.GetStrData(SysVar.TInvoiceTable, "Make").ToString.Trim.ToUpper)
             TxtPlateNo.Text = DBFOpen.GetStrData(SysVar.TInvoiceTable, "PlateNo").ToString.Trim()
             TxtUnitNo.Text = DBFOpen.GetStrData(SysVar.TInvoiceTable, "UnitNo").ToString.Trim()
             TxtDecal.Text = DBFOpen.GetStrData(SysVar.TInvoiceTable, "Decal").ToString.Trim()
