@@ -357,7 +357,7 @@ Public Class FrmWOTable
         Dim nLoopCnt As Integer
 
         'Highlights Code for User
-        nNumFiles = CType(Me.DbGWoReq.Splits(0).Rows, CollectionBase).Count ' number of rows
+        nNumFiles = Me.DbGWoReq.Splits(0).Rows.Count ' number of rows
         If nNumFiles <= 0 Then Exit Sub
         nStartRec = Me.DbGWoReq.Row  'Starting row?
         nLoopCnt = CInt(((nStartRec + 1) Mod nNumFiles))

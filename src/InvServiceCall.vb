@@ -669,7 +669,7 @@ Public Class InvServiceCall
     ''' </summary>
     Private Sub HighlightRec(ByVal nCode As Long)
         Dim nLoop As Integer, upto As Integer, counter As Integer
-        upto = CType(DbGSCall.Splits(0).Rows, System.Collections.CollectionBase).Count
+        upto = DbGSCall.Splits(0).Rows.Count
         If upto <= 0 Then Exit Sub
         counter = DbGSCall.Row
         nLoop = (counter + 1) Mod upto
