@@ -34,12 +34,12 @@ Public Class FrmText
         Dim dsCProv As New DataSet
         Dim cSelCmd As String = "SELECT * FROM CELLPROV WHERE " &
         "CELLPROVIDER = " & SysFunc.PrepareStr(cProv.ToString)
-        Dim Dad3 As VistaDBDataAdapter
+        Dim daCProv As VistaDBDataAdapter
         Try
-          Dad3 = New VistaDBDataAdapter
-          Dad3.SelectCommand = New VistaDBCommand(cSelCmd.ToString, SysVar.TConn)
-          Dad3.Fill(dsCProv, "CELLPROV")
-          Dad3.Dispose()
+          daCProv = New VistaDBDataAdapter
+          daCProv.SelectCommand = New VistaDBCommand(cSelCmd.ToString, SysVar.TConn)
+          daCProv.Fill(dsCProv, "CELLPROV")
+          daCProv.Dispose()
         Catch ex As Exception
           MsgBox(ex.Message, MsgBoxStyle.Critical, "Cellular Provider Database Connection - SQL Error")
           If Not dsCProv.Tables.Contains("CELLPROV") Then dsCProv.Tables.Add("CELLPROV")
@@ -173,16 +173,16 @@ Public Class FrmText
     Dim cSelCmd As String = "SELECT TXTEMAILADDRESS, EMAILSERVER, SMTPUSER, " & _
     "SMTPPASS, SMTPPORT, SMTPSSL FROM SYSVALUE"
     Dim X As Integer
-    Dim Dad2 As VistaDBDataAdapter
+    Dim daSys As VistaDBDataAdapter
     ' Reruns the query after each error message and only leaves the loop once the fill succeeds
     ' or the user cancels, which ends this chunk without sending.
     Do While lDone = True
       Try
-        Dad2 = New VistaDBDataAdapter
-        Dad2.SelectCommand = New VistaDBCommand(cSelCmd.ToString, SysVar.TConn)
-        Dad2.Fill(dsSys, "SYSVALUE")
+        daSys = New VistaDBDataAdapter
+        daSys.SelectCommand = New VistaDBCommand(cSelCmd.ToString, SysVar.TConn)
+        daSys.Fill(dsSys, "SYSVALUE")
         lDone = False
-        Dad2.Dispose()
+        daSys.Dispose()
       Catch ex As Exception
         If MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "System Defaults Database Connection - SQL Error") = MsgBoxResult.Cancel Then
           Cursor.Current = Cursors.Default
