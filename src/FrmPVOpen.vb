@@ -9,18 +9,18 @@ Public Class FrmPVOpen
     Private Sub OpenDatabases()
         Dim myconnected As Boolean
         Dim GSqlString As String
-        Dim MsqlTer As System.String
+        Dim cSqlStr As System.String
         Dim dsSelItem As New DataSet
         Dim TmpSelItem As VistaDBDataAdapter
         myconnected = True
         GSqlString = "PARTNO, VENDOR, PAYABLEINVOICE, DATEREC, PARTNO, TYPE, QTY, PRICE, COST, NOTES, ADJID, PAYABLEPOSTED, PAYINVBLANK"
         ' Lists only lines whose invoice is neither posted nor blank, sorted by vendor and then
         ' invoice, so a vendor's lines stay together.
-        MsqlTer = "SELECT " & GSqlString.ToString & " FROM INADJ WHERE PAYABLEPOSTED = False AND PAYINVBLANK = False ORDER BY VENDOR, PAYABLEINVOICE"
+        cSqlStr = "SELECT " & GSqlString.ToString & " FROM INADJ WHERE PAYABLEPOSTED = False AND PAYINVBLANK = False ORDER BY VENDOR, PAYABLEINVOICE"
         While myconnected
             Try
                 TmpSelItem = New VistaDBDataAdapter
-                TmpSelItem.SelectCommand = New VistaDBCommand(MsqlTer, SysVar.TConn)
+                TmpSelItem.SelectCommand = New VistaDBCommand(cSqlStr, SysVar.TConn)
                 TmpSelItem.Fill(dsSelItem, "INADJ")
                 DbGOV.SetDataBinding(dsSelItem, "INADJ", True)
                 myconnected = False
