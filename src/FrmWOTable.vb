@@ -21,26 +21,26 @@ Public Class FrmWOTable
 
         Dim lHaveAccess As Boolean
         Dim daWOReq As VistaDBDataAdapter
-        Dim xWarehouse As String
+        Dim cSearchStr As String
         'Displays Work Order Requests List On the Datagrid Screen
 
         lHaveAccess = True
         ' A single space, as passed by Load, View All and Save, trims to empty and lists every
         ' row.
-        xWarehouse = cSearch.ToString.Trim.ToUpper
+        cSearchStr = cSearch.ToString.Trim.ToUpper
 
         ' On any exception the message is shown and the query runs again on Retry; Cancel leaves
         ' the grid as it was. Otherwise the loop ends once Fill and SetDataBinding have both succeeded.
         While lHaveAccess = True
             Try
                 daWOReq = New VistaDBDataAdapter
-                If xWarehouse.ToString.Trim.Length > 0 Then
+                If cSearchStr.ToString.Trim.Length > 0 Then
                     ' Adds a wildcard so the search matches by prefix: "AB" becomes "AB%".
-                    xWarehouse = xWarehouse.ToString.Trim + "%"
+                    cSearchStr = cSearchStr.ToString.Trim + "%"
                     daWOReq.SelectCommand = New VistaDBCommand("SELECT * FROM WREQUEST WHERE " &
                                                                 "WREQID LIKE @WREQID" &
                                                                 " ORDER BY WREQID", SysVar.TConn)
-                    daWOReq.SelectCommand.Parameters.AddWithValue("@WREQID", xWarehouse.ToString)
+                    daWOReq.SelectCommand.Parameters.AddWithValue("@WREQID", cSearchStr.ToString)
 
                 Else
                     daWOReq.SelectCommand = New VistaDBCommand("SELECT * FROM WREQUEST " &
