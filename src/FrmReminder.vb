@@ -721,33 +721,33 @@ Public Class FrmReminder
 
         Dim msg As New System.Net.Mail.MailMessage()
         Dim sndM As New System.Net.Mail.SmtpClient(cEmailS.ToString, 25)
-        Dim ToEMail As System.Net.Mail.MailAddress
+        Dim FromEMail As System.Net.Mail.MailAddress
         Dim cToAddr As String = ""
-        Dim lBCEm As Boolean
+        Dim lMoreTo As Boolean
 
         '************* E-Mail TO ********************************
 
-        lBCEm = False
+        lMoreTo = False
 
         With msg
-            lBCEm = True
+            lMoreTo = True
             ' Splits cTo on ";" and adds each trimmed part as a separate To recipient. The last
             ' part, or the whole string when there is no ";", ends the loop.
-            While lBCEm
+            While lMoreTo
                 If InStr(cTo.ToString, ";", CompareMethod.Text) > 0 Then
                     cToAddr = Mid(cTo.ToString, 1, InStr(cTo.ToString, ";", CompareMethod.Text) - 1)
                     cTo = Mid(cTo.ToString, InStr(cTo.ToString, ";", CompareMethod.Text) + 1)
                     .To.Add(cToAddr.ToString.Trim)
                 Else
                     .To.Add(cTo.ToString.Trim)
-                    lBCEm = False
+                    lMoreTo = False
                 End If
             End While
 
             ' From is assigned only when the signed-in user has an e-mail address on record.
             If cEFrom.ToString.Trim.Length > 0 Then
-                ToEMail = New System.Net.Mail.MailAddress(cEFrom.ToString)
-                .From = ToEMail
+                FromEMail = New System.Net.Mail.MailAddress(cEFrom.ToString)
+                .From = FromEMail
             End If
 
             .Subject = "Vehicle Reminder (Service and non Service)"
