@@ -547,13 +547,13 @@ Public Class FrmPayType
     End Sub
 
     Private Sub DbGPType_RowColChange(sender As Object, e As C1.Win.C1TrueDBGrid.RowColChangeEventArgs) Handles DbGPType.RowColChange
-        Dim lNRow As Integer
-        Dim lORow As Integer
+        Dim nLastRow As Integer
+        Dim nCurRow As Integer
 
         ' e.LastRow is the row before the move. Comparing it with the current row skips the reload
         ' when only the column changed.
-        lNRow = e.LastRow
-        lORow = DbGPType.Row
+        nLastRow = e.LastRow
+        nCurRow = DbGPType.Row
 
         If DbGPType.Bookmark < 0 Then
             cPayType = ""
@@ -561,7 +561,7 @@ Public Class FrmPayType
             Exit Sub
         End If
 
-        If lORow <> lNRow Then
+        If nCurRow <> nLastRow Then
             cPayType = DbGPType(DbGPType.Bookmark, 0).ToString
             LoadPTypeRec()
         End If
