@@ -759,7 +759,7 @@ Public Class FrmReminder
             With sndM
                 If cEmailP.ToString.Trim.Length > 0 And cEmailU.ToString.Trim.Length > 0 Then
                     If nPort > 0 Then
-                        .Port = CInt(nPort)
+                        .Port = nPort
                     End If
 
                     If lAuth Then
