@@ -159,7 +159,7 @@ Partial Public Class FrmMain
 #Region "Menu Routines"
     Private Sub MnuPartsInventoryInActive_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuPartsInventoryInActive.Click
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             ' The wait cursor covers building and loading the form. It is set back once ShowDialog
             ' returns.
             Cursor.Current = Cursors.WaitCursor
@@ -174,7 +174,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsPartsCostList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsPartsCostList.Click
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrPartsCost = New PrPartsCost
             frm.ShowDialog(Me)
@@ -193,7 +193,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuDecaltoExpire_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuDecaltoExpire.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim decl As New FrmDecal
             decl.ShowDialog(Me)
@@ -204,7 +204,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuDecalPurchase_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuDecalPurchase.Click
-        If ScrAccess(11, "WV") = True Then
+        If ScrAccess(SysVar.DECAL_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim decPu As New FrmDecPurch
             decPu.ShowDialog(Me)
@@ -215,7 +215,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuDecalAssignDecal_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuDecalAssignDecal.Click
-        If ScrAccess(11, "WV") = True Then
+        If ScrAccess(SysVar.DECAL_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim decAs As New FrmDecInvent
             decAs.Show()
@@ -225,7 +225,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsDecalInspection_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsDecalInspection.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrDecIns = New PrDecIns
             frm.ShowDialog(Me)
@@ -236,7 +236,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsScheduleMaint_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsScheduleMaint.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrSchMaint = New PrSchMaint
             frm.ShowDialog(Me)
@@ -247,7 +247,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsDecalExpiryFromVehicle_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsDecalExpiryFromVehicle.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrMvDecInv = New PrMvDecInv
             frm.ShowDialog(Me)
@@ -258,7 +258,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsDecalCustomerTruckList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsDecalCustomerTruckList.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrMvCustTruckList = New PrMvCustTruckList
             frm.ShowDialog(Me)
@@ -269,7 +269,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsOutInvoicebyCust_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsOutInvoicebyCust.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrCustSales = New PrCustSales
             frm.ShowDialog(Me)
@@ -280,7 +280,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsInvoiceListByCustomerUnit_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsInvoiceListByCustomerUnit.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrInvOutUnit = New PrInvOutUnit
             frm.ShowDialog(Me)
@@ -291,7 +291,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsInvoicePaidListByCustomer_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsInvoicePaidListByCustomer.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrPaidInv = New PrPaidInv
             frm.ShowDialog(Me)
@@ -302,7 +302,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsWorkOrderList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsWorkOrderList.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrWordList = New PrWordList
             frm.ShowDialog(Me)
@@ -392,7 +392,7 @@ Partial Public Class FrmMain
     Private Sub MnuPartsCategory_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuPartsCategory.Click
         '* menu item Parts - Parts Category (Table)
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmCat As New FrmPartCat
             FrmCat.Show()
@@ -402,7 +402,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsPartsSalesList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsPartsSalesList.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As PrPartSold = New PrPartSold
             frm.ShowDialog(Me)
@@ -438,7 +438,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsPartsCategory_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsPartsCategory.Click
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrPartCat = New PrPartCat
             Frm.ShowDialog(Me)
@@ -449,7 +449,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsInvListClosedInvNum_Click(ByVal sender As System.Object,
                                               ByVal e As System.EventArgs) Handles MnuReportsInvListClosedInvNum.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrInvNumList = New PrInvNumList
             Frm.ShowDialog(Me)
@@ -474,7 +474,7 @@ Partial Public Class FrmMain
     Private Sub MnuReceiptsDBCR_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReceiptsDBCR.Click
         '* menu item Receipt - Customer Debit and Credit Notes
-        If ScrAccess(5, "W") = True Then
+        If ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim dbcr As DbCrInv = New DbCrInv()
             dbcr.ShowDialog(Me)
@@ -485,7 +485,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesEmployee_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuTablesEmployee.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmEm As New FrmEmployee
             FrmEm.Show()
@@ -496,8 +496,8 @@ Partial Public Class FrmMain
     Private Sub MnuReminder_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReminder.Click
         ' AndAlso means ScrAccess is called only after ChkAccess has passed.
-        If ChkAccess(2, "WV") = True AndAlso
-            ScrAccess(2, "WV") = True Then
+        If ChkAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True AndAlso
+            ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As FrmReminder = New FrmReminder(False)
             frm.ShowDialog(Me)
@@ -539,7 +539,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsInvLabCode_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsInvLabCode.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrLabInv = New PrLabInv
             Frm.ShowDialog(Me)
@@ -604,7 +604,7 @@ Partial Public Class FrmMain
             If isdueList = True Then
                 ' Without access 8 "W" nothing changes here, so the grid and both flags keep their
                 ' current values.
-                If ChkAccess(8, "W") = True Then
+                If ChkAccess(SysVar.REPORTS_ACCESS, "W") = True Then
                     lArDueList = True
                     SysVar.iDispArList = True
                     DbGCust.Visible = True
@@ -674,7 +674,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesGLCode_Click(ByVal sender As System.Object,
                                    ByVal e As System.EventArgs) Handles MnuTablesGLCode.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmGL As New FrmGlCode
             FrmGL.Show()
@@ -696,7 +696,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsPartsLocation_Click(ByVal sender As System.Object,
                                            ByVal e As System.EventArgs) Handles MnuReportsPartsLocation.Click
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrPartLoc = New PrPartLoc
             Frm.ShowDialog(Me)
@@ -707,7 +707,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsPartsSalesPurchase_Click(ByVal sender As System.Object,
                                          ByVal e As System.EventArgs) Handles MnuReportsPartsSalesPurchase.Click
-        If ScrAccess(3, "WV") = True Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrPartsSalesPurchase = New PrPartsSalesPurchase
             Frm.ShowDialog(Me)
@@ -718,7 +718,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsInvoiceListByGLCode_Click(ByVal sender As System.Object,
                                          ByVal e As System.EventArgs) Handles MnuReportsInvoiceListByGLCode.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrInvByGl = New PrInvByGl
             Frm.ShowDialog(Me)
@@ -730,7 +730,7 @@ Partial Public Class FrmMain
     Private Sub MnuReportsWorkOrderDetailList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsWorkOrderDetailList.Click
         '* menu item Reports - Work Order Detail List
-        If ScrAccess(6, "WV") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrWordDet = New PrWordDet
             Frm.ShowDialog(Me)
@@ -741,7 +741,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsQWOList_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuReportsQWOList.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrWoList = New PrWoList
             Frm.ShowDialog(Me)
@@ -752,7 +752,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesVehicleMake_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuTablesVehicleMake.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmMk As New FrmTrMake(" ")
             FrmMk.Show()
@@ -762,7 +762,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesCellProvider_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuTablesCellProvider.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmCp As New FrmCellProv
             FrmCp.Show()
@@ -772,7 +772,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesTxtMessages_Click(ByVal sender As System.Object,
                     ByVal e As System.EventArgs) Handles MnuTablesTxtMessages.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmTxt As FrmTxtMsg = New FrmTxtMsg
             FrmTxt.Show()
@@ -788,7 +788,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuTablesPOType_Click(ByVal sender As System.Object,
                  ByVal e As System.EventArgs) Handles MnuTablesPOType.Click
-        If ScrAccess(2, "WV") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmType As New FrmPOType
             FrmType.Show()
@@ -809,7 +809,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuReportsWOListToInvoice_Click(ByVal sender As System.Object,
                                            ByVal e As System.EventArgs) Handles MnuReportsWOListToInvoice.Click
-        If ScrAccess(8, "WV") = True Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim Frm As PrWOToInvoice = New PrWOToInvoice
             Frm.ShowDialog(Me)

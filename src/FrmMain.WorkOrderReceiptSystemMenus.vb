@@ -4,7 +4,7 @@ Partial Public Class FrmMain
     Private Sub MnuWorkOrderHeader_Click(sender As Object, e As EventArgs) Handles MnuWorkOrderHeader.Click
         ' When ScrAccess returns False nothing is opened. The wait cursor covers only the time
         ' taken to construct and show the window.
-        If ScrAccess(10, "WV") Then
+        If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor
 
             ' Show returns at once and the window stays open without blocking the menu. No
@@ -17,7 +17,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuWorkOrderOpenWOList_Click(sender As Object, e As EventArgs) Handles MnuWorkOrderOpenWOList.Click
-        If ScrAccess(10, "WV") Then
+        If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor
             ' A new list window is created on each click, so repeated clicks leave several
             ' independent copies open.
@@ -69,19 +69,19 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsWOOpenList_Click(sender As Object, e As EventArgs) Handles MnuReportsWOOpenList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             ' This is the same modal pattern as above on one line. The dialog is created, run, and
             ' disposed before the cursor is restored.
             Cursor.Current = Cursors.WaitCursor : With New PrWoOpenList : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsPartsInvoice_Click(sender As Object, e As EventArgs) Handles MnuReportsPartsInvoice.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrPartsPayInv : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuPayablesReportsDetail_Click(sender As Object, e As EventArgs) Handles MnuPayablesReportsDetail.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrPayDetail : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -91,17 +91,17 @@ Partial Public Class FrmMain
         Cursor.Current = Cursors.WaitCursor : Dim f As New FrmLetter : f.Show() : Cursor.Current = Cursors.Default
     End Sub
     Private Sub MnuReportsAppointments_Click(sender As Object, e As EventArgs) Handles MnuReportsAppointments.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrAppointments : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuPayablesReportsPaidListByPayType_Click(sender As Object, e As EventArgs) Handles MnuPayablesReportsPaidListByPayType.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrPayPayType : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuTablesWorkOrderRequets_Click(sender As Object, e As EventArgs) Handles MnuTablesWorkOrderRequets.Click
-        If ScrAccess(2, "WV") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") Then
             ' Unlike the report dialogs, this table form is opened modeless, so the cursor is
             ' reset as soon as Show returns. Disposing it here would close the window the user
             ' just opened.
@@ -109,49 +109,49 @@ Partial Public Class FrmMain
         End If
     End Sub
     Private Sub MnuPayablesPaymentsInvDate_Click(sender As Object, e As EventArgs) Handles MnuPayablesPaymentsInvDate.Click
-        If ScrAccess(9, "WV") Then
+        If ScrAccess(SysVar.AP_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New ApPayInv : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsEmployeeHoursList_Click(sender As Object, e As EventArgs) Handles MnuReportsEmployeeHoursList.Click
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrEmpHours : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsEmployeeHoursCost_Click(sender As Object, e As EventArgs) Handles MnuReportsEmployeeHoursCost.Click
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrEmpStat : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsRecieptsDetailList_Click(sender As Object, e As EventArgs) Handles MnuReportsRecieptsDetailList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrRecDet : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsReceiptsSummaryList_Click(sender As Object, e As EventArgs) Handles MnuReportsReceiptsSummaryList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrRecSum : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsReceiptsDeposits_Click(sender As Object, e As EventArgs) Handles MnuReportsReceiptsDeposits.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrDeposit : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
     Private Sub MnuReportsReceiptsCreditCardsList_Click(sender As Object, e As EventArgs) Handles MnuReportsReceiptsCreditCardsList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrFeesList : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuReportsLeinVehicleLeinHolders_Click(sender As Object, e As EventArgs) Handles MnuReportsLeinVehicleLeinHolders.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrLein : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuReportsLienInvoices_Click(sender As Object, e As EventArgs) Handles MnuReportsLienInvoices.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrNoLeinInv : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -182,25 +182,25 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsEmailOutStandingList_Click(sender As Object, e As EventArgs) Handles MnuReportsEmailOutStandingList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrEmailOutStand : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuReportsBadDebtListbyCust_Click(sender As Object, e As EventArgs) Handles MnuReportsBadDebtListbyCust.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrBadDebt : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuReportsBadDebtListbyDate_Click_1(sender As Object, e As EventArgs) Handles MnuReportsBadDebtListbyDate.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrBadDebtDate : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuReportsPaidUnPaidList_Click(sender As Object, e As EventArgs) Handles MnuReportsPaidUnPaidList.Click
-        If ScrAccess(8, "WV") Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
             Cursor.Current = Cursors.WaitCursor : With New PrPaidUnPaid : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub

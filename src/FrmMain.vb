@@ -134,7 +134,7 @@ Partial Public Class FrmMain
             frmHelp.ShowDialog(Me)
             frmHelp.Dispose()
         End If
-        If Not lReminder AndAlso ChkAccess(2, "V") Then
+        If Not lReminder AndAlso ChkAccess(SysVar.TABLEDATA_MAINTENANCE, "V") Then
             lReminder = True
             Dim frmRem As New FrmReminder(False)
             frmRem.ShowDialog(Me)
@@ -197,7 +197,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuInvoicing_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuInvoicing.Click
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor
             Dim f As New FrmInvoice(0L) : f.Show()
             Cursor.Current = Cursors.Default
@@ -205,7 +205,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuEstimates_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuEstimates.Click
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Cursor.Current = Cursors.WaitCursor
             Dim f As New FrmEst : f.Show()
             Cursor.Current = Cursors.Default
@@ -213,83 +213,83 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPrintInvoice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPrintInvoice.Click
-        ShowScreen(6, New PrInv)
+        ShowScreen(SysVar.INVOICE_MAINTENANCE, New PrInv)
     End Sub
 
     Private Sub MnuTablesCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesCustomer.Click
-        ShowScreen(4, New LookCust(" ", "CUSTID"))
+        ShowScreen(SysVar.CUSTOMER_MAINTENANCE, New LookCust(" ", "CUSTID"))
     End Sub
 
     Private Sub MnuTablesPartsInventory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesPartsInventory.Click
-        ShowScreen(3, New FrmParts)
+        ShowScreen(SysVar.PARTS_MAINTENANCE, New FrmParts)
     End Sub
 
     Private Sub MnuTablesLabourRates_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesLabourRates.Click
-        ShowScreen(2, New FrmLabour)
+        ShowScreen(SysVar.TABLEDATA_MAINTENANCE, New FrmLabour)
     End Sub
 
     Private Sub MnuTablesLabourCategory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesLabourCategory.Click
-        ShowScreen(2, New FrmLabCat)
+        ShowScreen(SysVar.TABLEDATA_MAINTENANCE, New FrmLabCat)
     End Sub
 
     Private Sub MnuTablesVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesVendor.Click
-        ShowScreen(2, New FrmVendor)
+        ShowScreen(SysVar.TABLEDATA_MAINTENANCE, New FrmVendor)
     End Sub
 
     Private Sub MnuTablesPaymentType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuTablesPaymentType.Click
-        ShowScreen(2, New FrmPayType)
+        ShowScreen(SysVar.TABLEDATA_MAINTENANCE, New FrmPayType)
     End Sub
 
     Private Sub MnuReceiptsApplyPayments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsApplyPayments.Click
-        ShowScreen(5, New PayInv(""), "W")
+        ShowScreen(SysVar.AR_MAINTENANCE, New PayInv(""), "W")
     End Sub
 
     Private Sub MnuReceiptsOutstandingList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsOutstandingList.Click
-        ShowScreen(5, New CustBalList)
+        ShowScreen(SysVar.AR_MAINTENANCE, New CustBalList)
     End Sub
 
     Private Sub MnuReceiptsRevPayment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReceiptsRevPayment.Click
-        ShowScreen(5, New Reverse, "W")
+        ShowScreen(SysVar.AR_MAINTENANCE, New Reverse, "W")
     End Sub
 
     Private Sub MnuPayablesInvoices_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesInvoices.Click
-        ShowScreen(9, New Payable)
+        ShowScreen(SysVar.AP_MAINTENANCE, New Payable)
     End Sub
 
     Private Sub MnuPayablesPayments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesPayments.Click
-        ShowScreen(9, New APPay)
+        ShowScreen(SysVar.AP_MAINTENANCE, New APPay)
     End Sub
 
     Private Sub MnuPayablesReverse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReverse.Click
-        ShowScreen(9, New ApRev)
+        ShowScreen(SysVar.AP_MAINTENANCE, New ApRev)
     End Sub
 
     Private Sub MnuPayablesType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesType.Click
-        ShowScreen(9, New FrmApType)
+        ShowScreen(SysVar.AP_MAINTENANCE, New FrmApType)
     End Sub
 
     Private Sub MnuReportsAgedAr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsAgedAr.Click
-        ShowScreen(8, New AgedAr(True))
+        ShowScreen(SysVar.REPORTS_ACCESS, New AgedAr(True))
     End Sub
 
     Private Sub MnuReportsALLInvoiceList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsALLInvoiceList.Click
-        ShowScreen(8, New PrAllInvoice)
+        ShowScreen(SysVar.REPORTS_ACCESS, New PrAllInvoice)
     End Sub
 
     Private Sub MnuReportsInvListClosed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsInvListClosed.Click
-        ShowScreen(8, New PrInvList)
+        ShowScreen(SysVar.REPORTS_ACCESS, New PrInvList)
     End Sub
 
     Private Sub MnuReportsInvoiceListOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsInvoiceListOpen.Click
-        ShowScreen(8, New PrInvOpen)
+        ShowScreen(SysVar.REPORTS_ACCESS, New PrInvOpen)
     End Sub
 
     Private Sub MnuReportsOutStandingbyCust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsOutStandingbyCust.Click
-        ShowScreen(8, New PrCustOut)
+        ShowScreen(SysVar.REPORTS_ACCESS, New PrCustOut)
     End Sub
 
     Private Sub MnuReportsSalesSummary_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsSalesSummary.Click
-        ShowScreen(8, New PrSumm)
+        ShowScreen(SysVar.REPORTS_ACCESS, New PrSumm)
     End Sub
 
     Private Sub MnuSystemUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemUser.Click

@@ -75,7 +75,7 @@ Public Class FrmMaintSch
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(4, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
             Dim FrmAdd As New EditMaint(CLng(nTruckId), 0, True, "ADD", Now.Date)
             BtnSet(False)
             If FrmAdd.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -94,7 +94,7 @@ Public Class FrmMaintSch
     End Sub
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
-        If DbGTruckMaint.Bookmark >= 0 AndAlso SysFunc.ScrAccess(4, "W") = True Then
+        If DbGTruckMaint.Bookmark >= 0 AndAlso SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
             BtnSet(False)
             If MsgBox("Delete Customer Vehicle Maintenance Schedule Record Selected?", MsgBoxStyle.YesNo, "Delete Customer Vehicle Maintenance Schedule Record") = MsgBoxResult.Yes Then
                 ' Read the id before deleting, because the reload rebinds the grid.
@@ -109,7 +109,7 @@ Public Class FrmMaintSch
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If SysFunc.ScrAccess(4, "W") = True AndAlso DbGTruckMaint.Bookmark >= 0 Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True AndAlso DbGTruckMaint.Bookmark >= 0 Then
             Dim nMaintId As Long = CLng(DbGTruckMaint.Item(DbGTruckMaint.Bookmark, 4))
             Dim FrmEdit As New EditMaint(CLng(nTruckId), nMaintId, False, "EDIT", Now.Date)
             BtnSet(False)

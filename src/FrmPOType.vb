@@ -185,7 +185,7 @@ Public Class FrmPOType
     '   Procedure:  BtnAdd_Click
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             BtnSet(True)
             ' Set before LoadPOTypeRec so the fields are cleared instead of filled from the
             ' selected record.
@@ -230,7 +230,7 @@ Public Class FrmPOType
 
         lNewRec = False
         If DbGPOType.Bookmark >= 0 Then
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 If MsgBox("Delete PO (Purchase Order) Type Record Selected?", MsgBoxStyle.YesNo, "Delete PO (Purchase Order) Type Record") = MsgBoxResult.Yes Then
                     [cType] = DbGPOType.Item(DbGPOType.Bookmark, 0).ToString.Trim
                     If [cType].ToString.Length < 20 Then [cType] = FillInSpace([cType].ToString, 20)
@@ -265,7 +265,7 @@ Public Class FrmPOType
             ' The code is taken from the grid before the access check, and LoadPOTypeRec also
             ' positions the table on it.
             cPoType = DbGPOType.Item(DbGPOType.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 lNewRec = False
                 lAddErr = False
                 Call LoadPOTypeRec()

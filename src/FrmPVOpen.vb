@@ -57,7 +57,7 @@ Public Class FrmPVOpen
         Cursor.Current = Cursors.Default
     End Sub
     Private Sub BtnDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDetail.Click
-        If ScrAccess(3, "W") Then
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
             Dim FrmOpen As InPartPay
             Dim lRecNo As String
             Dim lVendInv As String

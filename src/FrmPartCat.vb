@@ -102,8 +102,8 @@ Public Class FrmPartCat
 #Region "Add Button"
     Private Sub BtnAdd_Click(sender As System.Object, e As System.EventArgs) Handles BtnAdd.Click
 
-        ' Add, edit and delete all require ScrAccess(3, "W").
-        If ScrAccess(3, "W") = False Then Exit Sub
+        ' Add, edit and delete all require ScrAccess(SysVar.PARTS_MAINTENANCE, "W").
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Exit Sub
 
         Dim LFrmEditPartCat As EditPartCat = New EditPartCat(" ", True)
 
@@ -137,7 +137,7 @@ Public Class FrmPartCat
         Dim cCatCode As String
 
         ' A negative Bookmark means there is no current row to delete.
-        If DbGPartCat.Bookmark < 0 OrElse ScrAccess(3, "W") = False Then Exit Sub
+        If DbGPartCat.Bookmark < 0 OrElse ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Exit Sub
 
         BtnSet(False)
 
@@ -178,7 +178,7 @@ Public Class FrmPartCat
 #Region "Edit Button"
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
 
-        If ScrAccess(3, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Exit Sub
         If DbGPartCat.Bookmark < 0 Then Exit Sub
 
         Dim cCatCode As String

@@ -517,7 +517,7 @@ Public Class FrmParts
     End Sub
 
     Private Sub BtnAdd_Click(sender As System.Object, e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         Dim NewPart As PartEdit
         NewPart = New PartEdit(" ", True)
         BtnSet(False)
@@ -540,7 +540,7 @@ Public Class FrmParts
         ' is on. Otherwise the click does nothing.
         If DbGPart.Bookmark < 0 Then
             If lPoToPayable Then
-                If ScrAccess(3, "W") = False Then Return
+                If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
                 Dim NewAdj As FrmInAdj
                 NewAdj = New FrmInAdj("")
                 BtnSet(False)
@@ -550,7 +550,7 @@ Public Class FrmParts
             End If
             Return
         End If
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         Dim cV As String
         Dim InAdj As FrmInAdj
         cV = DbGPart(DbGPart.Bookmark, 0).ToString
@@ -653,7 +653,7 @@ Public Class FrmParts
 
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         Dim cCode As String
         Dim NewPart As PartEdit
         ' The category shown before editing is kept in iPartCatCode and restored after the dialog.
@@ -800,7 +800,7 @@ Public Class FrmParts
     End Sub
     Private Sub BtnCore_Click(sender As System.Object, e As System.EventArgs) Handles BtnCore.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         Dim cV As String
         Dim CAdj As CoreAdj
         cV = DbGPart(DbGPart.Bookmark, 0).ToString.Trim
@@ -833,7 +833,7 @@ Public Class FrmParts
     Private Sub MnuPurchaseHistory_Click(sender As System.Object, e As System.EventArgs) Handles MnuPurchaseHistory.Click
         If DbGPart.Bookmark < 0 Then Return
         ' History and image views check "WV", while changes check "W".
-        If ScrAccess(3, "WV") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Return
         Dim cV As String
         Dim PartHist As PartPurchHist
         cV = DbGPart(DbGPart.Bookmark, 0).ToString
@@ -846,7 +846,7 @@ Public Class FrmParts
 
     Private Sub MnuSalesHistory_Click(sender As System.Object, e As System.EventArgs) Handles MnuSalesHistory.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "WV") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Return
         Dim cV As String
         Dim SaleHist As PartSaleHist
         cV = DbGPart(DbGPart.Bookmark, 0).ToString
@@ -859,7 +859,7 @@ Public Class FrmParts
 
     Private Sub MnuVendorInvoice_Click(sender As System.Object, e As System.EventArgs) Handles MnuVendorInvoice.Click
         Dim lPOtoPay As Boolean
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         ' POTOPAYABLE is read again here, not taken from lPoToPayable. With it off, nothing opens.
         lPOtoPay = ReturnSysValueBoolean("POTOPAYABLE")
         If lPOtoPay = False Then Return
@@ -921,7 +921,7 @@ Public Class FrmParts
     End Sub
     Private Sub BtnCrossRef_Click(sender As System.Object, e As System.EventArgs) Handles BtnCrossRef.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         Dim cCPNo As String
         Dim cCPDesC As String
         Dim CrossPart As FrmCrossPart
@@ -946,7 +946,7 @@ Public Class FrmParts
         Dim cPRCode As String
         Dim cCPCode As String
         If DBGCrossPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "W") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then Return
         cPRCode = DBGCrossPart(DBGCrossPart.Bookmark, 0).ToString
         cCPCode = DbGPart(DbGPart.Bookmark, 0).ToString
         Dim NewPart As PartEdit
@@ -969,7 +969,7 @@ Public Class FrmParts
 
     Private Sub MnuPartImage_Click(sender As Object, e As EventArgs) Handles MnuPartImage.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(3, "WV") = False Then Return
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Return
         Dim cV As String
         cV = DbGPart(DbGPart.Bookmark, 0).ToString.Trim
         cV = SysFunc.FillInSpace(cV.ToString, 20)

@@ -345,7 +345,7 @@ Public Class FrmPayType
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(9, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
 
@@ -465,14 +465,14 @@ Public Class FrmPayType
 
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(9, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         ' A bookmark below zero means no row is selected, so there is nothing to edit.
         If DbGPType.Bookmark < 0 Then Exit Sub
         cPayType = DbGPType(DbGPType.Bookmark, 0).ToString
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(2, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Exit Sub
         End If
         lNewPayType = False

@@ -220,7 +220,7 @@ Public Class FrmReminder
             Exit Sub
         End If
 
-        If Not SysFunc.ScrAccess(6, "WV") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Exit Sub
         End If
 
@@ -565,7 +565,7 @@ Public Class FrmReminder
             Exit Sub
         End If
 
-        If Not SysFunc.ScrAccess(4, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Exit Sub
         End If
 

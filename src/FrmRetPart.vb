@@ -146,7 +146,7 @@ Public Class FrmRetPart
     End Sub
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(3, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         ' Cleared so a number left from an earlier add isn't highlighted.
@@ -174,7 +174,7 @@ Public Class FrmRetPart
         If DbGPartRet.Bookmark < 0 Then
             Exit Sub
         End If
-        If SysFunc.ScrAccess(3, "WV") = False Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
         ' Column 0 is read as the return number; Val gives 0 for text that isn't numeric.
@@ -199,7 +199,7 @@ Public Class FrmRetPart
         If DbGPartRet.Bookmark < 0 Then
             Exit Sub
         End If
-        If SysFunc.ScrAccess(3, "WV") = False Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
         Dim nSelNum As Long = Val(Str(DbGPartRet.Item(DbGPartRet.Bookmark, 0)))
@@ -320,7 +320,7 @@ Public Class FrmRetPart
         If DbGPartRet.Bookmark < 0 Then
             Exit Sub
         End If
-        If SysFunc.ScrAccess(3, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         Dim nSelNum As Long = Val(DbGPartRet.Item(DbGPartRet.Bookmark, 0).ToString)
@@ -659,7 +659,7 @@ Public Class FrmRetPart
         If DbGPartRet.Bookmark < 0 Then
             Exit Sub
         End If
-        If SysFunc.ScrAccess(3, "WV") = False Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
         nSelNum = DbGPartRet.Item(DbGPartRet.Bookmark, 0)

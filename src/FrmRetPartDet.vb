@@ -236,7 +236,7 @@ Public Class FrmRetPartDet
     Private Sub BtnAddNew_Click(sender As Object, e As EventArgs) Handles BtnAddNew.Click
 
         If cStatus = "OPEN" Then
-            If SysFunc.ScrAccess(3, "W") Then
+            If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
                 BtnSet(False)
                 ' Reset so a row is highlighted only when EditPRet reports a newly added detail
                 ' id.
@@ -283,7 +283,7 @@ Public Class FrmRetPartDet
                 ' Val gives 0 for a non-numeric cell.
                 RetDetId = Val(DbGPRet(DbGPRet.Bookmark, 9).ToString)
 
-                If SysFunc.ScrAccess(3, "W") Then
+                If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
 
                     If MsgBox("Delete Highlighted Parts / Core Returns Detail record?", MsgBoxStyle.YesNo, "Delete Parts / Core Returns Detail Record from Returns Request #") = MsgBoxResult.Yes Then
                         DBFOpen.DeleteInt64RecordFromTable("PARTRDET", "RETDETID", RetDetId)
@@ -312,7 +312,7 @@ Public Class FrmRetPartDet
                 cEdit = "VIEW"
             End If
 
-            If SysFunc.ScrAccess(3, "W") Then
+            If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
 
                 BtnSet(False)
                 Dim PartDet As New EditPRet(nRetNum, RetDetId, False, cEdit.ToString)
@@ -341,7 +341,7 @@ Public Class FrmRetPartDet
 
         If DbGPRet.Bookmark >= 0 Then
             ' A selected row is required even though the whole return number is printed.
-            If SysFunc.ScrAccess(3, "WV") Then
+            If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") Then
 
                 BtnSet(False)
 

@@ -94,7 +94,7 @@ Public Class FrmTrDoc
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(4, "W") = False Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         iRetNum = 0
@@ -113,7 +113,7 @@ Public Class FrmTrDoc
     End Sub
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
-        If DbGDoc.Bookmark >= 0 AndAlso ScrAccess(4, "W") Then
+        If DbGDoc.Bookmark >= 0 AndAlso ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             BtnSet(False)
             If MsgBox("Delete Vehicle Document Record Selected?", MsgBoxStyle.YesNo, "Delete Vehicle Document Record") = MsgBoxResult.Yes Then
                 Dim nLoc As Int64 = Val(DbGDoc(DbGDoc.Bookmark, 3).ToString)
@@ -125,7 +125,7 @@ Public Class FrmTrDoc
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If DbGDoc.Bookmark < 0 OrElse ScrAccess(4, "WV") = False Then
+        If DbGDoc.Bookmark < 0 OrElse ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
         BtnSet(False)
@@ -144,7 +144,7 @@ Public Class FrmTrDoc
     End Sub
 
     Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView.Click
-        If DbGDoc.Bookmark < 0 OrElse ScrAccess(4, "WV") = False Then
+        If DbGDoc.Bookmark < 0 OrElse ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
         BtnSet(False)

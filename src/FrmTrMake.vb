@@ -186,8 +186,8 @@ Public Class FrmTrMake
 
 #Region "Buttons"
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        ' Adding and deleting both require ScrAccess(2, "W").
-        If Not SysFunc.ScrAccess(2, "W") Then Exit Sub
+        ' Adding and deleting both require ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W").
+        If Not SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then Exit Sub
         BtnSet(True)
         lNewRec = True
         lAddErr = False
@@ -209,7 +209,7 @@ Public Class FrmTrMake
         Dim cMakeX As String
         lNewRec = False
         If DbGTrMake.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(2, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             If MsgBox("Delete Vehicle Make Record Selected?", MsgBoxStyle.YesNo, "Delete Vehicle Make Record") = MsgBoxResult.Yes Then
                 cMakeX = DbGTrMake(DbGTrMake.Bookmark, 0).ToString.Trim
                 ' Padded to 20 characters to match the stored key.

@@ -271,7 +271,7 @@ Public Class FrmTrOwn
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
 
         ' Add, Edit and Delete all require write access to screen 4.
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Call BtnSet(True)
             ' lNewRec is set before LoadTrOwnRec so the fields are cleared to defaults instead of
             ' loaded.
@@ -295,7 +295,7 @@ Public Class FrmTrOwn
         lNewRec = Nothing
 
         If DbGTrOwn.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(4, "W") Then
+            If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
                 If MsgBox("Delete Vehicle Lien holder or Loan Holders Record Selected?", MsgBoxStyle.YesNo, "Delete Vehicle Lien holder or Loan Holders Record") = MsgBoxResult.Yes Then
                     nId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
                     ' A holder referenced by any INVOICE row through LEINID is never deleted.
@@ -325,7 +325,7 @@ Public Class FrmTrOwn
 
         If DbGTrOwn.Bookmark >= 0 Then
             nTrOwnId = Val(DbGTrOwn(DbGTrOwn.Bookmark, 1))
-            If SysFunc.ScrAccess(4, "W") Then
+            If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
                 lNewRec = False
                 Call LoadTrOwnRec()
                 Call BtnSet(True)

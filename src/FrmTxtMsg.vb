@@ -145,7 +145,7 @@ Public Class FrmTxtMsg
     End Sub
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(2, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
 
         BtnSet(True)
         lNewRec = True
@@ -170,7 +170,7 @@ Public Class FrmTxtMsg
         lNewRec = False
         If DbGTxtMsg.Bookmark < 0 Then Exit Sub
 
-        If SysFunc.ScrAccess(2, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = True Then
             If MsgBox("Delete SMS Message Record Selected?", MsgBoxStyle.YesNo, "Delete SMS Message Record") = MsgBoxResult.Yes Then
                 Dim cDelCode As String
                 cDelCode = DbGTxtMsg(DbGTxtMsg.Bookmark, 0).ToString.Trim
@@ -199,7 +199,7 @@ Public Class FrmTxtMsg
         If DbGTxtMsg.Bookmark < 0 Then Exit Sub
 
         cTxtMsgCode = DbGTxtMsg(DbGTxtMsg.Bookmark, 0).ToString
-        If SysFunc.ScrAccess(2, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
         lNewRec = False
         ' Validating does not run on the ID box while it is disabled in edit mode, so lAddErr is
         ' reset here or Save would stay blocked.

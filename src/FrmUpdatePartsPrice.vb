@@ -295,8 +295,8 @@ Public Class FrmUpdatePartsPrice
             ' first.
             cPartNo = DbGPart.Item(DbGPart.Bookmark, 0).ToString  'PartNo
 
-            ' Edit mode opens only when SysFunc.ScrAccess(3, "W") returns True.
-            If SysFunc.ScrAccess(3, "W") = True Then
+            ' Edit mode opens only when SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") returns True.
+            If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") = True Then
                 LoadPartRec()
                 BtnSet(True)
                 C1NCost.Focus()

@@ -143,7 +143,7 @@ Public Class FrmVendor
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         ' Add and edit use the same access check; delete uses ScrAccess(1, "W").
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim AddVendor As New Vendor(" ", True)
             Call BtnSet(False)
             If AddVendor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -252,7 +252,7 @@ Public Class FrmVendor
             ' The code is passed as the grid shows it, without the trim and padding that delete
             ' uses.
             cCode = Me.DbGVendor(Me.DbGVendor.Bookmark, 0).ToString()
-            If SysFunc.ScrAccess(2, "W") Then
+            If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim EditVendor As New Vendor(cCode.ToString, False)
                 Call BtnSet(False)
                 If EditVendor.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -352,7 +352,7 @@ Public Class FrmVendor
 
             cCode = DbGVendor(DbGVendor.Bookmark, 0).ToString()
             ' The envelope uses screen 2 with "WV" access rather than "W".
-            If SysFunc.ScrAccess(2, "WV") Then
+            If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "WV") Then
                 Dim Env As New FrmEnv(cCode.ToString, 0, "VENDOR")
                 Call BtnSet(False)
                 Env.ShowDialog(Me)

@@ -369,7 +369,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWONew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuWONew.Click
-        If SysFunc.ScrAccess(10, "W") Then
+        If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
             ' Without a licence, a new order is refused once the table holds more than 20 rows,
             ' counting every row.
             If SysVar.iLicense = False Then
@@ -400,7 +400,7 @@ Partial Public Class FrmWO
         Dim cOpen As String
         Dim nWo As Int64
 
-        If SysFunc.ScrAccess(10, "W") Then
+        If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
             nWo = nOrderNum
 
             ' The status is read before the dialog opens, so an invoiced or cancelled order is
@@ -430,7 +430,7 @@ Partial Public Class FrmWO
         Dim cOpen As String
         Dim nWo As Int64
 
-        If SysFunc.ScrAccess(10, "W") Then
+        If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
             nWo = nOrderNum
             If nWo > 0 Then
                 cOpen = GetWorkOrderStatus(nWo)
@@ -477,7 +477,7 @@ Partial Public Class FrmWO
         Dim cOpen As String
         Dim nWo As Int64
 
-        If SysFunc.ScrAccess(10, "W") Then
+        If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
             System.Windows.Forms.Application.DoEvents()
             nWo = nOrderNum
             If nWo > 0 Then
@@ -531,7 +531,7 @@ Partial Public Class FrmWO
             MsgBox("Automatic calculation of Shop Supplies CHECKED. Remove Check Mark to enter Shop Supplies Amount Manually.", MsgBoxStyle.Critical, "Shop Supplies")
             Exit Sub
         End If
-        If SysFunc.ScrAccess(10, "W") Then
+        If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
             Dim cOpen As String, nWo As Int64
             nWo = nOrderNum
 
@@ -555,7 +555,7 @@ Partial Public Class FrmWO
         Dim cCustId As String = LblCust_Id.Text.ToString.Trim
 
         If cCustId.ToString.Length > 0 Then
-            If SysFunc.ScrAccess(4, "W") Then
+            If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
                 Dim nWo As Int64 = nOrderNum
                 Dim DialogForm As CustEdit
 
@@ -586,7 +586,7 @@ Partial Public Class FrmWO
         nWo = nOrderNum
         nInv = Val(LblInvoice.Text.ToString)
 
-        If SysFunc.ScrAccess(3, "W") Then
+        If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
             If nWo > 0 Then
                 Dim DialogForm As POHeader
 

@@ -23,7 +23,7 @@ Partial Public Class FrmWO
 		'   __________________________
 		'   Company Security Rights
 		'   __________________________
-		If SysFunc.ScrAccess(10, "W") Then
+		If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
 			'   __________________________
 			'   Start Invoice Process
 			'   __________________________
@@ -434,7 +434,7 @@ Partial Public Class FrmWO
 			'   __________________________
 			'   Company Security Rights
 			'   __________________________
-			If SysFunc.ScrAccess(10, "W") Then
+			If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
 				Dim iTruck, iWo As Int64
 
 				'   __________________________
@@ -485,7 +485,7 @@ Partial Public Class FrmWO
 		'   __________________________
 		'   Company Security Rights
 		'   __________________________
-		If SysFunc.ScrAccess(10, "WV") Then
+		If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
 			'   __________________________
 			'   Get Work Order Status
 			'   __________________________
@@ -518,7 +518,7 @@ Partial Public Class FrmWO
 			'   __________________________
 			'   Company Security Rights
 			'   __________________________
-			If SysFunc.ScrAccess(10, "WV") Then
+			If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
 				'   __________________________
 				'   Open Form
 				'   __________________________
@@ -567,7 +567,7 @@ Partial Public Class FrmWO
 		'   __________________________
 		'   Company Security Rights
 		'   __________________________
-		If SysFunc.ScrAccess(10, "W") Then
+		If SysFunc.ScrAccess(SysVar.WORKORDER_MAINTENANCE, "W") Then
 			Dim iWo As Int64 = nOrderNum
 
 			'   __________________________
@@ -653,7 +653,7 @@ Partial Public Class FrmWO
 			'   __________________________
 			'   Company Security Rights
 			'   __________________________
-			If SysFunc.ScrAccess(6, "WV") Then
+			If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
 				'   __________________________
 				'   Open Form
 				'   __________________________

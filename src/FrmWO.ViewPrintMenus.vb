@@ -45,7 +45,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOViewWOHeader_Click(sender As Object, e As EventArgs) Handles MnuWOViewWOHeader.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -61,7 +61,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOViewPartsDetail_Click(sender As Object, e As EventArgs) Handles MnuWOViewPartsDetail.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -86,7 +86,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOViewLabourDetail_Click(sender As Object, e As EventArgs) Handles MnuWOViewLabourDetail.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -110,7 +110,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOViewWOSRequest_Click(sender As Object, e As EventArgs) Handles MnuWOViewWOSRequest.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -130,7 +130,7 @@ Partial Public Class FrmWO
         If cCustId.ToString.Length <= 0 Then
             Exit Sub
         End If
-        If Not ScrAccess(4, "WV") Then
+        If Not ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
 
@@ -142,7 +142,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOPrintWORequest_Click(sender As Object, e As EventArgs) Handles MnuWOPrintWORequest.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -155,7 +155,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWOPrintWorkOrder_Click(sender As Object, e As EventArgs) Handles MnuWOPrintWorkOrder.Click
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -168,7 +168,7 @@ Partial Public Class FrmWO
     End Sub
 
     Private Sub MnuWODeductibleInsured_Click(sender As Object, e As EventArgs) Handles MnuWODeductibleInsured.Click
-        If Not ScrAccess(6, "W") Then
+        If Not ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum
@@ -213,7 +213,7 @@ Partial Public Class FrmWO
 
     Private Sub MnuWOService_Click(sender As Object, e As EventArgs) Handles MnuWOService.Click
 
-        If Not ScrAccess(10, "WV") Then
+        If Not ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
             Exit Sub
         End If
         Dim nOrdNo As Int64 = nOrderNum

@@ -427,7 +427,7 @@ Partial Public Class InPartPay
         If TxtVendor.Text.ToString.Trim.Length > 0 And TxtInvoiceNum.Text.ToString.Trim.Length > 0 And
             C1CApCode.Text.ToString.Trim.Length > 0 Then
             ' Adding requires write access as checked by SysFunc.ScrAccess.
-            If SysFunc.ScrAccess(3, "W") Then
+            If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
                 ' BtnSet(True) must run first: it enables TxtPartNo, and Focus has no effect on a
                 ' disabled control.
                 BtnSet(True)

@@ -18,7 +18,7 @@ Partial Public Class InPartPay
             Exit Sub
         End If
 
-        If SysFunc.ScrAccess(9, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 

@@ -275,7 +275,7 @@ Partial Public Class InvHead
         ' Unlock runs for inserted rows too, using whichever row is current after Post.
         TDINVTable.Unlock(TDINVTable.CurrentRow.RowId)
         ' The decal edit dialog opens only when ScrAccess grants write access.
-        If ScrAccess(11, "W") Then
+        If ScrAccess(SysVar.DECAL_MAINTENANCE, "W") Then
             Dim TmpDecal As EditDecal
             TmpDecal = New EditDecal(RemoveSpaces.ToString, "EDIT")
             TmpDecal.ShowDialog(Me)
@@ -294,7 +294,7 @@ Partial Public Class InvHead
     End Sub
 
     Private Sub BtnMake_Click(sender As Object, e As EventArgs) Handles BtnMake.Click
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim strPassCode As String
             Dim frmMake As FrmTrMake
             strPassCode = ""

@@ -1065,7 +1065,7 @@ Public Class InvLab
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         If cMode.ToString() = "VIEW" Then
             'do nothing
-        ElseIf ScrAccess(6, "W") = False Then
+        ElseIf ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             'do nothing
         Else
             BtnSet(True)
@@ -1092,7 +1092,7 @@ Public Class InvLab
         Else
             lNewRec = False
             If DbGInvLab.Bookmark >= 0 Then
-                If ScrAccess(6, "W") = False Then
+                If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
                     'do nothing
                 Else
                     If MsgBox("Delete Invoice " & cLabSpell.ToString() & " Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Invoice " & cLabSpell.ToString() & " Detail Record") = MsgBoxResult.Yes Then
@@ -1122,7 +1122,7 @@ Public Class InvLab
             'do nothing
         ElseIf DbGInvLab.Bookmark >= 0 Then
             nDetId = Val(DbGInvLab(DbGInvLab.Bookmark, 4))
-            If ScrAccess(6, "W") = False Then Exit Sub
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
             lNewRec = False
             lUserPst = False
             LoadInvLabRec()
@@ -1531,7 +1531,7 @@ Public Class InvLab
     Private Sub BtnHours_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnHours.Click
         If DbGInvLab.Bookmark >= 0 Then
             nDetId = Val(DbGInvLab(DbGInvLab.Bookmark, 4))
-            If ScrAccess(6, "WV") = False Then Exit Sub
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
             Dim lNewRt As Boolean = False
             Dim cT As String = cMode.ToString
             If lNewRec = True Then

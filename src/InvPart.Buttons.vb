@@ -133,7 +133,7 @@ Partial Public Class InvPart
             Exit Sub
         End If
         ' Write access is checked before any state changes.
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
 
         BtnSet(True)
         nBillTot = 0
@@ -163,7 +163,7 @@ Partial Public Class InvPart
         lNewRec = False
         ' A negative bookmark means no row is selected, so there is nothing to delete.
         If DbGInvPart.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
 
         Dim X As MsgBoxResult = MsgBox("Delete Invoice Part Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Invoice Part Detail Record")
         If X = MsgBoxResult.Yes Then
@@ -202,7 +202,7 @@ Partial Public Class InvPart
         If DbGInvPart.Bookmark < 0 Then Exit Sub
         ' The detail id comes from column 4 of the selected grid row.
         nDetId = Val(DbGInvPart(DbGInvPart.Bookmark, 4))
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
         lNewRec = False
         nBillTot = 0
         lUserPst = False

@@ -477,7 +477,7 @@ Public Class InvServiceCall
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         If cMode.ToString <> "VIEW" Then
             ' Add, Edit and Delete all require "W" access from SysFunc.ScrAccess.
-            If (SysFunc.ScrAccess(6, "W") = True) Then
+            If (SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True) Then
                 BtnSet(True)
                 lNewRec = True
                 LoadInvCallRec()
@@ -498,7 +498,7 @@ Public Class InvServiceCall
             lNewRec = False
 
             If DbGSCall.Bookmark >= 0 Then
-                If SysFunc.ScrAccess(6, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                     If MsgBox("Delete Invoice Service Call Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Invoice Service Call Detail Record") = MsgBoxResult.Yes Then
                         nLInvDetId = Val(DbGSCall(DbGSCall.Bookmark, 4))
 
@@ -526,7 +526,7 @@ Public Class InvServiceCall
         If cMode.ToString <> "VIEW" Then
             If DbGSCall.Bookmark >= 0 Then
                 nInvCallId = Val(DbGSCall(DbGSCall.Bookmark, 4))
-                If SysFunc.ScrAccess(6, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                     lNewRec = False
                     LoadInvCallRec()
                     BtnSet(True)
