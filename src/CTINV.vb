@@ -158,7 +158,7 @@ Public Class CTInv
     Private Sub BtnHeader_Click(sender As Object, e As EventArgs) Handles BtnHeader.Click
         ' A negative bookmark means there is no current row, so nothing opens.
         If (DbGInv.Bookmark >= 0) Then
-            If ScrAccess(6, "WV") = True Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
                 ' The buttons are disabled for the duration of the child dialog and are re-enabled
                 ' afterwards, followed by a return of focus to the grid.
                 BtnSet(False)
@@ -175,7 +175,7 @@ Public Class CTInv
 
     Private Sub BtnViewLabour_Click(sender As Object, e As EventArgs) Handles BtnViewLabour.Click
         If (DbGInv.Bookmark >= 0) Then
-            If ScrAccess(6, "WV") = True Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
                 BtnSet(False)
                 iRetOpen = True
                 Dim nInv As Long = DbGInv.Item(DbGInv.Bookmark, 1)
@@ -202,7 +202,7 @@ Public Class CTInv
 
     Private Sub BtnViewParts_Click(sender As Object, e As EventArgs) Handles BtnViewParts.Click
         If (DbGInv.Bookmark >= 0) Then
-            If ScrAccess(6, "WV") = True Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
                 BtnSet(False)
                 Dim nInv As Long = DbGInv.Item(DbGInv.Bookmark, 1)
                 iRetOpen = True
@@ -238,7 +238,7 @@ Public Class CTInv
 
             If nWOId > 0 Then
                 ' Work orders use screen access code 10, while the invoice screens use 6.
-                If ScrAccess(10, "WV") = True Then
+                If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") = True Then
                     BtnSet(False)
                     Dim nInv As Long = DbGInv.Item(DbGInv.Bookmark, 1)
                     Dim WODet As New WODet(nWOId, "VIEW")
@@ -302,7 +302,7 @@ Public Class CTInv
 
     Private Sub BtnBoth_Click(sender As Object, e As EventArgs) Handles BtnBoth.Click
         If (DbGInv.Bookmark >= 0) Then
-            If ScrAccess(6, "WV") = True Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
                 BtnSet(False)
                 Dim nInv As Long = DbGInv.Item(DbGInv.Bookmark, 1)
                 Dim InvPL As New InvPL(nInv)

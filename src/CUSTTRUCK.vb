@@ -139,7 +139,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Dim EditTruck As New EditTruck(0, cCustId.ToString, True, "ADD")
             BtnSet(False)
             If EditTruck.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
@@ -160,7 +160,7 @@ Public Class CustTruck
     Private Sub BtnDel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         ' A negative bookmark means there is no current row, so nothing is deleted.
         If DbGTruck.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(4, "W") Then
+            If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
                 BtnSet(False)
                 If MsgBox("Delete Customer Vehicle Record Selected?", MsgBoxStyle.YesNo, "Delete Customer Vehicle Record") = MsgBoxResult.Yes Then
                     Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
@@ -215,7 +215,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             If DbGTruck.Bookmark >= 0 Then
                 Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim EditTruck As New EditTruck(RecId, cCustId.ToString, False, "EDIT")
@@ -239,7 +239,7 @@ Public Class CustTruck
     Private Sub BtnHistory_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnHistory.Click
         ' Uses a different access check from the other actions. The invoice menu item and the
         ' toolbar button share it through MnuTruckInvoices_Click.
-        If SysFunc.ScrAccess(6, "WV") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             If DbGTruck.Bookmark >= 0 Then
                 Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim CTInv As New CTInv(TruckId)
@@ -369,7 +369,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub MnuTruckMaintenance_Click(sender As Object, e As EventArgs) Handles MnuTruckMaintenance.Click
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             If DbGTruck.Bookmark >= 0 Then
                 Dim TruckId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim frmMaintSch As New FrmMaintSch(cCustId.ToString, TruckId)
@@ -382,7 +382,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub MnuTruckOwners_Click(sender As Object, e As EventArgs) Handles MnuTruckOwners.Click
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             If DbGTruck.Bookmark >= 0 Then
                 Dim nUnitNo As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim TrOwners As New FrmTrOwn(nUnitNo, cCustId.ToString)
@@ -399,7 +399,7 @@ Public Class CustTruck
     End Sub
 
     Private Sub MnuTruckDocs_Click(sender As Object, e As EventArgs) Handles MnuTruckDocs.Click
-        If SysFunc.ScrAccess(4, "W") Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             If DbGTruck.Bookmark >= 0 Then
                 Dim RecId As Long = Val(DbGTruck(DbGTruck.Bookmark, 10).ToString)
                 Dim TrDoc As New FrmTrDoc(RecId)

@@ -97,7 +97,7 @@ Public Class CashCust
             ' CashToCust.
             nKey = CLng(DbGCashCust(DbGCashCust.Bookmark, "COMPID").ToString)
             ' Without write access to screen 4, the click does nothing.
-            If SysFunc.ScrAccess(4, "W") Then
+            If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
                 ' MOVE SELECTED ONE-TIME CUSTOMER TO ON-ACCOUNT CUSTOMER LIST
                 Frm = New CashToCust(nKey)
 

@@ -108,7 +108,7 @@ Public Class DbCrInv
 
     Private Sub BtnCredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCredit.Click
         ' Credit, Debit and View all require write access for screen 6.
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -132,7 +132,7 @@ Public Class DbCrInv
     End Sub
 
     Private Sub BtnDebit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDebit.Click
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         If DbGInv.Bookmark >= 0 Then
@@ -155,7 +155,7 @@ Public Class DbCrInv
     End Sub
 
     Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView.Click
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 

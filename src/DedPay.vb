@@ -535,7 +535,7 @@ Public Class DedPay
     End Sub
 
     Private Sub BtnCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCard.Click
-        If ScrAccess(4, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then Exit Sub
 
         Dim NewForm As New FrmCCard(0, cCustCode.ToString, True)
 

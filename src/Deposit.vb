@@ -260,7 +260,7 @@ Public Class Deposit
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(5, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         BtnSet(True)
@@ -281,7 +281,7 @@ Public Class Deposit
         ' Cleared so the reload reads the stored record rather than blanking the fields.
         lNewRec = False
         If DbGDep.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(5, "W") = False Then
+            If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = False Then
                 Exit Sub
             End If
             Dim dlgResult As MsgBoxResult
@@ -311,7 +311,7 @@ Public Class Deposit
             ' applied, and editing is refused.
             If C1NBalance.Value > 0 Then
                 nDepId = Val(DbGDep(DbGDep.Bookmark, 6).ToString())
-                If SysFunc.ScrAccess(5, "W") = False Then
+                If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = False Then
                     Exit Sub
                 End If
                 lNewRec = False

@@ -221,7 +221,7 @@ Public Class DisInvoice
             Dim cCust As String
             cCust = DbGInv(DbGInv.Bookmark, 14).ToString
             ' Permission is checked before the dialog opens; when it is refused, nothing happens.
-            If ScrAccess(8, "WV") Then
+            If ScrAccess(SysVar.REPORTS_ACCESS, "WV") Then
                 Dim EditForm As New PrByCust(cCust.ToString)
                 BtnSet(False)
                 EditForm.ShowDialog(Me)
@@ -232,7 +232,7 @@ Public Class DisInvoice
     End Sub
 
     Private Sub BtnPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPayment.Click
-        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(5, "W") Then
+        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
             Dim cCust As String
             cCust = DbGInv(DbGInv.Bookmark, 14).ToString
             BtnSet(False)
@@ -247,7 +247,7 @@ Public Class DisInvoice
     End Sub
 
     Private Sub BtnPaidList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPaidList.Click
-        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(5, "W") Then
+        If DbGInv.Bookmark >= 0 AndAlso ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
             Dim cCust As String
             cCust = DbGInv(DbGInv.Bookmark, 14).ToString
             BtnSet(False)

@@ -904,7 +904,7 @@ Public Class EditDecal
 
     Private Sub BtnMake_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMake.Click
         ' Without write access, the make list cannot be edited from here.
-        If Not SysFunc.ScrAccess(2, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Exit Sub
         End If
         Dim cMake As String = ""

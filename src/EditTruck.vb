@@ -524,7 +524,7 @@ Public Class EditTruck
    End Sub
    Private Sub BtnMake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMake.Click
       ' If ScrAccess returns False, the make maintenance dialog is not opened.
-      If ScrAccess(2, "W") = False Then Exit Sub
+      If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
       Dim cMake As String = ""
       If C1CMake.SelectedIndex >= 0 Then cMake = C1CMake.Text.ToString.Trim
       Dim FrmMake As New FrmTrMake(cMake.ToString)

@@ -740,7 +740,7 @@ Partial Public Class EditWD
 
     Private Sub BtnMake_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMake.Click
         ' Without write access to screen 2, the button does nothing.
-        If SysFunc.ScrAccess(2, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim sData As String = ""
 
             If C1CMake.SelectedIndex >= 0 Then

@@ -89,7 +89,7 @@ Partial Public Class EditWD
         ' When the assigned-user option is off, the combo keeps whatever Enabled state it already
         ' had. Or does not short-circuit, so both permission checks always run.
         If SysVar.iWOAssignedUser Then
-            If SysFunc.ChkAccess(6, "W") Or SysFunc.SuperRight Then
+            If SysFunc.ChkAccess(SysVar.INVOICE_MAINTENANCE, "W") Or SysFunc.SuperRight Then
                 C1CAssignedUser.Enabled = True
             Else
                 C1CAssignedUser.Enabled = False

@@ -184,9 +184,9 @@ Partial Public Class EditWD
         ' Posting then unlocking runs for both new and existing rows, so the row is not left
         ' locked after this point.
         TDINVTable.Unlock(TDINVTable.CurrentRow.RowId)
-        ' The decal editor only opens when SysFunc.ScrAccess(11, "W") returns True. Otherwise the
+        ' The decal editor only opens when SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") returns True. Otherwise the
         ' record is saved with no further prompt.
-        If SysFunc.ScrAccess(11, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") = True Then
             Dim EditDec As New EditDecal(RemoveSpaces.ToString, "EDIT")
             EditDec.ShowDialog(Me)
             EditDec.Dispose()

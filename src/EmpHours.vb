@@ -193,7 +193,7 @@ Public Class EmpHours
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(6, "W") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             lNewRec = True
             LoadEmpHoursRec()
             BtnSet(True)
@@ -203,7 +203,7 @@ Public Class EmpHours
 
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnEdit.Click
         If DbGEmpHours.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "W") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             nEHID = CLng(Val(DbGEmpHours(DbGEmpHours.Bookmark, 6)))
             lNewRec = False
             LoadEmpHoursRec()
@@ -214,7 +214,7 @@ Public Class EmpHours
 
     Private Sub BtnDel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnDel.Click
         If DbGEmpHours.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "W") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             If MsgBox("Delete Technician Hours Record Selected?", MsgBoxStyle.YesNo, "Delete Technician Hours") = MsgBoxResult.Yes Then
                 DBFOpen.DeleteInt64RecordFromTable("EMPHOURS", "EHID", CLng(Val(DbGEmpHours(DbGEmpHours.Bookmark, 6))))
                 OpenDatabases()

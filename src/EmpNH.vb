@@ -216,7 +216,7 @@ Public Class EmpNH
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         '***** CHECK IF USER HAS WRITE ACCESS *****
-        If SysFunc.ScrAccess(6, "W") Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             BtnSet(True)
             lNewRec = True
             lAdderr = False
@@ -239,7 +239,7 @@ Public Class EmpNH
 
         ' Deleting needs a selected row.
         If DbGEmpHours.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(6, "W") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
                 If MsgBox("Delete Technicians Labour Hours Record Selected?", MsgBoxStyle.YesNo,
                           "Delete Technicians Labour Hours Record") = MsgBoxResult.Yes Then
 
@@ -267,7 +267,7 @@ Public Class EmpNH
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
         If DbGEmpHours.Bookmark >= 0 Then
             nEHID = CLng(Val(DbGEmpHours(DbGEmpHours.Bookmark, 6).ToString))
-            If SysFunc.ScrAccess(6, "W") Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
                 lNewRec = False
                 lAdderr = False
                 LoadEmpHoursRec()

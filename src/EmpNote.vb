@@ -132,7 +132,7 @@ Public Class EmpNote
     End Sub
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(2, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             BtnSet(False)
             lNewRec = True
             LoadNotesRec(True, False)
@@ -150,7 +150,7 @@ Public Class EmpNote
 
     Private Sub BtnDel_Click(sender As Object, e As EventArgs) Handles BtnDel.Click
         If DbGNotes.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(2, "W") Then
+            If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 If MsgBox("Delete Employee Notes Record Selected?", MsgBoxStyle.YesNo, "Delete Employee Notes Record") = MsgBoxResult.Yes Then
                     Dim nCode As Long = Val(DbGNotes(DbGNotes.Bookmark, 2).ToString)
                     DBFOpen.DeleteInt64RecordFromTable("EMPNOTE", "EMPNOTEID", nCode)
@@ -167,7 +167,7 @@ Public Class EmpNote
         If DbGNotes.Bookmark >= 0 Then
             ' Val gives 0 for a non-numeric cell.
             nEmpNoteId = Val(DbGNotes(DbGNotes.Bookmark, 2).ToString)
-            If SysFunc.ScrAccess(2, "W") Then
+            If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 lNewRec = False
                 LoadNotesRec(False, False)
                 BtnSet(False)

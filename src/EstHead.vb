@@ -920,7 +920,7 @@ Public Class EstHead
     End Sub
     Private Sub BtnMake_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMake.Click
         ' Returns without opening the make editor when ScrAccess refuses.
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         Dim cWork As String = ""

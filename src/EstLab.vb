@@ -969,7 +969,7 @@ Public Class EstLab
         If cMode.ToString = "VIEW" Then
             Exit Sub
         Else
-            If ScrAccess(6, "W") = False Then Exit Sub
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
             BtnSet(True)
             lNewRec = True
             ' LoadEstLabRec fills defaults from the flags of the previous CheckPstStat. The call
@@ -992,7 +992,7 @@ Public Class EstLab
         Else
             lNewRec = False
             If DbGEstLab.Bookmark >= 0 Then
-                If ScrAccess(6, "W") = False Then Exit Sub
+                If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
                 If MsgBox("Delete Estimate " & cLabSpell.ToString & " Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Estimate " & cLabSpell.ToString & " Detail Record") = MsgBoxResult.Yes Then
                     Dim nDelKey As Long = Val(DbGEstLab(DbGEstLab.Bookmark, 4).ToString)
                     DeleteInt64RecordFromTable("ESTLAB", "DETID", nDelKey)
@@ -1020,7 +1020,7 @@ Public Class EstLab
         Else
             If DbGEstLab.Bookmark >= 0 Then
                 nDetId = Val(DbGEstLab(DbGEstLab.Bookmark, 4).ToString)
-                If ScrAccess(6, "W") = False Then Exit Sub
+                If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
                 lNewRec = False
                 LoadEstLabRec()
                 CheckPstStat()

@@ -648,7 +648,7 @@ Public Class EstPart
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
 
         If Not cMode.ToString = "VIEW" Then
-            If SysFunc.ScrAccess(6, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                 BtnSet(True)
                 ' The flag must be set before LoadEstPartRec so the fields are cleared and given
                 ' new-line defaults.
@@ -674,7 +674,7 @@ Public Class EstPart
         If Not cMode.ToString = "VIEW" Then
             lNewRec = False
             If DbGEstPart.Bookmark >= 0 Then
-                If SysFunc.ScrAccess(6, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                     If MsgBox("Delete Estimate Part Detail Record Selected?", MsgBoxStyle.YesNo, "Delete Estimate Part Detail Record") = vbYes Then
                         Dim nDelId As Long = Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString)
                         ' The delete goes straight to the table by detail id. The totals are then
@@ -878,7 +878,7 @@ Public Class EstPart
         If Not cMode.ToString = "VIEW" Then
             If DbGEstPart.Bookmark >= 0 Then
                 nDetId = Val(DbGEstPart(DbGEstPart.Bookmark, 4).ToString)
-                If SysFunc.ScrAccess(6, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                     lNewRec = False
                     LoadEstPartRec()
                     BtnSet(True)

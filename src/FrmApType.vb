@@ -86,7 +86,7 @@ Public Class FrmApType
         Dim conform As EditApCode
 
         ' Add and Edit share this access check; Delete uses a different one.
-        If ScrAccess(9, "W") = False Then
+        If ScrAccess(SysVar.AP_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -115,7 +115,7 @@ Public Class FrmApType
             Exit Sub
         End If
 
-        If ScrAccess(1, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then
             Exit Sub
         End If
 
@@ -164,7 +164,7 @@ Public Class FrmApType
         Dim conform As EditApCode
         Dim cTmp As String
 
-        If ScrAccess(9, "W") = False Then
+        If ScrAccess(SysVar.AP_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 

@@ -87,7 +87,7 @@ Public Class FrmCC
         Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
     Private Sub BtnAdd_Click(sender As System.Object, e As System.EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(4, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
             Dim FrmCC As New FrmCCard(0, cCustId.ToString, True)
             ' The buttons stay disabled while the card dialog is open and are re-enabled after it
             ' is disposed.
@@ -106,7 +106,7 @@ Public Class FrmCC
     Private Sub BtnDel_Click(sender As System.Object, e As System.EventArgs) Handles BtnDel.Click
         ' A negative bookmark means there is no current row to act on.
         If DbGCCNum.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(1, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             BtnSet(False)
             If MsgBox("Delete Customer Card Record Selected?", MsgBoxStyle.YesNo, "Delete Customer Card Number Record") = vbYes Then
                 ' Column 4 holds the CCID. Delete, edit and HighlightRec all rely on that column
@@ -121,7 +121,7 @@ Public Class FrmCC
     End Sub
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
         If DbGCCNum.Bookmark < 0 Then Exit Sub
-        If SysFunc.ScrAccess(4, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
             Dim iCCID As Long = CLng(DbGCCNum(DbGCCNum.Bookmark, 4))
             Dim FrmCC As New FrmCCard(iCCID, cCustId.ToString, False)
             BtnSet(False)

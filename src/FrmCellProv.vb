@@ -174,7 +174,7 @@ Public Class FrmCellProv
 #Region "ACTIVE MENU BUTTONS"
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(2, "W") Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             BtnSet(True)
             lNewRec = True
             lAddErr = False
@@ -198,7 +198,7 @@ Public Class FrmCellProv
     Private Sub BtnDel_Click(sender As Object, e As EventArgs) Handles BtnDel.Click
         lNewRec = False
         If DBGCellProv.Bookmark >= 0 Then
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 If MsgBox("Delete Cellular Provider Record Selected?", MsgBoxStyle.YesNo,
                           "Delete Cellular Provider Record") = MsgBoxResult.Yes Then
                     Dim cCode As String = DBGCellProv(DBGCellProv.Bookmark, 0).ToString.Trim
@@ -229,7 +229,7 @@ Public Class FrmCellProv
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
         If DBGCellProv.Bookmark >= 0 Then
             cCellProv = DBGCellProv(DBGCellProv.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 lNewRec = False
                 ' lAddErr is reset here because the code box is disabled during edit, so its
                 ' duplicate check never runs.

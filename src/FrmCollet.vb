@@ -172,7 +172,7 @@ Public Class FrmCollet
 	End Sub
 
 	Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-		If SysFunc.ScrAccess(5, "W") Then
+		If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
 			BtnSet(True)
 			lNewRec = True
 			LoadCollLetterRec()
@@ -195,7 +195,7 @@ Public Class FrmCollet
 
 		lNewRec = False
 		If DbGColl.Bookmark >= 0 Then
-			If SysFunc.ScrAccess(5, "W") Then
+			If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
 				' 6 is the Yes answer of a Yes/No box.
 				If MsgBox("Delete Collection Letter Record Selected?", vbYesNo, "Delete Collection Letter Record") = MsgBoxResult.Yes Then
 					nCode = Val(DbGColl(DbGColl.Bookmark, 4).ToString)
@@ -219,7 +219,7 @@ Public Class FrmCollet
 	Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
 		If DbGColl.Bookmark >= 0 Then
 			nCollNum = Val(DbGColl(DbGColl.Bookmark, 4).ToString)
-			If SysFunc.ScrAccess(5, "W") Then
+			If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
 				lNewRec = False
 				LoadCollLetterRec()
 				BtnSet(True)

@@ -124,7 +124,7 @@ Public Class FrmCustComm
     End Sub
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
-        Dim lReply As Boolean = ScrAccess(4, "W")
+        Dim lReply As Boolean = ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W")
         If Not lReply Then Exit Sub
 
         Dim aForm As New FrmCorrespond(cCustId.ToString, 0, "ADD")
@@ -148,7 +148,7 @@ Public Class FrmCustComm
 
     Private Sub BtnDel_Click(sender As Object, e As EventArgs) Handles BtnDel.Click
         If DbGCustMsg.Bookmark < 0 Then Exit Sub
-        Dim lReply As Boolean = ScrAccess(4, "W")
+        Dim lReply As Boolean = ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W")
         If lReply = False Then Exit Sub
 
         BtnSet(False)
@@ -170,7 +170,7 @@ Public Class FrmCustComm
 
     Private Sub BtnView_Click(sender As Object, e As EventArgs) Handles BtnView.Click
         If DbGCustMsg.Bookmark < 0 Then Exit Sub
-        Dim lReply As Boolean = ScrAccess(4, "WV")
+        Dim lReply As Boolean = ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV")
         If lReply = False Then Exit Sub
 
         Dim nKey As Int64 = CLng(Val(DbGCustMsg(DbGCustMsg.Bookmark, 4).ToString))

@@ -106,7 +106,7 @@ Public Class FrmCustDoc
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(4, "W") = False Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -133,7 +133,7 @@ Public Class FrmCustDoc
     End Sub
 
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
-        If DbGDoc.Bookmark >= 0 AndAlso ScrAccess(1, "W") Then
+        If DbGDoc.Bookmark >= 0 AndAlso ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             BtnSet(False)
 
             If MsgBox("Delete Customer Document Record Selected?", MsgBoxStyle.YesNo, "Delete Customer Document Record") = MsgBoxResult.Yes Then
@@ -150,7 +150,7 @@ Public Class FrmCustDoc
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If DbGDoc.Bookmark < 0 OrElse ScrAccess(4, "WV") = False Then
+        If DbGDoc.Bookmark < 0 OrElse ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
 
@@ -234,7 +234,7 @@ Public Class FrmCustDoc
     End Sub
 
     Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView.Click
-        If DbGDoc.Bookmark < 0 OrElse ScrAccess(4, "WV") = False Then
+        If DbGDoc.Bookmark < 0 OrElse ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") = False Then
             Exit Sub
         End If
 

@@ -167,7 +167,7 @@ Public Class FrmDecInvent
     End Sub
     Private Sub BtnAdd_Click(sender As Object, e As System.EventArgs) Handles BtnAdd.Click
 
-        If SysFunc.ScrAccess(11, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") = True Then
             Dim EditDec As New EditDecal(" ", "ADD")
 
             ' Buttons are disabled while the dialog is open and enabled again afterwards,
@@ -194,7 +194,7 @@ Public Class FrmDecInvent
         ' A negative bookmark means no row is selected.
         If Me.DbGDecals.Bookmark >= 0 Then
 
-            If SysFunc.ScrAccess(11, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") = True Then
                 BtnSet(False)
 
                 If MsgBox("Delete MVI Decal Selected?", MsgBoxStyle.YesNo, "Delete MVI Decal Record") = MsgBoxResult.Yes Then
@@ -224,7 +224,7 @@ Public Class FrmDecInvent
         If Me.DbGDecals.Bookmark >= 0 Then
             Dim cDecal As String = Me.DbGDecals(Me.DbGDecals.Bookmark, 0).ToString
 
-            If SysFunc.ScrAccess(11, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") = True Then
                 Dim EditDec As New EditDecal(cDecal.ToString, "EDIT")
 
                 BtnSet(False)

@@ -46,7 +46,7 @@ Public Class FrmDecPurch
     ''' puts its decals into the inventory.
     ''' </summary>
     Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSave.Click
-        If Not SysFunc.ScrAccess(11, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") Then Exit Sub
         Dim frmOrd As New EditOrder(" ", True, "ADD")
         frmOrd.ShowDialog(Me)
         frmOrd.Dispose()
@@ -55,7 +55,7 @@ Public Class FrmDecPurch
 
     Private Sub BtnDel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnDel.Click
         If DbGPurch.Bookmark < 0 Then Exit Sub
-        If Not SysFunc.ScrAccess(11, "W") Then Exit Sub
+        If Not SysFunc.ScrAccess(SysVar.DECAL_MAINTENANCE, "W") Then Exit Sub
         Dim cOrder As String = DbGPurch(DbGPurch.Bookmark, 0).ToString.Trim
         If MsgBox("Delete MVI Decal Purchase " & cOrder & " and its Decals not yet assigned to a Customer?", MsgBoxStyle.YesNo, "Delete MVI Decal Purchase") <> MsgBoxResult.Yes Then Exit Sub
         Try

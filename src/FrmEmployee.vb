@@ -135,7 +135,7 @@ Partial Public Class FrmEmployee
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If ScrAccess(2, "W") Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim bView As New EmpEdit(" ", True)
             Call BtnSet(False)
             If bView.ShowDialog(Me) = DialogResult.OK Then
@@ -155,7 +155,7 @@ Partial Public Class FrmEmployee
     Private Sub BtnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDel.Click
         ' A negative bookmark means no row is selected.
         If DbGEmp.Bookmark < 0 Then Exit Sub
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Call BtnSet(False)
             '- Check if Record exists on File -
             If MsgBox("Delete Employee Record Selected?", MsgBoxStyle.YesNo, "Delete Employee Record") = MsgBoxResult.Yes Then
@@ -195,7 +195,7 @@ Partial Public Class FrmEmployee
         If DbGEmp.Bookmark >= 0 Then
             Dim cCode As String
             cCode = DbGEmp.Item(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim bEdit As New EmpEdit(cCode.ToString, False)
                 BtnSet(False)
                 If bEdit.ShowDialog(Me) = DialogResult.OK Then
@@ -216,7 +216,7 @@ Partial Public Class FrmEmployee
         If DbGEmp.Bookmark >= 0 Then
             Dim cCode As String
             cCode = DbGEmp.Item(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim bNote As New EmpNote(cCode.ToString)
                 BtnSet(False)
                 bNote.ShowDialog(Me)
@@ -234,7 +234,7 @@ Partial Public Class FrmEmployee
         If DbGEmp.Bookmark >= 0 Then
             Dim cCode As String
             cCode = DbGEmp.Item(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim bEmpNote As New PrEmpNotes(cCode.ToString)
                 BtnSet(False)
                 bEmpNote.ShowDialog(Me)
@@ -344,7 +344,7 @@ Partial Public Class FrmEmployee
         If DbGEmp.Bookmark >= 0 Then
             Dim cCode As String
             cCode = DbGEmp.Item(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim bViewHours As New VEmpHours(cCode.ToString)
                 BtnSet(False)
                 bViewHours.ShowDialog(Me)
@@ -358,7 +358,7 @@ Partial Public Class FrmEmployee
         If DbGEmp.Bookmark >= 0 Then
             Dim cCode As String
             cCode = DbGEmp.Item(DbGEmp.Bookmark, 0).ToString
-            If ScrAccess(2, "W") Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
                 Dim bEmpHours As New EmpNH(cCode.ToString)
                 BtnSet(False)
                 bEmpHours.ShowDialog(Me)

@@ -201,7 +201,7 @@ Public Class FrmEst
 
         If cCode.ToString.Length <= 0 Then Return
         ' Without write access the menu does nothing and shows no message.
-        If SysFunc.ScrAccess(4, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then
             Return
         End If
 
@@ -224,7 +224,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
         iEstNum = CLng(Val(Me.LblEstimate.Text.ToString))
@@ -242,7 +242,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
         iEstNum = CLng(Val(Me.LblEstimate.Text.ToString))
@@ -260,7 +260,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
 
@@ -303,7 +303,7 @@ Public Class FrmEst
     End Sub
 
     Private Sub MnuNewEstimate_Click(sender As Object, e As EventArgs) Handles MnuNewEstimate.Click
-        If SysFunc.ScrAccess(6, "W") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Return
         Dim iEstNum As Int64 = 0
         Dim Mthod As String = "ADD"
         Dim frm1 As New EstHead(iEstNum, Mthod.ToString)
@@ -336,7 +336,7 @@ Public Class FrmEst
 
     Private Sub MnuPrintEstimate_Click(sender As Object, e As EventArgs) Handles MnuPrintEstimate.Click
         Dim iEst As Int64
-        If SysFunc.ScrAccess(6, "WV") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Return
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         iEst = CLng(Val(Me.LblEstimate.Text.ToString))
         Dim fr As New PrEst(iEst)
@@ -346,7 +346,7 @@ Public Class FrmEst
     End Sub
 
     Private Sub MnuInvoiceEstimate_Click(sender As Object, e As EventArgs) Handles MnuInvoiceEstimate.Click
-        If SysFunc.ScrAccess(6, "WV") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Return
         Dim iEstNum As Int64
         Dim x As Object
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor

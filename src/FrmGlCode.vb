@@ -289,7 +289,7 @@ Public Class FrmGlCode
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
         ' Add needs write access under both ScrAccess checks; edit checks only the first and
         ' delete only ScrAccess(1).
-        If SysFunc.ScrAccess(2, "W") = False OrElse SysFunc.ScrAccess(9, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False OrElse SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         BtnSet(True)
@@ -314,7 +314,7 @@ Public Class FrmGlCode
 
         End If
 
-        If SysFunc.ScrAccess(1, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then
             Exit Sub
         End If
         BtnSet(False)
@@ -358,7 +358,7 @@ Public Class FrmGlCode
 
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
 
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         If DbGLCode.Bookmark < 0 Then
@@ -366,7 +366,7 @@ Public Class FrmGlCode
         End If
         Dim cSearchKey As String = DbGLCode(DbGLCode.Bookmark, 0).ToString.Trim().ToUpper()
 
-        If SysFunc.ScrAccess(2, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         '

@@ -94,7 +94,7 @@ Public Class FrmInAdj
 
    Private Sub BtnReceive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnReceive.Click
 
-      If SysFunc.ScrAccess(3, "W") Then
+      If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
          ' When this setting is on, a supplier receipt replaces the stock receipt and no row is
          ' reselected.
          If DBFOpen.ReturnSysValueBoolean("POTOPAYABLE") Then
@@ -134,7 +134,7 @@ Public Class FrmInAdj
 
    Private Sub BtnAdjust_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdjust.Click
 
-      If SysFunc.ScrAccess(3, "W") Then
+      If SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
 
 
          If cPartNo.ToString.Trim.Length > 0 Then

@@ -333,7 +333,7 @@ Public Class FrmInt
     End Sub
 
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        If SysFunc.ScrAccess(5, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
             BtnSet(True)
             lNewRec = True
             LoadInvIntRec()
@@ -351,7 +351,7 @@ Public Class FrmInt
         Dim nIntDelId As Int64
         lNewRec = False
         If DbGInvInt.Bookmark >= 0 Then
-            If SysFunc.ScrAccess(5, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
                 If MsgBox("Delete Overdue Charges Record Selected?", MsgBoxStyle.YesNo, "Delete Overdue Charges Record") = MsgBoxResult.Yes Then
                     nIntDelId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
                     DBFOpen.DeleteInt64RecordFromTable("INTEREST", "INTID", nIntDelId)
@@ -376,7 +376,7 @@ Public Class FrmInt
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
         If DbGInvInt.Bookmark >= 0 Then
             nIntId = Val(DbGInvInt.Item(DbGInvInt.Bookmark, 0))
-            If SysFunc.ScrAccess(5, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
                 lNewRec = False
                 LoadInvIntRec()
                 BtnSet(True)

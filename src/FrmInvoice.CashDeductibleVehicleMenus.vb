@@ -32,7 +32,7 @@ Partial Public Class FrmInvoice
             ' needs both a DUE status and a non-account invoice. Account invoices get their own
             ' message, and any other status is treated as paid.
             If DBFOpen.GetStrData(SysVar.TInvoiceTable, "Status").ToString.Trim = "DUE" And DBFOpen.GetBooleanData(SysVar.TInvoiceTable, "Acct") = False Then
-                If SysFunc.ScrAccess(5, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
                     Dim AcctPay As New CashPay(nInv)
                     If AcctPay.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         SetInvoicePosition(nInv, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -48,7 +48,7 @@ Partial Public Class FrmInvoice
     End Sub
 
     Private Sub MnuInvPaymentCashCustomersReversePayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuInvPaymentCashCustomersReversePayment.Click
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
         Dim nInv As Int64
         nInv = CLng(Val(LblInvoice.Text.ToString))
         If SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False) = False Then Exit Sub
@@ -244,7 +244,7 @@ Partial Public Class FrmInvoice
             MsgBox("OPEN Invoice. Transactions are only on Closed Invoices", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Invoice Transactions")
             Exit Sub
         End If
-        If SysFunc.ScrAccess(6, "WV") = True Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
             Dim Receipt As New ViewReceipt(nInv)
             Receipt.ShowDialog(Me)
             Receipt.Dispose()
@@ -252,7 +252,7 @@ Partial Public Class FrmInvoice
     End Sub
 
     Private Sub MnuInvPaymentCustomerTotalOutstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuInvPaymentCustomerTotalOutstanding.Click
-        If SysFunc.ScrAccess(6, "VW") = True Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "VW") = True Then
             Dim nInv As Int64
             Dim Cust_Id As String
             nInv = CLng(Val(LblInvoice.Text.ToString))
@@ -283,7 +283,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail or Transactions", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Invoice Cost/Sales Breakdown")
             Exit Sub
         End If
-        If SysFunc.ScrAccess(5, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
             ' An invoice number of 0 from the label opens no cost report.
             If nInv > 0 Then
                 Dim Rpt As New InvCost(nInv)
@@ -302,7 +302,7 @@ Partial Public Class FrmInvoice
         nInv = CLng(Val(LblInvoice.Text.ToString))
         SetInvoicePosition(nInv, LblVoid.Visible, LblPosted.Text.ToString.Trim, False)
         Dim ActionType As String = "EDIT"
-        If SysFunc.ScrAccess(6, "W") = True Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             ' A CLOSED invoice opens the deductible form read-only. Any other posted state opens
             ' it for editing.
             If LblPosted.Text.ToString.Trim.ToUpper = "CLOSED" Then ActionType = "VIEW"
@@ -339,7 +339,7 @@ Partial Public Class FrmInvoice
             ' insurance claim invoice. A non-insurance invoice gets its own message, and otherwise
             ' the deductible counts as paid.
             If DBFOpen.GetStrData(SysVar.TInvoiceTable, "Status").ToString.Trim = "DUE" And DBFOpen.GetBooleanData(SysVar.TInvoiceTable, "InsInv") = True Then
-                If SysFunc.ScrAccess(5, "W") = True Then
+                If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") = True Then
                     Dim AcctPay As New DedPay(nInv)
                     If AcctPay.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         SetInvoicePosition(nInv, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -397,7 +397,7 @@ Partial Public Class FrmInvoice
         ' With no customer on screen this returns silently. A missing invoice or a TruckId of 0
         ' gets the message below instead.
         If Cust_Id.ToString.Length = 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
         nInv = CLng(Val(LblInvoice.Text.ToString))
         If SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False) = True Then
             nTid = DBFOpen.GetInt64Data(SysVar.TInvoiceTable, "TruckId")
@@ -424,7 +424,7 @@ Partial Public Class FrmInvoice
         Dim nInv As Int64
         Dim Cust_Id As String = LblCust_Id.Text.ToString.Trim
         If Cust_Id.ToString.Length = 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "WV") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         nInv = CLng(Val(LblInvoice.Text.ToString))
         If SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False) = True Then
             nTid = DBFOpen.GetInt64Data(SysVar.TInvoiceTable, "TruckId")
@@ -443,7 +443,7 @@ Partial Public Class FrmInvoice
         Dim nTid As Int64 = 0
         Dim nInv As Int64
         If LblCust_Id.Text.ToString.Trim.ToString.Length = 0 Then Exit Sub
-        If SysFunc.ScrAccess(6, "W") = False Then Exit Sub
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Exit Sub
         nInv = CLng(Val(LblInvoice.Text.ToString))
         If SysVar.TInvoiceTable.Find("INVOICE:" & nInv, "INVOICE_INVOICE", False, False) = True Then
             nTid = DBFOpen.GetInt64Data(SysVar.TInvoiceTable, "TruckId")
@@ -467,7 +467,7 @@ Partial Public Class FrmInvoice
         Dim Cust_Id As String = LblCust_Id.Text.ToString.Trim
         ' An empty customer id means no on-account customer, so no text form is opened.
         If Cust_Id.ToString.Length > 0 Then
-            If SysFunc.ScrAccess(6, "WV") = True Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = True Then
                 Dim TextMessage As New FrmText(Cust_Id.ToString)
                 TextMessage.ShowDialog(Me)
                 TextMessage.Dispose()
@@ -496,7 +496,7 @@ Partial Public Class FrmInvoice
         Dim Cust_Id As String = LblCust_Id.Text.ToString.Trim
         ' With no customer id the link does nothing and shows no message.
         If Cust_Id.ToString.Length > 0 Then
-            If SysFunc.ScrAccess(6, "W") = True Then
+            If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
                 Dim CrFile As New FrmCC(Cust_Id.ToString)
                 CrFile.ShowDialog(Me)
                 CrFile.Dispose()

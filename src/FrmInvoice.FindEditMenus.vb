@@ -356,7 +356,7 @@ Partial Public Class FrmInvoice
     End Sub
     Private Sub MnuInvNew_Click(sender As Object, e As EventArgs) Handles MnuInvNew.Click
 
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             If SysVar.iLicense = False Then
                 ' The unlicensed limit blocks a new invoice only once more than 20 rows exist. For
                 ' example, at 20 rows one more can still be added, giving 21.
@@ -386,7 +386,7 @@ Partial Public Class FrmInvoice
     Private Sub MnuInvEditInvoiceHeader_Click(sender As Object, e As EventArgs) Handles MnuInvEditInvoiceHeader.Click
         'need to send invoice through to forms
 
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             Dim nInvoice As Int64
             Dim cMode As String
             nInvoice = Val(LblInvoice.Text.ToString)
@@ -430,7 +430,7 @@ Partial Public Class FrmInvoice
             Return
         End If
 
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
 
             SysVar.iRetOpen = True
             ' Parts and labour dialogs keep alternating while SysVar.iRetOpen stays True. This
@@ -470,7 +470,7 @@ Partial Public Class FrmInvoice
             Return
         End If
 
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             SysVar.iRetOpen = True
             ' This is the same loop as the parts detail, but it starts with labour.
             While SysVar.iRetOpen = True
@@ -509,7 +509,7 @@ Partial Public Class FrmInvoice
             Return
         End If
 
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
 
             Dim frm2 = New InvServiceCall(nInvoice, cMode.ToString)
             If frm2.ShowDialog(Me) = DialogResult.OK Then
@@ -546,7 +546,7 @@ Partial Public Class FrmInvoice
             MsgBox("Automatic calculation of Shop Supplies CHECKED. Remove Check Mark to enter Shop Supplies Amount Manually.", vbOKOnly + vbCritical, "Shop Supplies")
             Return
         End If
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             Dim frm2 = New FrmSup(nInvoice, cMode.ToString)
             If frm2.ShowDialog(Me) = DialogResult.OK Then
                 SetInvoicePosition(nInvoice, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -571,7 +571,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail", vbOKOnly + vbCritical, cLabSpell.ToString & " Discount")
             Return
         End If
-        If ScrAccess(6, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = True Then
             Dim frm2 = New FrmDiscount(nInvoice)
             If frm2.ShowDialog(Me) = DialogResult.OK Then
                 SetInvoicePosition(nInvoice, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -589,7 +589,7 @@ Partial Public Class FrmInvoice
         ' Without a customer id on the screen, the customer editor does not open.
         If cId.ToString.Length > 0 Then
             ' Customer editing checks access area 4, while the invoice actions check area 6.
-            If ScrAccess(4, "W") = True Then
+            If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = True Then
                 Dim nInvoice As Int64
                 nInvoice = Val(LblInvoice.Text.ToString)
                 Dim frm = New CustEdit(cId.ToString, False, "EDIT")

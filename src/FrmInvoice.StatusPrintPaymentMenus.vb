@@ -13,7 +13,7 @@ Partial Public Class FrmInvoice
   Private Sub MnuInvStatusReOpenClosedInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuInvStatusReOpenClosedInvoice.Click
     'Re-Open Closed Invoices. Leaves Invoice Transactions
     '   Space is also created on the REOPEN table for payments to be made after Invoice has been Re-Opened
-    If Not SysFunc.ScrAccess(7, "W") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.INVOICE_REOPEN, "W") Then Exit Sub
 
     Dim InvNo As Int64 = Val(LblInvoice.Text.ToString)
     Dim CustId As String
@@ -197,7 +197,7 @@ Partial Public Class FrmInvoice
       End If
     End If
 
-    If SysFunc.ScrAccess(6, "W") Then
+    If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
       Dim BDInv As New BadDebt(InvNo)
       ' The display is refreshed only when the dialog returns OK.
       If BDInv.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Call SetInvoicePosition(InvNo, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -222,7 +222,7 @@ Partial Public Class FrmInvoice
       Exit Sub
     End If
 
-    If Not SysFunc.ScrAccess(6, "W") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then Exit Sub
 
     If Not SysVar.TInvoiceTable.Find("INVOICE:" & InvNo, "INVOICE_INVOICE", False, False) Then Exit Sub
 
@@ -375,7 +375,7 @@ Partial Public Class FrmInvoice
   End Sub
 
   Private Sub MnuInvPrintInvoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuInvPrintInvoice.Click
-    If Not SysFunc.ScrAccess(6, "WV") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then Exit Sub
 
     Dim InvNo As Int64 = Val(LblInvoice.Text.ToString)
 
@@ -424,7 +424,7 @@ Partial Public Class FrmInvoice
     Dim CustId As String = LblCust_Id.Text.ToString.Trim
 
     If CustId.ToString.Length <= 0 Then Exit Sub
-    If Not SysFunc.ScrAccess(6, "WV") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then Exit Sub
 
     Cursor.Current = Cursors.WaitCursor
 
@@ -488,7 +488,7 @@ Partial Public Class FrmInvoice
       ' Payments are accepted only for account invoices with Status DUE. A non-account invoice is
       ' reported before the paid check.
       If DBFOpen.GetStrData(SysVar.TInvoiceTable, "Status").ToString.Trim = "DUE" And DBFOpen.GetBooleanData(SysVar.TInvoiceTable, "Acct") Then
-        If SysFunc.ScrAccess(5, "W") Then
+        If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") Then
           Dim PayForm As New OnePay(InvNo)
           If PayForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Call SetInvoicePosition(InvNo, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
           PayForm.Dispose()
@@ -506,7 +506,7 @@ Partial Public Class FrmInvoice
 
 
     If CustId.ToString.Length <= 0 Then Exit Sub
-    If Not SysFunc.ScrAccess(5, "W") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "W") Then Exit Sub
 
     Cursor.Current = Cursors.WaitCursor
 
@@ -548,7 +548,7 @@ Partial Public Class FrmInvoice
           EdnViewMode = "VIEW"
         End If
 
-        If SysFunc.ScrAccess(5, "WV") Then
+        If SysFunc.ScrAccess(SysVar.AR_MAINTENANCE, "WV") Then
           'Create form to credit/debit Customer for overdue charges based on invoice
           Dim Overdue As New FrmInt(InvNo, EdnViewMode.ToString)
           If Overdue.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then Call SetInvoicePosition(InvNo, LblVoid.Visible, LblPosted.Text.ToString.Trim, True)
@@ -562,7 +562,7 @@ Partial Public Class FrmInvoice
   End Sub
 
   Private Sub MnuInvPaymentOnAccountCCForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuInvPaymentOnAccountCCForm.Click
-    If Not SysFunc.ScrAccess(6, "W") Then Exit Sub
+    If Not SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then Exit Sub
 
     Dim CustId As String = LblCust_Id.Text.ToString
     Dim InvNo As Int64 = Val(LblInvoice.Text.ToString)

@@ -6,7 +6,7 @@ Partial Public Class FrmInvoice
 #End Region
     Private Sub MnuInvEditTransferOneTimeCustomer_Click(sender As Object, e As EventArgs) Handles MnuInvEditTransferOneTimeCustomer.Click
         ' Transferring a one-time customer needs write access to screen 1.
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmC As New CashCust()
             FrmC.ShowDialog(Me)
@@ -34,7 +34,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail or Transactions", MsgBoxStyle.Critical, "Invoice Parts Purchase Orders")
             Exit Sub
         Else
-            If ScrAccess(3, "W") Then
+            If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
                 Dim FrmPO = New POHeader(Inv, 0)
                 FrmPO.ShowDialog(Me)
                 FrmPO.Dispose()
@@ -47,7 +47,7 @@ Partial Public Class FrmInvoice
         Dim Inv As Int64 = Val(LblInvoice.Text.ToString)
         ' Val gives 0 for a blank or non-numeric label, so nothing opens when no invoice is shown.
         If Inv > 0 Then
-            If ScrAccess(3, "W") Then
+            If ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
                 Dim FrmPV = New FrmViewPO(Inv)
                 FrmPV.ShowDialog(Me)
                 FrmPV.Dispose()
@@ -89,7 +89,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail", MsgBoxStyle.Critical, "Add/Edit Invoice Notes")
             Exit Sub
         Else
-            If ScrAccess(6, "W") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
                 Dim FrmIN = New InvNote(Inv, Action)
                 FrmIN.ShowDialog(Me)
                 FrmIN.Dispose()
@@ -105,7 +105,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail", MsgBoxStyle.Critical, "Delete Invoice Notes")
             Exit Sub
         Else
-            If ScrAccess(6, "W") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
                 ' Both prompts appear only when notes exist for this invoice. Otherwise nothing
                 ' happens.
                 If CheckIfRecordExistsInt64("INVNOTE", "INVOICE", Inv) Then
@@ -126,7 +126,7 @@ Partial Public Class FrmInvoice
 
     Private Sub MnuInvHours_Click(sender As Object, e As EventArgs) Handles MnuInvHours.Click
         ' Hours open with "WV" access, while editing notes needs "W".
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             Dim Inv As Int64 = Val(LblInvoice.Text.ToString)
             Dim Ord As Int64 = Val(LblOrderNum.Text.ToString.Trim)
             Dim Frm = New EmpHours(Inv, 0, "EDIT", False, 0, " ", Ord)
@@ -149,7 +149,7 @@ Partial Public Class FrmInvoice
     Private Sub MnuInvViewInvoiceHeader_Click(sender As Object, e As EventArgs) Handles MnuInvViewInvoiceHeader.Click
         Dim Inv As Int64 = Val(LblInvoice.Text.ToString)
         SetInvoicePosition(Inv, LblVoid.Visible, LblPosted.Text.ToString.Trim, False)
-        If ScrAccess(6, "WV") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
             If LblVoid.Visible Then
                 MsgBox("Void Invoice - No Detail", MsgBoxStyle.Critical, "Invoice Header")
                 Exit Sub
@@ -175,7 +175,7 @@ Partial Public Class FrmInvoice
             ' elsewhere. While it stays set, closing the parts view opens the labour view, and
             ' closing that opens parts again.
             iRetOpen = True
-            If ScrAccess(6, "WV") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 While iRetOpen
                     Dim FrmIP = New InvPart(Inv, "VIEW")
                     FrmIP.ShowDialog(Me)
@@ -201,7 +201,7 @@ Partial Public Class FrmInvoice
         Else
             ' This is the same alternating loop as the parts view, but starting from labour.
             iRetOpen = True
-            If ScrAccess(6, "WV") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 ' The invoice number is re-read from the label after SetInvoicePosition.
                 Inv = Val(LblInvoice.Text.ToString)
                 While iRetOpen
@@ -225,7 +225,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail", MsgBoxStyle.Critical, cLabSpell.ToString + " Detail")
             Exit Sub
         Else
-            If ScrAccess(6, "WV") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 Inv = Val(LblInvoice.Text.ToString)
                 Dim FrmIS = New InvServiceCall(Inv, "VIEW")
                 FrmIS.ShowDialog(Me)
@@ -243,7 +243,7 @@ Partial Public Class FrmInvoice
             MsgBox("Void Invoice - No Detail", MsgBoxStyle.Critical, "Parts Detail")
             Exit Sub
         Else
-            If ScrAccess(6, "WV") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 Inv = Val(LblInvoice.Text.ToString)
                 Dim FrmIN = New InvNote(Inv, Action)
                 FrmIN.ShowDialog(Me)
@@ -258,7 +258,7 @@ Partial Public Class FrmInvoice
         Dim REPAIRORDERNO As Int64 = Val(LblOrderNum.Text)
         Dim Action As String = "VIEW"
         If REPAIRORDERNO > 0 Then
-            If ScrAccess(10, "WV") Then
+            If ScrAccess(SysVar.WORKORDER_MAINTENANCE, "WV") Then
                 Dim FrmWO As New WODet(REPAIRORDERNO, Action.ToString)
                 FrmWO.ShowDialog(Me)
                 FrmWO.Dispose()
@@ -270,7 +270,7 @@ Partial Public Class FrmInvoice
     Private Sub MnuInvViewCustomerInformation_Click(sender As Object, e As EventArgs) Handles MnuInvViewCustomerInformation.Click
         Dim Cust As String = LblCust_Id.Text.ToString.Trim
         If Cust.ToString.Length > 0 Then
-            If ScrAccess(4, "WV") Then
+            If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "WV") Then
                 Dim FrmClose As New CustEdit(Cust.ToString, False, "VIEW")
                 FrmClose.ShowDialog(Me)
                 FrmClose.Dispose()
@@ -301,7 +301,7 @@ Partial Public Class FrmInvoice
         Dim Cust As String = LblCust_Id.Text.ToString.Trim
         ' A blank customer id is treated as a customer who is not on account.
         If Cust.ToString.Length > 0 Then
-            If ScrAccess(6, "WV") Then
+            If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") Then
                 Dim FrmLien = New FrmLienCust(Cust.ToString)
                 FrmLien.ShowDialog(Me)
                 FrmLien.Dispose()
@@ -333,7 +333,7 @@ Partial Public Class FrmInvoice
     ''' </summary>
     Private Sub MnuInvStatusCloseDisplayedInvoice_Click(sender As Object, e As EventArgs) Handles MnuInvStatusCloseDisplayedInvoice.Click
         'Close current Invoice. Create TRANS for invoice.
-        If ScrAccess(6, "W") Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") Then
             Dim Inv As Int64 = Val(LblInvoice.Text.ToString)
             SetInvoicePosition(Inv, LblVoid.Visible, LblPosted.Text.ToString.Trim, False)
             If LblPosted.Text.ToString.Trim.ToUpper = "CLOSED" Then

@@ -95,8 +95,8 @@ Public Class FrmLabCat
 #Region "Add Button"
     Private Sub BtnAdd_Click(sender As System.Object, e As System.EventArgs) Handles BtnAdd.Click
 
-        ' Add, edit and delete all require ScrAccess(2, "W"), the Labour screens' number.
-        If ScrAccess(2, "W") = False Then Exit Sub
+        ' Add, edit and delete all require ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W"), the Labour screens' number.
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
 
         Dim LFrmEditLabCat As EditLabCat = New EditLabCat(" ", True)
 
@@ -120,7 +120,7 @@ Public Class FrmLabCat
 
         Dim cCatCode As String
 
-        If DbGLabCat.Bookmark < 0 OrElse ScrAccess(2, "W") = False Then Exit Sub
+        If DbGLabCat.Bookmark < 0 OrElse ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
 
         BtnSet(False)
 
@@ -156,7 +156,7 @@ Public Class FrmLabCat
 #Region "Edit Button"
     Private Sub BtnEdit_Click(sender As System.Object, e As System.EventArgs) Handles BtnEdit.Click
 
-        If ScrAccess(2, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
         If DbGLabCat.Bookmark < 0 Then Exit Sub
 
         Dim cCatCode As String

@@ -162,7 +162,7 @@ Public Class FrmLabour
         Dim iResponse As Integer
         Dim LabAddScr As LabEdit
 
-        If ScrAccess(2, "W") = True Then
+        If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = True Then
 
             LabAddScr = New LabEdit(" ", True)
             iResponse = LabAddScr.ShowDialog(Me)
@@ -190,7 +190,7 @@ Public Class FrmLabour
         If DbGLab.Bookmark >= 0 Then
 
             ' Delete checks ScrAccess with 1, while Add, Edit and Include Parts check it with 2.
-            If ScrAccess(1, "W") = True Then
+            If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
 
                 ' All buttons stay disabled until BtnSet(True). Every exit below, including
                 ' answering No, must re-enable them.
@@ -367,7 +367,7 @@ Public Class FrmLabour
         If DbGLab.Bookmark >= 0 Then
             ' The code is passed as read from the grid, without padding.
             cLabCode = DbGLab.Item(DbGLab.Bookmark, 0).ToString
-            If ScrAccess(2, "W") = True Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = True Then
                 LabAddScr = New LabPart(cLabCode.ToString)
                 BtnSet(False)
                 iResponse = LabAddScr.ShowDialog(Me)
@@ -394,7 +394,7 @@ Public Class FrmLabour
         If DbGLab.Bookmark >= 0 Then
 
             cLabCode = DbGLab.Item(DbGLab.Bookmark, 0).ToString
-            If ScrAccess(2, "W") = True Then
+            If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = True Then
                 LabEditScr = New LabEdit(cLabCode.ToString, False)
                 BtnSet(False)
                 iResponse = LabEditScr.ShowDialog(Me)

@@ -82,9 +82,9 @@ Public Class FrmLienInv
         Cursor.Current = Cursors.Default
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdd.Click
-        ' Nothing happens unless ScrAccess(4, "W") passes; an empty grid can still add its first
+        ' Nothing happens unless ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") passes; an empty grid can still add its first
         ' record.
-        If ScrAccess(4, "W") Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") Then
             Dim ofrm As New FrmTrOwn(nTruckId, cCustId.ToString) 'Calls Up the FrmTrOwn to Add Information
             ' Disables this screen's controls while the dialog is open and enables them again
             ' after it closes.
@@ -96,7 +96,7 @@ Public Class FrmLienInv
         End If
     End Sub
     Private Sub BtnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnEdit.Click
-        If ScrAccess(4, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
             ' Add and Edit open the same form with the same arguments.
             Dim ofrm As New FrmTrOwn(nTruckId, cCustId.ToString)   'Calls Up the FrmTrOwn to Edit information
             BtnSet(False)
@@ -111,7 +111,7 @@ Public Class FrmLienInv
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     Private Sub BtnLinkLein_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnLinkLein.Click
-        If ScrAccess(4, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
             If MsgBox("Add Invoice #: " + nInvoice.ToString + " to Lien Holder Line Highlighted?", MsgBoxStyle.YesNo, "Add Invoice to Lien Holder") = MsgBoxResult.Yes Then
                 ' Val gives 0 when the cell text does not start with a number, and 0 is the same
                 ' id that unlinking writes.
@@ -122,7 +122,7 @@ Public Class FrmLienInv
         End If
     End Sub
     Private Sub BtnRem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRem.Click
-        If ScrAccess(4, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
+        If ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") AndAlso Me.DbGTrOwn.Bookmark >= 0 Then
             If MsgBox("Remove Invoice #: " + nInvoice.ToString + " to Lien Holder Line Highlighted?", MsgBoxStyle.YesNo, "Remove Invoice to Lien Holder") = MsgBoxResult.Yes Then
 
                 Dim nLeinId As Long = CLng(Val(DbGTrOwn(DbGTrOwn.Bookmark, 1).ToString))

@@ -313,7 +313,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuGlobalChangeMergeUnitNo_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuGlobalChangeMergeUnitNo.Click
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As MergeUnitNo = New MergeUnitNo
             frm.ShowDialog(Me)
@@ -333,7 +333,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuSystemSchedulerRemove_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuSystemSchedulerRemove.Click
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As RemSDetail = New RemSDetail
             frm.ShowDialog(Me)
@@ -350,7 +350,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuSystemEMailDef_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuSystemEMailDef.Click
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim frm As FrmSMTP = New FrmSMTP
             frm.ShowDialog(Me)
@@ -368,7 +368,7 @@ Partial Public Class FrmMain
     Private Sub MnuSystemPartsDefault_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuSystemPartsDefault.Click
         '* menu item System - Setup - Parts Default
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim pFrm As PartsDef = New PartsDef
             pFrm.ShowDialog(Me)
@@ -380,7 +380,7 @@ Partial Public Class FrmMain
     Private Sub MnuGlobalChangePartPrice_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuGlobalChangePartPrice.Click
         '* menu Global Change - Parts Price Change
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim pFrm As ChpPartsPrice = New ChpPartsPrice
             pFrm.ShowDialog(Me)
@@ -460,7 +460,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuSystemPostingPeriod_Click(ByVal sender As System.Object,
                 ByVal e As System.EventArgs) Handles MnuSystemPostingPeriod.Click
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmFiscal As FrmFiscalDates = New FrmFiscalDates
             FrmFiscal.ShowDialog(Me)
@@ -685,7 +685,7 @@ Partial Public Class FrmMain
     Private Sub MnuGlobalChangePartCat_Click(ByVal sender As System.Object,
                  ByVal e As System.EventArgs) Handles MnuGlobalChangePartCat.Click
         '* menu Global Change - Part Category Assignment
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim pFrm As ChgPartCat = New ChgPartCat
             pFrm.ShowDialog(Me)
@@ -798,7 +798,7 @@ Partial Public Class FrmMain
 
     Private Sub MnuGlobalChangePOType_Click(ByVal sender As System.Object,
              ByVal e As System.EventArgs) Handles MnuGlobalChangePOType.Click
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim FrmType As ChgPOType = New ChgPOType
             FrmType.ShowDialog(Me)
@@ -821,7 +821,7 @@ Partial Public Class FrmMain
     Private Sub MnuGlobalChangeLabourCat_Click(ByVal sender As System.Object,
              ByVal e As System.EventArgs) Handles MnuGlobalChangeLabourCat.Click
         '* menu Global Change - Labour Category Assignment
-        If ScrAccess(1, "W") = True Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = True Then
             Cursor.Current = Cursors.WaitCursor
             Dim pFrm As ChgLabCat = New ChgLabCat
             pFrm.ShowDialog(Me)

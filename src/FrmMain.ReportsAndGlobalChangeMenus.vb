@@ -18,7 +18,7 @@ Partial Public Class FrmMain
     ''' shown.
     ''' </summary>
     Private Sub MnuReportsSalesRanking_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsSalesRanking.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrTopSales
         ' ShowDialog blocks until the form closes. Forms shown modally are not disposed when
@@ -29,7 +29,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsCashCustomerSalesOutstanding_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsCashCustomerSalesOutstanding.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrCashCust
         frmShow.ShowDialog(Me)
@@ -44,7 +44,7 @@ Partial Public Class FrmMain
     Private Sub MnuGlobalChangeCustCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeCustCode.Click
         ' Global code changes and merges need write access in area 1 only, not the view right the
         ' reports accept.
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New CustChg
         frmShow.ShowDialog(Me)
@@ -53,7 +53,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangePartsCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangePartsCode.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New ChgPartNo
         frmShow.ShowDialog(Me)
@@ -62,7 +62,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeLabourCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeLabourCode.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New ChgLabNo
         frmShow.ShowDialog(Me)
@@ -71,7 +71,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeVendor.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New ChgVendor
         frmShow.ShowDialog(Me)
@@ -80,7 +80,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeEmployeeCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeEmployeeCode.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New ChgEmp
         frmShow.ShowDialog(Me)
@@ -92,7 +92,7 @@ Partial Public Class FrmMain
 #Region " Others Reports"
 
     Private Sub MnuReportsMVExpiry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsMVExpiry.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrMvDec
         frmShow.ShowDialog(Me)
@@ -101,7 +101,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeMergePart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeMergePart.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New MergePart
         frmShow.ShowDialog(Me)
@@ -113,7 +113,7 @@ Partial Public Class FrmMain
 #Region " Payable "
 
     Private Sub MnuPayablesReportsOutstandingList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReportsOutstandingList.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPayAge
         frmShow.ShowDialog(Me)
@@ -122,7 +122,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPayablesReportListbyInvDate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReportListbyInvDate.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPayList
         frmShow.ShowDialog(Me)
@@ -131,7 +131,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPayablesReportsListbyAcctype_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReportsListbyAcctype.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPayPAT
         frmShow.ShowDialog(Me)
@@ -140,7 +140,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPayablesReportsPaidList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReportsPaidList.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPayDet
         frmShow.ShowDialog(Me)
@@ -153,7 +153,7 @@ Partial Public Class FrmMain
 #Region " Statement"
 
     Private Sub MnuReportsStatements_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsStatements.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrState
         frmShow.ShowDialog(Me)
@@ -165,7 +165,7 @@ Partial Public Class FrmMain
 
 #Region " Table Lists"
     Private Sub MnuReportsTableCustomer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsTableCustomer.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrCustList
         frmShow.ShowDialog(Me)
@@ -175,7 +175,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsTableLabour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsTableLabour.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrLabList
         frmShow.ShowDialog(Me)
@@ -184,7 +184,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsTableVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuReportsTableVendor.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrVendList
         frmShow.ShowDialog(Me)
@@ -200,7 +200,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsInventory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsInventory.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrParts
         frmShow.ShowDialog(Me)
@@ -209,7 +209,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsPurchasebyVendor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsPurchasebyVendor.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPartVend
         frmShow.ShowDialog(Me)
@@ -218,7 +218,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsTransaction_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsTransaction.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPartTrans
         frmShow.ShowDialog(Me)
@@ -227,7 +227,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsReorderList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsReorderList.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrReOrder
         frmShow.ShowDialog(Me)
@@ -264,7 +264,7 @@ Partial Public Class FrmMain
     ''' straight away, not when the check finishes.
     ''' </summary>
     Private Sub MnuSystemDataIntegrity_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemDataIntegrity.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         ' The False argument is passed unchanged to DataInteg.
         Dim frmShow As New DataInteg(False)
@@ -273,7 +273,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemWODefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemWODefault.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         'This option is to add and delete the default WO.00 to all select tables
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New WODefault
@@ -412,7 +412,7 @@ Partial Public Class FrmMain
 #End Region
 
     Private Sub MnuPayablesReportsOutDueList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPayablesReportsOutDueList.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPayDue
         frmShow.ShowDialog(Me)
@@ -421,7 +421,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeMergeCust_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuGlobalChangeMergeCust.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New MergeCust
         frmShow.ShowDialog(Me)
@@ -446,7 +446,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPartsReceiveInAdj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPartsReceiveInAdj.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         ' The POTOPAYABLE system setting chooses the receiving screen. When it is set, parts are
         ' received through InPartPay. Otherwise they go through a plain inventory adjustment.
@@ -463,7 +463,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPartsPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPartsPO.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New POHeader(0, 0)
         frmShow.ShowDialog(Me)
@@ -472,7 +472,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsPOList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsPOList.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrPOList
         frmShow.ShowDialog(Me)
@@ -548,7 +548,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPartsReturnsCore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPartsReturnsCore.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmService As New FrmRetPart
         ' Opened modeless, so several return forms can be open at once. None of them is disposed
@@ -560,7 +560,7 @@ Partial Public Class FrmMain
     Private Sub MnuReportsSalesSummaryTaxes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsSalesSummaryTaxes.Click
         ' Sales and tax reports check access area 6, while the other reports use 8 and parts use
         ' 3. Moving a report between groups changes who can open it.
-        If ScrAccess(6, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrTaxSub
         frmShow.ShowDialog(Me)
@@ -569,7 +569,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsSales.Click
-        If ScrAccess(6, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrSales
         frmShow.ShowDialog(Me)
@@ -578,7 +578,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsInvoiceSalesDetailTaxes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsInvoiceSalesDetailTaxes.Click
-        If ScrAccess(6, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrTaxDet
         frmShow.ShowDialog(Me)
@@ -587,7 +587,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsSubLetJobs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsSubLetJobs.Click
-        If ScrAccess(6, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrSubJobs
         frmShow.ShowDialog(Me)
@@ -596,7 +596,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsInvoiceCostProfit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsInvoiceCostProfit.Click
-        If ScrAccess(6, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrInvProfit
         frmShow.ShowDialog(Me)
@@ -605,7 +605,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsCoreList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsCoreList.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrCoreList
         frmShow.ShowDialog(Me)
@@ -614,7 +614,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsCoreTrans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsCoreTrans.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrCoreTrans
         ' Unlike the other parts reports, this one opens modeless and is not disposed here.
@@ -623,7 +623,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsInvoiceListDueDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsInvoiceListDueDate.Click
-        If ScrAccess(8, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrInvByDueDate
         frmShow.ShowDialog(Me)
@@ -632,7 +632,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuReportsPartsOutstandingCore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuReportsPartsOutstandingCore.Click
-        If ScrAccess(3, "WV") = False Then Exit Sub
+        If ScrAccess(SysVar.PARTS_MAINTENANCE, "WV") = False Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
         Dim frmShow As New PrCoreOut
         frmShow.ShowDialog(Me)

@@ -27,7 +27,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPartsInActiveInventoryZero_Click(sender As Object, e As EventArgs) Handles MnuPartsInActiveInventoryZero.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor
             ' ShowDialog does not dispose a form when it closes, so Dispose is called here once
             ' the dialog returns. Passing Me makes the main window the owner, and the main window
@@ -38,7 +38,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemAllInventoryToZero_Click(sender As Object, e As EventArgs) Handles MnuSystemAllInventoryToZero.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             ' ShowDialog blocks, so the reset to the default cursor only runs after the dialog has
             ' been closed.
             Cursor.Current = Cursors.WaitCursor
@@ -48,21 +48,21 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemInvoiceFormat_Click(sender As Object, e As EventArgs) Handles MnuSystemInvoiceFormat.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor
             With New FrmInvFormat : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuPartsPriceVendor_Click(sender As Object, e As EventArgs) Handles MnuPartsPriceVendor.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor
             With New FrmUpdatePartsPrice : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
 
     Private Sub MnuGlobalTransferOneTimeCustomer_Click(sender As Object, e As EventArgs) Handles MnuGlobalTransferOneTimeCustomer.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor
             With New CashCust : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
@@ -160,7 +160,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuGlobalChangeCustLabourRates_Click(sender As Object, e As EventArgs) Handles MnuGlobalChangeCustLabourRates.Click
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Cursor.Current = Cursors.WaitCursor : With New FrmCustLabRatevb : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
         End If
     End Sub
@@ -176,7 +176,7 @@ Partial Public Class FrmMain
     Private Sub MnuSystemResetInventory_Click(sender As Object, e As EventArgs) Handles MnuSystemResetInventory.Click
         ' Write access to area 1 is required, and no wait cursor is applied here. The window is
         ' modeless and disposes itself when closed.
-        If ScrAccess(1, "W") Then
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             With New ResetInventory : .Show() : End With
         End If
     End Sub

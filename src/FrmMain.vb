@@ -167,7 +167,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuFileReIndex_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuFileReIndex.Click
-        If ScrAccess(1, "W") = False Then Exit Sub
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Exit Sub
         TConn.Close()
         CloseVDBFile()
         Cursor.Current = Cursors.WaitCursor
@@ -293,24 +293,24 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuSystemUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemUser.Click
-        ShowScreen(1, New FrmUser, "W")
+        ShowScreen(SysVar.INVOICE_SUPERVISOR, New FrmUser, "W")
     End Sub
 
     Private Sub MnuSystemSysDefaults_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemSysDefaults.Click
-        ShowScreen(1, New SysValue, "W")
+        ShowScreen(SysVar.INVOICE_SUPERVISOR, New SysValue, "W")
         LoadDefaults()
     End Sub
 
     Private Sub MnuSystemSalesTax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemSalesTax.Click
-        ShowScreen(1, New TaxDefault, "W")
+        ShowScreen(SysVar.INVOICE_SUPERVISOR, New TaxDefault, "W")
     End Sub
 
     Private Sub MnuSystemEstimatesDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemEstimatesDefault.Click
-        ShowScreen(1, New EstDefault, "W")
+        ShowScreen(SysVar.INVOICE_SUPERVISOR, New EstDefault, "W")
     End Sub
 
     Private Sub MnuSystemLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemLogo.Click
-        ShowScreen(1, New Logo, "W")
+        ShowScreen(SysVar.INVOICE_SUPERVISOR, New Logo, "W")
     End Sub
 
     Private Sub MnuSystemAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuSystemAbout.Click

@@ -578,7 +578,7 @@ Public Class FrmParts
     ''' </summary>
     Private Sub BtnDel_Click(sender As System.Object, e As System.EventArgs) Handles BtnDel.Click
         If DbGPart.Bookmark < 0 Then Return
-        If ScrAccess(1, "W") = False Then Return
+        If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") = False Then Return
         BtnSet(False)
         If MsgBox("Delete Parts Code Record Selected?", MsgBoxStyle.YesNo, "Delete Parts Code Record") = MsgBoxResult.Yes Then
             Dim cPart As String

@@ -371,7 +371,7 @@ Public Class FrmPayType
         End If
 
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(1, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Exit Sub
         End If
 

@@ -113,7 +113,7 @@ Public Class FrmUser
         If DbGUser.Bookmark >= 0 Then
             ' The access check runs before the confirmation prompt; if it fails, nothing is asked
             ' or deleted.
-            If ScrAccess(1, "W") Then
+            If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
                 Dim tUserId As String
                 If MsgBox("Delete User Record Selected?", MsgBoxStyle.YesNo, "Delete User Record") = MsgBoxResult.Yes Then
                     tUserId = DbGUser(DbGUser.Bookmark, 0).ToString.Trim.ToUpper

@@ -142,7 +142,7 @@ Public Class FrmVendor
         Cursor.Current = Cursors.Default
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
-        ' Add and edit use the same access check; delete uses ScrAccess(1, "W").
+        ' Add and edit use the same access check; delete uses ScrAccess(SysVar.INVOICE_SUPERVISOR, "W").
         If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Dim AddVendor As New Vendor(" ", True)
             Call BtnSet(False)
@@ -163,7 +163,7 @@ Public Class FrmVendor
 
         ' A negative Bookmark means no current row, and the click does nothing.
         If Me.DbGVendor.Bookmark >= 0 Then
-            If ScrAccess(1, "W") Then
+            If ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
                 Call BtnSet(False)
                 If VB.MsgBox("Delete Vendor Record Selected?", MsgBoxStyle.YesNo, "Delete Vendor Record") = MsgBoxResult.Yes Then
                     Dim cVendor As String

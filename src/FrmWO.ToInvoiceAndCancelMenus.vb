@@ -546,7 +546,7 @@ Partial Public Class FrmWO
 		'   __________________________
 		'   Company Security Rights
 		'   __________________________
-		If SysFunc.ScrAccess(1, "W") Then
+		If SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
 			Cursor.Current = Cursors.WaitCursor
 			Dim CashTransform As New CashCust()
 			CashTransform.ShowDialog(Me)

@@ -764,7 +764,7 @@ Public Class PrInv
         Dim frmPay As PayInv
         Dim zCode As String
         ' Leaves silently when ScrAccess returns False.
-        If ScrAccess(5, "W") = False Then
+        If ScrAccess(SysVar.AR_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -856,7 +856,7 @@ Public Class PrInv
 
         ' Column 14 is the customer code passed to PrByCust.
         sCust = Me.DbGInv(Me.DbGInv.Bookmark, 14).ToString
-        If ScrAccess(8, "WV") = False Then
+        If ScrAccess(SysVar.REPORTS_ACCESS, "WV") = False Then
             Exit Sub
         End If
 
