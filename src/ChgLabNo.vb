@@ -187,10 +187,10 @@ Public Class ChgLabNo
         TxtFromLabNo.Enabled = False
         TxtToLabNo.Enabled = False
 
-        Dim cAes00 As VistaDBDataAdapter = Nothing
-        Dim cAes01 As VistaDBDataAdapter = Nothing
-        Dim cAes02 As VistaDBDataAdapter = Nothing
-        Dim cAes03 As VistaDBDataAdapter = Nothing
+        Dim daEstLab As VistaDBDataAdapter = Nothing
+        Dim daInvLab As VistaDBDataAdapter = Nothing
+        Dim daWoLab As VistaDBDataAdapter = Nothing
+        Dim daLabour As VistaDBDataAdapter = Nothing
         Dim tTrn As VistaDBTransaction = Nothing
         Dim bDone As Boolean = False
 
@@ -198,47 +198,47 @@ Public Class ChgLabNo
             ' The adapter only holds the command; ExecuteNonQuery runs it directly on
             ' SysVar.TConn, which must already be open.
             tTrn = SysVar.TConn.BeginTransaction()
-            cAes00 = New VistaDBDataAdapter
-            cAes00.UpdateCommand = New VistaDBCommand("UPDATE ESTLAB" & _
+            daEstLab = New VistaDBDataAdapter
+            daEstLab.UpdateCommand = New VistaDBCommand("UPDATE ESTLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
-            cAes00.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
-            cAes00.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
-            cAes00.UpdateCommand.Transaction = tTrn
-            cAes00.UpdateCommand.ExecuteNonQuery()
+            daEstLab.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
+            daEstLab.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            daEstLab.UpdateCommand.Transaction = tTrn
+            daEstLab.UpdateCommand.ExecuteNonQuery()
 
-            cAes01 = New VistaDBDataAdapter
-            cAes01.UpdateCommand = New VistaDBCommand("UPDATE INVLAB" & _
+            daInvLab = New VistaDBDataAdapter
+            daInvLab.UpdateCommand = New VistaDBCommand("UPDATE INVLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
-            cAes01.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
-            cAes01.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
-            cAes01.UpdateCommand.Transaction = tTrn
-            cAes01.UpdateCommand.ExecuteNonQuery()
+            daInvLab.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
+            daInvLab.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            daInvLab.UpdateCommand.Transaction = tTrn
+            daInvLab.UpdateCommand.ExecuteNonQuery()
 
-            cAes02 = New VistaDBDataAdapter
-            cAes02.UpdateCommand = New VistaDBCommand("UPDATE WOLAB" & _
+            daWoLab = New VistaDBDataAdapter
+            daWoLab.UpdateCommand = New VistaDBCommand("UPDATE WOLAB" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
-            cAes02.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
-            cAes02.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
-            cAes02.UpdateCommand.Transaction = tTrn
-            cAes02.UpdateCommand.ExecuteNonQuery()
+            daWoLab.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
+            daWoLab.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            daWoLab.UpdateCommand.Transaction = tTrn
+            daWoLab.UpdateCommand.ExecuteNonQuery()
 
-            cAes03 = New VistaDBDataAdapter
+            daLabour = New VistaDBDataAdapter
             ' The linked tables are updated first and LABOUR last. All UPDATEs run in one
             ' transaction, so if one throws, none of them is kept.
-            cAes03.UpdateCommand = New VistaDBCommand("UPDATE LABOUR" & _
+            daLabour.UpdateCommand = New VistaDBCommand("UPDATE LABOUR" & _
                                                    " SET LABNO = @ToLabNo" & _
                                                    " WHERE LABNO = @FromLabNo", SysVar.TConn)
-            cAes03.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
-            cAes03.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
-            cAes03.UpdateCommand.Transaction = tTrn
-            cAes03.UpdateCommand.ExecuteNonQuery()
+            daLabour.UpdateCommand.Parameters.AddWithValue("@ToLabNo", cToLabNo.ToString)
+            daLabour.UpdateCommand.Parameters.AddWithValue("@FromLabNo", cFromLabNo.ToString)
+            daLabour.UpdateCommand.Transaction = tTrn
+            daLabour.UpdateCommand.ExecuteNonQuery()
             tTrn.Commit()
             bDone = True
-            cAes03.UpdateCommand.Dispose()
-            cAes03.Dispose()
+            daLabour.UpdateCommand.Dispose()
+            daLabour.Dispose()
 
         Catch ex As Exception
             If Not bDone AndAlso tTrn IsNot Nothing Then
@@ -249,10 +249,10 @@ Public Class ChgLabNo
             End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, cLabName.ToString & " Database Connection - SQL Error")
         Finally
-            DisposeAdapter(cAes00)
-            DisposeAdapter(cAes01)
-            DisposeAdapter(cAes02)
-            DisposeAdapter(cAes03)
+            DisposeAdapter(daEstLab)
+            DisposeAdapter(daInvLab)
+            DisposeAdapter(daWoLab)
+            DisposeAdapter(daLabour)
             If tTrn IsNot Nothing Then tTrn.Dispose()
         End Try
 
@@ -270,10 +270,10 @@ Public Class ChgLabNo
 
     End Sub
 
-    Private Sub DisposeAdapter(ByVal oAes As VistaDBDataAdapter)
-        If oAes Is Nothing Then Exit Sub
-        If oAes.UpdateCommand IsNot Nothing Then oAes.UpdateCommand.Dispose()
-        oAes.Dispose()
+    Private Sub DisposeAdapter(ByVal oAdap As VistaDBDataAdapter)
+        If oAdap Is Nothing Then Exit Sub
+        If oAdap.UpdateCommand IsNot Nothing Then oAdap.UpdateCommand.Dispose()
+        oAdap.Dispose()
     End Sub
 
 End Class
