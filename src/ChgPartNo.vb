@@ -25,13 +25,13 @@ Public Class ChgPartNo
         ' Look up Part Code 
         SysVar.iStrData = " "
 
-        Dim interface2 As New LookParts(TxtFromPartNo.Text.ToString)
+        Dim BrowseScreen As New LookParts(TxtFromPartNo.Text.ToString)
 
-        If (interface2.ShowDialog() = DialogResult.OK) Then
+        If (BrowseScreen.ShowDialog() = DialogResult.OK) Then
             TxtFromPartNo.Text = SysVar.iStrData.ToString
         End If
         ' The lookup form is disposed here because it was shown modally and is not reused.
-        interface2.Dispose()
+        BrowseScreen.Dispose()
 
     End Sub
 
