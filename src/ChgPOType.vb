@@ -213,12 +213,12 @@ Public Class ChgPOType
         C1CTypeCode.Enabled = False
         TxtToTypeCode.Enabled = False
 
-        Dim Inc As VistaDB.Provider.VistaDBDataAdapter
-        Dim Pog As VistaDB.Provider.VistaDBDataAdapter
+        Dim daPO As VistaDB.Provider.VistaDBDataAdapter
+        Dim daPOType As VistaDB.Provider.VistaDBDataAdapter
 
         Try
-            Inc = New VistaDB.Provider.VistaDBDataAdapter
-            With Inc
+            daPO = New VistaDB.Provider.VistaDBDataAdapter
+            With daPO
 
                 ' Purchase orders are moved to the new code first, and then the type row itself is
                 ' renamed.
@@ -232,8 +232,8 @@ Public Class ChgPOType
 
             'Update PO Type Table
 
-            Pog = New VistaDB.Provider.VistaDBDataAdapter
-            With Pog
+            daPOType = New VistaDB.Provider.VistaDBDataAdapter
+            With daPOType
 
                 .UpdateCommand = New VistaDB.Provider.VistaDBCommand("UPDATE POTYPE SET TYPECODE = @ToCode" & _
                                                                      " WHERE TYPECODE = @FmCode", SysVar.TConn)
@@ -242,7 +242,7 @@ Public Class ChgPOType
                 .UpdateCommand.ExecuteNonQuery()
 
             End With
-            Pog.Dispose()
+            daPOType.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "PO (Purchase Order) Type Code Database Connection - SQL Error")
