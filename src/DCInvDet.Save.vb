@@ -545,7 +545,7 @@ Partial Public Class DCInvDet
         ' A negative adjustment negates every component so the boxes carry the same sign as the
         ' total.
         If nTotal < 0 Then
-            C1NGstAdj.Value = CType(nTaxGst * -1, Object)
+            C1NGstAdj.Value = nTaxGst * -1
             C1NPstAdj.Value = nTaxPst * -1
             C1NOTax1Adj.Value = nTaxOnTax1 * -1
             C1NOTax2Adj.Value = nTaxOnTax2 * -1
@@ -553,19 +553,19 @@ Partial Public Class DCInvDet
             C1NOTax4Adj.Value = nTaxOnTax4 * -1
             C1NLabourAdj.Value = nInvLabour * -1
             C1NPartsAdj.Value = nInvParts * -1
-            C1NServiceCallAdj.Value = CType(nInvService * -1, Object)
-            C1NSuppliesAdj.Value = CType(nInvSupplies * -1, Object)
+            C1NServiceCallAdj.Value = nInvService * -1
+            C1NSuppliesAdj.Value = nInvSupplies * -1
         Else
             C1NGstAdj.Value = nTaxGst
             C1NPstAdj.Value = nTaxPst
-            C1NOTax1Adj.Value = CType(nTaxOnTax1, Object)
-            C1NOTax2Adj.Value = CType(nTaxOnTax2, Object)
-            C1NOTax3Adj.Value = CType(nTaxOnTax3, Object)
-            C1NOTax4Adj.Value = CType(nTaxOnTax4, Object)
-            C1NLabourAdj.Value = CType(nInvLabour, Object)
-            C1NPartsAdj.Value = CType(nInvParts, Object)
-            C1NServiceCallAdj.Value = CType(nInvService, Object)
-            C1NSuppliesAdj.Value = CType(nInvSupplies, Object)
+            C1NOTax1Adj.Value = nTaxOnTax1
+            C1NOTax2Adj.Value = nTaxOnTax2
+            C1NOTax3Adj.Value = nTaxOnTax3
+            C1NOTax4Adj.Value = nTaxOnTax4
+            C1NLabourAdj.Value = nInvLabour
+            C1NPartsAdj.Value = nInvParts
+            C1NServiceCallAdj.Value = nInvService
+            C1NSuppliesAdj.Value = nInvSupplies
         End If
 
     End Sub
