@@ -998,7 +998,7 @@ Public Class ApPayInv
     ''' Draws the invoices this cheque pays as a table below the cheque, printed twice.
     ''' </summary>
     Private Sub PrintCheqDetail()
-        Dim Hold As IVistaDBTable = DBFOpen.OpenOneFile("PAYABLE")
+        Dim tPayable As IVistaDBTable = DBFOpen.OpenOneFile("PAYABLE")
         Dim tc As C1.C1Preview.RenderTable = New C1.C1Preview.RenderTable(Pdoc)
         tc.CellStyle.Padding.All = "1mm"
         tc.Style.FontSize = 9
@@ -1042,21 +1042,21 @@ Public Class ApPayInv
         For i = 0 To nrow
             ntot = Val(Me.DbGPay(i, 4).ToString()) 'Applied
             ' Rows with nothing applied, or whose PAYID is not found in PAYABLE, are left off.
-            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
+            If ntot <> 0.0 AndAlso tPayable.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
                 ' Two invoices share each printed row: ncol alternates between the left (0-2) and
                 ' right (3-5) halves, and r advances only after a right half. Example: three
                 ' applied invoices fill row 2 and the left half of row 3.
                 If ncol = False Then
-                    tc.Cells(r, 0).Text = DBFOpen.GetStrData(Hold, "InvoiceNum").ToString().Trim()
-                    If Not Hold.Get("InvDate").IsNull() Then
-                        tc.Cells(r, 1).Text = Format(Hold.Get("InvDate").Value, "MMM dd, yyyy")
+                    tc.Cells(r, 0).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString().Trim()
+                    If Not tPayable.Get("InvDate").IsNull() Then
+                        tc.Cells(r, 1).Text = Format(tPayable.Get("InvDate").Value, "MMM dd, yyyy")
                     End If
                     tc.Cells(r, 2).Text = Format(ntot, "$###,###,##0.00")
                     ncol = True
                 Else
-                    tc.Cells(r, 3).Text = DBFOpen.GetStrData(Hold, "InvoiceNum").ToString().Trim()
-                    If Not Hold.Get("InvDate").IsNull() Then
-                        tc.Cells(r, 4).Text = Format(Hold.Get("InvDate").Value, "MMM dd, yyyy")
+                    tc.Cells(r, 3).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString().Trim()
+                    If Not tPayable.Get("InvDate").IsNull() Then
+                        tc.Cells(r, 4).Text = Format(tPayable.Get("InvDate").Value, "MMM dd, yyyy")
                     End If
                     tc.Cells(r, 5).Text = Format(ntot, "$###,###,##0.00")
                     r += 1
@@ -1101,18 +1101,18 @@ Public Class ApPayInv
         r += 1
         For i = 0 To nrow
             ntot = Val(Me.DbGPay(i, 4).ToString()) 'Applied
-            If ntot <> 0.0 AndAlso Hold.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
+            If ntot <> 0.0 AndAlso tPayable.Find("PAYID:" & Val(Me.DbGPay(i, 5)), "PAYABLE_PAYID", False, False) Then
                 If ncol = False Then
-                    tc1.Cells(r, 0).Text = DBFOpen.GetStrData(Hold, "InvoiceNum").ToString().Trim()
-                    If Not Hold.Get("InvDate").IsNull() Then
-                        tc1.Cells(r, 1).Text = Format(Hold.Get("InvDate").Value, "MMM dd, yyyy")
+                    tc1.Cells(r, 0).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString().Trim()
+                    If Not tPayable.Get("InvDate").IsNull() Then
+                        tc1.Cells(r, 1).Text = Format(tPayable.Get("InvDate").Value, "MMM dd, yyyy")
                     End If
                     tc1.Cells(r, 2).Text = Format(ntot, "$###,###,##0.00")
                     ncol = True
                 Else
-                    tc1.Cells(r, 3).Text = DBFOpen.GetStrData(Hold, "InvoiceNum").ToString().Trim()
-                    If Not Hold.Get("InvDate").IsNull() Then
-                        tc1.Cells(r, 4).Text = Format(Hold.Get("InvDate").Value, "MMM dd, yyyy")
+                    tc1.Cells(r, 3).Text = DBFOpen.GetStrData(tPayable, "InvoiceNum").ToString().Trim()
+                    If Not tPayable.Get("InvDate").IsNull() Then
+                        tc1.Cells(r, 4).Text = Format(tPayable.Get("InvDate").Value, "MMM dd, yyyy")
                     End If
                     tc1.Cells(r, 5).Text = Format(ntot, "$###,###,##0.00")
                     r += 1
@@ -1130,8 +1130,8 @@ Public Class ApPayInv
             Pdoc.RenderDirect(0.28, 7.38, tc1)
         End If
 
-        Hold.Close()
-        CType(Hold, IDisposable).Dispose()
+        tPayable.Close()
+        CType(tPayable, IDisposable).Dispose()
     End Sub
     Private Sub PrintCheque()
         Pdoc.Clear()
@@ -1186,8 +1186,8 @@ Public Class ApPayInv
         Dim ncheck As Double
         Dim cheqdollars As String
         Dim cheqdate As Date
-        Dim f10 As New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
-        Dim f12 As New Font("TIMES NEW ROMAN", 10, FontStyle.Bold)
+        Dim aFont As New Font("TIMES NEW ROMAN", 9, FontStyle.Bold)
+        Dim bFont As New Font("TIMES NEW ROMAN", 10, FontStyle.Bold)
         ' The template is loaded only to read field positions. Its text fields are blanked and it
         ' is never rendered here; every value is drawn straight onto Pdoc.
         Me.C1RepCheq = New C1.Win.FlexReport.C1FlexReport
@@ -1221,9 +1221,9 @@ Public Class ApPayInv
             Ypos = Ypos / 1440 ' Converts form TWIPS to .Inches
         End With
 
-        Pdoc.Style.Font = f12
+        Pdoc.Style.Font = bFont
         Pdoc.RenderDirectText(Ypos, Xp, Format(cheqdate.Date, "MMM dd, yyyy"), 2, 0.2, Me.Pdoc.Style)
-        Pdoc.Style.Font = f10
+        Pdoc.Style.Font = aFont
         Pdoc.Style.TextAlignHorz = C1.C1Preview.AlignHorzEnum.Left
         cheqdollars = DollText.Write_Num(ncheck).ToString.Trim
         With DirectCast(Me.C1RepCheq.Fields("WRITE_DOLL"), C1.Win.FlexReport.TextField)
@@ -1234,7 +1234,7 @@ Public Class ApPayInv
         End With
         Pdoc.RenderDirectText(Ypos, Xp, cheqdollars.ToString.Trim, 6.81, 0.2, Me.Pdoc.Style)
 
-        Pdoc.Style.Font = f12
+        Pdoc.Style.Font = bFont
         With DirectCast(Me.C1RepCheq.Fields("AMOUNT_NUM"), C1.Win.FlexReport.TextField)
             Xp = .Top + 575
             Xp = Xp / 1440 ' Converts form TWIPS to .Inches
@@ -1321,8 +1321,8 @@ Public Class ApPayInv
         End With
 
         dp.Dispose()
-        f10.Dispose()
-        f12.Dispose()
+        aFont.Dispose()
+        bFont.Dispose()
         Me.C1RepCheq.Dispose()
     End Sub
 
