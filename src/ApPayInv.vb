@@ -773,11 +773,11 @@ Public Class ApPayInv
                     End While
 
                     PayCashtab.Close()
-                    CType(PayCashtab, IDisposable).Dispose()
+                    PayCashtab.Dispose()
                     PayDettab.Close()
-                    CType(PayDettab, IDisposable).Dispose()
+                    PayDettab.Dispose()
                     paytab.Close()
-                    CType(paytab, IDisposable).Dispose()
+                    paytab.Dispose()
 
                     If Not (MsgBox("Print Payment List?", MsgBoxStyle.YesNo, "Print Payment List") = MsgBoxResult.No) Then
                         Dim PrRec As New DRALEVO.PrApRec(nTransid)
@@ -1131,7 +1131,7 @@ Public Class ApPayInv
         End If
 
         tPayable.Close()
-        CType(tPayable, IDisposable).Dispose()
+        tPayable.Dispose()
     End Sub
     Private Sub PrintCheque()
         Pdoc.Clear()
