@@ -320,7 +320,7 @@ Public Class CustEdit
     ''' splits into its two columns at the semicolon.
     ''' </summary>
     Private Sub LoadSMSServer()
-        Dim LxTb As DataSet
+        Dim dsCellProv As DataSet
         Dim iNo As Integer
         Dim lLoop As Boolean
         Me.C1CCellProvider.AddItemTitles("Provider;Server")
@@ -329,28 +329,28 @@ Public Class CustEdit
         ' The query is retried after a failure message when the user chooses Retry. Cancel leaves
         ' only the title and blank rows in the combo.
         lLoop = True       'Trap for Active files
-        LxTb = New DataSet
+        dsCellProv = New DataSet
         Do While lLoop = True
             Try
                 Dim LDa As New VistaDBDataAdapter
                 LDa.SelectCommand = New VistaDBCommand("SELECT * FROM CELLPROV ORDER BY CELLPROVIDER", SysVar.TConn)
-                LDa.Fill(LxTb, "CELLPROV")
+                LDa.Fill(dsCellProv, "CELLPROV")
                 lLoop = False
                 LDa.Dispose()
             Catch myerror3 As Exception
                 lLoop = (MsgBox(myerror3.Message, MsgBoxStyle.Critical Or MsgBoxStyle.RetryCancel, "Cellular Provider Database Connection - SQL Error") = MsgBoxResult.Retry)
             End Try
         Loop
-        If Not LxTb.Tables.Contains("CELLPROV") Then
-            LxTb.Dispose()
+        If Not dsCellProv.Tables.Contains("CELLPROV") Then
+            dsCellProv.Dispose()
             Exit Sub
         End If
 
 
-        For iNo = 0 To LxTb.Tables("CELLPROV").Rows.Count - 1
-            Me.C1CCellProvider.AddItem(LxTb.Tables("CELLPROV").Rows(iNo).Item("CELLPROVIDER").ToString & ";" & LxTb.Tables("CELLPROV").Rows(iNo).Item("ATSMTP").ToString)   ' Fill Values to Combo
+        For iNo = 0 To dsCellProv.Tables("CELLPROV").Rows.Count - 1
+            Me.C1CCellProvider.AddItem(dsCellProv.Tables("CELLPROV").Rows(iNo).Item("CELLPROVIDER").ToString & ";" & dsCellProv.Tables("CELLPROV").Rows(iNo).Item("ATSMTP").ToString)   ' Fill Values to Combo
         Next iNo
-        LxTb.Dispose()
+        dsCellProv.Dispose()
     End Sub
 
     Private Sub CustEdit_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
