@@ -28,7 +28,7 @@ Public Class DbCrInv
         Dim sSearch As String
         Dim sSql As String
         Dim nSear As Int64
-        Dim cSear As Int64
+        Dim nSearTo As Int64
 
         Dim ds As New DataSet
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -51,9 +51,9 @@ Public Class DbCrInv
                     ' Lists the entered number and the next 20, inclusive. For example, 1000 lists
                     ' invoices 1000 through 1020.
                     nSear = CLng(C1NSchInv.Value)
-                    cSear = 20
-                    cSear = cSear + nSear
-                    sSql = sSql.ToString & " (INVOICE.INVOICE >= " & CStr(nSear) & " AND INVOICE.INVOICE <= " & CStr(cSear) & ")"
+                    nSearTo = 20
+                    nSearTo = nSearTo + nSear
+                    sSql = sSql.ToString & " (INVOICE.INVOICE >= " & CStr(nSear) & " AND INVOICE.INVOICE <= " & CStr(nSearTo) & ")"
                 End If
             End If
 
