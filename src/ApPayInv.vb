@@ -1002,7 +1002,7 @@ Public Class ApPayInv
         Dim tc As C1.C1Preview.RenderTable = New C1.C1Preview.RenderTable(Pdoc)
         tc.CellStyle.Padding.All = "1mm"
         tc.Style.FontSize = 9
-        tc.RowGroups(0, 6).Header = CType(1, C1.C1Preview.TableHeaderEnum)
+        tc.RowGroups(0, 6).Header = C1.C1Preview.TableHeaderEnum.Page
         tc.Rows(0).Style.TextColor = Color.Black
         tc.Rows(0).Style.BackColor = Color.LightGray
         tc.Style.GridLines.All = C1.C1Preview.LineDef.Default
@@ -1069,7 +1069,7 @@ Public Class ApPayInv
         Dim tc1 As C1.C1Preview.RenderTable = New C1.C1Preview.RenderTable(Pdoc)
         tc1.CellStyle.Padding.All = "1mm"
         tc1.Style.FontSize = 9
-        tc1.RowGroups(0, 6).Header = CType(1, C1.C1Preview.TableHeaderEnum)
+        tc1.RowGroups(0, 6).Header = C1.C1Preview.TableHeaderEnum.Page
         tc1.Rows(0).Style.TextColor = Color.Black
         tc1.Rows(0).Style.BackColor = Color.LightGray
         tc1.Style.GridLines.All = C1.C1Preview.LineDef.Default
