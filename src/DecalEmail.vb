@@ -185,7 +185,7 @@ Public Class DecalEmail
             daFuel.Dispose()
 
         Catch ex As Exception
-            MsgBox(ex.Message, 16, "Invoice Database Connection - SQL Error")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Invoice Database Connection - SQL Error")
         End Try
 
         Return True
