@@ -749,10 +749,9 @@ Module DBFOpen
             aArray(3) += dSet.Tables("FEES").Rows(x).Item("PST")
         Next
 
-        Dim aRetArray = aArray
         dSet.Dispose()
 
-        Return aRetArray
+        Return aArray
 
     End Function
 
@@ -1651,9 +1650,7 @@ Module DBFOpen
 
         dSet.Dispose()
 
-        Dim aRetArray = aTot
-
-        Return aRetArray
+        Return aTot
 
     End Function
 
@@ -2255,9 +2252,7 @@ Module DBFOpen
 
         dSet.Dispose()
 
-        Dim aRetArray = aCust
-
-        Return aRetArray
+        Return aCust
 
     End Function
 
