@@ -99,11 +99,11 @@ Public Class ChgLabCat
                 If CheckIfRecordExists("LABCAT", "CATCODE", "", "", xToLabCat.ToString, "", "") = True Then
                     MsgBox("To " & cLabSpell.ToString & " Category Code already on file. Please Enter a Unique " & cLabSpell.ToString & " Category Code that is not on file.", MsgBoxStyle.Critical, cLabSpell.ToString & " Category Code Validation")
                 Else
-                    ' This is the first of two confirmations. ChangePartCatCode asks again before
+                    ' This is the first of two confirmations. ChangeLabCatCode asks again before
                     ' writing.
                     Dim tans As Integer = MsgBox("Cannot Reverse this procedure. Change " & cLabSpell.ToString & " Category Code?", MsgBoxStyle.YesNo, "Change " & cLabSpell.ToString & " Category Code")
                     If tans = vbYes Then
-                        ChangePartCatCode()
+                        ChangeLabCatCode()
                     End If
                 End If
             End If
@@ -121,7 +121,7 @@ Public Class ChgLabCat
         ' Setting DialogResult closes the dialog without touching the data.
         DialogResult = DialogResult.OK
     End Sub
-    Private Sub ChangePartCatCode()
+    Private Sub ChangeLabCatCode()
         Dim tans As Integer = MsgBox("Are You Sure?", MsgBoxStyle.YesNo, "Change " & cLabSpell.ToString & " Category Code")
         If tans = vbNo Then Exit Sub
         ' These values must be trimmed and padded the same way as in BtnMerge_Click. Otherwise the
