@@ -564,35 +564,35 @@ Public Class EditTruck
    ''' controls alone.
    ''' </summary>
    Private Sub C1DInsTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DInsTo.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DInvDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DInvDate.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DMVDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DMVDate.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DServiceDue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DServiceDue.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DIns_From_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DIns_From.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
