@@ -274,7 +274,7 @@ Public Class EditSubLet
         If C1DSubDate.ValueIsDbNull = False Then
             dSubDate = CDate(C1DSubDate.Value)
         Else
-            dSubDate = CDate(Now.Date)
+            dSubDate = Now.Date
         End If
         ' The sub-total is hours times rate, rounded to cents. For example, 7.5 hours at 42.10
         ' gives 315.75.
