@@ -208,7 +208,7 @@ Public Class FrmTrOwn
         dsTrOwn.Dispose()
         TTROWNERTable.Close()
         ' The table was opened in Load, so the form owns it and releases it on close.
-        CType(TTROWNERTable, IDisposable).Dispose()
+        TTROWNERTable.Dispose()
         GC.Collect()
 
     End Sub
