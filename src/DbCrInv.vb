@@ -28,7 +28,7 @@ Public Class DbCrInv
         Dim sSearch As String
         Dim sSql As String
         Dim nSear As Int64
-        Dim cSear As Int64
+        Dim nSearTo As Int64
 
         Dim ds As New DataSet
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -51,9 +51,9 @@ Public Class DbCrInv
                     ' Lists the entered number and the next 20, inclusive. For example, 1000 lists
                     ' invoices 1000 through 1020.
                     nSear = CLng(C1NSchInv.Value)
-                    cSear = 20
-                    cSear = cSear + nSear
-                    sSql = sSql.ToString & " (INVOICE.INVOICE >= " & CStr(nSear) & " AND INVOICE.INVOICE <= " & CStr(cSear) & ")"
+                    nSearTo = 20
+                    nSearTo = nSearTo + nSear
+                    sSql = sSql.ToString & " (INVOICE.INVOICE >= " & CStr(nSear) & " AND INVOICE.INVOICE <= " & CStr(nSearTo) & ")"
                 End If
             End If
 
@@ -108,7 +108,7 @@ Public Class DbCrInv
 
     Private Sub BtnCredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCredit.Click
         ' Credit, Debit and View all require write access for screen 6.
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 
@@ -132,7 +132,7 @@ Public Class DbCrInv
     End Sub
 
     Private Sub BtnDebit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDebit.Click
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
         If DbGInv.Bookmark >= 0 Then
@@ -155,7 +155,7 @@ Public Class DbCrInv
     End Sub
 
     Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView.Click
-        If ScrAccess(6, "W") = False Then
+        If ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Exit Sub
         End If
 

@@ -524,7 +524,7 @@ Public Class EditTruck
    End Sub
    Private Sub BtnMake_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMake.Click
       ' If ScrAccess returns False, the make maintenance dialog is not opened.
-      If ScrAccess(2, "W") = False Then Exit Sub
+      If ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") = False Then Exit Sub
       Dim cMake As String = ""
       If C1CMake.SelectedIndex >= 0 Then cMake = C1CMake.Text.ToString.Trim
       Dim FrmMake As New FrmTrMake(cMake.ToString)
@@ -564,35 +564,35 @@ Public Class EditTruck
    ''' controls alone.
    ''' </summary>
    Private Sub C1DInsTo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DInsTo.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DInvDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DInvDate.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DMVDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DMVDate.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DServiceDue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DServiceDue.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If
    End Sub
 
    Private Sub C1DIns_From_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles C1DIns_From.KeyPress
-      If e.KeyChar = Convert.ToChar(13) Then
+      If e.KeyChar = ChrW(Keys.Enter) Then
          e.Handled = True
          SendKeys.Send("{TAB}")
       End If

@@ -41,7 +41,7 @@ Public Class FrmEst
         If cCustCode.ToString.Trim.Length > 0 Then
             ' Codes shorter than 20 characters go through SysFunc.FillInSpace with width 20 before
             ' the equality lookup. Keep this in step with how CUST_ID is stored.
-            If cCustCode.ToString.Length < 20 Then cCustCode = SysFunc.FillInSpace(CStr(cCustCode.ToString), 20)
+            If cCustCode.ToString.Length < 20 Then cCustCode = SysFunc.FillInSpace(cCustCode.ToString, 20)
             Me.LblCellNo.ResetText()
             Me.LblContact.ResetText()
             Me.LblFax.ResetText()
@@ -55,7 +55,7 @@ Public Class FrmEst
                 Dim TRDA_Cust As New VistaDBDataAdapter
                 Try
                     TRDA_Cust.SelectCommand = New VistaDB.Provider.VistaDBCommand(cSelect1.ToString, SysVar.TConn)
-                    TRDA_Cust.SelectCommand.Parameters.AddWithValue("@CustId", CStr(cCustCode.ToString))
+                    TRDA_Cust.SelectCommand.Parameters.AddWithValue("@CustId", cCustCode.ToString)
                     TRDA_Cust.Fill(DS_CustComments, "CUSTOMER")
                     bcustLock = False
                     Exit Do
@@ -82,8 +82,8 @@ Public Class FrmEst
             ' FillInSpace to width 14 when shorter.
             cPhone = DBFOpen.GetStrData(TESTTable, "Phone").ToString
             If cPhone.ToString.Trim.Length > 0 Then
-                If cPhone.ToString.Trim.Length < 14 Then cPhone = SysFunc.FillInSpace(CStr(cPhone.ToString), 14)
-                Me.LblContact.Text = DBFOpen.ReturnNameOrDecription("CASHCUST", "PHONE", CStr(cPhone.ToString), "CONTACT", "").ToString.Trim
+                If cPhone.ToString.Trim.Length < 14 Then cPhone = SysFunc.FillInSpace(cPhone.ToString, 14)
+                Me.LblContact.Text = DBFOpen.ReturnNameOrDecription("CASHCUST", "PHONE", cPhone.ToString, "CONTACT", "").ToString.Trim
             End If
         End If
 
@@ -201,7 +201,7 @@ Public Class FrmEst
 
         If cCode.ToString.Length <= 0 Then Return
         ' Without write access the menu does nothing and shows no message.
-        If SysFunc.ScrAccess(4, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.CUSTOMER_MAINTENANCE, "W") = False Then
             Return
         End If
 
@@ -224,7 +224,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
         iEstNum = CLng(Val(Me.LblEstimate.Text.ToString))
@@ -242,7 +242,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
         iEstNum = CLng(Val(Me.LblEstimate.Text.ToString))
@@ -260,7 +260,7 @@ Public Class FrmEst
         Dim iEstNum As Int64
         Dim Mthod As String
 
-        If SysFunc.ScrAccess(6, "W") = False Then
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then
             Return
         End If
 
@@ -303,7 +303,7 @@ Public Class FrmEst
     End Sub
 
     Private Sub MnuNewEstimate_Click(sender As Object, e As EventArgs) Handles MnuNewEstimate.Click
-        If SysFunc.ScrAccess(6, "W") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "W") = False Then Return
         Dim iEstNum As Int64 = 0
         Dim Mthod As String = "ADD"
         Dim frm1 As New EstHead(iEstNum, Mthod.ToString)
@@ -336,7 +336,7 @@ Public Class FrmEst
 
     Private Sub MnuPrintEstimate_Click(sender As Object, e As EventArgs) Handles MnuPrintEstimate.Click
         Dim iEst As Int64
-        If SysFunc.ScrAccess(6, "WV") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Return
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         iEst = CLng(Val(Me.LblEstimate.Text.ToString))
         Dim fr As New PrEst(iEst)
@@ -346,7 +346,7 @@ Public Class FrmEst
     End Sub
 
     Private Sub MnuInvoiceEstimate_Click(sender As Object, e As EventArgs) Handles MnuInvoiceEstimate.Click
-        If SysFunc.ScrAccess(6, "WV") = False Then Return
+        If SysFunc.ScrAccess(SysVar.INVOICE_MAINTENANCE, "WV") = False Then Return
         Dim iEstNum As Int64
         Dim x As Object
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -364,10 +364,10 @@ Public Class FrmEst
             Dim StatusFr As New FrmStatus
             StatusFr.Show("Creating New Invoice from Estimate. Please Wait...")
             ' Returns the new invoice number. A value of 0 or below gives no message.
-            Dim frm As Int64 = EstToInv.EstimateToInvoice(iEstNum)
+            Dim nInvoice As Int64 = EstToInv.EstimateToInvoice(iEstNum)
             StatusFr.Dispose()
-            If frm > 0 Then
-                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(frm), 0, "Estimate Transfer to Invoice Complete")
+            If nInvoice > 0 Then
+                MsgBox("Invoice Number Created From Estimate Displayed: " + CStr(nInvoice), vbOKOnly, "Estimate Transfer to Invoice Complete")
             End If
         End If
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -345,7 +345,7 @@ Public Class FrmPayType
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(9, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
 
@@ -371,7 +371,7 @@ Public Class FrmPayType
         End If
 
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(1, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.INVOICE_SUPERVISOR, "W") Then
             Exit Sub
         End If
 
@@ -465,14 +465,14 @@ Public Class FrmPayType
 
     Private Sub BtnEdit_Click(sender As Object, e As EventArgs) Handles BtnEdit.Click
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(9, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.AP_MAINTENANCE, "W") Then
             Exit Sub
         End If
         ' A bookmark below zero means no row is selected, so there is nothing to edit.
         If DbGPType.Bookmark < 0 Then Exit Sub
         cPayType = DbGPType(DbGPType.Bookmark, 0).ToString
         'Check Access Option [W=Write]
-        If Not SysFunc.ScrAccess(2, "W") Then
+        If Not SysFunc.ScrAccess(SysVar.TABLEDATA_MAINTENANCE, "W") Then
             Exit Sub
         End If
         lNewPayType = False
@@ -547,13 +547,13 @@ Public Class FrmPayType
     End Sub
 
     Private Sub DbGPType_RowColChange(sender As Object, e As C1.Win.C1TrueDBGrid.RowColChangeEventArgs) Handles DbGPType.RowColChange
-        Dim lNRow As Integer
-        Dim lORow As Integer
+        Dim nLastRow As Integer
+        Dim nCurRow As Integer
 
         ' e.LastRow is the row before the move. Comparing it with the current row skips the reload
         ' when only the column changed.
-        lNRow = e.LastRow
-        lORow = DbGPType.Row
+        nLastRow = e.LastRow
+        nCurRow = DbGPType.Row
 
         If DbGPType.Bookmark < 0 Then
             cPayType = ""
@@ -561,7 +561,7 @@ Public Class FrmPayType
             Exit Sub
         End If
 
-        If lORow <> lNRow Then
+        If nCurRow <> nLastRow Then
             cPayType = DbGPType(DbGPType.Bookmark, 0).ToString
             LoadPTypeRec()
         End If
