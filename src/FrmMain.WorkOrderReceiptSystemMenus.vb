@@ -206,9 +206,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub MnuPayablesPrintCheque_Click(sender As Object, e As EventArgs) Handles MnuPayablesPrintCheque.Click
-        ' The cheque dialog is opened without an access check. It is still modal and is disposed
-        ' after it closes.
-        Cursor.Current = Cursors.WaitCursor : With New QuickChkvb : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
+        If ScrAccess(SysVar.AP_MAINTENANCE, "WV") Then
+            Cursor.Current = Cursors.WaitCursor : With New QuickChkvb : .ShowDialog(Me) : .Dispose() : End With : Cursor.Current = Cursors.Default
+        End If
     End Sub
 
     Private Sub MnuDecalExpiryRange_Click(sender As Object, e As EventArgs) Handles MnuDecalExpiryRange.Click

@@ -462,6 +462,16 @@ Public Class MoneyTests
             ' The layout beside the program, which the screen copies to the data folder when it has none there.
             IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(Blank), "CHEQ_JALDANIX.FLXR"), SysVar.iDataFilePath & "CHEQ_JALDANIX.FLXR")
             Dim m As New FrmMain
+            ' Without payables rights the menu item is refused and no cheque dialog opens.
+            SysVar.iUserRight = New String("N"c, 23)
+            Dim said As New List(Of String)
+            Dim tb = Boxes(said)
+            Dim tc = Answer(Of QuickChkvb)(Sub(f) f.Close())
+            m.MnuPayablesPrintCheque.PerformClick()
+            tb.Stop()
+            tc.Stop()
+            Assert.Equal({"Access Denied"}, said)
+            SysVar.iUserRight = New String("W"c, 23)
             C1.Win.C1Preview.C1PrintPreviewControl.LastShownText = ""
             Dim ta = Answer(Of QuickChkvb)(Sub(f)
                                                Ctl(Of TextBox)(f, "TxtVendor").Text = "PARTSCO"
