@@ -300,6 +300,20 @@ Public Class ReportsTests
         End Try
     End Sub
 
+    ''' <summary>The invoice list by customer and unit for all customers counts the last customer in the grand totals.</summary>
+    <Fact>
+    Public Sub CustomerUnitListGrandTotalsCountTheLastCustomer()
+        OpenCompany()
+        Try
+            Seed()
+            Ins("INVOICE", "INVOICE", 1005, "CUST_ID", "C2", "INVDATE", New Date(2024, 3, 7), "INVSTAT", "CLOSED", "PARTS", 10.0, "SUBTOT", 10.0, "TOTAL", 10.0, "OUTSTAND", 10.0, "UNITNO", "U9")
+            Dim s = System.Text.RegularExpressions.Regex.Replace(RunReport("MnuReportsInvoiceListByCustomerUnit", Sub(f) Ctl(Of TextBox)(f, "TxtCust_Code").Text = ""), " +", " ")
+            Assert.Contains("GRAND TOTALS: $160.00 $200.00 $360.00 $17.50 $28.00 $405.50 $246.50 $246.50", s)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
     ''' <summary>With Current Items Only unticked and no part or category, the parts sales and
     ''' purchase list counts an inactive part too.</summary>
     <Fact>
