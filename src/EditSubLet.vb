@@ -82,18 +82,17 @@ Public Class EditSubLet
                 TxtVendor.Text = DBFOpen.GetStrData(TSUBTable, "VENDOR").ToString.Trim
                 txtVendorInv.Text = DBFOpen.GetStrData(TSUBTable, "VendorInv").ToString.Trim
                 TxtJobDesc.Text = DBFOpen.GetStrData(TSUBTable, "JobDesc").ToString.Trim
+                ' When either box changes state, CheckedChanged runs CalcTaxes. The boxes are set
+                ' before the amounts, so the stored SubTotal, GST, PST and Total loaded below
+                ' replace whatever that recompute gives.
+                ChkChgPst.Checked = DBFOpen.GetBooleanData(TSUBTable, "CHGPST")
+                ChkChgGst.Checked = DBFOpen.GetBooleanData(TSUBTable, "CHGGST")
                 C1NPerHour.Value = DBFOpen.GetDoubleData(TSUBTable, "PerHour")
                 C1NHours.Value = DBFOpen.GetDoubleData(TSUBTable, "Hours")
                 C1NSubTotal.Value = DBFOpen.GetDoubleData(TSUBTable, "SubTotal")
                 C1NTotal.Value = DBFOpen.GetDoubleData(TSUBTable, "Total")
                 C1NGST.Value = DBFOpen.GetDoubleData(TSUBTable, "GST")
                 C1NPst.Value = DBFOpen.GetDoubleData(TSUBTable, "PST")
-                ' When either box changes state, CheckedChanged runs CalcTaxes. That overwrites
-                ' the stored SubTotal, GST, PST and Total with values recomputed from the Hours
-                ' and PerHour loaded above. SubDate is only loaded after this, so any such
-                ' recompute uses whatever date the control already holds.
-                ChkChgPst.Checked = DBFOpen.GetBooleanData(TSUBTable, "CHGPST")
-                ChkChgGst.Checked = DBFOpen.GetBooleanData(TSUBTable, "CHGGST")
                 If TSUBTable.Get("SubDate").IsNull = True Then
                     C1DSubDate.Value = CDate(Now.Date)
                 Else

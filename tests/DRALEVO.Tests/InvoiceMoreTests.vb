@@ -635,4 +635,22 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub OlderSubletJobKeepsItsStoredTaxWhenOpened()
+        OpenCompany()
+        Try
+            Sql("UPDATE SYSVALUE SET GSTDATE = '2024-01-01', GSTRATE = 0.05, OLDGSTRATE = 0.07")
+            Sql("INSERT INTO SUBLET (SUBLETNO, INVOICE, VENDOR, JOBDESC, SUBDATE, HOURS, PERHOUR, SUBTOTAL, GST, PST, TOTAL, CHGGST, CHGPST) VALUES (1, 1001, 'GLASS', 'Windshield', '2023-06-01', 1, 80, 80, 5.6, 0, 85.6, 1, 0)")
+            Dim f As New EditSubLet(1001, 1, False, "VIEW")
+            f.Show()
+            Application.DoEvents()
+            ' Taxed at the old 7% rate of its own date, as stored.
+            Assert.Equal(5.6, CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NGST").Value))
+            Assert.Equal(85.6, CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotal").Value))
+            f.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
