@@ -29,8 +29,8 @@ Partial Public Class FrmInvoice
         LblFleet.Visible = False
         LblDueDate.Visible = False
         LblCustBal.Visible = False
-        ' Only the CLOSED branch below overwrites the amount paid, so every other invoice shows
-        ' $0.00 here.
+        ' The amount paid is set below from the invoice; $0.00 stands when no invoice row is
+        ' current.
         LblAmt_Paid.Text = Format(0, "$###,###,##0.00")
         ' LblChg is rebuilt from this caption on each load. The user and change date are appended
         ' to it below, so without this reset they would pile up from one record to the next.
@@ -260,6 +260,7 @@ Partial Public Class FrmInvoice
                 LblFeeTotal.Text = "$0.00"
                 LblTotal.Text = Format(GetDoubleData(TInvoiceTable, "Total"), "$###,###,##0.00")
                 LblOutStand.Text = Format(GetDoubleData(TInvoiceTable, "Outstand"), "$###,###,##0.00")
+                LblAmt_Paid.Text = Format(GetDoubleData(TInvoiceTable, "Amt_Paid"), "$###,###,##0.00")
             End If
             ' This label always shows the stored Total without fees, even for closed invoices. It
             ' differs from LblTotal whenever a closed invoice has fees.

@@ -653,4 +653,20 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub OpenInvoiceShowsItsPartPayment()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE) VALUES ('ACME', 'Acme Trucking', 1)")
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, PARTS, GST, PST, TOTAL, AMT_PAID, OUTSTAND, ACCT, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 'OPEN', 'DUE', 100, 5, 0, 105, 40, 65, 1, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Assert.Equal("$40.00", inv.LblAmt_Paid.Text)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
