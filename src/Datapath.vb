@@ -187,7 +187,7 @@ Public Class DataPath
                     FileOpen(1, cSysPath.ToString + "DataFile.Txt", OpenMode.Output)
                     Dim icnt As Integer
                     Dim lExit As Boolean = False
-                    For icnt = 0 To Me.C1CFilePath.ListCount
+                    For icnt = 0 To Me.C1CFilePath.ListCount - 1
                         If Me.C1CFilePath.Columns(0).CellText(icnt).ToString.Trim.ToUpper = cPath.ToString.Trim.ToUpper AndAlso Me.C1CFilePath.Columns(1).CellText(icnt).ToString.Trim.ToUpper = SysVar.iDataFileName.ToString.Trim.ToUpper Then
                             lExit = True
                         End If
