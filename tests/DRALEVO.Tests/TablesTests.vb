@@ -560,4 +560,27 @@ Public Class TablesTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub VehicleLienHolderDeleteRemovesTheSelectedHolder()
+        OpenCompany()
+        Dim tb = Boxes()
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY) VALUES ('SMITH', 'Smith Trucking')")
+            Exec("INSERT INTO TRUCK (TRUCKID, CUST_ID, UNITNO) VALUES (7, 'SMITH', 'U1')")
+            Exec("INSERT INTO TROWN (TROWNID, TRUCKID, COMPANY, CITY) VALUES (3, 7, 'Alpha Bank', 'Toronto')")
+            Exec("INSERT INTO TROWN (TROWNID, TRUCKID, COMPANY, CITY) VALUES (5, 7, 'Beta Bank', 'Ottawa')")
+            FromCustomer(Of CustTruck)("BtnTrucks", Sub(f)
+                                                        Answer(Of FrmTrOwn)(Sub(o)
+                                                                                Ctl(Of Button)(o, "BtnDel").PerformClick()
+                                                                                o.Dispose()
+                                                                            End Sub)
+                                                        f.MnuTruckOwners.PerformClick()
+                                                    End Sub)
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TROWN WHERE TROWNID = 3")))
+            Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TROWN WHERE TROWNID = 5")))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
