@@ -148,35 +148,44 @@ Public Class ChgEmp
             Me.TxtToEmpId.Enabled = False
 
             ' Each UPDATE rewrites every row holding the From ID, and a table with no such rows is
-            ' left unchanged. An exception skips any statements after the one that failed.
+            ' left unchanged. An exception skips the statements after the one that failed and
+            ' rolls back those before it.
+            Dim eTrans As VistaDBTransaction = Nothing
             Try
+                eTrans = SysVar.TConn.BeginTransaction()
 
                 Dim dbcmdAdapt1 As VistaDBDataAdapter = New VistaDBDataAdapter
                 dbcmdAdapt1.UpdateCommand = New VistaDBCommand("UPDATE EMPNOTE SET STAFFID = @ToId WHERE STAFFID = @FromId", SysVar.TConn)
                 dbcmdAdapt1.UpdateCommand.Parameters.AddWithValue("@ToId", sStrToEmpId.ToString)
                 dbcmdAdapt1.UpdateCommand.Parameters.AddWithValue("@FromId", sStrFromEmpId.ToString)
+                dbcmdAdapt1.UpdateCommand.Transaction = eTrans
                 dbcmdAdapt1.UpdateCommand.ExecuteNonQuery()
 
                 Dim dbcmdAdapt2 As VistaDBDataAdapter = New VistaDBDataAdapter
                 dbcmdAdapt2.UpdateCommand = New VistaDBCommand("UPDATE EMPHOURS SET EMPID = @ToId WHERE EMPID = @FromId", SysVar.TConn)
                 dbcmdAdapt2.UpdateCommand.Parameters.AddWithValue("@ToId", sStrToEmpId.ToString)
                 dbcmdAdapt2.UpdateCommand.Parameters.AddWithValue("@FromId", sStrFromEmpId.ToString)
+                dbcmdAdapt2.UpdateCommand.Transaction = eTrans
                 dbcmdAdapt2.UpdateCommand.ExecuteNonQuery()
 
                 Dim dbcmdAdapt3 As VistaDBDataAdapter = New VistaDBDataAdapter
                 dbcmdAdapt3.UpdateCommand = New VistaDBCommand("UPDATE STAFF SET ID = @ToId WHERE ID = @FromId", SysVar.TConn)
                 dbcmdAdapt3.UpdateCommand.Parameters.AddWithValue("@ToId", sStrToEmpId.ToString)
                 dbcmdAdapt3.UpdateCommand.Parameters.AddWithValue("@FromId", sStrFromEmpId.ToString)
+                dbcmdAdapt3.UpdateCommand.Transaction = eTrans
                 dbcmdAdapt3.UpdateCommand.ExecuteNonQuery()
 
                 Dim dbcmdAdapt4 As VistaDBDataAdapter = New VistaDBDataAdapter
                 dbcmdAdapt4.UpdateCommand = New VistaDBCommand("UPDATE DECINV SET EMP_ID = @ToId WHERE EMP_ID = @FromId", SysVar.TConn)
                 dbcmdAdapt4.UpdateCommand.Parameters.AddWithValue("@ToId", sStrToEmpId.ToString)
                 dbcmdAdapt4.UpdateCommand.Parameters.AddWithValue("@FromId", sStrFromEmpId.ToString)
+                dbcmdAdapt4.UpdateCommand.Transaction = eTrans
                 dbcmdAdapt4.UpdateCommand.ExecuteNonQuery()
                 dbcmdAdapt4.Dispose()
+                eTrans.Commit()
 
             Catch exc As Exception
+                If eTrans IsNot Nothing Then eTrans.Rollback()
                 ' After the error is shown, execution falls through so the controls are enabled
                 ' again.
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
