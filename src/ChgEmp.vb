@@ -183,6 +183,7 @@ Public Class ChgEmp
                 dbcmdAdapt4.UpdateCommand.ExecuteNonQuery()
                 dbcmdAdapt4.Dispose()
                 eTrans.Commit()
+                MsgBox("Employee ID Change Complete", MsgBoxStyle.OkOnly, "Change Employee ID")
 
             Catch exc As Exception
                 If eTrans IsNot Nothing Then eTrans.Rollback()
@@ -190,8 +191,6 @@ Public Class ChgEmp
                 ' again.
                 MsgBox(exc.Message, MsgBoxStyle.Critical, "Employee Database Connection - SQL Error")
             End Try
-
-            MsgBox("Employee ID Change Complete", MsgBoxStyle.OkOnly, "Change Employee ID")
 
             Me.BtnMerge.Enabled = True
             Me.BtnExit.Enabled = True
