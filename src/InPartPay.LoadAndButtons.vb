@@ -455,7 +455,7 @@ Partial Public Class InPartPay
         End If
     End Sub
     Private Sub BtnDelete_Click(sender As Object, e As EventArgs) Handles BtnDelete.Click
-        If DbGInAdj.Bookmark >= 0 Then
+        If DbGInAdj.Bookmark >= 0 AndAlso SysFunc.ScrAccess(SysVar.PARTS_MAINTENANCE, "W") Then
             BtnSet(False)
             If MsgBox("Delete Parts Item from Vendor Invoice record Selected?", MsgBoxStyle.YesNo,
                         "Delete Parts Item from Vendor Invoice") = MsgBoxResult.Yes Then

@@ -426,6 +426,38 @@ Public Class PartsTests
     End Sub
 
     <Fact>
+    Public Sub ReceivedLineNotDeletedWithViewOnlyRights()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 5, 9, 1)")
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Dim m As New FrmMain
+            ' A line received, then a user with view-only rights to parts answers Yes to delete it.
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV9")
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "P1")
+                                     Type(r, "C1NQty", "1")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     SysVar.iUserRight = New String("V"c, 23)
+                                     Replies.Enqueue(DialogResult.Yes)
+                                     Ctl(Of Button)(r, "BtnDelete").PerformClick()
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM INADJ WHERE PARTNO = 'P1'"))
+            Assert.Contains("Truck Repair Shop Invoicing System: View / Read Access Only", Boxes)
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PurchaseOrderLineReceivedFromThePOScreen()
         OpenCompany()
         Dim tb = AnswerBoxes()
