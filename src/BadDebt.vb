@@ -102,13 +102,17 @@ Public Class BadDebt
 
                     SysVar.TInvoiceTable.PutBoolean("BadDebt", False)
                     SysVar.TInvoiceTable.PutNull("AsOfBd")
-                ElseIf SysVar.TInvoiceTable.Get("InvDate").IsNull = False Then
-                    ' A date before the invoice date, or an invoice with no date, leaves the
-                    ' record unchanged, yet Post runs and the dialog still returns OK.
-                    If CDate(C1DAsOfBD.Value).Date >= CDate(SysVar.TInvoiceTable.Get("InvDate").Value).Date Then
-                        SysVar.TInvoiceTable.PutBoolean("BadDebt", True)
-                        SysVar.TInvoiceTable.PutDateTime("AsOfBd", CDate(C1DAsOfBD.Value))
-                    End If
+                ElseIf SysVar.TInvoiceTable.Get("InvDate").IsNull = False AndAlso
+                    CDate(C1DAsOfBD.Value).Date >= CDate(SysVar.TInvoiceTable.Get("InvDate").Value).Date Then
+                    SysVar.TInvoiceTable.PutBoolean("BadDebt", True)
+                    SysVar.TInvoiceTable.PutDateTime("AsOfBd", CDate(C1DAsOfBD.Value))
+                Else
+                    ' A date before the invoice date, or an invoice with no date, is refused and
+                    ' the dialog stays open.
+                    MsgBox("Effective Date cannot be before the Invoice Date", MsgBoxStyle.Critical, "Mark Invoices as Bad Debt")
+                    SysVar.TInvoiceTable.Unlock(SysVar.TInvoiceTable.CurrentRow.RowId)
+                    Cursor.Current = Cursors.Default
+                    Exit Sub
                 End If
 
                 SysVar.TInvoiceTable.Post()

@@ -133,6 +133,27 @@ Public Class InvoiceMoreTests
     End Sub
 
     <Fact>
+    Public Sub BadDebtDateBeforeTheInvoiceDateIsRefused()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, INVSTAT, STATUS, TOTAL, OUTSTAND, BADDEBT, VOID) VALUES (1001, 'ACME', '2025-01-10', 'CLOSED', 'DUE', 105, 105, 0, 0)")
+            Dim bd As New BadDebt(1001)
+            Answer(Of BadDebt)(Sub(f)
+                                   Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DAsOfBD").Value = New Date(2025, 1, 5)
+                                   AnswerMsg("OK")
+                                   Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                   If f.DialogResult = DialogResult.None Then Ctl(Of Button)(f, "BtnCancel").PerformClick()
+                               End Sub)
+            Assert.Equal(DialogResult.No, bd.ShowDialog())
+            Assert.Equal(False, Scalar("SELECT BADDEBT FROM INVOICE"))
+            bd.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReOpenClosedInvoiceOnlyWithTheRight()
         OpenCompany()
         Try
