@@ -41,6 +41,7 @@ Partial Public Class InvPart
         ' Everything is reset first. With no SYSVALUE rows, all amounts and rates stay 0 and all
         ' flags stay False, so CalcTaxes adds no tax.
         nCalOTax1 = 0 : nCalOTax2 = 0 : nCalOTax3 = 0 : nCalOTax4 = 0
+        nCalOPer1 = 0 : nCalOPer2 = 0 : nCalOPer3 = 0 : nCalOPer4 = 0
         lEHFGstTax1 = False : lEHFGstTax2 = False : lEHFGstTax3 = False : lEHFGstTax4 = False
         lEHFPstTax1 = False : lEHFPstTax2 = False : lEHFPstTax3 = False : lEHFPstTax4 = False
         nGstPer = 0.0 : nPstPer = 0.0
@@ -75,13 +76,13 @@ Partial Public Class InvPart
             If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1AMT") > 0 Then nCalOTax1 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1AMT"))
             ' This is checked after OTHERTAX1AMT, so when both are above zero OTHERTAX1 is used.
             ' When neither is above zero the per-unit amount stays 0.
-            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") > 0 Then nCalOTax1 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1"))
+            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") > 0 Then nCalOTax1 = 0 : nCalOPer1 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1"))
             If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT") > 0 Then nCalOTax2 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT"))
-            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") > 0 Then nCalOTax2 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2"))
+            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") > 0 Then nCalOTax2 = 0 : nCalOPer2 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2"))
             If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT") > 0 Then nCalOTax3 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT"))
-            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") > 0 Then nCalOTax3 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3"))
+            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") > 0 Then nCalOTax3 = 0 : nCalOPer3 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3"))
             If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT") > 0 Then nCalOTax4 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT"))
-            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") > 0 Then nCalOTax4 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4"))
+            If MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") > 0 Then nCalOTax4 = 0 : nCalOPer4 = CDbl(MyDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4"))
 
             If Not IsDBNull(MyDataSet.Tables("SYSVALUE").Rows(i).Item("GSTDATE")) Then
                 ' GSTRATE applies to invoices dated on or after GSTDATE, compared by date only;
@@ -272,12 +273,12 @@ Partial Public Class InvPart
                 C1NSubTot.Value = nTaxAmt
                 nTotal = C1NPrice.Value
 
-                ' Other taxes are fixed amounts per unit times the quantity, not percentages: 2
-                ' units at 1.50 give 3.00.
-                If ChkChgOtherTax1.Checked = True Then nOTax1 = nCalOTax1 * C1NQty.Value
-                If ChkChgOtherTax2.Checked = True Then nOTax2 = nCalOTax2 * C1NQty.Value
-                If ChkChgOtherTax3.Checked = True Then nOTax3 = nCalOTax3 * C1NQty.Value
-                If ChkChgOtherTax4.Checked = True Then nOTax4 = nCalOTax4 * C1NQty.Value
+                ' Other taxes are a fixed amount per unit times the quantity (2 units at 1.50 give
+                ' 3.00), or a percent of the price (0.05 of 100.00 gives 5.00).
+                If ChkChgOtherTax1.Checked = True Then nOTax1 = nCalOTax1 * C1NQty.Value + nCalOPer1 * nTotal
+                If ChkChgOtherTax2.Checked = True Then nOTax2 = nCalOTax2 * C1NQty.Value + nCalOPer2 * nTotal
+                If ChkChgOtherTax3.Checked = True Then nOTax3 = nCalOTax3 * C1NQty.Value + nCalOPer3 * nTotal
+                If ChkChgOtherTax4.Checked = True Then nOTax4 = nCalOTax4 * C1NQty.Value + nCalOPer4 * nTotal
 
                 If ChkChgGST.Checked = True Then
                     nTaxPer = nGstPer
@@ -333,8 +334,8 @@ Partial Public Class InvPart
 
             Else
                 ' With a quantity of zero the line is priced as one unit: price and levy equal the
-                ' per-unit values. The other taxes are rate times quantity, so here they come out
-                ' 0.
+                ' per-unit values. A per-unit other tax is times quantity, so here it comes out 0;
+                ' a percent one is charged on the one-unit price.
                 C1NPrice.Value = C1NEach.Value
                 nTotal = CDbl(C1NEach.Value)
                 nTotal = Math.Round(nTotal, 2)
@@ -348,10 +349,10 @@ Partial Public Class InvPart
                 ' nDiscAmt is always 0.0 here, so this leaves nTotal unchanged.
                 nTotal = nTotal - nDiscAmt
 
-                If ChkChgOtherTax1.Checked = True Then nOTax1 = nCalOTax1 * C1NQty.Value
-                If ChkChgOtherTax2.Checked = True Then nOTax2 = nCalOTax2 * C1NQty.Value
-                If ChkChgOtherTax3.Checked = True Then nOTax3 = nCalOTax3 * C1NQty.Value
-                If ChkChgOtherTax4.Checked = True Then nOTax4 = nCalOTax4 * C1NQty.Value
+                If ChkChgOtherTax1.Checked = True Then nOTax1 = nCalOTax1 * C1NQty.Value + nCalOPer1 * nTotal
+                If ChkChgOtherTax2.Checked = True Then nOTax2 = nCalOTax2 * C1NQty.Value + nCalOPer2 * nTotal
+                If ChkChgOtherTax3.Checked = True Then nOTax3 = nCalOTax3 * C1NQty.Value + nCalOPer3 * nTotal
+                If ChkChgOtherTax4.Checked = True Then nOTax4 = nCalOTax4 * C1NQty.Value + nCalOPer4 * nTotal
 
                 If ChkChgGST.Checked = True Then
                     nTaxPer = nGstPer

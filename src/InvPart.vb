@@ -37,7 +37,7 @@ Partial Public Class InvPart
     ''' </summary>
     Private TCoreAdjustTable As IVistaDBTable
     Private lDisplay, lCalc As Boolean
-    Private nCalOTax1, nCalOTax2, nCalOTax3, nCalOTax4 As Double              'For Recalculating Tax
+    Private nCalOTax1, nCalOTax2, nCalOTax3, nCalOTax4, nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double              'For Recalculating Tax
     Private lEHFGstTax1, lEHFGstTax2, lEHFGstTax3, lEHFGstTax4, lEHFPstTax1, lEHFPstTax2, lEHFPstTax3, lEHFPstTax4 As Boolean
     Private lGstOnLevy, lPstOnLevy As Boolean
     Private nGstPer, nPstPer As Double

@@ -580,4 +580,33 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PercentOtherTaxIsChargedOnTheLinePrice()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE SYSVALUE SET OTHERTAX1 = 0.05, OTHERTAX1AMT = 0")
+            Sql("UPDATE PARTS SET PRICE = 50, CHGOTHERTAX1 = 1 WHERE PARTNO = 'FLT100'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Answer(Of InvPart)(Sub(p)
+                                   AddLine(p, "TxtPartNo", "FLT100", "C1NQty", 2)
+                                   Ctl(Of Button)(p, "BtnExit").PerformClick()
+                               End Sub)
+            inv.MnuInvParts.PerformClick()
+            Assert.Equal(5.0, CDbl(Scalar("SELECT OTHERTAX1 FROM INVPART")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
