@@ -22,6 +22,7 @@ Public Class EstPart
     Private nCalOTax2 As Double
     Private nCalOTax3 As Double
     Private nCalOTax4 As Double
+    Private nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double    'Other tax percents - charged on the price instead
 
     'Environment Handling FEE's GST and PST Status Other Taxes - Applies to Estimates Only
     Private lEHFGstTax1 As Boolean
@@ -84,18 +85,17 @@ Public Class EstPart
         Dim nTaxBasis As Double = C1NPrice.Value
         'Set Other Tax values
         If ChkChgOtherTax1.Checked = True Then
-            ' The loaded other-tax value is multiplied by quantity, not by price, whether it came
-            ' from the amount column or the percent column.
-            nOTax1 = nCalOTax1 * C1NQty.Value
+            ' The per-unit amount is multiplied by quantity and the percent by the price.
+            nOTax1 = nCalOTax1 * C1NQty.Value + nCalOPer1 * nTaxBasis
         End If
         If ChkChgOtherTax2.Checked = True Then
-            nOTax2 = nCalOTax2 * C1NQty.Value
+            nOTax2 = nCalOTax2 * C1NQty.Value + nCalOPer2 * nTaxBasis
         End If
         If ChkChgOtherTax3.Checked = True Then
-            nOTax3 = nCalOTax3 * C1NQty.Value
+            nOTax3 = nCalOTax3 * C1NQty.Value + nCalOPer3 * nTaxBasis
         End If
         If ChkChgOtherTax4.Checked = True Then
-            nOTax4 = nCalOTax4 * C1NQty.Value
+            nOTax4 = nCalOTax4 * C1NQty.Value + nCalOPer4 * nTaxBasis
         End If
 
         'Calculate GST
@@ -174,6 +174,10 @@ Public Class EstPart
         nCalOTax2 = 0.0
         nCalOTax3 = 0.0
         nCalOTax4 = 0.0
+        nCalOPer1 = 0.0
+        nCalOPer2 = 0.0
+        nCalOPer3 = 0.0
+        nCalOPer4 = 0.0
         lEHFGstTax1 = False
         lEHFGstTax2 = False
         lEHFGstTax3 = False
@@ -231,7 +235,8 @@ Public Class EstPart
                 End If
                 'Levy Environmental Handling Fee Other Taxes - Other Tax 1 - 4 - Then check for the Percent - as Percent will override amount
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX1") > 0 Then
-                    nCalOTax1 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX1")
+                    nCalOTax1 = 0.0
+                    nCalOPer1 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX1")
                 End If
 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX2AMT") > 0 Then
@@ -239,7 +244,8 @@ Public Class EstPart
                 End If
                 'OTHER PERCENT OVERRIDE 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX2") > 0 Then
-                    nCalOTax2 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX2")
+                    nCalOTax2 = 0.0
+                    nCalOPer2 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX2")
                 End If
 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX3AMT") > 0 Then
@@ -247,7 +253,8 @@ Public Class EstPart
                 End If
                 'OTHER PERCENT OVERRIDE 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX3") > 0 Then
-                    nCalOTax3 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX3")
+                    nCalOTax3 = 0.0
+                    nCalOPer3 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX3")
                 End If
 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX4AMT") > 0 Then
@@ -255,7 +262,8 @@ Public Class EstPart
                 End If
                 'OTHER PERCENT OVERRIDE 
                 If .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX4") > 0 Then
-                    nCalOTax4 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX4")
+                    nCalOTax4 = 0.0
+                    nCalOPer4 = .Tables("SYSVALUE").Rows(nRowCnt).Item("OTHERTAX4")
                 End If
 
                 'GST Percent
