@@ -54,6 +54,7 @@ Partial Public Class WOPart
         ' Every tax default is reset first, so an empty SYSVALUE table leaves all rates at zero
         ' and all flags False, which also means dollars stay hidden.
         nCalOTax1 = 0.00 : nCalOTax2 = 0.00 : nCalOTax3 = 0.00 : nCalOTax4 = 0.00
+        nCalOPer1 = 0.00 : nCalOPer2 = 0.00 : nCalOPer3 = 0.00 : nCalOPer4 = 0.00
         lEHFGstTax1 = False : lEHFGstTax2 = False : lEHFGstTax3 = False : lEHFGstTax4 = False
         lEHFPstTax1 = False : lEHFPstTax2 = False : lEHFPstTax3 = False : lEHFPstTax4 = False
         nGstPer = 0.00 : nPstPer = 0.00 : lShowDollars = False : lGstOnLevy = False : lPstOnLevy = False
@@ -85,25 +86,25 @@ Partial Public Class WOPart
             ' The OTHERTAX1 column is checked after OTHERTAX1AMT, so when both are above zero the
             ' OTHERTAX1 value wins; the same order holds for taxes 2 to 4.
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") > 0 Then
-                nCalOTax1 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1")
+                nCalOTax1 = 0.00 : nCalOPer1 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT") > 0 Then
                 nCalOTax2 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") > 0 Then
-                nCalOTax2 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2")
+                nCalOTax2 = 0.00 : nCalOPer2 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT") > 0 Then
                 nCalOTax3 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") > 0 Then
-                nCalOTax3 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3")
+                nCalOTax3 = 0.00 : nCalOPer3 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT") > 0 Then
                 nCalOTax4 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT")
             End If
             If DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") > 0 Then
-                nCalOTax4 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4")
+                nCalOTax4 = 0.00 : nCalOPer4 = DRALEVO1DB.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4")
             End If
             ' With a GSTDATE set, an order dated on or after that day gets GSTRATE and an earlier
             ' one gets OLDGSTRATE. Only the date parts are compared, so an order on the same day

@@ -50,16 +50,16 @@ Partial Public Class WOPart
             nEach = CDbl(C1NPrice.Value)
 
             If ChkChgOtherTax1.Checked = True Then
-                nOtherTax1 = nCalOTax1 * C1NQty.Value
+                nOtherTax1 = nCalOTax1 * C1NQty.Value + nCalOPer1 * nEach
             End If
             If ChkChgOtherTax2.Checked = True Then
-                nOtherTax2 = nCalOTax2 * C1NQty.Value
+                nOtherTax2 = nCalOTax2 * C1NQty.Value + nCalOPer2 * nEach
             End If
             If ChkChgOtherTax3.Checked = True Then
-                nOtherTax3 = nCalOTax3 * C1NQty.Value
+                nOtherTax3 = nCalOTax3 * C1NQty.Value + nCalOPer3 * nEach
             End If
             If ChkChgOtherTax4.Checked = True Then
-                nOtherTax4 = nCalOTax4 * C1NQty.Value
+                nOtherTax4 = nCalOTax4 * C1NQty.Value + nCalOPer4 * nEach
             End If
 
             If ChkChgGST.Checked = True Then
@@ -120,7 +120,8 @@ Partial Public Class WOPart
             C1NOtherTax2.Refresh()
         Else
             ' Quantity zero is priced as one unit: price and levy are the single-unit amounts,
-            ' while the other taxes, multiplied by quantity, come out zero.
+            ' while per-unit other taxes, multiplied by quantity, come out zero (a percent one is
+            ' charged on the single-unit price).
             C1NPrice.Value = C1NEach.Value
             nEach = C1NEach.Value
             nEach = Math.Round(nEach, 2)
@@ -135,16 +136,16 @@ Partial Public Class WOPart
             C1NLevy.Value = nLevyEach
 
             If ChkChgOtherTax1.Checked = True Then
-                nOtherTax1 = nCalOTax1 * C1NQty.Value
+                nOtherTax1 = nCalOTax1 * C1NQty.Value + nCalOPer1 * nEach
             End If
             If ChkChgOtherTax2.Checked = True Then
-                nOtherTax2 = nCalOTax2 * C1NQty.Value
+                nOtherTax2 = nCalOTax2 * C1NQty.Value + nCalOPer2 * nEach
             End If
             If ChkChgOtherTax3.Checked = True Then
-                nOtherTax3 = nCalOTax3 * C1NQty.Value
+                nOtherTax3 = nCalOTax3 * C1NQty.Value + nCalOPer3 * nEach
             End If
             If ChkChgOtherTax4.Checked = True Then
-                nOtherTax4 = nCalOTax4 * C1NQty.Value
+                nOtherTax4 = nCalOTax4 * C1NQty.Value + nCalOPer4 * nEach
             End If
 
             If ChkChgGST.Checked = True Then
