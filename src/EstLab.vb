@@ -22,6 +22,7 @@ Public Class EstLab
     Dim lFleetGST, lFleetPST As Boolean
     'Below Variables added for Other Taxes
     Dim nCalOTax1, nCalOTax2, nCalOTax3, nCalOTax4 As Double
+    Dim nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double    'Other tax percents - charged on the price instead
     ''' <summary>
     ''' Whether GST, or PST on the next line, is also charged on other tax n.
     ''' </summary>
@@ -69,6 +70,10 @@ Public Class EstLab
         nCalOTax2 = 0
         nCalOTax3 = 0
         nCalOTax4 = 0
+        nCalOPer1 = 0
+        nCalOPer2 = 0
+        nCalOPer3 = 0
+        nCalOPer4 = 0
         lEHFGstTax1 = False
         lEHFGstTax2 = False
         lEHFGstTax3 = False
@@ -111,16 +116,16 @@ Public Class EstLab
             ' OTHERTAXn is tested after OTHERTAXnAMT, so when both are above zero OTHERTAXn is
             ' used. When neither is, the fee stays zero.
             If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1AMT") > 0 Then nCalOTax1 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1AMT")
-            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1") > 0 Then nCalOTax1 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1")
+            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1") > 0 Then nCalOTax1 = 0 : nCalOPer1 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX1")
 
             If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2AMT") > 0 Then nCalOTax2 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2AMT")
-            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2") > 0 Then nCalOTax2 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2")
+            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2") > 0 Then nCalOTax2 = 0 : nCalOPer2 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX2")
 
             If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3AMT") > 0 Then nCalOTax3 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3AMT")
-            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3") > 0 Then nCalOTax3 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3")
+            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3") > 0 Then nCalOTax3 = 0 : nCalOPer3 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX3")
 
             If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4AMT") > 0 Then nCalOTax4 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4AMT")
-            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4") > 0 Then nCalOTax4 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4")
+            If dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4") > 0 Then nCalOTax4 = 0 : nCalOPer4 = dsSysValue.Tables("SYSVALUE").Rows(i)("OTHERTAX4")
 
             ' Depends on dEstDate from CheckPstStat. An estimate dated on or after GSTDATE uses
             ' GSTRATE and an earlier one uses OLDGSTRATE. With no GSTDATE, GSTRATE is used.
@@ -379,12 +384,12 @@ Public Class EstLab
         If C1NPstAmt.Value = 0 Then C1NPstAmt.Value = C1NPrice.Value
         nLabCap = C1NPrice.Value
 
-        ' Other taxes are flat amounts per hour, e.g. 2.50 × 3 h = 7.50, and only when their box
-        ' is checked.
-        If ChkChgOtherTax1.Checked Then nOTax1 = nCalOTax1 * C1NHours.Value
-        If ChkChgOtherTax2.Checked Then nOTax2 = nCalOTax2 * C1NHours.Value
-        If ChkChgOtherTax3.Checked Then nOTax3 = nCalOTax3 * C1NHours.Value
-        If ChkChgOtherTax4.Checked Then nOTax4 = nCalOTax4 * C1NHours.Value
+        ' Other taxes are flat amounts per hour, e.g. 2.50 × 3 h = 7.50, or a percent of the
+        ' price, and only when their box is checked.
+        If ChkChgOtherTax1.Checked Then nOTax1 = nCalOTax1 * C1NHours.Value + nCalOPer1 * nLabCap
+        If ChkChgOtherTax2.Checked Then nOTax2 = nCalOTax2 * C1NHours.Value + nCalOPer2 * nLabCap
+        If ChkChgOtherTax3.Checked Then nOTax3 = nCalOTax3 * C1NHours.Value + nCalOPer3 * nLabCap
+        If ChkChgOtherTax4.Checked Then nOTax4 = nCalOTax4 * C1NHours.Value + nCalOPer4 * nLabCap
 
         ' GST is charged on the full price, plus each other tax flagged GSTONTAX in SYSVALUE.
         ' Rates are plain multipliers, so 0.05 gives 5%.
