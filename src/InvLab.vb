@@ -83,6 +83,7 @@ Public Class InvLab
     End Sub
 
     Dim nCalOTax1, nCalOTax2, nCalOTax3, nCalOTax4 As Double
+    Dim nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double    'Other tax percents - charged on the price instead
     Dim lEHFGstTax1, lEHFGstTax2, lEHFGstTax3, lEHFGstTax4 As Boolean
     Dim lEHFPstTax1, lEHFPstTax2, lEHFPstTax3, lEHFPstTax4 As Boolean
     Dim nGstPer As Double
@@ -98,6 +99,10 @@ Public Class InvLab
         nCalOTax2 = 0.00
         nCalOTax3 = 0.00
         nCalOTax4 = 0.00
+        nCalOPer1 = 0.00
+        nCalOPer2 = 0.00
+        nCalOPer3 = 0.00
+        nCalOPer4 = 0.00
         lEHFGstTax1 = False
         lEHFGstTax2 = False
         lEHFGstTax3 = False
@@ -140,16 +145,16 @@ Public Class InvLab
             ' When both columns are positive, the OTHERTAXn column wins. When neither is, the tax
             ' stays 0.
             If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1AMT") > 0 Then nCalOTax1 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1AMT")
-            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1") > 0 Then nCalOTax1 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1")
+            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1") > 0 Then nCalOTax1 = 0.00 : nCalOPer1 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX1")
 
             If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2AMT") > 0 Then nCalOTax2 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2AMT")
-            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2") > 0 Then nCalOTax2 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2")
+            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2") > 0 Then nCalOTax2 = 0.00 : nCalOPer2 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX2")
 
             If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3AMT") > 0 Then nCalOTax3 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3AMT")
-            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3") > 0 Then nCalOTax3 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3")
+            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3") > 0 Then nCalOTax3 = 0.00 : nCalOPer3 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX3")
 
             If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4AMT") > 0 Then nCalOTax4 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4AMT")
-            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4") > 0 Then nCalOTax4 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4")
+            If dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4") > 0 Then nCalOTax4 = 0.00 : nCalOPer4 = dsHead.Tables("SYSVALUE").Rows(i)("OTHERTAX4")
 
             ' GST rate for the invoice date: GSTRATE on or after GSTDATE, OLDGSTRATE before it,
             ' and GSTRATE when no date is set. PST below follows the same rule.
@@ -254,11 +259,11 @@ Public Class InvLab
                 nGrossTaxable = nGrossTaxable - nDisAmt
 
                 ' Other taxes are per-hour amounts from SYSVALUE times hours, e.g. 2.00 x 3 hours
-                ' = 6.00. Unchecked ones stay 0.
-                If ChkChgOtherTax1.Checked = True Then nCalOThrTax1 = nCalOTax1 * C1NHours.Value
-                If ChkChgOtherTax2.Checked = True Then nCalOThrTax2 = nCalOTax2 * C1NHours.Value
-                If ChkChgOtherTax3.Checked = True Then nCalOThrTax3 = nCalOTax3 * C1NHours.Value
-                If ChkChgOtherTax4.Checked = True Then nCalOThrTax4 = nCalOTax4 * C1NHours.Value
+                ' = 6.00, or a percent of the discounted price. Unchecked ones stay 0.
+                If ChkChgOtherTax1.Checked = True Then nCalOThrTax1 = nCalOTax1 * C1NHours.Value + nCalOPer1 * nGrossTaxable
+                If ChkChgOtherTax2.Checked = True Then nCalOThrTax2 = nCalOTax2 * C1NHours.Value + nCalOPer2 * nGrossTaxable
+                If ChkChgOtherTax3.Checked = True Then nCalOThrTax3 = nCalOTax3 * C1NHours.Value + nCalOPer3 * nGrossTaxable
+                If ChkChgOtherTax4.Checked = True Then nCalOThrTax4 = nCalOTax4 * C1NHours.Value + nCalOPer4 * nGrossTaxable
 
                 ' GST is the discounted price times nGstPer, plus GST on each other tax whose
                 ' GSTONTAX flag is set. The rate is a plain multiplier: 180.00 x 0.05 = 9.00, and
@@ -330,11 +335,12 @@ Public Class InvLab
                 End If
                 nGrossTaxable = nGrossTaxable - nDisAmt
 
-                ' This branch runs only with zero hours, so every other tax computed here is 0.
-                If ChkChgOtherTax1.Checked = True Then nCalOThrTax1 = nCalOTax1 * C1NHours.Value
-                If ChkChgOtherTax2.Checked = True Then nCalOThrTax2 = nCalOTax1 * C1NHours.Value
-                If ChkChgOtherTax3.Checked = True Then nCalOThrTax3 = nCalOTax3 * C1NHours.Value
-                If ChkChgOtherTax4.Checked = True Then nCalOThrTax4 = nCalOTax4 * C1NHours.Value
+                ' This branch runs only with zero hours, so every per-hour other tax computed here
+                ' is 0; a percent one is charged on the discounted flat price.
+                If ChkChgOtherTax1.Checked = True Then nCalOThrTax1 = nCalOTax1 * C1NHours.Value + nCalOPer1 * nGrossTaxable
+                If ChkChgOtherTax2.Checked = True Then nCalOThrTax2 = nCalOTax1 * C1NHours.Value + nCalOPer2 * nGrossTaxable
+                If ChkChgOtherTax3.Checked = True Then nCalOThrTax3 = nCalOTax3 * C1NHours.Value + nCalOPer3 * nGrossTaxable
+                If ChkChgOtherTax4.Checked = True Then nCalOThrTax4 = nCalOTax4 * C1NHours.Value + nCalOPer4 * nGrossTaxable
 
                 If ChkChgGst.Checked = True Then
                     nPstPerDel = nGstPer
