@@ -35,6 +35,10 @@ Partial Public Class WOLab
         nCalOTax2 = 0
         nCalOTax3 = 0
         nCalOTax4 = 0
+        nCalOPer1 = 0
+        nCalOPer2 = 0
+        nCalOPer3 = 0
+        nCalOPer4 = 0
         lEHFGstTax1 = False
         lEHFGstTax2 = False
         lEHFGstTax3 = False
@@ -78,25 +82,29 @@ Partial Public Class WOLab
             ' When OTHERTAX1 and OTHERTAX1AMT are both above zero, OTHERTAX1 wins because it is
             ' assigned second; the same holds for taxes 2 to 4.
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX1") > 0 Then
-                nCalOTax1 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX1")
+                nCalOTax1 = 0
+                nCalOPer1 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX1")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX2AMT") > 0 Then
                 nCalOTax2 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX2AMT")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX2") > 0 Then
-                nCalOTax2 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX2")
+                nCalOTax2 = 0
+                nCalOPer2 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX2")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX3AMT") > 0 Then
                 nCalOTax3 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX3AMT")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX3") > 0 Then
-                nCalOTax3 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX3")
+                nCalOTax3 = 0
+                nCalOPer3 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX3")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX4AMT") > 0 Then
                 nCalOTax4 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX4AMT")
             End If
             If SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX4") > 0 Then
-                nCalOTax4 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX4")
+                nCalOTax4 = 0
+                nCalOPer4 = SysVALUEDS.Tables("SYSVALUE").Rows(nI)("OTHERTAX4")
             End If
             If Not IsDBNull(SysVALUEDS.Tables("SYSVALUE").Rows(nI)("GSTDATE")) Then
                 ' The rate in effect on the order date applies. An order dated on or after GSTDATE

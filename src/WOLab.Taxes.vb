@@ -87,11 +87,12 @@ Partial Public Class WOLab
                 nTotalCharge = C1NPrice.Value
                 nAmount = nTotalCharge
 
-                ' Levies are per hour. For example, 2.5 hours at 1.20 gives 3.00.
-                If ChkChgOtherTax1.Checked = True Then nOtherTax1 = nCalOTax1 * C1NHours.Value
-                If ChkChgOtherTax2.Checked = True Then nOtherTax2 = nCalOTax2 * C1NHours.Value
-                If ChkChgOtherTax3.Checked = True Then nOtherTax3 = nCalOTax3 * C1NHours.Value
-                If ChkChgOtherTax4.Checked = True Then nOtherTax4 = nCalOTax4 * C1NHours.Value
+                ' Levies are per hour, or a percent of the price. For example, 2.5 hours at 1.20
+                ' gives 3.00.
+                If ChkChgOtherTax1.Checked = True Then nOtherTax1 = nCalOTax1 * C1NHours.Value + nCalOPer1 * nAmount
+                If ChkChgOtherTax2.Checked = True Then nOtherTax2 = nCalOTax2 * C1NHours.Value + nCalOPer2 * nAmount
+                If ChkChgOtherTax3.Checked = True Then nOtherTax3 = nCalOTax3 * C1NHours.Value + nCalOPer3 * nAmount
+                If ChkChgOtherTax4.Checked = True Then nOtherTax4 = nCalOTax4 * C1NHours.Value + nCalOPer4 * nAmount
 
                 If ChkChgGst.Checked = True Then
                     nTaxRate = nGstPer
@@ -168,15 +169,15 @@ Partial Public Class WOLab
                 nOldHours = C1NHours.Value
             Else
                 ' With zero hours, Each is taken as a flat price, and the per-hour levies below
-                ' all come out as zero.
+                ' all come out as zero; a percent one is charged on the flat price.
                 C1NPrice.Value = C1NEach.Value
                 nTotalCharge = C1NPrice.Value
                 nAmount = nTotalCharge
 
-                If ChkChgOtherTax1.Checked = True Then nOtherTax1 = nCalOTax1 * C1NHours.Value
-                If ChkChgOtherTax2.Checked = True Then nOtherTax2 = nCalOTax2 * C1NHours.Value
-                If ChkChgOtherTax3.Checked = True Then nOtherTax3 = nCalOTax3 * C1NHours.Value
-                If ChkChgOtherTax4.Checked = True Then nOtherTax4 = nCalOTax4 * C1NHours.Value
+                If ChkChgOtherTax1.Checked = True Then nOtherTax1 = nCalOTax1 * C1NHours.Value + nCalOPer1 * nAmount
+                If ChkChgOtherTax2.Checked = True Then nOtherTax2 = nCalOTax2 * C1NHours.Value + nCalOPer2 * nAmount
+                If ChkChgOtherTax3.Checked = True Then nOtherTax3 = nCalOTax3 * C1NHours.Value + nCalOPer3 * nAmount
+                If ChkChgOtherTax4.Checked = True Then nOtherTax4 = nCalOTax4 * C1NHours.Value + nCalOPer4 * nAmount
 
                 If ChkChgGst.Checked = True Then
                     nTaxRate = nGstPer

@@ -76,6 +76,7 @@ Partial Public Class WOLab
     Private nCalOTax2 As Double
     Private nCalOTax3 As Double
     Private nCalOTax4 As Double
+    Private nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double    'Other tax percents - charged on the price instead
     Private lEHFGstTax1 As Boolean
     Private lEHFGstTax2 As Boolean
     Private lEHFGstTax3 As Boolean
