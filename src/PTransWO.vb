@@ -7,6 +7,7 @@ Public Class PTransWO
     Dim cVendor, cPayableInvoice As String
     'Default Tax rate if not found in Parts file
     Dim nCalOTax1, nCalOTax2, nCalOTax3, nCalOTax4 As Double
+    Dim nCalOPer1, nCalOPer2, nCalOPer3, nCalOPer4 As Double    'Other tax percents - charged on the price instead
     Dim lEHFGstTax1, lEHFGstTax2, lEHFGstTax3, lEHFGstTax4 As Boolean
     Dim lEHFPstTax1, lEHFPstTax2, lEHFPstTax3, lEHFPstTax4 As Boolean
     Dim lGstOnLevy, lPstOnLevy As Boolean
@@ -26,6 +27,7 @@ Public Class PTransWO
     ''' </summary>
     Private Sub LoadTaxDefaultValues()
         nCalOTax1 = 0.0 : nCalOTax2 = 0.0 : nCalOTax3 = 0.0 : nCalOTax4 = 0.0
+        nCalOPer1 = 0.0 : nCalOPer2 = 0.0 : nCalOPer3 = 0.0 : nCalOPer4 = 0.0
         lEHFGstTax1 = False : lEHFGstTax2 = False : lEHFGstTax3 = False : lEHFGstTax4 = False
         lEHFPstTax1 = False : lEHFPstTax2 = False : lEHFPstTax3 = False : lEHFPstTax4 = False
         nGstPer = 0.0 : nPstPer = 0.0 : lGstOnLevy = False : lPstOnLevy = False
@@ -58,13 +60,13 @@ Public Class PTransWO
             ' When both the amount and the OTHERTAX field are positive, the OTHERTAX value wins
             ' because it is applied second. Zero or negative values leave the default of 0.
             If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1AMT") > 0 Then nCalOTax1 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1AMT")
-            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1") > 0 Then nCalOTax1 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1")
+            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1") > 0 Then nCalOTax1 = 0.0 : nCalOPer1 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX1")
             If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2AMT") > 0 Then nCalOTax2 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2AMT")
-            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2") > 0 Then nCalOTax2 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2")
+            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2") > 0 Then nCalOTax2 = 0.0 : nCalOPer2 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX2")
             If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3AMT") > 0 Then nCalOTax3 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3AMT")
-            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3") > 0 Then nCalOTax3 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3")
+            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3") > 0 Then nCalOTax3 = 0.0 : nCalOPer3 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX3")
             If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4AMT") > 0 Then nCalOTax4 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4AMT")
-            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4") > 0 Then nCalOTax4 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4")
+            If XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4") > 0 Then nCalOTax4 = 0.0 : nCalOPer4 = XSDat.Tables("SYSVALUE").Rows(X).Item("OTHERTAX4")
             If Not IsDBNull(XSDat.Tables("SYSVALUE").Rows(X).Item("GSTDATE")) Then
                 ' Today on or after GSTDATE uses GSTRATE, earlier uses OLDGSTRATE, and a null date
                 ' uses GSTRATE.
@@ -518,18 +520,18 @@ Public Class PTransWO
         nLevyTot = Math.Round(nLevyTot, 2)
         'Now calculate the other tax if the other tax 1 OR other tax 2 already exist in work order changes.  
         If lChgOth1 Then
-            ' Other taxes are flat amounts per unit, not percentages. Example: 1.50 each times qty
-            ' 3 gives 4.50. Each is added to Total and may itself carry GST or PST.
-            nOthTax1 = nCalOTax1 * nQty
+            ' Other taxes are flat amounts per unit, or a percent of the price. Example: 1.50 each
+            ' times qty 3 gives 4.50. Each is added to Total and may itself carry GST or PST.
+            nOthTax1 = nCalOTax1 * nQty + nCalOPer1 * nFinalCost
         End If
         If lChgOth2 Then
-            nOthTax2 = nCalOTax2 * nQty
+            nOthTax2 = nCalOTax2 * nQty + nCalOPer2 * nFinalCost
         End If
         If lChgOth3 Then
-            nOthTax3 = nCalOTax3 * nQty
+            nOthTax3 = nCalOTax3 * nQty + nCalOPer3 * nFinalCost
         End If
         If lChgOth4 Then
-            nOthTax4 = nCalOTax4 * nQty
+            nOthTax4 = nCalOTax4 * nQty + nCalOPer4 * nFinalCost
         End If
 
         If lGst = True Then
