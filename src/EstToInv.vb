@@ -241,22 +241,22 @@ Module EstToInv
                 ' tax base of 16.434. At a 5% GST rate, GST is 0.82 while Price stays 18.26.
                 dTax = dTax - dDisc
 
-                ' The other taxes come from the quantity alone, so neither the unit price nor the
-                ' discount changes them.
+                ' A per-unit other tax comes from the quantity alone; a percent one is charged on
+                ' the discounted line amount, as GST is.
                 If lChgOtherTax1 Then
-                    dOtherTax1 = CalcOtherTax("TAX1", nQty)
+                    dOtherTax1 = CalcOtherTax("TAX1", nQty, dTax)
                 End If
 
                 If lChgOtherTax2 Then
-                    dOtherTax2 = CalcOtherTax("TAX2", nQty)
+                    dOtherTax2 = CalcOtherTax("TAX2", nQty, dTax)
                 End If
 
                 If lChgOtherTax3 Then
-                    dOtherTax3 = CalcOtherTax("TAX3", nQty)
+                    dOtherTax3 = CalcOtherTax("TAX3", nQty, dTax)
                 End If
 
                 If lChgOtherTax4 Then
-                    dOtherTax4 = CalcOtherTax("TAX4", nQty)
+                    dOtherTax4 = CalcOtherTax("TAX4", nQty, dTax)
                 End If
 
                 ' Calculate the Tax
@@ -557,19 +557,19 @@ Module EstToInv
                 dTax = dTax - dDisc
 
                 If lChgOtherTax1 Then
-                    dOtherTax1 = CalcOtherTax("TAX1", nQty)
+                    dOtherTax1 = CalcOtherTax("TAX1", nQty, dTax)
                 End If
 
                 If lChgOtherTax2 Then
-                    dOtherTax2 = CalcOtherTax("TAX2", nQty)
+                    dOtherTax2 = CalcOtherTax("TAX2", nQty, dTax)
                 End If
 
                 If lChgOtherTax3 Then
-                    dOtherTax3 = CalcOtherTax("TAX3", nQty)
+                    dOtherTax3 = CalcOtherTax("TAX3", nQty, dTax)
                 End If
 
                 If lChgOtherTax4 Then
-                    dOtherTax4 = CalcOtherTax("TAX4", nQty)
+                    dOtherTax4 = CalcOtherTax("TAX4", nQty, dTax)
                 End If
 
                 ' Calculate the Tax

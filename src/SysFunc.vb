@@ -2505,11 +2505,12 @@ Module SysFunc
     End Function
 
     ''' <summary>
-    ''' Returns a per-unit other-tax amount times nQty. OTHERTAXnAMT is tried first, and OTHERTAXn
-    ''' replaces it when positive. Example for TAX1 with OTHERTAX1AMT 2.00, OTHERTAX1 0 and nQty 3:
-    ''' the result is 6.00. Unknown keys and non-positive settings give 0.
+    ''' Returns a per-unit other-tax amount times nQty. OTHERTAXnAMT is tried first, and the
+    ''' OTHERTAXn percent times the line price nPrice replaces it when positive. Example for TAX1
+    ''' with OTHERTAX1AMT 2.00, OTHERTAX1 0 and nQty 3: the result is 6.00. Unknown keys and
+    ''' non-positive settings give 0.
     ''' </summary>
-    Public Function CalcOtherTax(ByVal cWhich As String, ByVal nQty As Double) As Double
+    Public Function CalcOtherTax(ByVal cWhich As String, ByVal nQty As Double, ByVal nPrice As Double) As Double
         Dim nAmount As Double = 0
         Dim tempDataSet As New DataSet, tempAdapter As VistaDBDataAdapter, tempCommand As VistaDBCommand
         Dim OKFlag As Boolean, i As Integer
@@ -2551,28 +2552,28 @@ Module SysFunc
                         nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1AMT") * nQty
                     End If
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") > 0 Then
-                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") * nQty
+                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX1") * nPrice
                     End If
                 Case "TAX2"
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT") > 0 Then
                         nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2AMT") * nQty
                     End If
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") > 0 Then
-                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") * nQty
+                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX2") * nPrice
                     End If
                 Case "TAX3"
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT") > 0 Then
                         nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3AMT") * nQty
                     End If
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") > 0 Then
-                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") * nQty
+                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX3") * nPrice
                     End If
                 Case "TAX4"
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT") > 0 Then
                         nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4AMT") * nQty
                     End If
                     If tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") > 0 Then
-                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") * nQty
+                        nAmount = tempDataSet.Tables("SYSVALUE").Rows(i).Item("OTHERTAX4") * nPrice
                     End If
             End Select
         Next i
