@@ -133,6 +133,27 @@ Public Class InvoiceMoreTests
     End Sub
 
     <Fact>
+    Public Sub BadDebtDateBeforeTheInvoiceDateIsRefused()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, INVSTAT, STATUS, TOTAL, OUTSTAND, BADDEBT, VOID) VALUES (1001, 'ACME', '2025-01-10', 'CLOSED', 'DUE', 105, 105, 0, 0)")
+            Dim bd As New BadDebt(1001)
+            Answer(Of BadDebt)(Sub(f)
+                                   Ctl(Of C1.Win.C1Input.C1DateEdit)(f, "C1DAsOfBD").Value = New Date(2025, 1, 5)
+                                   AnswerMsg("OK")
+                                   Ctl(Of Button)(f, "BtnSave").PerformClick()
+                                   If f.DialogResult = DialogResult.None Then Ctl(Of Button)(f, "BtnCancel").PerformClick()
+                               End Sub)
+            Assert.Equal(DialogResult.No, bd.ShowDialog())
+            Assert.Equal(False, Scalar("SELECT BADDEBT FROM INVOICE"))
+            bd.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReOpenClosedInvoiceOnlyWithTheRight()
         OpenCompany()
         Try
@@ -630,6 +651,40 @@ Public Class InvoiceMoreTests
             Assert.Contains("U14", cDoc)
             Assert.EndsWith(";1;Permit", cDoc)
             ct.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub OlderSubletJobKeepsItsStoredTaxWhenOpened()
+        OpenCompany()
+        Try
+            Sql("UPDATE SYSVALUE SET GSTDATE = '2024-01-01', GSTRATE = 0.05, OLDGSTRATE = 0.07")
+            Sql("INSERT INTO SUBLET (SUBLETNO, INVOICE, VENDOR, JOBDESC, SUBDATE, HOURS, PERHOUR, SUBTOTAL, GST, PST, TOTAL, CHGGST, CHGPST) VALUES (1, 1001, 'GLASS', 'Windshield', '2023-06-01', 1, 80, 80, 5.6, 0, 85.6, 1, 0)")
+            Dim f As New EditSubLet(1001, 1, False, "VIEW")
+            f.Show()
+            Application.DoEvents()
+            ' Taxed at the old 7% rate of its own date, as stored.
+            Assert.Equal(5.6, CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NGST").Value))
+            Assert.Equal(85.6, CDbl(Ctl(Of C1.Win.C1Input.C1NumericEdit)(f, "C1NTotal").Value))
+            f.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub OpenInvoiceShowsItsPartPayment()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE) VALUES ('ACME', 'Acme Trucking', 1)")
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, PARTS, GST, PST, TOTAL, AMT_PAID, OUTSTAND, ACCT, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 'OPEN', 'DUE', 100, 5, 0, 105, 40, 65, 1, 0)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Assert.Equal("$40.00", inv.LblAmt_Paid.Text)
+            inv.Dispose()
             Assert.Empty(errs)
         Finally
             CloseCompany()
