@@ -180,28 +180,26 @@ Public Class DataPath
                 Write(1, cPath.ToString)
                 Write(1, SysVar.iDataFileName.ToString)
                 FileClose(1)
-                If Me.C1CFilePath.ListCount > 0 Then
-                    If System.IO.File.Exists(cPath + "DataFile.Txt") Then
-                        System.IO.File.Delete(cPath + "DataFile.Txt")
-                    End If
-                    FileOpen(1, cSysPath.ToString + "DataFile.Txt", OpenMode.Output)
-                    Dim icnt As Integer
-                    Dim lExit As Boolean = False
-                    For icnt = 0 To Me.C1CFilePath.ListCount - 1
-                        If Me.C1CFilePath.Columns(0).CellText(icnt).ToString.Trim.ToUpper = cPath.ToString.Trim.ToUpper AndAlso Me.C1CFilePath.Columns(1).CellText(icnt).ToString.Trim.ToUpper = SysVar.iDataFileName.ToString.Trim.ToUpper Then
-                            lExit = True
-                        End If
-                        If Me.C1CFilePath.Columns(0).CellText(icnt).ToString.Trim.Length > 0 Then
-                            Write(1, Me.C1CFilePath.Columns(0).CellText(icnt).ToString)
-                            Write(1, Me.C1CFilePath.Columns(1).CellText(icnt).ToString)
-                        End If
-                    Next
-                    If lExit = False Then
-                        Write(1, cPath.ToString)
-                        Write(1, SysVar.iDataFileName.ToString)
-                    End If
-                    FileClose(1)
+                If System.IO.File.Exists(cPath + "DataFile.Txt") Then
+                    System.IO.File.Delete(cPath + "DataFile.Txt")
                 End If
+                FileOpen(1, cSysPath.ToString + "DataFile.Txt", OpenMode.Output)
+                Dim icnt As Integer
+                Dim lExit As Boolean = False
+                For icnt = 0 To Me.C1CFilePath.ListCount - 1
+                    If Me.C1CFilePath.Columns(0).CellText(icnt).ToString.Trim.ToUpper = cPath.ToString.Trim.ToUpper AndAlso Me.C1CFilePath.Columns(1).CellText(icnt).ToString.Trim.ToUpper = SysVar.iDataFileName.ToString.Trim.ToUpper Then
+                        lExit = True
+                    End If
+                    If Me.C1CFilePath.Columns(0).CellText(icnt).ToString.Trim.Length > 0 Then
+                        Write(1, Me.C1CFilePath.Columns(0).CellText(icnt).ToString)
+                        Write(1, Me.C1CFilePath.Columns(1).CellText(icnt).ToString)
+                    End If
+                Next
+                If lExit = False Then
+                    Write(1, cPath.ToString)
+                    Write(1, SysVar.iDataFileName.ToString)
+                End If
+                FileClose(1)
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             Else
                 MsgBox("System Data Files are not in the Folder and Drive Selected!", MsgBoxStyle.Critical, "Set System Data File Path")
