@@ -971,4 +971,21 @@ Public Class SystemTests
         m.MnuFileExit.PerformClick()
         WaitFor(Function() m.IsDisposed)
     End Sub
+
+    ''' <summary>Opening a file while no earlier file is listed (no DataFile.Txt yet) lists it in DataFile.Txt.</summary>
+    <Fact>
+    Public Sub DataPathOpenListsTheFileWhenNoneWasListed()
+        Dim cDir = NewCompany()
+        File.Delete(SysFunc.ReturnUserDataPath() & "DataFile.Txt")
+        Dim dp As New DataPath
+        Ans(Of DataPath)(Sub(f)
+                                Ctl(Of TextBox)(f, "TxtPath").Text = cDir
+                                Ctl(Of TextBox)(f, "TxtFileName").Text = "TEST.VDB6"
+                                Ctl(Of Button)(f, "BtnSave").PerformClick()
+                            End Sub)
+        Assert.Equal(DialogResult.OK, dp.ShowDialog())
+        dp.Dispose()
+        Assert.True(File.Exists(SysFunc.ReturnUserDataPath() & "DataFile.Txt"))
+        Assert.Contains("""" & cDir & """,""TEST.VDB6""", File.ReadAllText(SysFunc.ReturnUserDataPath() & "DataFile.Txt"))
+    End Sub
 End Class
