@@ -153,8 +153,8 @@ Public Class LookInv
         TxtSchName.CharacterCasing = CharacterCasing.Upper
         C1NSchInv.Value = 0
         lColChg = False
-        If ExistGridLayout("SCHINV") Then
-            DbGInv.LoadLayout(ReturnUserDataPath.ToString + "SCHINV.txt")
+        If ExistGridLayout("LOOKINV") Then
+            DbGInv.LoadLayout(ReturnUserDataPath.ToString + "LOOKINV.TXT")
         End If
 
         'Run the SQL Query and display form
