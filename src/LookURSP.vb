@@ -163,7 +163,8 @@ Public Class LookURSP
     End Sub
 
     Private Sub BtnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBrowse.Click
-        ' Reloads the grid using the criteria stored by the constructor.
+        ' Drops the customer and search string given to the constructor, so every invoice is listed.
+        cCustId = "" : cSearchStr = ""
         OpenDatabases(cWSch.ToString())
     End Sub
 
