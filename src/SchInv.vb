@@ -299,7 +299,8 @@ Public Class SchInv
         lColChg = True
     End Sub
     Private Sub DbGInv_FormatText(ByVal sender As Object, ByVal e As C1.Win.C1TrueDBGrid.FormatTextEventArgs) Handles DbGInv.FormatText
-        If e.ColIndex = 0 Then
+        ' Only the current row's customer is shown, not the last row painted.
+        If e.ColIndex = 0 AndAlso e.Row = DbGInv.Row Then
             LblCell.ResetText()
             Dim cWork As String
             cWork = e.Value
