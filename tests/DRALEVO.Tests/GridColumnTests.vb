@@ -107,4 +107,81 @@ Public Class GridColumnTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub InvoiceLookupRestoresTheLayoutSavedOnClose()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, OUTSTAND, STATUS, INVSTAT, VOID) VALUES (101, 'C1', '2024-01-05', 10, 10, 'DUE ', 'CLOSED', 0)")
+            Dim nWidth As Integer = 0
+            ' The first time the company column is widened and the layout saved, as closing saves it on Yes.
+            Answer(Of LookInv)(Sub(d)
+                                   Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv")
+                                   CType(g, DataGridView).Columns(2).Width = 234
+                                   g.SaveLayout(SysFunc.ReturnUserDataPath() & "LOOKINV.TXT")
+                                   SysFunc.SaveGridLayOut("LOOKINV")
+                                   Ctl(Of Button)(d, "BtnExit").PerformClick()
+                               End Sub)
+            Dim f As New LookInv(0, False)
+            f.ShowDialog()
+            f.Dispose()
+            Answer(Of LookInv)(Sub(d)
+                                   nWidth = CType(Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv"), DataGridView).Columns(2).Width
+                                   Ctl(Of Button)(d, "BtnExit").PerformClick()
+                               End Sub)
+            f = New LookInv(0, False)
+            f.ShowDialog()
+            f.Dispose()
+            Assert.Equal(234, nWidth)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PlateLookupViewAllListsEveryInvoice()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, PLATENO, INVDATE, TOTAL, OUTSTAND, STATUS, INVSTAT, VOID) VALUES " &
+                 "(101, 'C1', 'AB1', '2024-01-05', 10, 10, 'DUE ', 'CLOSED', 0), (102, 'C2', 'XY2', '2024-01-06', 20, 20, 'DUE ', 'CLOSED', 0)")
+            Dim nRows As Integer = -1
+            Answer(Of LookURSP)(Sub(d)
+                                    Ctl(Of Button)(d, "BtnBrowse").PerformClick()
+                                    nRows = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbgInvSch").Splits(0).Rows.Count
+                                    Ctl(Of Button)(d, "BtnExit").PerformClick()
+                                End Sub)
+            Dim f As New LookURSP("C1", "PLATENO", "AB")
+            f.ShowDialog()
+            f.Dispose()
+            Assert.Equal(2, nRows)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceSearchLabelShowsTheCurrentRowsCustomer()
+        OpenCompany()
+        Try
+            Exec("INSERT INTO CUSTOMER (CUST_ID, COMPANY, PHONE) VALUES ('C1', 'First', '4165550101'), ('C2', 'Second', '4165550202')")
+            Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, OUTSTAND, STATUS, INVSTAT, VOID) VALUES " &
+                 "(101, 'C1', '2024-01-05', 10, 10, 'DUE ', 'CLOSED', 0), (102, 'C2', '2024-01-06', 20, 20, 'DUE ', 'CLOSED', 0)")
+            Dim cSeen As String = ""
+            Answer(Of SchInv)(Sub(d)
+                                  Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv")
+                                  g.Refresh()
+                                  cSeen = Ctl(Of Label)(d, "LblCell").Text
+                                  g.Bookmark = 1
+                                  g.Refresh()
+                                  cSeen &= "/" & Ctl(Of Label)(d, "LblCell").Text
+                                  Ctl(Of Button)(d, "BtnExit").PerformClick()
+                              End Sub)
+            Dim f As New SchInv(101, "INVOICE_INVOICE")
+            f.ShowDialog()
+            f.Dispose()
+            Assert.Matches("^[^/]*555-0101[^/]*/[^/]*555-0202", cSeen)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
