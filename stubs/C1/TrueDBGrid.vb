@@ -748,19 +748,20 @@ Namespace C1.Win.C1TrueDBGrid
             End If
         End Sub
         ''' <summary>Reads a layout written by SaveLayout from a file name or a Stream; it is applied now
-        ''' and again after each binding.</summary>
+        ''' and again after each binding. The file is opened by its name as given, so under MONO_IOMAP
+        ''' a name in other case finds it as on Windows (File.Exists would not); a missing file loads nothing.</summary>
         Public Sub LoadLayout(source As Object)
             Dim doc As New System.Xml.XmlDocument
             Try
                 Dim s = TryCast(source, System.IO.Stream)
                 If s IsNot Nothing Then
                     doc.Load(s)
-                ElseIf System.IO.File.Exists(CStr(source)) Then
-                    doc.Load(CStr(source))
                 Else
-                    Return
+                    doc.Load(CStr(source))
                 End If
             Catch ex As System.Xml.XmlException
+                Return
+            Catch ex As System.IO.IOException
                 Return
             End Try
             Dim l = GridLayout.FromXml(doc)
