@@ -108,31 +108,39 @@ Public Class GridColumnTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Widens the third column of grid DbGInv and saves the layout under cName as closing saves it on
+    ''' Yes, then opens the screen again and gives that column's width.
+    ''' </summary>
+    Private Shared Function RestoredWidth(Of T As Form)(ByVal NewForm As Func(Of T), ByVal cName As String) As Integer
+        Dim nWidth As Integer = 0
+        Answer(Of T)(Sub(d)
+                         Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv")
+                         CType(g, DataGridView).Columns(2).Width = 234
+                         g.SaveLayout(SysFunc.ReturnUserDataPath() & cName & ".TXT")
+                         SysFunc.SaveGridLayOut(cName)
+                         Ctl(Of Button)(d, "BtnExit").PerformClick()
+                     End Sub)
+        Dim f As T = NewForm()
+        f.ShowDialog()
+        f.Dispose()
+        Answer(Of T)(Sub(d)
+                         nWidth = CType(Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv"), DataGridView).Columns(2).Width
+                         Ctl(Of Button)(d, "BtnExit").PerformClick()
+                     End Sub)
+        f = NewForm()
+        f.ShowDialog()
+        f.Dispose()
+        Return nWidth
+    End Function
+
     <Fact>
-    Public Sub InvoiceLookupRestoresTheLayoutSavedOnClose()
+    Public Sub InvoiceSearchesRestoreTheLayoutSavedOnClose()
         OpenCompany()
         Try
             Exec("INSERT INTO INVOICE (INVOICE, CUST_ID, INVDATE, TOTAL, OUTSTAND, STATUS, INVSTAT, VOID) VALUES (101, 'C1', '2024-01-05', 10, 10, 'DUE ', 'CLOSED', 0)")
-            Dim nWidth As Integer = 0
-            ' The first time the company column is widened and the layout saved, as closing saves it on Yes.
-            Answer(Of LookInv)(Sub(d)
-                                   Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv")
-                                   CType(g, DataGridView).Columns(2).Width = 234
-                                   g.SaveLayout(SysFunc.ReturnUserDataPath() & "LOOKINV.TXT")
-                                   SysFunc.SaveGridLayOut("LOOKINV")
-                                   Ctl(Of Button)(d, "BtnExit").PerformClick()
-                               End Sub)
-            Dim f As New LookInv(0, False)
-            f.ShowDialog()
-            f.Dispose()
-            Answer(Of LookInv)(Sub(d)
-                                   nWidth = CType(Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(d, "DbGInv"), DataGridView).Columns(2).Width
-                                   Ctl(Of Button)(d, "BtnExit").PerformClick()
-                               End Sub)
-            f = New LookInv(0, False)
-            f.ShowDialog()
-            f.Dispose()
-            Assert.Equal(234, nWidth)
+            Assert.Equal(234, RestoredWidth(Function() New LookInv(0, False), "LOOKINV"))
+            Assert.Equal(234, RestoredWidth(Function() New SchInv(0, ""), "SCHINV"))
         Finally
             CloseCompany()
         End Try
