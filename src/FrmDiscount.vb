@@ -20,11 +20,13 @@ Public Class FrmDiscount
         Dim nDiscount As Double = C1NDiscount.Value
 
         Dim nDispPer As Double = C1NDispPer.Value
-        ' A value of 1 or more is taken as a whole percent and scaled to a fraction, so 15 becomes
-        ' 0.15. Exactly 1 also becomes 0.01. The column stores the fraction.
-        If nDispPer >= 1 Then
+        ' A value over 1 is taken as a whole percent and scaled to a fraction, so 15 becomes
+        ' 0.15; exactly 1 is the whole base. The column stores the fraction, but 100% as 100,
+        ' since its readers take a stored 1 as 1%.
+        If nDispPer > 1 Then
             nDispPer = nDispPer / 100
         End If
+        If nDispPer = 1 Then nDispPer = 100
         Cursor.Current = Cursors.Hand
         Try
             Using UpdI As New VistaDB.Provider.VistaDBDataAdapter
@@ -81,6 +83,8 @@ Public Class FrmDiscount
         ' One row is expected per invoice. With no row, both fields keep 0 and the base stays 0.
         For I = 0 To dsI.Tables("INVOICE").Rows.Count - 1
             C1NDispPer.Value = dsI.Tables("INVOICE").Rows(I).Item("DISPPER")
+            ' A whole percent (100% is stored as 100) is shown as its fraction.
+            If C1NDispPer.Value > 1 Then C1NDispPer.Value = C1NDispPer.Value / 100
             C1NDiscount.Value = dsI.Tables("INVOICE").Rows(I).Item("DISCOUNT")
             ' The discount base is labour when that setting is on, plus parts when that one is on.
             ' For example, labour 200 and parts 50 give 250.
@@ -184,7 +188,7 @@ Public Class FrmDiscount
 
     Private Sub C1NDispPer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles C1NDispPer.Validating
         Dim nDispPer As Double = C1NDispPer.Value
-        If nDispPer >= 1 Then
+        If nDispPer > 1 Then
             nDispPer = nDispPer / 100
         End If
         If nDispPer > 0 Then
