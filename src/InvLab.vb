@@ -74,10 +74,12 @@ Public Class InvLab
 
     ''' <summary>
     ''' Sets the taxable amount to hours times rate, e.g. 2.5 x 80.00 = 200.00. It runs before
-    ''' CalcTaxes when hours or rate is validated.
+    ''' CalcTaxes when hours or rate is validated, and acts only on a new rate: a typed taxable
+    ''' amount, or the code's or the picked rate's, is kept, and CalcTaxes rescales it for new hours.
     ''' </summary>
     Private Sub PstSetAmount()
         Dim nPstAmt As Double
+        If lUserPst = True Or C1NEach.Value = nOldRate Then Exit Sub
         nPstAmt = C1NHours.Value * C1NEach.Value
         C1NPstAmt.Value = Math.Round(nPstAmt, 2)
     End Sub
@@ -1613,12 +1615,14 @@ Public Class InvLab
 
     ''' <summary>
     ''' Copies the chosen rate into C1NEach. It sets the taxable amount to hours times the row's
-    ''' taxable figure, e.g. 2.5 x 60.00 = 150.00. With zero hours, the figure is used as is.
+    ''' taxable figure, e.g. 2.5 x 60.00 = 150.00. With zero hours, the figure is used as is. The
+    ''' rate is noted as calculated, so leaving the rate field keeps that taxable amount.
     ''' </summary>
     Private Sub C1LPrice_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1LPrice.DoubleClick
         If C1LPrice.SelectedIndex >= 0 Then
             Dim nTempVal As Double = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 0).ToString.Trim())
             C1NEach.Value = nTempVal
+            nOldRate = C1NEach.Value
             nTempVal = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 2).ToString.Trim())
             If C1NHours.Value <> 0 Then
                 C1NPstAmt.Value = Math.Round(C1NHours.Value * nTempVal, 2)
