@@ -38,7 +38,7 @@ Partial Public Class InvHead
                 C1DDueDate.Value = DateAdd(DateInterval.Day, ReturnDueDays, Now)
             Else
                 If nCustDueDays = 1 Then
-                    C1DDueDate.Value = dDefaultDue
+                    C1DDueDate.Value = C1DInvDate.Value
                 Else
                     C1DDueDate.Value = DateAdd(DateInterval.Day, nCustDueDays, Now)
                 End If
@@ -51,7 +51,7 @@ Partial Public Class InvHead
                     C1DDueDate.Value = DateAdd(DateInterval.Day, ReturnDueDays, Now)
                 Else
                     If nCustDueDays = 1 Then
-                        C1DDueDate.Value = dDefaultDue
+                        C1DDueDate.Value = C1DInvDate.Value
                     Else
                         C1DDueDate.Value = DateAdd(DateInterval.Day, nCustDueDays, Now)
                     End If
