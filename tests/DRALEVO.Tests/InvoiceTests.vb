@@ -609,4 +609,102 @@ Public Class InvoiceTests
             CloseCompany()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub RefusedOldInvoiceDateKeepsTheDueOnReceiptDateToday()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE CUSTOMER SET DUEDAYS = 1 WHERE CUST_ID = 'ACME'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Dim dDue As Date
+            AnswerMsg("No")
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of C1.Win.C1Input.C1DateEdit)(h, "C1DDueDate").Value = Date.Today
+                                   Ctl(Of C1.Win.C1Input.C1DateEdit)(h, "C1DInvDate").Value = Date.Today.AddDays(-200)
+                                   Leave(Ctl(Of Control)(h, "C1DInvDate"))
+                                   dDue = CDate(Ctl(Of C1.Win.C1Input.C1DateEdit)(h, "C1DDueDate").Value)
+                                   Ctl(Of Button)(h, "BtnCancel").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Assert.Equal(Date.Today, dDue.Date)
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LabourCodeTaxableAmountKeptAndRescaledForNewHours()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE LABOUR SET PSTAMT = 60 WHERE LABNO = 'BRAKES'")
+            Dim m As New FrmMain
+            m.MnuInvoicing.PerformClick()
+            Dim inv = Application.OpenForms.OfType(Of FrmInvoice).First()
+            Answer(Of InvHead)(Sub(h)
+                                   Ctl(Of TextBox)(h, "TxtCust_Id").Text = "ACME"
+                                   Leave(Ctl(Of TextBox)(h, "TxtCust_Id"))
+                                   Ctl(Of Button)(h, "BtnSave").PerformClick()
+                               End Sub)
+            inv.MnuInvNew.PerformClick()
+            Dim nFirst As Double
+            Answer(Of InvLab)(Sub(l)
+                                  ' Hours, code and rate left in turn, as the user tabs.
+                                  Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 2
+                                  Leave(Ctl(Of Control)(l, "C1NHours"))
+                                  Ctl(Of TextBox)(l, "TxtLabNo").Text = "BRAKES"
+                                  Leave(Ctl(Of TextBox)(l, "TxtLabNo"))
+                                  Leave(Ctl(Of Control)(l, "C1NEach"))
+                                  Ctl(Of Button)(l, "BtnSave").PerformClick()
+                                  nFirst = CDbl(Scalar("SELECT PSTAMT FROM INVLAB"))
+                                  ' Edited to 3 hours: 60.00 taxable an hour stays.
+                                  Ctl(Of Button)(l, "BtnEdit").PerformClick()
+                                  Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 3
+                                  Leave(Ctl(Of Control)(l, "C1NHours"))
+                                  Ctl(Of Button)(l, "BtnSave").PerformClick()
+                                  Ctl(Of Button)(l, "BtnExit").PerformClick()
+                              End Sub)
+            inv.MnuInvLabour.PerformClick()
+            Assert.Equal(120.0, nFirst)
+            Assert.Equal(180.0, CDbl(Scalar("SELECT PSTAMT FROM INVLAB")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DiscountOfTheWholeLabourIsAHundredPercent()
+        OpenCompany()
+        Try
+            Masters()
+            Sql("UPDATE SYSVALUE SET LABOURDISCOUNT = 1")
+            Sql("INSERT INTO INVOICE (INVOICE, CUST_ID, COMPANY, INVDATE, INVSTAT, STATUS, LABOUR, TOTAL, VOID) VALUES (1001, 'ACME', 'Acme Trucking', '2025-01-06', 'OPEN', 'DUE', 180, 180, 0)")
+            Sql("INSERT INTO INVLAB (INVOICE, DETID, LABNO, HOURS, EACH, PRICE, PSTAMT, LINETOTAL) VALUES (1001, 1, 'OILCHG', 2, 90, 180, 180, 180)")
+            Dim inv As New FrmInvoice(1001)
+            inv.Show()
+            Application.DoEvents()
+            Answer(Of FrmDiscount)(Sub(d)
+                                       Ctl(Of C1.Win.C1Input.C1NumericEdit)(d, "C1NDiscount").Value = 180
+                                       Leave(Ctl(Of Control)(d, "C1NDiscount"))
+                                       Leave(Ctl(Of Control)(d, "C1NDispPer"))
+                                       Ctl(Of Button)(d, "BtnSave").PerformClick()
+                                   End Sub)
+            inv.MnuInvEditDiscount.PerformClick()
+            Assert.Equal(180.0, CDbl(Scalar("SELECT DISCOUNT FROM INVOICE")))
+            inv.Dispose()
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
