@@ -54,8 +54,9 @@ Public Class PartsClearInActive
             LblMsg.Refresh()
             Dim qty As Long = DBFOpen.GetInt64Data(oPartTable, "Qty")
             ' Only parts with Active false and a non-zero Qty are cleared. Active parts keep their
-            ' counts even when non-zero.
-            If qty <> 0 And DBFOpen.GetBooleanData(oPartTable, "Active") = False Then
+            ' counts even when non-zero. A part whose record cannot be locked is left as it is, with
+            ' no adjustment entry.
+            If qty <> 0 And DBFOpen.GetBooleanData(oPartTable, "Active") = False AndAlso DBFOpen.LockRecord(oPartTable, "Parts Inventory Record") Then
                 Dim adjid As Long = SysFunc.ReturnNextInt64Id("INADJ", "ADJID")
                 oInadjTable.Insert()
                 oInadjTable.PutInt64("AdjId", adjid)
@@ -81,14 +82,11 @@ Public Class PartsClearInActive
                 oInadjTable.PutDateTime("ChgDate", Now)
                 oInadjTable.Post()
                 oInadjTable.Unlock(oInadjTable.CurrentRow.RowId)
-                ' The adjustment is already posted here. If the lock fails, the part keeps its Qty
-                ' and QtyIn.
-                If DBFOpen.LockRecord(oPartTable, "Parts Inventory Record") Then
-                    oPartTable.PutInt64("Qty", 0)
-                    oPartTable.PutInt64("QtyIn", 0)
-                    oPartTable.Post()
-                    oPartTable.Unlock(oPartTable.CurrentRow.RowId)
-                End If
+                ' The part record was locked before the adjustment was written.
+                oPartTable.PutInt64("Qty", 0)
+                oPartTable.PutInt64("QtyIn", 0)
+                oPartTable.Post()
+                oPartTable.Unlock(oPartTable.CurrentRow.RowId)
             End If
             oPartTable.Next()
         End While
