@@ -667,6 +667,7 @@ Public Class FrmParts
             lFirst = True
             C1CPartCat.SelectedIndex = C1CPartCat.FindStringExact(iPartCatCode.ToString)
             LoadPartCategory(cCode.ToString)
+            OpenDatabases(" ", "PARTNO")
             HighlightRec(cCode.ToString)
         End If
         NewPart.Dispose()
