@@ -116,7 +116,7 @@ Partial Public Class InPartPay
                 ' parts flagged COREPART.
                 If DBFOpen.GetBooleanData(TINVENTORYTable, "COREPART") Then
                     nCurQty = DBFOpen.GetInt64Data(TINVENTORYTable, "CoreQty")
-                    nQtyIn = nCurQty - nOldCoreQty
+                    nQtyIn = DBFOpen.GetInt64Data(TINVENTORYTable, "CoreQtyIn") - nOldCoreQty
                     nCurQty = nCurQty - nOldCoreQty
                     TINVENTORYTable.PutInt64("CoreQty", nCurQty)
                     TINVENTORYTable.PutInt64("CoreQtyIn", nQtyIn)
