@@ -215,6 +215,12 @@ Public Class InAdj
             Return
         End If
         If iNewInAdj = True Then
+            ' The part record is locked before the receipt row is written, so a part that another
+            ' user holds leaves nothing saved.
+            Dim cLockPart As String = SysFunc.FillInSpace(TxtPartNo.Text.ToString, 20)
+            If TINVENTORYTable.Find("PARTNO:" + SysFunc.PrepareStr(cLockPart.ToString), "PARTS_PARTNO", False, False) AndAlso DBFOpen.LockRecord(TINVENTORYTable, "Parts Inventory Record") = False Then
+                Return
+            End If
             nId = SysFunc.ReturnNextInt64Id("INADJ", "ADJID")
             TADJUSTTable.Insert()
             TADJUSTTable.PutInt64("AdjId", nId)
