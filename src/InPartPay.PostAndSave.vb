@@ -62,9 +62,15 @@ Partial Public Class InPartPay
 
         'Save the Adjustment Record
         Dim nLastId As Int64 = nAdjId
+        ' The line's part record is locked before anything is written, so a part that another user
+        ' holds leaves the line and the stock as they were.
+        Dim sLockPart As String = FillInSpace(TxtPartNo.Text.ToString, 20)
         ' New rows take the next ADJID. Existing rows must be found and locked first, otherwise
         ' nothing is written.
         If lNewInAdj Then
+            If TINVENTORYTable.Find("PARTNO:" + PrepareStr(sLockPart.ToString), "PARTS_PARTNO", False, False) AndAlso LockRecord(TINVENTORYTable, "Parts Inventory Record") = False Then
+                Exit Sub
+            End If
             nLastId = ReturnNextInt64Id("INADJ", "ADJID")
             TADJUSTTable.Insert()
             TADJUSTTable.PutInt64("AdjId", nLastId)
@@ -76,6 +82,10 @@ Partial Public Class InPartPay
             End If
             If LockRecord(TADJUSTTable, "Parts Inventory Item Received") = False Then
                 MsgBox("Part Received Record Locked by another.  Cannot Save record.", MsgBoxStyle.Critical, "Save Changes to Part Item Received Record")
+                Exit Sub
+            End If
+            If TINVENTORYTable.Find("PARTNO:" + PrepareStr(sLockPart.ToString), "PARTS_PARTNO", False, False) AndAlso LockRecord(TINVENTORYTable, "Parts Inventory Record") = False Then
+                TADJUSTTable.Unlock(TADJUSTTable.CurrentRow.RowId)
                 Exit Sub
             End If
             'Before posting, update Sold By user record
@@ -137,8 +147,8 @@ Partial Public Class InPartPay
             sTemp = FillInSpace(sTemp.ToString, 20)
         End If
 
-        ' If the part isn't found or its record is locked, the adjustment row above stays posted
-        ' but no quantity is added to inventory.
+        ' Its record was locked before the adjustment row was written. If the part isn't found,
+        ' the adjustment row above stays posted but no quantity is added to inventory.
         If TINVENTORYTable.Find("PARTNO:" + PrepareStr(sTemp.ToString), "PARTS_PARTNO", False, False) Then
             If LockRecord(TINVENTORYTable, "Parts Inventory Record") Then
                 Dim PrevCost As Double = C1NPrice.Value
