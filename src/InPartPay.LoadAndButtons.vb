@@ -461,6 +461,11 @@ Partial Public Class InPartPay
                         "Delete Parts Item from Vendor Invoice") = MsgBoxResult.Yes Then
                 ' The id is read only after confirmation, from the row still selected.
                 Dim nAdId As Long = Val(DbGInAdj(DbGInAdj.Bookmark, 8).ToString)
+                ' The line's quantities come back off the part's stock first, as an edit backs
+                ' them out.
+                nAdjId = nAdId
+                LoadInAdjRec()
+                UpdatePartsTableRec(nAdId)
                 DBFOpen.DeleteInt64RecordFromTable("INADJ", "ADJID", nAdId)
                 ' The invoice total is recalculated before the grid is reloaded, so both reflect
                 ' the deletion.
