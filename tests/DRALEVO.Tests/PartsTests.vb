@@ -520,4 +520,203 @@ Public Class PartsTests
             CloseCompany()
         End Try
     End Sub
+
+    ''' <summary>Holds the PARTS row of the part given, as another user does, until the database is closed.</summary>
+    Private Shared Function HoldPart(ByVal cPart As String) As VistaDB.DDA.IVistaDBDatabase
+        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+        Dim tPart = other.OpenTable("PARTS", False, False)
+        Assert.True(tPart.Find("PARTNO:" & SysFunc.PrepareStr(SysFunc.FillInSpace(cPart, 20)), "PARTS_PARTNO", False, False))
+        tPart.Lock(tPart.CurrentRow.RowId)
+        Return other
+    End Function
+
+    <Fact>
+    Public Sub InActivePartAnotherUserHoldsIsNotZeroed()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('OLD1', 'Old part', 4, 4, 5, 9, 0)")
+            Dim other = HoldPart("OLD1")
+            Dim m As New FrmMain
+            Answer(Of PartsClearInActive)(Sub(z)
+                                              Replies.Enqueue(DialogResult.Yes) : Replies.Enqueue(DialogResult.Yes)
+                                              Ctl(Of Button)(z, "BtnProceed").PerformClick()
+                                          End Sub)
+            m.MnuPartsInActiveInventoryZero.PerformClick()
+            ' The part keeps its 4 and no adjustment stands against it.
+            Assert.Equal(4L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'OLD1'"))
+            Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Contains(Boxes, Function(b) b.StartsWith("Record lock failed:"))
+            other.Close()
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartEditedShowsItsNewDescriptionInTheList()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 5, 9, 1)")
+            Dim m As New FrmMain
+            Dim cShown As String = ""
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of PartEdit)(Sub(p)
+                                                            Type(p, "TxtDesc", "Oil filter")
+                                                            Ctl(Of Button)(p, "BtnSave").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnEdit").PerformClick()
+                                    Dim g = Ctl(Of C1.Win.C1TrueDBGrid.C1TrueDBGrid)(f, "DbGPart")
+                                    cShown = g(g.Bookmark, 1).ToString.Trim
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            Assert.Equal("Oil filter", Scalar("SELECT DESCRIPT FROM PARTS WHERE PARTNO = 'P1'").ToString.Trim)
+            Assert.Equal("Oil filter", cShown)
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CoreLineEditedKeepsTheCoresReceivedBefore()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE, COREPART, COREPRICE, COREQTY, COREQTYIN) VALUES ('ALT1', 'Alternator', 1, 1, 50, 90, 1, 1, 12, 2, 10)")
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Dim m As New FrmMain
+            ' 3 cores received, then the line corrected to 1: on hand 2 + 1, received in all 10 + 1.
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV10")
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "ALT1")
+                                     Type(r, "C1NQty", "1")
+                                     Type(r, "C1NCoreQty", "3")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnEdit").PerformClick()
+                                     Type(r, "C1NCoreQty", "1")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal(3L, Scalar("SELECT COREQTY FROM PARTS WHERE PARTNO = 'ALT1'"))
+            Assert.Equal(11L, Scalar("SELECT COREQTYIN FROM PARTS WHERE PARTNO = 'ALT1'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptOfAPartAnotherUserHoldsIsNotSaved()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 2, 5, 9, 1)")
+            Dim other = HoldPart("P1")
+            Dim m As New FrmMain
+            Answer(Of InAdj)(Sub(a)
+                                 Type(a, "TxtPartNo", "P1")
+                                 Type(a, "C1NQty", "3")
+                                 Ctl(Of Button)(a, "BtnSave").PerformClick()
+                                 If a.Visible Then Ctl(Of Button)(a, "BtnCancel").PerformClick()
+                             End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            ' Neither the receipt nor the stock changes while the part is held.
+            Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Equal(2L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Contains(Boxes, Function(b) b.StartsWith("Record lock failed:"))
+            other.Close()
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedLineOfAPartAnotherUserHoldsIsNotSaved()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 2, 5, 9, 1)")
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Dim m As New FrmMain
+            Dim other As VistaDB.DDA.IVistaDBDatabase = Nothing
+            ' 4 received; then, while another user holds the part, the line corrected to 3 and
+            ' another line of 5 added: both are refused.
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV11")
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "P1")
+                                     Type(r, "C1NQty", "4")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     other = HoldPart("P1")
+                                     Ctl(Of Button)(r, "BtnEdit").PerformClick()
+                                     Type(r, "C1NQty", "3")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnCancel").PerformClick()
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "P1")
+                                     Type(r, "C1NQty", "5")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Ctl(Of Button)(r, "BtnCancel").PerformClick()
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            other.Close()
+            Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Equal(4L, Scalar("SELECT QTY FROM INADJ WHERE PARTNO = 'P1'"))
+            Assert.Equal(6L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(2, Boxes.Where(Function(b) b.StartsWith("Record lock failed:")).Count)
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedLineDeletedTakesItsQuantityOffStock()
+        OpenCompany()
+        Dim tb = AnswerBoxes()
+        Try
+            Sql("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Sql("INSERT INTO APTYPE (APCODE, DESCRIPT) VALUES ('PARTS', 'Parts')")
+            Sql("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 2, 2, 5, 9, 1)")
+            Sql("UPDATE SYSVALUE SET POTOPAYABLE = 1")
+            Dim m As New FrmMain
+            ' 4 received by mistake, then the line deleted: the part is back to 2.
+            Answer(Of InPartPay)(Sub(r)
+                                     Type(r, "TxtVendor", "ACME")
+                                     Type(r, "TxtInvoiceNum", "INV12")
+                                     Ctl(Of Button)(r, "BtnAdd").PerformClick()
+                                     Type(r, "TxtPartNo", "P1")
+                                     Type(r, "C1NQty", "4")
+                                     Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                     Replies.Enqueue(DialogResult.Yes)
+                                     Ctl(Of Button)(r, "BtnDelete").PerformClick()
+                                     Ctl(Of Button)(r, "BtnExit").PerformClick()
+                                 End Sub)
+            m.MnuPartsReceiveInAdj.PerformClick()
+            Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Equal(2L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(2L, Scalar("SELECT QTYIN FROM PARTS WHERE PARTNO = 'P1'"))
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
