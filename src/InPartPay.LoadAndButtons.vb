@@ -116,7 +116,7 @@ Partial Public Class InPartPay
                 ' parts flagged COREPART.
                 If DBFOpen.GetBooleanData(TINVENTORYTable, "COREPART") Then
                     nCurQty = DBFOpen.GetInt64Data(TINVENTORYTable, "CoreQty")
-                    nQtyIn = nCurQty - nOldCoreQty
+                    nQtyIn = DBFOpen.GetInt64Data(TINVENTORYTable, "CoreQtyIn") - nOldCoreQty
                     nCurQty = nCurQty - nOldCoreQty
                     TINVENTORYTable.PutInt64("CoreQty", nCurQty)
                     TINVENTORYTable.PutInt64("CoreQtyIn", nQtyIn)
@@ -461,6 +461,11 @@ Partial Public Class InPartPay
                         "Delete Parts Item from Vendor Invoice") = MsgBoxResult.Yes Then
                 ' The id is read only after confirmation, from the row still selected.
                 Dim nAdId As Long = Val(DbGInAdj(DbGInAdj.Bookmark, 8).ToString)
+                ' The line's quantities come back off the part's stock first, as an edit backs
+                ' them out.
+                nAdjId = nAdId
+                LoadInAdjRec()
+                UpdatePartsTableRec(nAdId)
                 DBFOpen.DeleteInt64RecordFromTable("INADJ", "ADJID", nAdId)
                 ' The invoice total is recalculated before the grid is reloaded, so both reflect
                 ' the deletion.
