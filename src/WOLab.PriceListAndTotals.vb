@@ -325,8 +325,13 @@ Partial Public Class WOLab
 
     End Function
 
+    ''' <summary>
+    ''' Sets the taxable amount to hours times rate when the rate or price is validated. It acts
+    ''' only on a new rate: a typed taxable amount, or the code's or the picked rate's, is kept.
+    ''' </summary>
     Private Sub PstSetAmount()
 
+        If lUserPst = True Or C1NEach.Value = nOldRate Then Exit Sub
         Dim nVal As Double = C1NEach.Value * C1NHours.Value
         ' Math.Round defaults to round-half-to-even. For example, 0.5 hours at 4.25 is 2.125,
         ' which stores 2.12, while 1.5 hours at 85.333 is 127.9995, which stores 128.

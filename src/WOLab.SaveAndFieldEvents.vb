@@ -623,7 +623,8 @@ Partial Public Class WOLab
 
     ''' <summary>
     ''' Column 0 of the chosen price row becomes Each. Column 2 is a per-hour PST amount, multiplied
-    ''' by Hours and rounded to 2 places, or used as-is when Hours is 0.
+    ''' by Hours and rounded to 2 places, or used as-is when Hours is 0. The rate is noted as
+    ''' calculated, so leaving the rate field keeps that taxable amount.
     ''' </summary>
     Private Sub C1LPrice_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1LPrice.DoubleClick
 
@@ -631,6 +632,7 @@ Partial Public Class WOLab
             Dim nnPriceAmt As Double
             nnPriceAmt = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 0).ToString.Trim)
             C1NEach.Value = nnPriceAmt
+            nOldRate = C1NEach.Value
             nnPriceAmt = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 2).ToString.Trim)
             If Not C1NHours.Value = 0 Then
                 C1NPstAmt.Value = System.Math.Round(C1NHours.Value * nnPriceAmt, 2)
