@@ -13,8 +13,8 @@ Public Class EstLab
     Dim dsEstLab As DataSet
     Dim cMode, cOldLabNo, cLabSpell As String
     ''' <summary>
-    ''' nOldHours and nOldRate hold the loaded line's values, the baseline CalcTaxes compares
-    ''' against.
+    ''' nOldHours and nOldRate hold the loaded line's values, then those of the last CalcTaxes:
+    ''' the baseline CalcTaxes and PstSetAmount compare against.
     ''' </summary>
     Dim nCustLabRate, nOldHours, nOldRate As Double
     Dim dEstDate As Date
@@ -330,7 +330,9 @@ Public Class EstLab
     End Function
 
     Private Sub PstSetAmount()
-        ' This sub is to set the default Pst amount to a given labour line
+        ' This sub is to set the default Pst amount to a given labour line. It acts only on a new
+        ' rate, so the code's or the picked rate's taxable amount is kept.
+        If C1NEach.Value = nOldRate Then Exit Sub
         Dim nAmt As Double = C1NEach.Value * C1NPrice.Value
         C1NPstAmt.Value = Math.Round(nAmt, 2)
     End Sub
@@ -432,6 +434,9 @@ Public Class EstLab
         ' Example: 200.00 price + 10.00 fee + 11.20 PST + 10.00 GST (0.05 of 200.00, fee not under
         ' GST) = 231.20.
         C1NLineTotal.Value = Math.Round(nLabCap + nOTax1 + nOTax2 + nOTax3 + nOTax4 + nApplyPst + nApplyGst, 2)
+        ' Saved so the next call can tell whether hours or rate changed.
+        nOldRate = C1NEach.Value
+        nOldHours = C1NHours.Value
     End Sub
 
     Private Sub CheckPstStat()
@@ -1379,12 +1384,14 @@ Public Class EstLab
 
     ''' <summary>
     ''' Column 0 is the rate and column 2 the taxable amount per hour. With hours entered that
-    ''' amount is multiplied by them, e.g. 80.00 × 2.5 = 200.00.
+    ''' amount is multiplied by them, e.g. 80.00 × 2.5 = 200.00. The rate is noted as calculated,
+    ''' so leaving the rate field keeps that taxable amount.
     ''' </summary>
     Private Sub C1LPrice_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles C1LPrice.DoubleClick
         If C1LPrice.SelectedIndex >= 0 Then
             Dim nData As Double = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 0).ToString.Trim)
             C1NEach.Value = nData
+            nOldRate = C1NEach.Value
             nData = Val(C1LPrice.GetItemText(C1LPrice.SelectedIndex, 2).ToString.Trim)
             If C1NHours.Value > 0 Then
                 C1NPstAmt.Value = Math.Round(nData * C1NHours.Value, 2)
