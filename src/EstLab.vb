@@ -333,7 +333,7 @@ Public Class EstLab
         ' This sub is to set the default Pst amount to a given labour line. It acts only on a new
         ' rate, so the code's or the picked rate's taxable amount is kept.
         If C1NEach.Value = nOldRate Then Exit Sub
-        Dim nAmt As Double = C1NEach.Value * C1NPrice.Value
+        Dim nAmt As Double = C1NHours.Value * C1NEach.Value
         C1NPstAmt.Value = Math.Round(nAmt, 2)
     End Sub
 
