@@ -690,4 +690,62 @@ Public Class InvoiceMoreTests
             CloseCompany()
         End Try
     End Sub
+    <Fact>
+    Public Sub PickedLabourRateKeepsItsTaxableAmountOnWorkOrderAndEstimate()
+        OpenCompany()
+        Try
+            Sql("INSERT INTO CUSTOMER (CUST_ID, COMPANY, ACTIVE) VALUES ('ACME', 'Acme Trucking', 1)")
+            Sql("INSERT INTO LABOUR (LABNO, DESCRIPT, HOURS, PRICE, PSTAMT, PRICE2, PSTAMT2) VALUES ('BRAKES', 'Replace brake pads', 2, 90, 60, 100, 70)")
+            Sql("INSERT INTO WORDER (ORDERNUM, CUST_ID, COMPANY, ORDDATE, INVOICE, CANCELLEDWO) VALUES (501, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "', 0, 0)")
+            Sql("INSERT INTO ESTIMATE (ESTNUM, CUST_ID, COMPANY, ESTDATE) VALUES (301, 'ACME', 'Acme Trucking', '" & Format(Now.Date, "yyyy-MM-dd") & "')")
+            ' Hours, code, then the rate left as the code gave it, or after the 2nd rate (70.00
+            ' taxable an hour) is picked from the list; then 2 h at 50.00 retyped as a -50.00 credit.
+            Dim Lines = Sub(l As Form)
+                            Dim nEach = Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NEach")
+                            For Each lPick In {False, True}
+                                Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                                Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 2
+                                Leave(Ctl(Of Control)(l, "C1NHours"))
+                                Ctl(Of TextBox)(l, "TxtLabNo").Text = "BRAKES"
+                                Leave(Ctl(Of TextBox)(l, "TxtLabNo"))
+                                If lPick Then
+                                    ' Into the rate, which shows the list, then onto the list, as the clicks go.
+                                    nEach.Focus()
+                                    Dim lp = Ctl(Of ListBox)(l, "C1LPrice")
+                                    lp.Focus()
+                                    lp.SelectedIndex = 1
+                                    GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lp, {EventArgs.Empty})
+                                End If
+                                Leave(nEach)
+                                Ctl(Of Button)(l, "BtnSave").PerformClick()
+                            Next
+                            Ctl(Of Button)(l, "BtnAdd").PerformClick()
+                            Ctl(Of C1.Win.C1Input.C1NumericEdit)(l, "C1NHours").Value = 2
+                            Leave(Ctl(Of Control)(l, "C1NHours"))
+                            nEach.Value = 50
+                            Leave(nEach)
+                            nEach.Value = -50
+                            Leave(nEach)
+                            Ctl(Of Button)(l, "BtnSave").PerformClick()
+                            Ctl(Of Button)(l, "BtnExit").PerformClick()
+                        End Sub
+            Dim wo As New FrmWO(501)
+            wo.Show()
+            Application.DoEvents()
+            Answer(Of WOLab)(Sub(l) Lines(l))
+            wo.MnuWOLabour.PerformClick()
+            wo.Dispose()
+            Dim m As New FrmMain
+            m.MnuEstimates.PerformClick()
+            Dim est = Application.OpenForms.OfType(Of FrmEst).First()
+            Answer(Of EstLab)(Sub(l) Lines(l))
+            est.MnuEditEstLabour.PerformClick()
+            est.Dispose()
+            Assert.Equal("120.0,140.0,-100.0", Scalar("SELECT GROUP_CONCAT(PSTAMT) FROM WOLAB").ToString)
+            Assert.Equal("120.0,140.0,-100.0", Scalar("SELECT GROUP_CONCAT(PSTAMT) FROM ESTLAB").ToString)
+            Assert.Empty(errs)
+        Finally
+            CloseCompany()
+        End Try
+    End Sub
 End Class
