@@ -170,10 +170,15 @@ Public Class PoInAdj
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
         Dim lnId As Int64
 
+        ' The part record is locked before the adjustment row is written, so a part that another
+        ' user holds leaves nothing posted. If the part is missing, the "IN" row remains and stock
+        ' is unchanged.
+        If TInventoryTable.Find("PARTNO:" & PrepareStr(FillInSpace(TxtPartNo.Text.ToString.Trim, 20)), "PARTS_PARTNO", False, False) AndAlso DBFOpen.LockRecord(TInventoryTable, "Parts Inventory Record") = False Then
+            Exit Sub
+        End If
+
         lnId = ReturnNextInt64Id("INADJ", "ADJID")
 
-        ' The adjustment row is posted before stock changes. If the part is missing or its lock
-        ' fails, the "IN" row remains and stock is unchanged.
         TPAdjustPTable.Insert()
         TPAdjustPTable.PutInt64("AdjId", lnId)
         TPAdjustPTable.PutString("PartNo", TxtPartNo.Text.ToString.Trim.ToUpper)
