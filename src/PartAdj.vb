@@ -119,6 +119,11 @@ Public Class PartAdj
             MsgBox("Error in Quantity Entered.  Please Re-Enter Quantity to adjust", MsgBoxStyle.Critical, "Add Part Inventory Item Adjustment Record")
             Exit Sub
         End If
+        ' The part record is locked before the adjustment row is written, so a part that another
+        ' user holds leaves nothing posted.
+        If TINVENTORYTable.Find("PARTNO:" & SysFunc.PrepareStr(SysFunc.FillInSpace(cPartNo.ToString.Trim, 20)), "PARTS_PARTNO", False, False) AndAlso DBFOpen.LockRecord(TINVENTORYTable, "Parts Inventory Record") = False Then
+            Exit Sub
+        End If
         nNewAdjId = SysFunc.ReturnNextInt64Id("INADJ", "ADJID")
         TADJUSTTable.Insert()
         TADJUSTTable.PutInt64("AdjId", nNewAdjId)
@@ -155,8 +160,9 @@ Public Class PartAdj
         If cPartNo.ToString.Length < 20 Then
             cPartNo = SysFunc.FillInSpace(cPartNo.ToString, 20)
         End If
-        ' If the part is not found or its lock fails, the INADJ record above is already posted,
-        ' but no counts change and the dialog still returns OK.
+        ' Its record was locked before the INADJ record was written. If the part is not found,
+        ' the INADJ record above is already posted, but no counts change and the dialog still
+        ' returns OK.
         If TINVENTORYTable.Find("PARTNO:" & SysFunc.PrepareStr(cPartNo.ToString), "PARTS_PARTNO", False, False) Then
             If DBFOpen.LockRecord(TINVENTORYTable, "Parts Inventory Record") Then
                 nCost = C1NCost.Value
