@@ -583,4 +583,80 @@ Public Class TablesTests
             CloseCompany()
         End Try
     End Sub
+
+    ''' <summary>Holds the PARTS row of the part given, as another user does, until the database is closed.</summary>
+    Private Shared Function HoldPart(ByVal cPart As String) As VistaDB.DDA.IVistaDBDatabase
+        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
+        Dim tPart = other.OpenTable("PARTS", False, False)
+        Assert.True(tPart.Find("PARTNO:" & SysFunc.PrepareStr(SysFunc.FillInSpace(cPart, 20)), "PARTS_PARTNO", False, False))
+        tPart.Lock(tPart.CurrentRow.RowId)
+        Return other
+    End Function
+
+    <Fact>
+    Public Sub PurchaseOrderLineOfAPartAnotherUserHoldsIsNotReceived()
+        OpenCompany()
+        Dim tb = Boxes(DialogResult.No)
+        Try
+            Exec("INSERT INTO VENDOR (VENDOR, NAME) VALUES ('ACME', 'Acme Parts')")
+            Exec("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 1, 1, 5, 9, 1)")
+            Exec("INSERT INTO PO (PONUM, VENDOR, PODATE, COMPLETE) VALUES (7, 'ACME', '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "', 0)")
+            Exec("INSERT INTO PODET (PONUM, PODETID, VENDOR, PARTNO, QTY, QTYOUT, QTYREC, PRICE, TOTAL, COMPLETE) VALUES (7, 70, 'ACME', 'P1', 2, 2, 0, 6.5, 13, 0)")
+            Dim other = HoldPart("P1")
+            Dim m As New FrmMain
+            Answer(Of POHeader)(Sub(f)
+                                    Answer(Of PoInAdj)(Sub(r)
+                                                           Ctl(Of Button)(r, "BtnSave").PerformClick()
+                                                           If r.Visible Then Ctl(Of Button)(r, "BtnCancel").PerformClick()
+                                                       End Sub)
+                                    Ctl(Of Button)(f, "BtnReceive").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsPO.PerformClick()
+            other.Close()
+            ' Neither the receipt, the stock nor the order line changes while the part is held.
+            Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Equal(1L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Equal(0L, Scalar("SELECT QTYREC FROM PODET WHERE PODETID = 70"))
+            Assert.Contains(Said, Function(b) b.StartsWith("Record lock failed:"))
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AdjustmentOfAPartAnotherUserHoldsIsNotSaved()
+        OpenCompany()
+        Dim tb = Boxes(DialogResult.No)
+        Try
+            Exec("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 3, 3, 5, 9, 1)")
+            Dim other = HoldPart("P1")
+            Dim m As New FrmMain
+            Answer(Of FrmParts)(Sub(f)
+                                    Answer(Of FrmInAdj)(Sub(i)
+                                                            Answer(Of PartAdj)(Sub(a)
+                                                                                   Type(Ctl(Of Control)(a, "C1NQty"), "-1")
+                                                                                   Ctl(Of Button)(a, "BtnSave").PerformClick()
+                                                                                   If a.Visible Then Ctl(Of Button)(a, "BtnCancel").PerformClick()
+                                                                               End Sub)
+                                                            Ctl(Of Button)(i, "BtnAdjust").PerformClick()
+                                                            Ctl(Of Button)(i, "BtnExit").PerformClick()
+                                                        End Sub)
+                                    Ctl(Of Button)(f, "BtnAdj").PerformClick()
+                                    Ctl(Of Button)(f, "BtnExit").PerformClick()
+                                End Sub)
+            m.MnuPartsInventory.PerformClick()
+            other.Close()
+            ' Neither the adjustment nor the stock changes while the part is held.
+            Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM INADJ"))
+            Assert.Equal(3L, Scalar("SELECT QTY FROM PARTS WHERE PARTNO = 'P1'"))
+            Assert.Contains(Said, Function(b) b.StartsWith("Record lock failed:"))
+            m.Dispose()
+        Finally
+            tb.Stop()
+            CloseCompany()
+        End Try
+    End Sub
 End Class
