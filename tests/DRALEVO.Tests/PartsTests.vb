@@ -522,7 +522,7 @@ Public Class PartsTests
     End Sub
 
     ''' <summary>Holds the PARTS row of the part given, as another user does, until the database is closed.</summary>
-    Private Shared Function HoldPart(ByVal cPart As String) As VistaDB.DDA.IVistaDBDatabase
+    Friend Shared Function HoldPart(ByVal cPart As String) As VistaDB.DDA.IVistaDBDatabase
         Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
         Dim tPart = other.OpenTable("PARTS", False, False)
         Assert.True(tPart.Find("PARTNO:" & SysFunc.PrepareStr(SysFunc.FillInSpace(cPart, 20)), "PARTS_PARTNO", False, False))

@@ -584,15 +584,6 @@ Public Class TablesTests
         End Try
     End Sub
 
-    ''' <summary>Holds the PARTS row of the part given, as another user does, until the database is closed.</summary>
-    Private Shared Function HoldPart(ByVal cPart As String) As VistaDB.DDA.IVistaDBDatabase
-        Dim other = VistaDB.DDA.VistaDBEngine.Connections.OpenDDA().OpenDatabase(SysVar.iDataFilePath & SysVar.iDataFileName, VistaDB.VistaDBDatabaseOpenMode.NonexclusiveReadWrite, Nothing)
-        Dim tPart = other.OpenTable("PARTS", False, False)
-        Assert.True(tPart.Find("PARTNO:" & SysFunc.PrepareStr(SysFunc.FillInSpace(cPart, 20)), "PARTS_PARTNO", False, False))
-        tPart.Lock(tPart.CurrentRow.RowId)
-        Return other
-    End Function
-
     <Fact>
     Public Sub PurchaseOrderLineOfAPartAnotherUserHoldsIsNotReceived()
         OpenCompany()
@@ -602,7 +593,7 @@ Public Class TablesTests
             Exec("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 1, 1, 5, 9, 1)")
             Exec("INSERT INTO PO (PONUM, VENDOR, PODATE, COMPLETE) VALUES (7, 'ACME', '" & SysFunc.RetDBFromDateFormatTime(Now.Date) & "', 0)")
             Exec("INSERT INTO PODET (PONUM, PODETID, VENDOR, PARTNO, QTY, QTYOUT, QTYREC, PRICE, TOTAL, COMPLETE) VALUES (7, 70, 'ACME', 'P1', 2, 2, 0, 6.5, 13, 0)")
-            Dim other = HoldPart("P1")
+            Dim other = PartsTests.HoldPart("P1")
             Dim m As New FrmMain
             Answer(Of POHeader)(Sub(f)
                                     Answer(Of PoInAdj)(Sub(r)
@@ -632,7 +623,7 @@ Public Class TablesTests
         Dim tb = Boxes(DialogResult.No)
         Try
             Exec("INSERT INTO PARTS (PARTNO, DESCRIPT, QTY, QTYIN, COST, PRICE, ACTIVE) VALUES ('P1', 'Filter', 3, 3, 5, 9, 1)")
-            Dim other = HoldPart("P1")
+            Dim other = PartsTests.HoldPart("P1")
             Dim m As New FrmMain
             Answer(Of FrmParts)(Sub(f)
                                     Answer(Of FrmInAdj)(Sub(i)
